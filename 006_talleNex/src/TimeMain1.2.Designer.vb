@@ -1,0 +1,57 @@
+Partial Class TimeMain1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Friend WithEvents pnlMenu As System.Windows.Forms.Panel
+    Friend WithEvents pnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents pnlFavorite As System.Windows.Forms.Panel
+    Friend WithEvents lblCopyRight As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents lbl_Version As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents lnkLblRenew As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDaysLeft As System.Windows.Forms.Label
+    Friend WithEvents lbl_Subscription As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents lbl_SerialNo As System.Windows.Forms.Label
+    Friend WithEvents LblProjectTitle As System.Windows.Forms.Label
+    Friend WithEvents pbLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents menuShiftMaster As System.Windows.Forms.Button
+    Friend WithEvents menuEmployeeGroup As System.Windows.Forms.Button
+    Friend WithEvents menuChangePayrollMonth As System.Windows.Forms.Button
+    Friend WithEvents menuLeaveEntry As System.Windows.Forms.Button
+    Friend WithEvents menuAttendanceProcess As System.Windows.Forms.Button
+    Friend WithEvents menuOnDutyEntry As System.Windows.Forms.Button
+    Friend WithEvents menuEmployeeMaster As System.Windows.Forms.Button
+    Friend WithEvents btn_HomeShort As System.Windows.Forms.Button
+    Friend WithEvents btn_Help As System.Windows.Forms.Button
+    Friend WithEvents pnl_Login As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents lbl_login_Time As System.Windows.Forms.Label
+    Friend WithEvents Lnk_LogOut As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents lbl_User_Name As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel_newRelease As System.Windows.Forms.LinkLabel
+    Friend WithEvents pnlMain As System.Windows.Forms.Panel
+    Friend WithEvents btn_VideoHelp As System.Windows.Forms.Button
+    Friend WithEvents Timer_VidoHelp As System.Windows.Forms.Timer
+    Friend WithEvents PopupNotifier_release As NotificationWindow.PopupNotifier
+    Friend WithEvents BWLic As System.ComponentModel.BackgroundWorker
+    Friend WithEvents menuEmpWiseAtt As System.Windows.Forms.Button
+    Friend WithEvents menuCalculateSalary As System.Windows.Forms.Button
+    Friend WithEvents menuPayGroup As System.Windows.Forms.Button
+    Friend WithEvents menuShiftGroup As System.Windows.Forms.Button
+    Friend WithEvents menuPunchDownload As System.Windows.Forms.Button
+    Friend WithEvents menuDevice As System.Windows.Forms.Button
+    Friend WithEvents menuBackupDatabase As System.Windows.Forms.Button
+    Friend WithEvents menuBulkUpdate As System.Windows.Forms.Button
+    Friend WithEvents menuSalaryReport As System.Windows.Forms.Button
+    Friend WithEvents menuMonthlyReport As System.Windows.Forms.Button
+    Friend WithEvents menuDailyReport As System.Windows.Forms.Button
+    Friend WithEvents LblRegisteredCompany As System.Windows.Forms.Label
+    Friend WithEvents lblShortKeys As System.Windows.Forms.Label
+    Friend WithEvents btnShowFavorite As System.Windows.Forms.Button
+    Friend WithEvents btnShowMenu As System.Windows.Forms.Button
+    Friend WithEvents ToolTipFavorite As System.Windows.Forms.ToolTip
+    Friend WithEvents pbWorkfoce As System.Windows.Forms.PictureBox
+End Class

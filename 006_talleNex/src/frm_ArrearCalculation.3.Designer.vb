@@ -1,0 +1,4 @@
+Partial Class frm_ArrearCalculation
+    Inherits System.Windows.Forms.Form
+
+End Class

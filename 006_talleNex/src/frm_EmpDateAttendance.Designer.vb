@@ -1,0 +1,245 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frm_EmpDateAttendance
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.pnl_Header = New System.Windows.Forms.Panel()
+        Me.lbl_Header = New System.Windows.Forms.Label()
+        Me.btn_Exit = New System.Windows.Forms.Button()
+        Me.btn_Save = New System.Windows.Forms.Button()
+        Me.dgv_Attendance = New CustomGridView.CustomGridView.CustomGridView(Me.components)
+        Me.ContextMenuStripLeave = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.AssignLeaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AssignOnDutyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DeleteLeaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DeleteODToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.pnlExport = New System.Windows.Forms.Panel()
+        Me.pro_Export = New System.Windows.Forms.ProgressBar()
+        Me.lbl_proPer = New System.Windows.Forms.Label()
+        Me.btn_Export = New System.Windows.Forms.Button()
+        Me.pnl_Header.SuspendLayout()
+        CType(Me.dgv_Attendance, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ContextMenuStripLeave.SuspendLayout()
+        Me.pnlExport.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'pnl_Header
+        '
+        Me.pnl_Header.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.pnl_Header.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnl_Header.Controls.Add(Me.btn_Export)
+        Me.pnl_Header.Controls.Add(Me.lbl_Header)
+        Me.pnl_Header.Controls.Add(Me.btn_Exit)
+        Me.pnl_Header.Controls.Add(Me.btn_Save)
+        Me.pnl_Header.Dock = System.Windows.Forms.DockStyle.Top
+        Me.pnl_Header.Location = New System.Drawing.Point(0, 0)
+        Me.pnl_Header.Name = "pnl_Header"
+        Me.pnl_Header.Size = New System.Drawing.Size(970, 36)
+        Me.pnl_Header.TabIndex = 239
+        '
+        'lbl_Header
+        '
+        Me.lbl_Header.AutoSize = True
+        Me.lbl_Header.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_Header.ForeColor = System.Drawing.Color.White
+        Me.lbl_Header.Location = New System.Drawing.Point(6, 9)
+        Me.lbl_Header.Name = "lbl_Header"
+        Me.lbl_Header.Size = New System.Drawing.Size(207, 14)
+        Me.lbl_Header.TabIndex = 246
+        Me.lbl_Header.Text = "Employee-Date Wise Attendance"
+        '
+        'btn_Exit
+        '
+        Me.btn_Exit.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btn_Exit.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btn_Exit.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DodgerBlue
+        Me.btn_Exit.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DodgerBlue
+        Me.btn_Exit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btn_Exit.ForeColor = System.Drawing.Color.White
+        Me.btn_Exit.Image = My.Resources.Resources.close
+        Me.btn_Exit.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btn_Exit.Location = New System.Drawing.Point(886, 2)
+        Me.btn_Exit.Name = "btn_Exit"
+        Me.btn_Exit.Size = New System.Drawing.Size(80, 30)
+        Me.btn_Exit.TabIndex = 1
+        Me.btn_Exit.Text = "E&xit"
+        Me.btn_Exit.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btn_Exit.UseVisualStyleBackColor = False
+        '
+        'btn_Save
+        '
+        Me.btn_Save.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btn_Save.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btn_Save.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DodgerBlue
+        Me.btn_Save.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DodgerBlue
+        Me.btn_Save.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btn_Save.ForeColor = System.Drawing.Color.White
+        Me.btn_Save.Image = My.Resources.Resources.Save_icon
+        Me.btn_Save.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btn_Save.Location = New System.Drawing.Point(722, 2)
+        Me.btn_Save.Name = "btn_Save"
+        Me.btn_Save.Size = New System.Drawing.Size(80, 30)
+        Me.btn_Save.TabIndex = 0
+        Me.btn_Save.Text = "&Save"
+        Me.btn_Save.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btn_Save.UseVisualStyleBackColor = False
+        '
+        'dgv_Attendance
+        '
+        Me.dgv_Attendance.AllowUserToAddRows = False
+        Me.dgv_Attendance.AllowUserToDeleteRows = False
+        Me.dgv_Attendance.BackgroundColor = System.Drawing.Color.SeaShell
+        Me.dgv_Attendance.CellBackgroundColor = System.Drawing.Color.SeaShell
+        Me.dgv_Attendance.CellEditColorAfter = System.Drawing.Color.SeaShell
+        Me.dgv_Attendance.CellEditColorBegin = System.Drawing.Color.SeaShell
+        Me.dgv_Attendance.CellForeColor = System.Drawing.Color.Black
+        Me.dgv_Attendance.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgv_Attendance.GridDateFormat = Nothing
+        Me.dgv_Attendance.Location = New System.Drawing.Point(1, 37)
+        Me.dgv_Attendance.Name = "dgv_Attendance"
+        Me.dgv_Attendance.RowHeadersVisible = False
+        Me.dgv_Attendance.Size = New System.Drawing.Size(968, 483)
+        Me.dgv_Attendance.TabIndex = 0
+        '
+        'ContextMenuStripLeave
+        '
+        Me.ContextMenuStripLeave.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AssignLeaveToolStripMenuItem, Me.AssignOnDutyToolStripMenuItem, Me.DeleteLeaveToolStripMenuItem, Me.DeleteODToolStripMenuItem})
+        Me.ContextMenuStripLeave.Name = "ContextMenuStrip1"
+        Me.ContextMenuStripLeave.Size = New System.Drawing.Size(157, 92)
+        '
+        'AssignLeaveToolStripMenuItem
+        '
+        Me.AssignLeaveToolStripMenuItem.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.AssignLeaveToolStripMenuItem.Image = My.Resources.Resources.leventry
+        Me.AssignLeaveToolStripMenuItem.Name = "AssignLeaveToolStripMenuItem"
+        Me.AssignLeaveToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
+        Me.AssignLeaveToolStripMenuItem.Text = "Assign Leave"
+        '
+        'AssignOnDutyToolStripMenuItem
+        '
+        Me.AssignOnDutyToolStripMenuItem.Image = My.Resources.Resources.atten
+        Me.AssignOnDutyToolStripMenuItem.Name = "AssignOnDutyToolStripMenuItem"
+        Me.AssignOnDutyToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
+        Me.AssignOnDutyToolStripMenuItem.Text = "Assign On Duty"
+        '
+        'DeleteLeaveToolStripMenuItem
+        '
+        Me.DeleteLeaveToolStripMenuItem.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DeleteLeaveToolStripMenuItem.Image = My.Resources.Resources.delete
+        Me.DeleteLeaveToolStripMenuItem.Name = "DeleteLeaveToolStripMenuItem"
+        Me.DeleteLeaveToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
+        Me.DeleteLeaveToolStripMenuItem.Text = "Delete Leave"
+        '
+        'DeleteODToolStripMenuItem
+        '
+        Me.DeleteODToolStripMenuItem.Image = My.Resources.Resources.delete
+        Me.DeleteODToolStripMenuItem.Name = "DeleteODToolStripMenuItem"
+        Me.DeleteODToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
+        Me.DeleteODToolStripMenuItem.Text = "Delete On Duty"
+        '
+        'pnlExport
+        '
+        Me.pnlExport.Controls.Add(Me.pro_Export)
+        Me.pnlExport.Controls.Add(Me.lbl_proPer)
+        Me.pnlExport.Location = New System.Drawing.Point(318, 221)
+        Me.pnlExport.Name = "pnlExport"
+        Me.pnlExport.Size = New System.Drawing.Size(335, 78)
+        Me.pnlExport.TabIndex = 259
+        Me.pnlExport.Visible = False
+        '
+        'pro_Export
+        '
+        Me.pro_Export.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.pro_Export.ForeColor = System.Drawing.Color.Green
+        Me.pro_Export.Location = New System.Drawing.Point(26, 28)
+        Me.pro_Export.Name = "pro_Export"
+        Me.pro_Export.Size = New System.Drawing.Size(227, 19)
+        Me.pro_Export.Style = System.Windows.Forms.ProgressBarStyle.Continuous
+        Me.pro_Export.TabIndex = 254
+        Me.pro_Export.Visible = False
+        '
+        'lbl_proPer
+        '
+        Me.lbl_proPer.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lbl_proPer.AutoSize = True
+        Me.lbl_proPer.BackColor = System.Drawing.Color.Transparent
+        Me.lbl_proPer.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lbl_proPer.ForeColor = System.Drawing.Color.Navy
+        Me.lbl_proPer.Location = New System.Drawing.Point(278, 31)
+        Me.lbl_proPer.Name = "lbl_proPer"
+        Me.lbl_proPer.Size = New System.Drawing.Size(20, 16)
+        Me.lbl_proPer.TabIndex = 255
+        Me.lbl_proPer.Text = "%"
+        Me.lbl_proPer.Visible = False
+        '
+        'btn_Export
+        '
+        Me.btn_Export.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.btn_Export.FlatAppearance.MouseDownBackColor = System.Drawing.Color.DodgerBlue
+        Me.btn_Export.FlatAppearance.MouseOverBackColor = System.Drawing.Color.DodgerBlue
+        Me.btn_Export.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btn_Export.ForeColor = System.Drawing.Color.White
+        Me.btn_Export.Image = My.Resources.Resources.import_export_icon
+        Me.btn_Export.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btn_Export.Location = New System.Drawing.Point(804, 2)
+        Me.btn_Export.Name = "btn_Export"
+        Me.btn_Export.Size = New System.Drawing.Size(80, 30)
+        Me.btn_Export.TabIndex = 247
+        Me.btn_Export.Text = "&Export"
+        Me.btn_Export.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btn_Export.UseVisualStyleBackColor = False
+        '
+        'frm_EmpDateAttendance
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(970, 520)
+        Me.Controls.Add(Me.pnlExport)
+        Me.Controls.Add(Me.dgv_Attendance)
+        Me.Controls.Add(Me.pnl_Header)
+        Me.Font = New System.Drawing.Font("Tahoma", 9.0!)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.Name = "frm_EmpDateAttendance"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "frm_EmpDateAttendance"
+        Me.pnl_Header.ResumeLayout(False)
+        Me.pnl_Header.PerformLayout()
+        CType(Me.dgv_Attendance, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ContextMenuStripLeave.ResumeLayout(False)
+        Me.pnlExport.ResumeLayout(False)
+        Me.pnlExport.PerformLayout()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents pnl_Header As System.Windows.Forms.Panel
+    Friend WithEvents lbl_Header As System.Windows.Forms.Label
+    Friend WithEvents btn_Exit As System.Windows.Forms.Button
+    Friend WithEvents btn_Save As System.Windows.Forms.Button
+    Friend WithEvents dgv_Attendance As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents ContextMenuStripLeave As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AssignLeaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AssignOnDutyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteLeaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteODToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlExport As System.Windows.Forms.Panel
+    Friend WithEvents pro_Export As System.Windows.Forms.ProgressBar
+    Friend WithEvents lbl_proPer As System.Windows.Forms.Label
+    Friend WithEvents btn_Export As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,64 @@
+Partial Class frm_EmployeeMaster
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ddl_ShiftRoster As CustomComboBox
+    Friend WithEvents ddl_EmploymentType As CustomComboBox
+    Friend WithEvents ddl_Country_Res As CustomComboBox
+    Friend WithEvents ddl_State_Res As CustomComboBox
+    Friend WithEvents ddl_City_Res As CustomComboBox
+    Friend WithEvents ddl_Country_Per As CustomComboBox
+    Friend WithEvents ddl_City_Per As CustomComboBox
+    Friend WithEvents ddl_State_Per As CustomComboBox
+    Friend WithEvents ddl_MaritalStatus As CustomComboBox
+    Friend WithEvents tc_EmpDetails As System.Windows.Forms.TabControl
+    Friend WithEvents Tb_Personal_Info As System.Windows.Forms.TabPage
+    Friend WithEvents ddl_Gender As CustomComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txt_MachineCode As CustomTextBox.CustomTextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents LinkLbl_EMPImage As System.Windows.Forms.LinkLabel
+    Friend WithEvents Pnl_AddressInfo As System.Windows.Forms.Panel
+    Friend WithEvents Pnl_BasicInfo As System.Windows.Forms.Panel
+    Friend WithEvents chk_SameAddress As System.Windows.Forms.CheckBox
+    Friend WithEvents dtp_Retired As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents ddl_Blood_Grp As CustomComboBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents ddl_Religion As CustomComboBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents ddl_Social_Status As CustomComboBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents ddl_PhysicalStatus As CustomComboBox
+    Friend WithEvents ddl_Natinality As CustomComboBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents txt_BirthPlace As CustomTextBox.CustomTextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txt_BankAC As CustomTextBox.CustomTextBox
+    Friend WithEvents txt_IfscCode As CustomTextBox.CustomTextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents txt_ExtensionNo As CustomTextBox.CustomTextBox
+    Friend WithEvents dgv_Qualification As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents Grp_Experience As System.Windows.Forms.GroupBox
+    Friend WithEvents dgv_Experience As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents Grp_Qualification As System.Windows.Forms.GroupBox
+    Friend WithEvents btn_SaveQ As System.Windows.Forms.Button
+    Friend WithEvents btn_RemoveQ As System.Windows.Forms.Button
+    Friend WithEvents btn_ModifyQ As System.Windows.Forms.Button
+    Friend WithEvents btn_NewQ As System.Windows.Forms.Button
+    Friend WithEvents btn_RemoveE As System.Windows.Forms.Button
+    Friend WithEvents btn_ModifyE As System.Windows.Forms.Button
+    Friend WithEvents btn_NewE As System.Windows.Forms.Button
+    Friend WithEvents btn_SaveE As System.Windows.Forms.Button
+    Friend WithEvents ddl_WeeklyOff_I As CustomComboBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents tb_Leave As System.Windows.Forms.TabPage
+    Friend WithEvents tb_Shift As System.Windows.Forms.TabPage
+    Friend WithEvents ddl_WeeklyOff_II As CustomComboBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,52 @@
+Partial Class frm_ReportCallerPf
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dgv_Shift As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents btn_ClearShiftGroup As System.Windows.Forms.Button
+    Friend WithEvents txt_SearchShiftGroup As CustomTextBox.CustomTextBox
+    Friend WithEvents chk_AllShiftGroup As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv_ShiftGroup As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents tp_Employee As System.Windows.Forms.TabPage
+    Friend WithEvents chk_AllEmp As System.Windows.Forms.CheckBox
+    Friend WithEvents lblNoOfEmp As System.Windows.Forms.Label
+    Friend WithEvents lbl_Search As System.Windows.Forms.Label
+    Friend WithEvents btn_Clear As System.Windows.Forms.Button
+    Friend WithEvents txt_Search As CustomTextBox.CustomTextBox
+    Friend WithEvents dgv_EmpList As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents tp_annually As System.Windows.Forms.TabPage
+    Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents tp_forms As System.Windows.Forms.TabPage
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents rbtnBranchWisePF As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnDeprtWisePf As System.Windows.Forms.RadioButton
+    Friend WithEvents tp_EmpGrp As System.Windows.Forms.TabPage
+    Friend WithEvents tp_PayGrp As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_SearchEmpGrp As System.Windows.Forms.Label
+    Friend WithEvents btn_ClearEmpGrp As System.Windows.Forms.Button
+    Friend WithEvents txt_SearchEmpGrp As CustomTextBox.CustomTextBox
+    Friend WithEvents chk_AllEmpGrp As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv_EmpGrp As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents lbl_SearchPayGrp As System.Windows.Forms.Label
+    Friend WithEvents btn_ClearPayGrp As System.Windows.Forms.Button
+    Friend WithEvents txt_SearchPayGrp As CustomTextBox.CustomTextBox
+    Friend WithEvents chk_AllPayGrp As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv_PayGrp As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents tp_EReturn As System.Windows.Forms.TabPage
+    Friend WithEvents ShapeContainer4 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents RectangleShape4 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents rbtnPFReport As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnForm19 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnform10c As System.Windows.Forms.RadioButton
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents rbtnR1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnEdliDeptwise As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnEdlibranchwise As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_pf_form5 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnForm10 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnform12A As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnform6A As System.Windows.Forms.RadioButton
+    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents rbtnform2 As System.Windows.Forms.RadioButton
+End Class

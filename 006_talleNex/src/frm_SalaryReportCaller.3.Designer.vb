@@ -1,0 +1,54 @@
+Partial Class frm_SalaryReportCaller
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chk_AllComp As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv_Company As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents tp_Main As System.Windows.Forms.TabPage
+    Friend WithEvents chk_AllEmp As System.Windows.Forms.CheckBox
+    Friend WithEvents Lbl_Rect1 As System.Windows.Forms.Label
+    Friend WithEvents ddl_GroupBy As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_GroupBy As System.Windows.Forms.Label
+    Friend WithEvents rbtn_Banksal As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_EmpSalary As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_CompanySumry As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_DeptSumry As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_BranchSumry As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_PaidDtl As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_RateMatrix As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_PaidMatrix As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_SalSumry As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_PaySlip As System.Windows.Forms.RadioButton
+    Friend WithEvents ddl_FilterBy As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_FilterBy As System.Windows.Forms.Label
+    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
+    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
+    Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Friend WithEvents Line_Rect1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents Rectangle_1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
+    Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
+    Friend WithEvents TC_Filteration As System.Windows.Forms.TabControl
+    Friend WithEvents tp_AlwMst As System.Windows.Forms.TabPage
+    Friend WithEvents lbl_SearchAlw As System.Windows.Forms.Label
+    Friend WithEvents btn_ClearAlw As System.Windows.Forms.Button
+    Friend WithEvents txt_SearchAlw As CustomTextBox.CustomTextBox
+    Friend WithEvents chk_AllAlw As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv_Alw As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents tp_Shift As System.Windows.Forms.TabPage
+    Friend WithEvents btn_ClearShift As System.Windows.Forms.Button
+    Friend WithEvents txt_SearchShift As CustomTextBox.CustomTextBox
+    Friend WithEvents chk_AllShift As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv_Shift As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents btn_ClearShiftGroup As System.Windows.Forms.Button
+    Friend WithEvents txt_SearchShiftGroup As CustomTextBox.CustomTextBox
+    Friend WithEvents chk_AllShiftGroup As System.Windows.Forms.CheckBox
+    Friend WithEvents dgv_ShiftGroup As CustomGridView.CustomGridView.CustomGridView
+    Friend WithEvents rbtn_empmonthly As System.Windows.Forms.RadioButton
+    Friend WithEvents chk_AllTabs As System.Windows.Forms.CheckBox
+    Friend WithEvents rbtnSalaryRegister As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_ExGratiaPaid As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_Gratuity As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_ArrearDetail As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtn_LeaveEncash As System.Windows.Forms.RadioButton
+End Class

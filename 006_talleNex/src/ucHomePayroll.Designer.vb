@@ -1,0 +1,66 @@
+Partial Class ucHomePayroll
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PnlAbsent As System.Windows.Forms.Panel
+    Friend WithEvents PnlPresent As System.Windows.Forms.Panel
+    Friend WithEvents PnlOD As System.Windows.Forms.Panel
+    Friend WithEvents PnlLeave As System.Windows.Forms.Panel
+    Friend WithEvents PnlLateArr As System.Windows.Forms.Panel
+    Friend WithEvents PnlMissPunch As System.Windows.Forms.Panel
+    Friend WithEvents PnlEarlyDep As System.Windows.Forms.Panel
+    Friend WithEvents PnlNewJoin As System.Windows.Forms.Panel
+    Friend WithEvents lblAbsentQty As System.Windows.Forms.Label
+    Friend WithEvents lblPresentQty As System.Windows.Forms.Label
+    Friend WithEvents lblOdQty As System.Windows.Forms.Label
+    Friend WithEvents lblNewJoinQty As System.Windows.Forms.Label
+    Friend WithEvents lblMissQty As System.Windows.Forms.Label
+    Friend WithEvents lblLateQty As System.Windows.Forms.Label
+    Friend WithEvents lblEarlyDepQty As System.Windows.Forms.Label
+    Friend WithEvents lblLeftQty As System.Windows.Forms.Label
+    Friend WithEvents ChartAttSummary As System.Windows.Forms.DataVisualization.Charting.Chart
+    Friend WithEvents PnlActiveEmp As System.Windows.Forms.Panel
+    Friend WithEvents lblActivQty As System.Windows.Forms.Label
+    Friend WithEvents lblLeaveQty As System.Windows.Forms.Label
+    Friend WithEvents PnlLeftEmp As System.Windows.Forms.Panel
+    Friend WithEvents TableLayoutChartRep As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutAttRep As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PnlHeadingAttRep As System.Windows.Forms.Panel
+
+    Friend WithEvents TableLayoutSalaryRep As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TableLayoutMiscRep As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PnlHeadingSalRep As System.Windows.Forms.Panel
+    Friend WithEvents dtpCurrMonth As System.Windows.Forms.DateTimePicker
+    Friend WithEvents PnlLateArrRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlLeaveRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlAbsentRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlOdRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlPresentWOH As System.Windows.Forms.Panel
+    Friend WithEvents PnlPresentRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlEarlyDepRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlMissPunchRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlAttSummaryRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlOverTimeRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlSalSummaryRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlPaySlipRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlTodayBday As System.Windows.Forms.Panel
+    Friend WithEvents PnlUpcomBday As System.Windows.Forms.Panel
+    Friend WithEvents PnlPFRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlEsicRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlLoanOutsRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlAdvOustsRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlCompWiseSalRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlSalaryVariance As System.Windows.Forms.Panel
+    Friend WithEvents PnlTimeLossRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlInOutRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlPerformRegRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlPunchMatrixRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlCurrLeaveBalRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlNoticeRep As System.Windows.Forms.Panel
+    Friend WithEvents PnlConfirmDueRep As System.Windows.Forms.Panel
+    Friend WithEvents pbRepAbsent As System.Windows.Forms.PictureBox
+    Friend WithEvents LblRepAbsent As System.Windows.Forms.Label
+    Friend WithEvents LblRepLeave As System.Windows.Forms.Label
+    Friend WithEvents pbRepLeave As System.Windows.Forms.PictureBox
+    Friend WithEvents pbRepPresent As System.Windows.Forms.PictureBox
+End Class
