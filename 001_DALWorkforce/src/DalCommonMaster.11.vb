@@ -216,26 +216,6 @@ Partial Public Class DalCommonMaster
         End Try
     End Function
 
-    ''' <summary>
-    ''' Wraps a caller-supplied Access table name in brackets, with or without one outer bracket
-    ''' pair already present. Throws ArgumentException when the name is empty or brackets remain
-    ''' inside.
-    ''' </summary>
-    Private Shared Function QuoteAccessTableName(ByVal strName As String) As String
-        Dim strInner As String = If(strName, "").Trim()
-        ' The length must be over 2, so "[]" is not unwrapped and is rejected below. "[tmpEmp]"
-        ' and " tmpEmp " both come back as "[tmpEmp]".
-        If strInner.Length > 2 AndAlso strInner.StartsWith("[") AndAlso strInner.EndsWith("]") Then
-            strInner = strInner.Substring(1, strInner.Length - 2)
-        End If
-        ' Any bracket left inside is rejected, so the result is always a single bracketed
-        ' identifier.
-        If strInner.Length = 0 OrElse strInner.IndexOfAny(New Char() {"["c, "]"c}) >= 0 Then
-            Throw New ArgumentException("Invalid table name.", "strName")
-        End If
-        Return "[" & strInner & "]"
-    End Function
-
 #End Region
 
 End Class
