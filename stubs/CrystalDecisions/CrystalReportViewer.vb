@@ -53,7 +53,8 @@ Namespace Global.CrystalDecisions.Windows.Forms
                 If m_Report Is Nothing Then Return
                 lblParameters.Text = String.Join(Environment.NewLine, m_Report.ParameterLines())
                 For Each t As KeyValuePair(Of String, DataTable) In m_Report.AllTables()
-                    Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .Font = ZoomedFont()}
+                    Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .AllowUserToDeleteRows = False}
+                    ApplyZoom(grid)
                     AddHandler grid.DataError, Sub(s, e) e.ThrowException = False
                     Dim page As New TabPage(t.Key)
                     page.Controls.Add(grid)
@@ -118,13 +119,18 @@ Namespace Global.CrystalDecisions.Windows.Forms
         Public Sub Zoom(ByVal zoomLevel As Integer)
             m_Zoom = zoomLevel
             For Each page As TabPage In tabTables.TabPages
-                page.Controls(0).Font = ZoomedFont()
+                ApplyZoom(CType(page.Controls(0), DataGridView))
             Next
         End Sub
 
-        Private Function ZoomedFont() As Font
-            Return New Font(Font.FontFamily, Math.Max(1.0F, Font.Size * m_Zoom / 100.0F))
-        End Function
+        ''' <summary>The cells' font at the zoom, and rows high enough for it (the grid doesn't size them itself here).</summary>
+        Private Sub ApplyZoom(ByVal grid As DataGridView)
+            grid.DefaultCellStyle.Font = New Font(Font.FontFamily, Math.Max(1.0F, Font.Size * m_Zoom / 100.0F))
+            grid.RowTemplate.Height = grid.DefaultCellStyle.Font.Height + 6
+            For Each row As DataGridViewRow In grid.Rows
+                row.Height = grid.RowTemplate.Height
+            Next
+        End Sub
 
         ''' <summary>Prints the parameter values and the rows, a line each.</summary>
         Public Sub PrintReport()
