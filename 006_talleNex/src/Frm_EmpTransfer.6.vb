@@ -227,17 +227,6 @@ Partial Public Class Frm_EmpTransfer
 
     End Sub
 
-    ''''********************************************** Forms Move Puropose *******************************''''
-    '' Define the necessary Win32 API mouse event functions
-    Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
-    ''' <summary>
-    ''' ReleaseCapture and SendMessage let a mouse-down on the header move this window like a title
-    ''' bar.
-    ''' </summary>
-    Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-    '' Define the necessary variables
-    Public Const WM_NCLBUTTONDOWN As Integer = &HA1
-
 
     ''' <summary>
     ''' Writes one emp_transfer_status row per employee in dgv_NewEmpList, then points each employee

@@ -95,6 +95,4 @@ Partial Module ModMain
 
     End Sub
 
-    Private Delegate Sub SafeApplicationThreadException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
-
 End Module

@@ -8,8 +8,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class UserControl_Attendance
     Inherits System.Windows.Forms.UserControl
 
-    Dim strFrmTag As String
-
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim dtMinDate As Date
         Dim dtMaxDate As Date

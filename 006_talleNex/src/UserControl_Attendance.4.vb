@@ -1,8 +1,6 @@
 Partial Public Class UserControl_Attendance
     Inherits System.Windows.Forms.UserControl
 
-    Private strPermissionTag As String
-
     Private Dt_Filter_Record As New DataTable
     Private Dt_Record As New DataTable
     Private Dt_EmpPunch As New DataTable

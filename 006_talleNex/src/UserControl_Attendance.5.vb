@@ -4,10 +4,6 @@ Imports System.Resources
 Partial Public Class UserControl_Attendance
     Inherits System.Windows.Forms.UserControl
 
-    Dim strEmpName As String
-    Dim strCardNo As String
-    Dim strEmpCode As String
-
 #Region "Main_Grid_Text_Filter"
     ''' <summary>
     ''' Typing while the grid has focus is forwarded into the search box, so the filter updates

@@ -2,19 +2,6 @@ Imports System.Drawing.Drawing2D
 Partial Public Class frmReportGroupApplied
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Properties "
-
-    Declare Function SendMessage Lib "user32.dll" _
-    Alias "SendMessage" (ByVal hWnd As IntPtr, _
-    ByVal Msg As Integer, _
-    ByVal wParam As Integer, _
-    ByVal lParam As Integer) _
-    As Integer
-
-    Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
-
-#End Region
-
 #Region "Custom Function"
 
     Private Sub AddHeaderCheckBox()

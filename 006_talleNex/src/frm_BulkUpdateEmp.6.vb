@@ -8,12 +8,6 @@ Imports System.Data
 Partial Public Class frm_BulkUpdateEmp
     Inherits System.Windows.Forms.Form
 
-#Region "Variable"
-
-    Public Const WM_NCLBUTTONDOWN As Int32 = &HA1
-
-#End Region
-
     ''' <summary>
     ''' Dragging the header moves the form as if the title bar were dragged, except while a wizard
     ''' is running.

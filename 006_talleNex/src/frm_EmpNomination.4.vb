@@ -1,8 +1,6 @@
 Partial Public Class frm_EmpNomination
     Inherits System.Windows.Forms.Form
 
-    Public Const WM_NCLBUTTONDOWN As Integer = &HA1
-
 #Region "For User Defined Function"
 
     ''' <summary>

@@ -10,16 +10,6 @@ Imports CustomTextBox
 Partial Public Class frm_EmployeeMaster
     Inherits System.Windows.Forms.Form
 
-#Region "Drag Windows"
-
-    Public Declare Function SendMessage Lib "user32.dll" _
-(ByVal hWnd As IntPtr, ByVal Msg As Integer, _
-ByVal wParam As Integer, ByVal lParam As Integer) _
-As Integer
-
-    Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
-
-#End Region
 #Region "SaveAlwDed"
     ''' <summary>
     ''' Saves the grid rows for one nature, "E" or "D". On SQL and Access, the "E" path deletes both

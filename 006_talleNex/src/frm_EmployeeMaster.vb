@@ -61,18 +61,6 @@ Partial Public Class frm_EmployeeMaster
     Dim blnDataLoad As Boolean
     Dim blnNewQualification, blnNewExpreience As Boolean
     Dim blnEditQualification, blnEditExpreience, blnEditLeaveBalance, blnChangeMobEmail As Boolean
-    Dim Dt_Branch As DataTable
-    Dim Dt_Department As DataTable
-    Dim Dt_Desig As DataTable
-    Dim Dt_Grade As DataTable
-    Dim Dt_BloodGrp, Dt_Nationality, Dt_Religion, Dt_Social_Status As DataTable
-    Dim Dt_Country_Res, Dt_Country_Per, Dt_State_Res, Dt_State_Per, Dt_City_Res, Dt_City_Per As DataTable
-    Dim Dt_FillQualification, Dt_CountryStateCity, Dt_RosterScheduleCombo As DataTable
-    Dim Dt_GrandTotal As DataTable
-    Dim Dt_ShiftGroup, Dt_PayGroup, Dt_ShiftRosterFill, Dt_ShiftRoster, Dt_LeaveGroup As DataTable
-    Dim Dt_HolidayGroup, Dt_ShiftMst, Dt_EmpGroup, Dt_WeeklyOff, Dt_PTSetup As DataTable
-    Dim Dt_LoadEmpLeave, Dt_EmpLeave, Dt_Calender_Leave, Dt_Calender_Shift As DataTable
-    Dim Dt_Bank As DataTable
     Dim TxtBox As System.Windows.Forms.TextBox
     Dim TxtComboBox As System.Windows.Forms.ComboBox
     ''' <summary>
@@ -107,14 +95,6 @@ Partial Public Class frm_EmployeeMaster
     Dim dtRosterStart, dtRosterTill As DateTime
     Dim date_MinStart As DateTime
 
-    Private Dt_Ot As DataTable
-    Private Dt_Pf As DataTable
-    Private Dt_GetPf As DataTable
-    Private Dt_Esic As DataTable
-    Private Dt_GetEsic As DataTable
-    Private Dt_Emp_Bonus As DataTable
-    Private Dt_Emp_Ot As DataTable
-    Private Dt_EmpKyc As DataTable
     ''' <summary>
     ''' These are Decimal despite the int prefix, so a fractional balance such as 1.5 is stored
     ''' exactly. Moving one into an Integer rounds to even: 1.5 becomes 2 and 2.5 also becomes 2.

@@ -34,14 +34,9 @@ Partial Public Class frm_EsicReportCaller
     Dim Dt_SeacrhAlwMst As New DataTable
 
     Dim Dt_EmpGroup As New DataTable
-    Dim strBuildEmp As New Text.StringBuilder
-    Dim strBranchID, strDeptID, strDesigId, strGradId, strShiftGrpID, strShiftID As New Text.StringBuilder
-    Dim strCompID, strEmpGroupID, strEmpGrpID, strPayGrpID As New Text.StringBuilder
 
 
     '***** For Checkbox in Gridview
-    Dim TotalCheckBoxes As Int32 = 0
-    Dim TotalCheckedCheckBoxes As Int32 = 0
     Dim IsHeaderCheckBoxClicked As Boolean = False
 
     Dim Dt_EmpGrp As New DataTable

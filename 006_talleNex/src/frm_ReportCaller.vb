@@ -104,8 +104,6 @@ Partial Public Class frm_ReportCaller
     Private Min_Date As Date
     Private Max_Date As Date
 
-    Private TotalCheckedCheckBoxes As Integer
-    Private IsHeaderCheckBoxClicked As Boolean
     Private strDbType As String
 
 

@@ -42,12 +42,6 @@ Partial Public Class frm_SalaryIncrement
 
 #End Region
 
-#Region "DLL Function Declaration"
-
-    Public Const WM_NCLBUTTONDOWN As Int32 = &HA1
-
-#End Region
-
 #Region "DataGrid Events"
 
     Private Sub dgv_PayGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged

@@ -2,22 +2,6 @@ Imports System.Data.OleDb
 Partial Public Class frm_SalaryReportCaller
     Inherits System.Windows.Forms.Form
 
-    'Absolutely Predefined Components Of The Form
-    ''' <summary>
-    ''' SendMessage and ReleaseCapture let the header panel drag the window. The mouse capture is
-    ''' released first so Windows takes the following WM_NCLBUTTONDOWN as a fresh click on the
-    ''' non-client area.
-    ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" _
- Alias "SendMessage" _
- (ByVal hWnd As IntPtr, _
-  ByVal Msg As Int32, _
-  ByVal wParam As Int32, _
-  ByVal lParam As Int32) _
- As Int32
-    Public Declare Function ReleaseCapture Lib "user32.dll" _
-    Alias "ReleaseCapture" _
-    () As Boolean
 
     Private Sub AddHeaderCheckBox()
         HeaderCheckBox = New CheckBox()
