@@ -27,6 +27,28 @@ Partial Module ModMain
             ' Stays False unless Insert_Multiple_Tran returns True, so an exception before that
             ' call also skips the default data.
             Dim b As Boolean
+
+            'Execute and create tables
+            b = Insert_Multiple_Tran(G_ConString, AccessTableQueries(), "ACCESS")
+
+            ' The default data goes into these tables, so it is loaded only after the create list
+            ' has reported success. If b is False, the database is left without default rows.
+            If b = True Then
+                Default_Data_Creation_Access("ACCESS")
+            End If
+
+        Catch ex As Exception
+            ' Any exception, including one from the default data load, ends here. The message box
+            ' blocks until it is dismissed, and nothing is rethrown.
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The statements that create every table of the Access database and record its release, in
+    ''' order. Createtable and CreateOracle_Script build the same tables on SQL Server and Oracle.
+    ''' </summary>
+    Function AccessTableQueries() As ArrayList
             ' An ArrayList keeps insertion order. Tables named in a FOREIGN KEY ... REFERENCES
             ' clause must already exist when the referencing CREATE runs, so a referenced table
             ' has to stay ahead of the tables that point at it.
@@ -256,21 +278,8 @@ Partial Module ModMain
             ' not checked against employees or holiday_master.
             listQuery.Add("CREATE TABLE SpecialHolidayEntry(sno counter,employee_id integer NOT NULL,holiday_id integer NOT NULL,is_approved text(6) with compression,approval_id integer,remarks text(200) with compression,Tran_id integer,request_date datetime,approved_date datetime)")
 
-            'Execute and create tables
-            b = Insert_Multiple_Tran(G_ConString, listQuery, "ACCESS")
-
-            ' The default data goes into these tables, so it is loaded only after the create list
-            ' has reported success. If b is False, the database is left without default rows.
-            If b = True Then
-                Default_Data_Creation_Access("ACCESS")
-            End If
-
-        Catch ex As Exception
-            ' Any exception, including one from the default data load, ends here. The message box
-            ' blocks until it is dismissed, and nothing is rethrown.
-            MsgBox(ex.Message)
-        End Try
-    End Sub
+            Return listQuery
+    End Function
 
 
 #End Region

@@ -976,7 +976,7 @@ Public Class frmLeaveProcess
     Private Sub DgvMain_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DgvMain.KeyPress
         Try
             Dim intCount As Integer = txt_Search.Text.Length
-            If e.KeyChar = vbTab Or e.KeyChar = vbEscape Then
+            If e.KeyChar = vbTab Or e.KeyChar = ChrW(Keys.Escape) Then
                 Exit Sub
             ElseIf e.KeyChar = Chr(13) Then
                 Exit Sub

@@ -111,7 +111,7 @@ Partial Public Class frmReportGroupApplied
     ''' Repaints the whole form on resize so the border is redrawn at the new size.
     ''' </summary>
     Private Sub Invalidate(ByVal sender As Object, ByVal e As EventArgs)
-        Me.Invalidate()
+        MyBase.Invalidate()
     End Sub
 
 #End Region

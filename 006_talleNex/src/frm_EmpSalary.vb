@@ -473,7 +473,7 @@ Public Class frm_EmpSalary
     End Sub
     Private Sub btn_Export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Export.Click
         Try
-            Dim status As Boolean = ExportData_FromGrid(dgv_Salary, "Employee Monthly Salary", lbl_proPer, pro_Export, pnlExport, "")
+            ExportData_FromGrid(dgv_Salary, "Employee Monthly Salary", lbl_proPer, pro_Export, pnlExport, "")
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -497,7 +497,7 @@ Public Class frm_EmpSalary
 
     Private Sub btn_ExportDed_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
-            Dim status As Boolean = ExportData_FromGrid(dgv_deduction, "Employee Monthly Deduction", lbl_proPer, pro_Export, pnlExport, "")
+            ExportData_FromGrid(dgv_deduction, "Employee Monthly Deduction", lbl_proPer, pro_Export, pnlExport, "")
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -700,7 +700,7 @@ Public Class frm_EmpSalary
 
     Private Sub btnExportNeg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportNeg.Click
         Try
-            Dim status As Boolean = ExportData_FromGrid(dgv_employee_salary_neg, "Employee Monthly Deduction", lbl_proPer, pro_Export, pnlExport, "")
+            ExportData_FromGrid(dgv_employee_salary_neg, "Employee Monthly Deduction", lbl_proPer, pro_Export, pnlExport, "")
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

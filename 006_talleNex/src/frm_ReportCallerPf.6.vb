@@ -315,7 +315,7 @@ Partial Public Class frm_ReportCallerPf
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
         ' While blnSizeChange is True no repaint is queued.
         If blnSizeChange Then Exit Sub
-        Me.Invalidate()
+        MyBase.Invalidate()
     End Sub
 
     Private Sub lbl_Header_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnl_Header.MouseDown

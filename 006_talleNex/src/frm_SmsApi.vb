@@ -34,7 +34,7 @@ Public Class frm_SmsApi
         Try
 
             lbl_Header.Text = _frmHeadder
-            Apply_theme(Me, GetHeadColor, GetBodyColor, GetGridColor, Nothing, GetGridRowColor, GetGridRowAltColor)
+            Apply_theme(Me, gHeadColor, gBodyColor, gGridColor, Nothing, gGridRowColor, gGridRowAltColor)
 
             ' With the parameterless constructor strMode is Nothing, so ToUpper throws here and
             ' the catch shows the message. Nothing below this point runs in that case.
