@@ -43,7 +43,7 @@ Partial Public Class frmLeaveReportCaller
     Dim Dt_SearchEmpGrp As New DataTable
 #End Region
 
-    Private Sub ddl_DayEmpWise_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ddl_DayEmpWise_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_FilterBy.SelectedIndexChanged
         Try
             ' Date, Month and Year modes tie Till to From and disable it, so the report covers one
             ' unit. Only Period Wise lets the user pick Till.

@@ -262,7 +262,7 @@ Partial Public Class frmLeaveReportCaller
             If CBool(blnDtp_To) Then Exit Sub
             ' The filter-by handler is called directly so the employee list follows the new date
             ' range.
-            ddl_FilterBy_SelectedIndexChanged(sender, e)
+            ddl_DayEmpWise_SelectedIndexChanged(sender, e)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try

@@ -55,7 +55,7 @@ Public Class frm_PerquisitesDetails
     End Sub
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
         If blnSizeChange Then Exit Sub
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
     Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
