@@ -1,0 +1,595 @@
+' Part of the System.Data.OleDb stand-in: turns the Jet SQL that the program sends into SQLite
+' SQL. It works on tokens and knows only the forms the program's Access SQL uses.
+Imports System.Globalization
+Imports System.Text
+
+Namespace Global.System.Data.OleDb
+
+    Friend NotInheritable Class JetSql
+        Private Shared ReadOnly Keywords As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+            "AND", "OR", "NOT", "IN", "ON", "WHERE", "SELECT", "FROM", "BY", "AS", "THEN", "ELSE", "WHEN", "CASE", "SET",
+            "VALUES", "EXISTS", "JOIN", "HAVING", "IS", "LIKE", "BETWEEN", "DISTINCT", "UNION", "ALL", "INTO", "TOP",
+            "ORDER", "GROUP", "INNER", "LEFT", "RIGHT", "OUTER", "END", "ASC", "DESC", "NULL", "LIMIT"}
+        ' Functions whose result is text: a + beside them joins text, as in Jet.
+        Private Shared ReadOnly TextFunctions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+            "trim", "ltrim", "rtrim", "jetleft", "jetright", "mid", "format", "cstr", "ucase", "lcase", "string", "space",
+            "chr", "replace", "jetcat", "str"}
+        Private Shared ReadOnly Aggregates As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+            "sum", "count", "first", "last", "min", "max", "avg"}
+        Private Shared ReadOnly TextTypes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
+            "TEXT", "MEMO", "CHAR", "VARCHAR", "NCHAR", "NVARCHAR", "NTEXT", "LONGTEXT", "STRING", "LONGCHAR"}
+
+        ''' <summary>The SQLite statements for one Jet statement, run in order. Parameters become
+        ''' @p1, @p2 ... in order of first appearance of their names.</summary>
+        Public Shared Function Translate(ByVal sql As String, ByVal cmd As OleDbCommand, ByVal paramCount As Integer) As List(Of String)
+            Dim t = Tokenize(sql.Trim().TrimEnd(";"c))
+            Dim names As New List(Of String)
+            For i As Integer = 0 To t.Count - 1
+                If t(i) = "?" OrElse t(i).StartsWith("@") Then
+                    Dim k As Integer = If(t(i) = "?", -1, names.FindIndex(Function(n) String.Equals(n, t(i), StringComparison.OrdinalIgnoreCase)))
+                    If k < 0 Then
+                        names.Add(t(i))
+                        k = names.Count - 1
+                    End If
+                    t(i) = "@p" & (k + 1)
+                End If
+            Next
+            If names.Count > paramCount Then Throw New OleDbException("No value given for one or more required parameters.")
+            Rewrite(t)
+            If t.Count = 0 Then Return New List(Of String) From {""}
+            Select Case t(0).ToUpperInvariant()
+                Case "TRANSFORM"
+                    Return New List(Of String) From {Join(Crosstab(t, cmd))}
+                Case "SELECT"
+                    Dim into As Integer = FindTop(t, "INTO", 1)
+                    If into > 0 Then Return MakeTable(t, into, cmd)
+                Case "DELETE"
+                    Return New List(Of String) From {Join(Delete(t))}
+                Case "UPDATE"
+                    Return New List(Of String) From {Join(Update(t))}
+                Case "CREATE"
+                    If t.Count > 3 AndAlso t(1).ToUpperInvariant() = "TABLE" Then Return CreateTable(t)
+                Case "ALTER"
+                    If t.Count > 4 AndAlso t(3).ToUpperInvariant() = "ADD" Then Return AlterAdd(t)
+            End Select
+            Return New List(Of String) From {Join(t)}
+        End Function
+
+#Region "Tokens"
+        ''' <summary>Splits Jet SQL into tokens. 'text' and "text" become SQLite strings, #date#
+        ''' a stored date string, [a.b] two names and [select ...]. a subquery.</summary>
+        Public Shared Function Tokenize(ByVal s As String) As List(Of String)
+            Dim t As New List(Of String)
+            Dim i As Integer = 0
+            While i < s.Length
+                Dim c As Char = s(i)
+                If Char.IsWhiteSpace(c) Then
+                    i += 1
+                ElseIf c = "'"c OrElse c = """"c Then
+                    Dim sb As New StringBuilder("'")
+                    Dim j As Integer = i + 1
+                    While j < s.Length
+                        If s(j) = c Then
+                            If j + 1 < s.Length AndAlso s(j + 1) = c Then
+                                sb.Append(If(c = "'"c, "''", """"))
+                                j += 2
+                                Continue While
+                            End If
+                            Exit While
+                        End If
+                        sb.Append(If(s(j) = "'"c, "''", s(j).ToString()))
+                        j += 1
+                    End While
+                    t.Add(sb.Append("'").ToString())
+                    i = j + 1
+                ElseIf c = "["c Then
+                    Dim j As Integer = s.IndexOf("]"c, i)
+                    If j < 0 Then j = s.Length
+                    Dim name As String = s.Substring(i + 1, j - i - 1).Trim()
+                    i = j + 1
+                    If name.StartsWith("select ", StringComparison.OrdinalIgnoreCase) Then
+                        t.Add("(")
+                        t.AddRange(Tokenize(name))
+                        t.Add(")")
+                        If i < s.Length AndAlso s(i) = "."c Then i += 1
+                    ElseIf Text.RegularExpressions.Regex.IsMatch(name, "^\w+\.\w+$") Then
+                        Dim parts = name.Split("."c)
+                        t.AddRange({"[" & parts(0) & "]", ".", "[" & parts(1) & "]"})
+                    Else
+                        t.Add("[" & name & "]")
+                    End If
+                ElseIf c = "#"c AndAlso s.IndexOf("#"c, i + 1) > 0 Then
+                    Dim j As Integer = s.IndexOf("#"c, i + 1)
+                    Dim d As Date
+                    Dim lit As String = s.Substring(i + 1, j - i - 1)
+                    If Date.TryParse(lit, CultureInfo.InvariantCulture, DateTimeStyles.None, d) OrElse Date.TryParse(lit, d) Then
+                        t.Add("'" & JetValue.ToDb(d) & "'")
+                        i = j + 1
+                    Else
+                        t.Add("#")
+                        i += 1
+                    End If
+                ElseIf Char.IsLetter(c) OrElse c = "_"c OrElse c = "@"c Then
+                    Dim j As Integer = i + 1
+                    While j < s.Length AndAlso (Char.IsLetterOrDigit(s(j)) OrElse s(j) = "_"c OrElse s(j) = "$"c)
+                        j += 1
+                    End While
+                    t.Add(s.Substring(i, j - i))
+                    i = j
+                ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso i + 1 < s.Length AndAlso Char.IsDigit(s(i + 1)) AndAlso (t.Count = 0 OrElse Not IsOperandEnd(t(t.Count - 1)))) Then
+                    Dim j As Integer = i + 1
+                    While j < s.Length AndAlso (Char.IsDigit(s(j)) OrElse s(j) = "."c)
+                        j += 1
+                    End While
+                    t.Add(s.Substring(i, j - i))
+                    i = j
+                Else
+                    Dim two As String = If(i + 1 < s.Length, s.Substring(i, 2), "")
+                    If two = "<=" OrElse two = ">=" OrElse two = "<>" OrElse two = "!=" OrElse two = "||" Then
+                        t.Add(two)
+                        i += 2
+                    Else
+                        t.Add(c.ToString())
+                        i += 1
+                    End If
+                End If
+            End While
+            Return t
+        End Function
+
+        Public Shared Function Join(ByVal t As IList(Of String)) As String
+            Dim sb As New StringBuilder()
+            For i As Integer = 0 To t.Count - 1
+                If i > 0 AndAlso t(i) <> "." AndAlso t(i - 1) <> "." Then sb.Append(" "c)
+                sb.Append(t(i))
+            Next
+            Return sb.ToString()
+        End Function
+
+        Private Shared Function Up(ByVal t As IList(Of String), ByVal i As Integer) As String
+            Return If(i >= 0 AndAlso i < t.Count, t(i).ToUpperInvariant(), "")
+        End Function
+        Private Shared Function IsWord(ByVal s As String) As Boolean
+            Return s.Length > 0 AndAlso (Char.IsLetter(s(0)) OrElse s(0) = "_"c)
+        End Function
+        Private Shared Function IsName(ByVal s As String) As Boolean
+            Return (IsWord(s) AndAlso Not Keywords.Contains(s)) OrElse s.StartsWith("[")
+        End Function
+        Private Shared Function Unbracket(ByVal s As String) As String
+            Return s.TrimStart("["c).TrimEnd("]"c).Trim()
+        End Function
+        ''' <summary>True for a token that can end an operand: a name, literal, parameter or ).</summary>
+        Private Shared Function IsOperandEnd(ByVal s As String) As Boolean
+            Return s = ")" OrElse IsName(s) OrElse s.StartsWith("'") OrElse s.StartsWith("@") OrElse (s.Length > 0 AndAlso Char.IsDigit(s(0)))
+        End Function
+        Private Shared Function Match(ByVal t As IList(Of String), ByVal open As Integer) As Integer
+            Dim d As Integer = 0
+            For i As Integer = open To t.Count - 1
+                If t(i) = "(" Then d += 1
+                If t(i) = ")" Then d -= 1
+                If d = 0 Then Return i
+            Next
+            Return t.Count - 1
+        End Function
+        Private Shared Function MatchBack(ByVal t As IList(Of String), ByVal close As Integer) As Integer
+            Dim d As Integer = 0
+            For i As Integer = close To 0 Step -1
+                If t(i) = ")" Then d += 1
+                If t(i) = "(" Then d -= 1
+                If d = 0 Then Return i
+            Next
+            Return 0
+        End Function
+        ''' <summary>Index of the word at the nesting level of start, or -1.</summary>
+        Private Shared Function FindTop(ByVal t As IList(Of String), ByVal word As String, ByVal start As Integer) As Integer
+            Dim d As Integer = 0
+            For i As Integer = Math.Max(start, 0) To t.Count - 1
+                If t(i) = "(" Then d += 1
+                If t(i) = ")" Then d -= 1
+                If d < 0 Then Return -1
+                If d = 0 AndAlso String.Equals(t(i), word, StringComparison.OrdinalIgnoreCase) Then Return i
+            Next
+            Return -1
+        End Function
+        ''' <summary>Splits tokens at the commas of their own level.</summary>
+        Private Shared Function SplitTop(ByVal t As IList(Of String)) As List(Of List(Of String))
+            Dim parts As New List(Of List(Of String)) From {New List(Of String)}
+            Dim d As Integer = 0
+            For Each s As String In t
+                If s = "(" Then d += 1
+                If s = ")" Then d -= 1
+                If d = 0 AndAlso s = "," Then
+                    parts.Add(New List(Of String))
+                Else
+                    parts(parts.Count - 1).Add(s)
+                End If
+            Next
+            Return parts
+        End Function
+        Private Shared Function Slice(ByVal t As List(Of String), ByVal a As Integer, ByVal b As Integer) As List(Of String)
+            If b < a Then Return New List(Of String)
+            Return t.GetRange(a, b - a + 1)
+        End Function
+#End Region
+
+#Region "Expressions"
+        Private Shared Function PrimaryEnd(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+            If j < t.Count AndAlso (t(j) = "-" OrElse t(j) = "+") Then j += 1
+            If j >= t.Count Then Return t.Count - 1
+            If t(j) = "(" Then Return Match(t, j)
+            Dim k As Integer = j
+            While k + 2 < t.Count AndAlso t(k + 1) = "."
+                k += 2
+            End While
+            If k + 1 < t.Count AndAlso t(k + 1) = "(" AndAlso IsWord(t(k)) Then k = Match(t, k + 1)
+            Return k
+        End Function
+        Private Shared Function PrimaryStart(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+            Dim k As Integer = j
+            If t(j) = ")" Then
+                k = MatchBack(t, j)
+                If k > 0 AndAlso IsName(t(k - 1)) Then k -= 1
+            End If
+            While k >= 2 AndAlso t(k - 1) = "."
+                k -= 2
+            End While
+            Return k
+        End Function
+        Private Shared Function IsArith(ByVal s As String) As Boolean
+            Return s = "+" OrElse s = "-" OrElse s = "*" OrElse s = "/" OrElse s = "%"
+        End Function
+        ''' <summary>The operand of &amp; ending at j: terms joined by arithmetic, which binds tighter.</summary>
+        Private Shared Function OperandStart(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+            Dim k As Integer = PrimaryStart(t, j)
+            While k >= 2 AndAlso IsArith(t(k - 1)) AndAlso IsOperandEnd(t(k - 2))
+                k = PrimaryStart(t, k - 2)
+            End While
+            If k >= 1 AndAlso (t(k - 1) = "-" OrElse t(k - 1) = "+") AndAlso (k < 2 OrElse Not IsOperandEnd(t(k - 2))) Then k -= 1
+            Return k
+        End Function
+        Private Shared Function OperandEnd(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+            Dim k As Integer = PrimaryEnd(t, j)
+            While k + 2 < t.Count AndAlso IsArith(t(k + 1))
+                k = PrimaryEnd(t, k + 2)
+            End While
+            Return k
+        End Function
+        Private Shared Function IsText(ByVal t As IList(Of String), ByVal a As Integer, ByVal b As Integer) As Boolean
+            If a = b Then Return t(a).StartsWith("'")
+            Return b > a + 1 AndAlso t(a + 1) = "(" AndAlso TextFunctions.Contains(t(a)) AndAlso Match(t, a + 1) = b
+        End Function
+
+        ''' <summary>Jet names, keywords and operators that SQLite spells otherwise.</summary>
+        Private Shared Sub Rewrite(ByVal t As List(Of String))
+            For i As Integer = 0 To t.Count - 1
+                Select Case t(i).ToUpperInvariant()
+                    Case "LEFT", "RIGHT", "ISNULL"
+                        If Up(t, i + 1) = "(" Then t(i) = "jet" & t(i).ToLowerInvariant()
+                    Case "TRUE"
+                        t(i) = "-1"
+                    Case "FALSE"
+                        t(i) = "0"
+                    Case "MOD"
+                        t(i) = "%"
+                    Case "DISTINCTROW"
+                        t(i) = "DISTINCT"
+                End Select
+            Next
+            ' SELECT TOP n ... becomes ... LIMIT n at the end of that select.
+            For i As Integer = t.Count - 2 To 1 Step -1
+                If Up(t, i) = "TOP" AndAlso Char.IsDigit(t(i + 1)(0)) AndAlso (Up(t, i - 1) = "SELECT" OrElse Up(t, i - 1) = "DISTINCT") Then
+                    Dim n As String = t(i + 1)
+                    t.RemoveRange(i, 2)
+                    Dim e As Integer = i, d As Integer = 0
+                    While e < t.Count
+                        If t(e) = "(" Then d += 1
+                        If t(e) = ")" Then d -= 1
+                        If d < 0 Then Exit While
+                        e += 1
+                    End While
+                    t.InsertRange(e, {"LIMIT", n})
+                End If
+            Next
+            ' a & b & c becomes jetcat(a, b, c): Null counts as '', numbers and dates as VB's CStr.
+            Dim amp As Integer = t.IndexOf("&")
+            While amp > 0
+                Dim s As Integer = OperandStart(t, amp - 1)
+                Dim parts As New List(Of String) From {"jetcat", "("}
+                parts.AddRange(Slice(t, s, amp - 1))
+                Dim e As Integer
+                Do
+                    e = OperandEnd(t, amp + 1)
+                    parts.Add(",")
+                    parts.AddRange(Slice(t, amp + 1, e))
+                    amp = e + 1
+                Loop While amp < t.Count AndAlso t(amp) = "&"
+                parts.Add(")")
+                t.RemoveRange(s, e - s + 1)
+                t.InsertRange(s, parts)
+                amp = t.IndexOf("&")
+            End While
+            ' + beside text joins text (and gives Null with a Null), as in Jet.
+            For i As Integer = 1 To t.Count - 2
+                If t(i) = "+" AndAlso IsOperandEnd(t(i - 1)) Then
+                    If IsText(t, PrimaryStart(t, i - 1), i - 1) OrElse IsText(t, i + 1, PrimaryEnd(t, i + 1)) Then t(i) = "||"
+                End If
+            Next
+        End Sub
+#End Region
+
+#Region "Statements"
+        ''' <summary>SELECT ... INTO t: the table takes the declared types of the columns, and
+        ''' datetime, double or text for computed ones, from the values the select returns.</summary>
+        Private Shared Function MakeTable(ByVal t As List(Of String), ByVal into As Integer, ByVal cmd As OleDbCommand) As List(Of String)
+            Dim table As String = t(into + 1)
+            t.RemoveRange(into, 2)
+            Dim sel As String = Join(t)
+            Dim cols As New List(Of String)
+            Using c = cmd.Sqlite(sel), r = c.ExecuteReader()
+                Dim n As Integer = r.FieldCount
+                Dim kinds(n - 1) As String
+                For i As Integer = 0 To n - 1
+                    kinds(i) = r.GetDataTypeName(i)
+                Next
+                While r.Read()
+                    For i As Integer = 0 To n - 1
+                        If r.GetDataTypeName(i) <> "" OrElse r.IsDBNull(i) OrElse kinds(i) = "text" Then Continue For
+                        Dim v As Object = r.GetValue(i)
+                        Dim k As String = If(TypeOf v Is String, If(JetValue.IsStoredDate(CStr(v)), "datetime", "text"), If(TypeOf v Is Byte(), "LongBinary", "double"))
+                        kinds(i) = If(kinds(i) = "" OrElse kinds(i) = k, k, "text")
+                    Next
+                End While
+                Dim seen As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+                For i As Integer = 0 To n - 1
+                    Dim name As String = r.GetName(i)
+                    While Not seen.Add(name)
+                        name &= "1"
+                    End While
+                    Dim decl As String = kinds(i)
+                    Dim baseType As String = decl.Split("("c)(0).Trim()
+                    If baseType.Equals("counter", StringComparison.OrdinalIgnoreCase) Then decl = "integer"
+                    If TextTypes.Contains(baseType) Then decl &= " COLLATE NOCASE"
+                    cols.Add("[" & name & "] " & decl)
+                Next
+            End Using
+            Return New List(Of String) From {"CREATE TABLE " & table & " (" & String.Join(", ", cols) & ")", "INSERT INTO " & table & " " & sel}
+        End Function
+
+        ''' <summary>DELETE a.* FROM a INNER JOIN b ... deletes the rows of a that the join selects.</summary>
+        Private Shared Function Delete(ByVal t As List(Of String)) As List(Of String)
+            Dim from As Integer = FindTop(t, "FROM", 1)
+            If from <= 1 Then Return t
+            Dim target = Slice(t, 1, from - 1)
+            Dim rest = Slice(t, from + 1, t.Count - 1)
+            If target.Count = 1 AndAlso target(0) = "*" Then
+                t.RemoveAt(1)
+                Return t
+            End If
+            Dim tgt As String = target(0)
+            Dim table As String = Nothing
+            For j As Integer = 0 To rest.Count - 1
+                If Not IsName(rest(j)) OrElse (j > 0 AndAlso rest(j - 1) = ".") OrElse Up(rest, j + 1) = "." Then Continue For
+                Dim nxt As Integer = If(Up(rest, j + 1) = "AS", j + 2, j + 1)
+                If Unbracket(rest(j)).Equals(Unbracket(tgt), StringComparison.OrdinalIgnoreCase) OrElse
+                   (nxt < rest.Count AndAlso IsName(rest(nxt)) AndAlso Unbracket(rest(nxt)).Equals(Unbracket(tgt), StringComparison.OrdinalIgnoreCase)) Then
+                    table = rest(j)
+                    Exit For
+                End If
+            Next
+            If table Is Nothing Then Return t
+            Dim r As New List(Of String) From {"DELETE", "FROM", table, "WHERE", "rowid", "IN", "(", "SELECT", tgt, ".", "rowid", "FROM"}
+            r.AddRange(rest)
+            r.Add(")")
+            Return r
+        End Function
+
+        ''' <summary>UPDATE a INNER JOIN b ON c SET a.x = b.y WHERE w becomes
+        ''' UPDATE a SET x = b.y FROM b WHERE (c) AND (w).</summary>
+        Private Shared Function Update(ByVal t As List(Of String)) As List(Of String)
+            Dim setAt As Integer = FindTop(t, "SET", 1)
+            If setAt < 0 Then Return t
+            Dim whereAt As Integer = FindTop(t, "WHERE", setAt)
+            Dim items = SplitTop(Slice(t, setAt + 1, If(whereAt < 0, t.Count, whereAt) - 1))
+            Dim qualifier As String = Nothing
+            For Each item In items
+                Dim eq As Integer = item.IndexOf("=")
+                If eq > 1 Then
+                    If qualifier Is Nothing AndAlso item(1) = "." Then qualifier = Unbracket(item(0))
+                    item.RemoveRange(0, eq - 1)
+                End If
+            Next
+            Dim sets As New List(Of String)
+            For Each item In items
+                If sets.Count > 0 Then sets.Add(",")
+                sets.AddRange(item)
+            Next
+            Dim where = If(whereAt < 0, New List(Of String), Slice(t, whereAt + 1, t.Count - 1))
+            Dim j = Slice(t, 1, setAt - 1)
+            Dim r As New List(Of String) From {"UPDATE"}
+            If Not j.Exists(Function(s) s.Equals("JOIN", StringComparison.OrdinalIgnoreCase)) Then
+                r.AddRange(j)
+                r.Add("SET")
+                r.AddRange(sets)
+                If whereAt >= 0 Then r.AddRange(Slice(t, whereAt, t.Count - 1))
+                Return r
+            End If
+            ' The join: tables with their aliases, and the ON conditions.
+            Dim tables As New List(Of List(Of String)), conds As New List(Of List(Of String))
+            Dim p As Integer = 0
+            Do
+                While p < j.Count AndAlso (j(p) = "(" OrElse j(p) = ")" OrElse Keywords.Contains(j(p)) AndAlso Up(j, p) <> "ON")
+                    p += 1
+                End While
+                If p >= j.Count Then Exit Do
+                If Up(j, p) = "ON" Then
+                    Dim c As New List(Of String), d As Integer = 0
+                    p += 1
+                    While p < j.Count
+                        If j(p) = "(" Then d += 1
+                        If j(p) = ")" Then
+                            If d = 0 Then Exit While
+                            d -= 1
+                        End If
+                        If d = 0 AndAlso (Up(j, p) = "INNER" OrElse Up(j, p) = "JOIN") Then Exit While
+                        c.Add(j(p))
+                        p += 1
+                    End While
+                    conds.Add(c)
+                Else
+                    Dim tr As New List(Of String) From {j(p)}
+                    p += 1
+                    If Up(j, p) = "AS" Then p += 1
+                    If p < j.Count AndAlso IsName(j(p)) Then
+                        tr.AddRange({"AS", j(p)})
+                        p += 1
+                    End If
+                    tables.Add(tr)
+                End If
+            Loop
+            Dim target = tables.Find(Function(x) qualifier IsNot Nothing AndAlso Unbracket(x(x.Count - 1)).Equals(qualifier, StringComparison.OrdinalIgnoreCase))
+            If target Is Nothing Then target = tables(0)
+            r.AddRange(target)
+            r.Add("SET")
+            r.AddRange(sets)
+            r.Add("FROM")
+            Dim first As Boolean = True
+            For Each x In tables
+                If x Is target Then Continue For
+                If Not first Then r.Add(",")
+                r.AddRange(x)
+                first = False
+            Next
+            r.Add("WHERE")
+            For Each c In conds
+                r.Add("(")
+                r.AddRange(c)
+                r.AddRange({")", "AND"})
+            Next
+            If where.Count = 0 Then
+                r.Add("1")
+            Else
+                r.Add("(")
+                r.AddRange(where)
+                r.Add(")")
+            End If
+            Return r
+        End Function
+
+        ''' <summary>TRANSFORM agg SELECT ... PIVOT p [IN (v, ...)]: one column per value of p,
+        ''' taking the values from the data when no IN list gives them.</summary>
+        Private Shared Function Crosstab(ByVal t As List(Of String), ByVal cmd As OleDbCommand) As List(Of String)
+            Dim selAt As Integer = FindTop(t, "SELECT", 1)
+            Dim pivAt As Integer = FindTop(t, "PIVOT", selAt)
+            Dim agg = Slice(t, 1, selAt - 1)
+            Dim asAt As Integer = FindTop(agg, "AS", 0)
+            If asAt >= 0 Then agg = Slice(agg, 0, asAt - 1)
+            Dim sel = Slice(t, selAt, pivAt - 1)
+            Dim piv = Slice(t, pivAt + 1, t.Count - 1)
+            Dim inAt As Integer = FindTop(piv, "IN", 0)
+            Dim values As New List(Of Object)
+            If inAt >= 0 Then
+                For Each item In SplitTop(Slice(piv, inAt + 2, Match(piv, inAt + 1) - 1))
+                    values.Add(If(item(0).StartsWith("'"), item(0).Trim("'"c).Replace("''", "'"), item(0)))
+                Next
+                piv = Slice(piv, 0, inAt - 1)
+            Else
+                Dim fromAt As Integer = FindTop(sel, "FROM", 1)
+                Dim endAt As Integer = sel.Count
+                For Each w In {"GROUP", "ORDER"}
+                    Dim k As Integer = FindTop(sel, w, fromAt)
+                    If k > 0 Then endAt = Math.Min(endAt, k)
+                Next
+                Using c = cmd.Sqlite("SELECT DISTINCT " & Join(piv) & " " & Join(Slice(sel, fromAt, endAt - 1)) & " ORDER BY 1"), r = c.ExecuteReader()
+                    While r.Read()
+                        If Not r.IsDBNull(0) Then values.Add(r.GetValue(0))
+                    End While
+                End Using
+            End If
+            Dim cols As New List(Of String)
+            For Each v In values
+                Dim lit As String = If(TypeOf v Is Long OrElse TypeOf v Is Double, Convert.ToString(v, CultureInfo.InvariantCulture), "'" & v.ToString().Replace("'", "''") & "'")
+                cols.Add(",")
+                For i As Integer = 0 To agg.Count - 1
+                    If Aggregates.Contains(agg(i)) AndAlso Up(agg, i + 1) = "(" Then
+                        Dim m As Integer = Match(agg, i + 1)
+                        Dim arg = Slice(agg, i + 2, m - 1)
+                        cols.AddRange({agg(i), "(", "CASE", "WHEN"})
+                        cols.AddRange(piv)
+                        cols.AddRange({"=", lit, "THEN"})
+                        If arg.Count = 1 AndAlso arg(0) = "*" Then cols.Add("1") Else cols.AddRange(arg)
+                        cols.AddRange({"END", ")"})
+                        i = m
+                    Else
+                        cols.Add(agg(i))
+                    End If
+                Next
+                cols.AddRange({"AS", "[" & v.ToString() & "]"})
+            Next
+            sel.InsertRange(FindTop(sel, "FROM", 1), cols)
+            Return sel
+        End Function
+
+        Private Shared Function CreateTable(ByVal t As List(Of String)) As List(Of String)
+            Dim open As Integer = t.IndexOf("(")
+            Dim close As Integer = Match(t, open)
+            Dim extra As New List(Of String)
+            Dim r = Slice(t, 0, open)
+            Dim first As Boolean = True
+            For Each def In SplitTop(Slice(t, open + 1, close - 1))
+                If Not first Then r.Add(",")
+                r.AddRange(ColumnDef(def, t(2), extra))
+                first = False
+            Next
+            r.AddRange(Slice(t, close, t.Count - 1))
+            extra.Insert(0, Join(r))
+            Return extra
+        End Function
+
+        ''' <summary>ALTER TABLE t ADD [COLUMN] a type, b type: one statement a column. A counter
+        ''' column numbers the rows already there.</summary>
+        Private Shared Function AlterAdd(ByVal t As List(Of String)) As List(Of String)
+            Dim p As Integer = If(Up(t, 4) = "COLUMN", 5, 4)
+            Dim defs = Slice(t, p, t.Count - 1)
+            If defs(0) = "(" AndAlso Match(defs, 0) = defs.Count - 1 Then defs = Slice(defs, 1, defs.Count - 2)
+            Dim r As New List(Of String)
+            For Each def In SplitTop(defs)
+                Dim extra As New List(Of String)
+                r.Add("ALTER TABLE " & t(2) & " ADD COLUMN " & Join(ColumnDef(def, t(2), extra)))
+                If extra.Count > 0 Then
+                    r.Add("UPDATE " & t(2) & " SET " & def(0) & " = rowid")
+                    r.AddRange(extra)
+                End If
+            Next
+            Return r
+        End Function
+
+        ''' <summary>One column of Jet DDL: no WITH COMPRESSION, text compares without case, a
+        ''' counter is filled by a trigger (added to extra), DEFAULT now() is the local time.</summary>
+        Private Shared Function ColumnDef(ByVal def As List(Of String), ByVal table As String, ByVal extra As List(Of String)) As List(Of String)
+            If def.Count < 2 OrElse {"CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK"}.Contains(Up(def, 0)) Then Return def
+            For i As Integer = def.Count - 2 To 0 Step -1
+                If Up(def, i) = "WITH" AndAlso Up(def, i + 1).StartsWith("COMP") Then def.RemoveRange(i, 2)
+            Next
+            Dim typ As String = Unbracket(def(1)).ToUpperInvariant()
+            If typ = "COUNTER" OrElse typ = "AUTOINCREMENT" Then
+                def(1) = "counter"
+                For i As Integer = def.Count - 2 To 2 Step -1
+                    If Up(def, i) = "NOT" AndAlso Up(def, i + 1) = "NULL" Then def.RemoveRange(i, 2)
+                Next
+                extra.Add("CREATE TRIGGER [" & Unbracket(table) & "_" & Unbracket(def(0)) & "_counter] AFTER INSERT ON " & table &
+                          " FOR EACH ROW WHEN NEW." & def(0) & " IS NULL BEGIN UPDATE " & table & " SET " & def(0) &
+                          " = (SELECT IFNULL(MAX(" & def(0) & "), 0) + 1 FROM " & table & ") WHERE rowid = NEW.rowid; END")
+            ElseIf TextTypes.Contains(typ) Then
+                def.InsertRange(If(Up(def, 2) = "(", Match(def, 2) + 1, 2), {"COLLATE", "NOCASE"})
+            End If
+            Dim dflt As Integer = def.FindIndex(Function(s) s.Equals("DEFAULT", StringComparison.OrdinalIgnoreCase))
+            If dflt > 0 AndAlso Up(def, dflt + 1) = "NOW" AndAlso Up(def, dflt + 2) = "(" Then
+                def.RemoveRange(dflt + 1, 3)
+                def.InsertRange(dflt + 1, {"(", "datetime", "(", "'now'", ",", "'localtime'", ")", ")"})
+            End If
+            Return def
+        End Function
+#End Region
+    End Class
+
+End Namespace
