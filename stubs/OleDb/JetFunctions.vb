@@ -10,12 +10,19 @@ Namespace Global.System.Data.OleDb
 
     Friend Module JetValue
         Private ReadOnly StoredDate As New Regex("^\d{4}-\d\d-\d\d \d\d:\d\d:\d\d$")
+        Private ReadOnly DateText As New Regex("^(\d{1,2}[-/.]\d{1,2}[-/.]\d{4}|\d{4}[-/]\d{1,2}[-/]\d{1,2})( \d{1,2}:\d\d(:\d\d)?( ?[AaPp][Mm])?)?$")
 
         Public Function ToDb(ByVal d As Date) As String
             Return d.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture)
         End Function
         Public Function IsStoredDate(ByVal s As String) As Boolean
             Return StoredDate.IsMatch(s)
+        End Function
+        ''' <summary>Text written as a date ('01/01/1900', '1900-01-01 00:00:00') in the stored
+        ''' form, so that it compares with date columns as Jet compares it; other text unchanged.</summary>
+        Public Function DateTextToDb(ByVal s As String) As String
+            If Not DateText.IsMatch(s) OrElse Not IsDate(s) Then Return s
+            Return ToDb(CDate(s))
         End Function
         ''' <summary>A stored date, a date in the user's format or a date serial as Date.</summary>
         Public Function AsDate(ByVal v As Object) As Date?

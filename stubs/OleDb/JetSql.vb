@@ -56,8 +56,8 @@ Namespace Global.System.Data.OleDb
         End Function
 
 #Region "Tokens"
-        ''' <summary>Splits Jet SQL into tokens. 'text' and "text" become SQLite strings, #date#
-        ''' a stored date string, [a.b] two names and [select ...]. a subquery.</summary>
+        ''' <summary>Splits Jet SQL into tokens. 'text' and "text" become SQLite strings (dates
+        ''' written as text and #date# in the stored form), [a.b] two names and [select ...]. a subquery.</summary>
         Public Shared Function Tokenize(ByVal s As String) As List(Of String)
             Dim t As New List(Of String)
             Dim i As Integer = 0
@@ -80,7 +80,7 @@ Namespace Global.System.Data.OleDb
                         sb.Append(If(s(j) = "'"c, "''", s(j).ToString()))
                         j += 1
                     End While
-                    t.Add(sb.Append("'").ToString())
+                    t.Add("'" & JetValue.DateTextToDb(sb.ToString().Substring(1)) & "'")
                     i = j + 1
                 ElseIf c = "["c Then
                     Dim j As Integer = s.IndexOf("]"c, i)

@@ -52,7 +52,7 @@ Namespace Global.System.Data.OleDb
         End Sub
         Friend Shared Function From(ByVal ex As Exception) As OleDbException
             If TypeOf ex Is OleDbException Then Return DirectCast(ex, OleDbException)
-            Return New OleDbException(ex.Message.Replace("SQLite error" & vbLf, "").Trim(), ex)
+            Return New OleDbException(Text.RegularExpressions.Regex.Replace(ex.Message, "^SQLite error\s*", ""), ex)
         End Function
     End Class
 
@@ -286,7 +286,8 @@ Namespace Global.System.Data.OleDb
             DbType = DbType.String
         End Sub
 
-        ''' <summary>The value as SQLite stores it: dates as 'yyyy-MM-dd HH:mm:ss' text, Yes/No as
+        ''' <summary>The value as SQLite stores it: dates (and text written as a date) as
+        ''' 'yyyy-MM-dd HH:mm:ss' text, Yes/No as
         ''' -1/0 (Jet's True and False), decimals as doubles.</summary>
         Friend Function StoredValue() As Object
             Dim v As Object = objValue
@@ -296,6 +297,7 @@ Namespace Global.System.Data.OleDb
                     If TypeOf v Is String AndAlso IsDate(v) Then v = CDate(v)
             End Select
             If TypeOf v Is Date Then Return JetValue.ToDb(CDate(v))
+            If TypeOf v Is String Then Return JetValue.DateTextToDb(CStr(v))
             If TypeOf v Is Boolean Then Return If(CBool(v), -1, 0)
             If TypeOf v Is Decimal Then Return CDbl(v)
             Return v
