@@ -652,8 +652,11 @@ Namespace Global.System.Data.OleDb
             Dim st As DataTable = r.GetSchemaTable()
             If st Is Nothing Then Return Nothing
             st.Columns("DataType").ReadOnly = False
+            st.Columns("IsAutoIncrement").ReadOnly = False
             For i As Integer = 0 To Math.Min(st.Rows.Count, types.Length) - 1
                 st.Rows(i)("DataType") = types(i)
+                ' A counter is filled by SQLite: the command builder leaves it out of its INSERT.
+                If String.Equals(CStr(st.Rows(i)("DataTypeName")), "counter", StringComparison.OrdinalIgnoreCase) Then st.Rows(i)("IsAutoIncrement") = True
             Next
             Return st
         End Function
@@ -838,10 +841,11 @@ Namespace Global.System.Data.OleDb
         End Function
         Protected Overrides Sub SetRowUpdatingHandler(ByVal adapter As DbDataAdapter)
             Dim a = DirectCast(adapter, OleDbDataAdapter)
+            ' Called with the old adapter (to let go) while DataAdapter still holds it, then with the new one.
             If adapter Is DataAdapter Then
-                AddHandler a.RowUpdating, AddressOf OnRowUpdating
-            Else
                 RemoveHandler a.RowUpdating, AddressOf OnRowUpdating
+            Else
+                AddHandler a.RowUpdating, AddressOf OnRowUpdating
             End If
         End Sub
         Private Sub OnRowUpdating(ByVal sender As Object, ByVal e As RowUpdatingEventArgs)
