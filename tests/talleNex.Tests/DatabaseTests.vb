@@ -68,6 +68,29 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub AdminUser_AddedAsOnFirstStart_CanLogIn()
+        Dim cs As String = NewDatabase()
+        Using u As New BCLUser(cs, "ACCESS")
+            Dim ds As DataSet = u.GetNewUserDS()
+            Dim row As DataRow = ds.Tables("User").NewRow()
+            row("id") = 1
+            row("login_name") = "Admin"
+            row("user_password") = "x9#Q"
+            row("login_type") = "Admin"
+            row("permission_id") = 0
+            ds.Tables("User").Rows.Add(row)
+            Assert.True(u.AddUser(ds, "ACCESS"))
+        End Using
+        ' As frmLogin does, with its own instance (the DAL keeps its last command).
+        Using u As New BCLUser(cs, "ACCESS")
+            Dim id As Integer = 0
+            Assert.Equal(0, u.CanLogIn("Admin", "wrong", id, "ACCESS"))
+            Assert.NotEqual(0, u.CanLogIn("Admin", "x9#Q", id, "ACCESS"))
+            Assert.Equal(1, id)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Department_AddedThroughDal_IsFoundByNameWithoutCase()
         Dim cs As String = WithMasters()
         Using m As New BCLCommonMaster(cs, "DEPARTMENT", "ACCESS")
