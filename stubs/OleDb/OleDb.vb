@@ -562,7 +562,7 @@ Namespace Global.System.Data.OleDb
                 Next
                 Dim cmd = Sqlite(list(list.Count - 1))
                 Dim r = cmd.ExecuteReader(behavior And Not CommandBehavior.CloseConnection)
-                Return New OleDbDataReader(r, If((behavior And CommandBehavior.CloseConnection) <> 0, conn, Nothing))
+                Return New OleDbDataReader(r, cmd, If((behavior And CommandBehavior.CloseConnection) <> 0, conn, Nothing))
             Catch ex As Exception When Not TypeOf ex Is InvalidOperationException
                 Throw OleDbException.From(ex)
             End Try
@@ -574,12 +574,14 @@ Namespace Global.System.Data.OleDb
     Public NotInheritable Class OleDbDataReader
         Inherits DbDataReader
         Private ReadOnly r As SqliteDataReader
+        Private ReadOnly cmd As SqliteCommand
         Private ReadOnly closeConn As OleDbConnection
         Private types As Type()
         Private pending As Integer   ' 1: the first row is read ahead and not yet handed out
 
-        Friend Sub New(ByVal reader As SqliteDataReader, ByVal connToClose As OleDbConnection)
+        Friend Sub New(ByVal reader As SqliteDataReader, ByVal command As SqliteCommand, ByVal connToClose As OleDbConnection)
             r = reader
+            cmd = command
             closeConn = connToClose
             ReadAhead()
         End Sub
@@ -615,6 +617,7 @@ Namespace Global.System.Data.OleDb
         End Function
         Public Overrides Sub Close()
             r.Close()
+            cmd.Dispose()
             If closeConn IsNot Nothing Then closeConn.Close()
         End Sub
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
