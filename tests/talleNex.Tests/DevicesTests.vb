@@ -1,0 +1,70 @@
+' The punch-download job on a stand-in ZKTeco terminal (stubs/zkemkeeper over stubs/DeviceFile):
+' mZKteco connects and reads the log into the tables of frmPunchDownload, which its Access save
+' path stages and moves into Tran_DeviceAttRec of a new database.
+Imports System.Data.OleDb
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports BCLWorkforce
+Imports talleNex
+
+Public Class DevicesTests
+    <Fact>
+    Public Sub PunchDownloadFromZKTecoSavesThePunchesOfEnrolledEmployees()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "tn_devices_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim deviceFile As String = Path.Combine(dir, "devices.txt")
+        File.WriteAllLines(deviceFile, {
+            "device|1|127.0.0.1|4370|ZK0001|",
+            "user|101|Asha||0|1|",
+            "user|102|Ravi||0|1|",
+            "punch|101|2024-03-04 09:02:00|1|0|1",
+            "punch|102|2024-03-04 09:10:00|3|0|1",
+            "punch|101|2024-03-04 18:05:00|1|1|1"})
+        Environment.SetEnvironmentVariable("TALLENEX_DEVICE_FILE", deviceFile)
+
+        ' A new database as frmDdConfig makes it, and two employees holding cards 101 and 102.
+        G_ConString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "att.mdb") & ";Jet OLEDB:Engine Type=5;"
+        Call New ADOX.Catalog().Create(G_ConString)
+        CreatetableAccess()
+        Using c As New OleDbConnection(G_ConString)
+            c.Open()
+            For Each sql As String In {
+                "insert into category_master_tra (id,name,applicable_date,rule_id,disp_pos,applied,rule_name,att_start_date) values (1,'Emp Group',#2024-01-01#,1,1,1,'rule',#2024-01-01#)",
+                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (1,'E1','Asha','K',1,1,1,2,1,'101',1)",
+                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (2,'E2','Ravi','M',1,1,1,2,1,'102',1)"}
+                Call New OleDbCommand(sql, c).ExecuteNonQuery()
+            Next
+        End Using
+
+        ' The download of frmPunchDownload.DownloadAll_DeviceRecord for a ZKTeco device (BIndex 2).
+        Dim form As New frmPunchDownload("ACCESS")
+        Dim own As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        GetType(frmPunchDownload).GetMethod("Grid_Dataset", own).Invoke(form, Nothing)
+        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", own).GetValue(form)
+        Dim employees As DataSet
+        Using d As New BCLDevice(G_ConString, 0, "ACCESS")
+            employees = d.GetDeviceEmployee("ACCESS")
+        End Using
+        Dim logCount As Integer
+        Assert.True(mZKteco.Connect_Zkeeper("1", "127.0.0.1", "NETWORK", 4370, 0, 0, 0, 0))
+        Assert.NotEqual(0, mZKteco.DownloadPunch_Zkeeper("1", "IN/OUT", "", False, #3/1/2024#, #3/31/2024#, grid, employees, "Finger", logCount, New Label()))
+        mZKteco.axCZKEM1.Disconnect()
+        Assert.Equal(3, logCount)
+
+        ' The Access save of btnDownload_Click: a staging copy of Tran_DeviceAttRec, then InsertAttendance.
+        Dim staging As String = Create_RandomTableName()
+        Using d As New BCLDevice(G_ConString, 0, "ACCESS")
+            d.DeleteBackup("select * into " & staging & " from Tran_DeviceAttRec where 1=2", "ACCESS")
+            Assert.Equal(3, d.BulkRecordInsert(grid.Tables("Tbl_Punch"), staging, "ACCESS"))
+            Assert.True(d.InsertDeviceBackUP("InsertAttendance", "ACCESS", staging))
+        End Using
+
+        Dim rows As New DataTable
+        Using a As New OleDbDataAdapter("select Emp_id, Card_Number, Att_PunchRecDate, Dev_Id, Dev_Verify, comp_id, shift_id from Tran_DeviceAttRec order by Att_PunchRecDate", G_ConString)
+            a.Fill(rows)
+        End Using
+        Assert.Equal(3, rows.Rows.Count)
+        Dim seen = rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("Emp_id"), r("Card_Number"), CDate(r("Att_PunchRecDate")).ToString("yyyy-MM-dd HH:mm"), r("Dev_Id"), r("Dev_Verify"))).ToArray()
+        Assert.Equal({"1|101|2024-03-04 09:02|1|Fp", "2|102|2024-03-04 09:10|1|Card", "1|101|2024-03-04 18:05|1|Fp"}, seen)
+    End Sub
+End Class
