@@ -82,11 +82,10 @@ Namespace zkemkeeper
         ''' <summary>1 managers, 2 users, 3 fingerprints, 4 passwords, 5 admin logs, 6 punches, 21 faces.</summary>
         Public Function GetDeviceStatus(ByVal machineNumber As Integer, ByVal status As Integer, ByRef value As Integer) As Boolean
             If Not Ready() Then Return False
-            Dim kinds() As String = {"", "managers", "users", "fingers", "passwords", "", "punches"}
             If status = 21 Then
                 value = dev.Count("faces")
             ElseIf status >= 1 AndAlso status <= 6 Then
-                value = dev.Count(kinds(status))
+                value = dev.Count(Split(",managers,users,fingers,passwords,,punches", ",")(status))
             Else
                 Return False
             End If
