@@ -29,9 +29,12 @@ Public Class DevicesTests
         Using c As New OleDbConnection(G_ConString)
             c.Open()
             For Each sql As String In {
-                "insert into category_master_tra (id,name,applicable_date,rule_id,disp_pos,applied,rule_name,att_start_date) values (1,'Emp Group',#2024-01-01#,1,1,1,'rule',#2024-01-01#)",
-                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (1,'E1','Asha','K',1,1,1,2,1,'101',1)",
-                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (2,'E2','Ravi','M',1,1,1,2,1,'102',1)"}
+                "insert into branch_master (id,name) values (91,'Pune')",
+                "insert into emp_common_master (id,name,tag_type) values (91,'Stores','department')",
+                "insert into emp_common_master (id,name,tag_type) values (92,'Clerk','designation')",
+                "insert into category_master_tra (id,name,applicable_date,rule_id,disp_pos,applied,rule_name,att_start_date) values (91,'Staff',#2024-01-01#,1,1,1,'rule',#2024-01-01#)",
+                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (1,'E1','Asha','K',1,91,91,92,91,'101',1)",
+                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (2,'E2','Ravi','M',1,91,91,92,91,'102',1)"}
                 Call New OleDbCommand(sql, c).ExecuteNonQuery()
             Next
         End Using
