@@ -12,14 +12,28 @@ Module mHanFace
     '加密解密函数的声明
     Declare Function HDCP_Base64Decode Lib "HDCP_Utils.dll" Alias "HDCP_Base64Decode" (ByVal pInputInfo As String, ByRef pSizeInput As UInteger) As String
     '通信函数的声明
-    Declare Function HwDev_Execute Lib "HwDevComm.dll" Alias "HwDev_Execute" (ByVal pDevInfoBuf As String, ByVal nDevInfoLen As Integer, ByVal pSendBuf As IntPtr, ByVal nSendLen As Integer, ByRef pRecvBuf As IntPtr, ByRef pRecvLen As UInteger, ByVal pFuncTotalDone As CallBack) As Integer
+    ' These run in the managed stand-in of HwDevComm.dll (stubs/HwDevComm): the native library does not load here.
+    Function HwDev_Execute(ByVal pDevInfoBuf As String, ByVal nDevInfoLen As Integer, ByVal pSendBuf As IntPtr, ByVal nSendLen As Integer, ByRef pRecvBuf As IntPtr, ByRef pRecvLen As UInteger, ByVal pFuncTotalDone As CallBack) As Integer
+        Return HwDevComm.HwDev_Execute(pDevInfoBuf, nDevInfoLen, pSendBuf, nSendLen, pRecvBuf, pRecvLen, pFuncTotalDone)
+    End Function
     Declare Function HwDev_Server Lib "HwDevComm.dll" Alias "HwDev_Server" (ByVal nSwith As Integer, ByVal pServerInfo As String, ByVal nServerInfoLen As Integer, ByVal pFuncProcessData As FuncProcessData) As Integer
-    Declare Function HwDev_Finish Lib "HwDevComm.dll" Alias "HwDev_Finish" (ByRef pRecvBuf As IntPtr) As Integer
+    Function HwDev_Finish(ByRef pRecvBuf As IntPtr) As Integer
+        Return HwDevComm.HwDev_Finish(pRecvBuf)
+    End Function
     '操作内存函数的声明
-    Declare Function GlobalAlloc Lib "kernel32.dll" Alias "GlobalAlloc" (ByVal uFlags As Integer, ByVal dwBytes As Integer) As IntPtr
-    Declare Function GlobalFree Lib "kernel32.dll" Alias "GlobalFree" (ByVal hMem As IntPtr) As IntPtr
-    Declare Function GlobalLock Lib "kernel32.dll" Alias "GlobalLock" (ByVal hMem As IntPtr) As IntPtr
-    Declare Function GlobalUnlock Lib "kernel32.dll" Alias "GlobalUnlock" (ByVal hMem As IntPtr) As Boolean
+    ' These run in the managed stand-in of kernel32 (stubs/HwDevComm): the native library does not load here.
+    Function GlobalAlloc(ByVal uFlags As Integer, ByVal dwBytes As Integer) As IntPtr
+        Return HwDevComm.GlobalAlloc(uFlags, dwBytes)
+    End Function
+    Function GlobalFree(ByVal hMem As IntPtr) As IntPtr
+        Return HwDevComm.GlobalFree(hMem)
+    End Function
+    Function GlobalLock(ByVal hMem As IntPtr) As IntPtr
+        Return HwDevComm.GlobalLock(hMem)
+    End Function
+    Function GlobalUnlock(ByVal hMem As IntPtr) As Boolean
+        Return HwDevComm.GlobalUnlock(hMem)
+    End Function
 
     Private ret As IntPtr = IntPtr.Zero
     Private retlen As UInteger = 0
