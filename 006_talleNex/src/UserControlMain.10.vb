@@ -212,7 +212,7 @@ Partial Public Class UserControlMain
         myStartupForm.VideoHelp_Tag("HIDE")
     End Sub
 
-    Private Sub ddl_Master_1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Location.SelectedIndexChanged
+    Private Sub ddl_Master_1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Location.SelectedIndexChanged, ddl_LeaveGroup.SelectedIndexChanged
         Try
             ' While blnLoad is set, selection changes are ignored, so a grid being loaded is not
             ' reloaded again. The flag is cleared on the last line of the Try.
@@ -245,7 +245,7 @@ Partial Public Class UserControlMain
     ''' A department change only filters the rows already loaded. It does not reload from the
     ''' database the way a location change does.
     ''' </summary>
-    Private Sub ddl_Master_2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Department.SelectedIndexChanged
+    Private Sub ddl_Master_2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Department.SelectedIndexChanged, ddl_Company.SelectedIndexChanged, ddl_EmpGroup.SelectedIndexChanged, ddl_EmpStatus.SelectedIndexChanged, ddl_Show.SelectedIndexChanged
         Filter_MasterGrid()
         Filter_Record()
     End Sub
