@@ -1,0 +1,255 @@
+Imports System.ComponentModel
+Imports System.Globalization
+
+Namespace CustomGridView.CustomGridView
+
+    ''' <summary>
+    ''' The program's grid. The forms build its columns with the Create methods: the first argument
+    ''' names the column and the data column it shows, then come its header, its width (0 hides it),
+    ''' whether it is read-only and whether it is visible. Creating a column again replaces the one
+    ''' of that name, the one the data source made included. GridDateFormat writes the dates of the
+    ''' columns with no format of their own; CellBackgroundColor and CellForeColor colour the cells,
+    ''' CellEditColorBegin a cell while it is edited and CellEditColorAfter a cell once edited.
+    ''' </summary>
+    Public Class CustomGridView
+        Inherits DataGridView
+
+        Public Property GridDateFormat As String
+        Public Property CellEditColorBegin As Color
+        Public Property CellEditColorAfter As Color
+
+        Public Sub New()
+            MyBase.New()
+        End Sub
+
+        Public Sub New(ByVal container As IContainer)
+            MyBase.New()
+            If container IsNot Nothing Then container.Add(Me)
+        End Sub
+
+        Public Property CellBackgroundColor As Color
+            Get
+                Return DefaultCellStyle.BackColor
+            End Get
+            Set(ByVal value As Color)
+                DefaultCellStyle.BackColor = value
+            End Set
+        End Property
+
+        Public Property CellForeColor As Color
+            Get
+                Return DefaultCellStyle.ForeColor
+            End Get
+            Set(ByVal value As Color)
+                DefaultCellStyle.ForeColor = value
+            End Set
+        End Property
+
+        Private Function AddColumn(ByVal column As DataGridViewColumn, ByVal name As String, ByVal header As String,
+                                   ByVal width As Integer, ByVal isReadOnly As Boolean, ByVal visible As Boolean) As DataGridViewColumn
+            If Columns.Contains(name) Then Columns.Remove(name)
+            column.Name = name
+            column.DataPropertyName = name
+            column.HeaderText = header
+            column.Width = Math.Max(width, column.MinimumWidth)
+            column.ReadOnly = isReadOnly
+            column.Visible = visible AndAlso width > 0
+            Columns.Add(column)
+            Return column
+        End Function
+
+        Public Sub CreateTextBox(ByVal name As String, ByVal header As String, ByVal width As Integer,
+                                 Optional ByVal isReadOnly As Boolean = False, Optional ByVal visible As Boolean = True)
+            AddColumn(New DataGridViewTextBoxColumn(), name, header, width, isReadOnly, visible)
+        End Sub
+
+        Public Sub CreateCheckBox(ByVal name As String, ByVal header As String, ByVal width As Integer, ByVal isReadOnly As Boolean,
+                                  Optional ByVal visible As Boolean = True, Optional ByVal threeState As Boolean = False,
+                                  Optional ByVal frozen As Boolean = False)
+            Dim column As New DataGridViewCheckBoxColumn() With {.ThreeState = threeState}
+            AddColumn(column, name, header, width, isReadOnly, visible).Frozen = frozen
+        End Sub
+
+        ''' <summary>A drop-down column offering the given items.</summary>
+        Public Sub CreateCombo(ByVal name As String, ByVal header As String, ByVal items As ArrayList, ByVal width As Integer,
+                               ByVal isReadOnly As Boolean, ByVal visible As Boolean)
+            Dim column As New DataGridViewComboBoxColumn()
+            column.Items.AddRange(items.ToArray())
+            AddColumn(column, name, header, width, isReadOnly, visible)
+        End Sub
+
+        ''' <summary>
+        ''' A drop-down column offering the displayMember of the rows of table that condition (a
+        ''' where and order clause) selects, and storing their valueMember. dbType is the first
+        ''' letter of the database type: A(ccess), S(QL Server) or O(racle).
+        ''' </summary>
+        Public Sub CreateCombo(ByVal name As String, ByVal header As String, ByVal table As String, ByVal displayMember As String,
+                               ByVal valueMember As String, ByVal connectionString As String, ByVal condition As String,
+                               ByVal width As Integer, ByVal isReadOnly As Boolean, ByVal visible As Boolean, ByVal dbType As String)
+            Dim column As New DataGridViewComboBoxColumn()
+            Dim type As String = If(dbType.ToUpper = "S", "SQL", If(dbType.ToUpper = "A", "ACCESS", "ORACLE"))
+            Dim ds As DataSet = GetdataSet("SELECT " & valueMember & ", " & displayMember & " FROM " & table & " " & condition, connectionString, type)
+            If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
+                column.DataSource = ds.Tables(0)
+                column.DisplayMember = displayMember
+                column.ValueMember = valueMember
+            End If
+            AddColumn(column, name, header, width, isReadOnly, visible)
+        End Sub
+
+        ''' <summary>A date column edited with a date picker; format is the picker's and the cells' format.</summary>
+        Public Sub CreateDatePicker(ByVal name As String, ByVal header As String, ByVal width As Integer, ByVal isReadOnly As Boolean,
+                                    ByVal visible As Boolean, ByVal format As String)
+            Dim column As New CalendarColumn()
+            column.DefaultCellStyle.Format = format
+            AddColumn(column, name, header, width, isReadOnly, visible)
+        End Sub
+
+        ''' <summary>An unbound column of buttons showing text.</summary>
+        Public Sub CreateButton(ByVal text As String, ByVal width As Integer, ByVal isReadOnly As Boolean, Optional ByVal visible As Boolean = True)
+            Dim column As New DataGridViewButtonColumn() With {.Text = text, .UseColumnTextForButtonValue = True}
+            AddColumn(column, text, "", width, isReadOnly, visible).DataPropertyName = ""
+        End Sub
+
+        ''' <summary>A column of links showing text; linkBehavior is a LinkBehavior value.</summary>
+        Public Sub CreateLinkButton(ByVal name As String, ByVal header As String, ByVal text As String, ByVal width As Integer,
+                                    ByVal isReadOnly As Boolean, ByVal visible As Boolean, ByVal linkBehavior As Integer)
+            Dim column As New DataGridViewLinkColumn() With {.Text = text, .UseColumnTextForLinkValue = True,
+                                                              .LinkBehavior = CType(linkBehavior, LinkBehavior)}
+            AddColumn(column, name, header, width, isReadOnly, visible)
+        End Sub
+
+        ''' <summary>A column of images; layout is a DataGridViewImageCellLayout value.</summary>
+        Public Sub CreateImageColumn(ByVal name As String, ByVal header As String, ByVal layout As Integer, ByVal width As Integer,
+                                     ByVal isReadOnly As Boolean, ByVal visible As Boolean)
+            Dim column As New DataGridViewImageColumn() With {.ImageLayout = CType(layout, DataGridViewImageCellLayout)}
+            AddColumn(column, name, header, width, isReadOnly, visible)
+        End Sub
+
+        Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
+            If Not String.IsNullOrEmpty(GridDateFormat) AndAlso TypeOf e.Value Is Date AndAlso String.IsNullOrEmpty(e.CellStyle.Format) Then
+                e.Value = CDate(e.Value).ToString(GridDateFormat, CultureInfo.InvariantCulture)
+                e.FormattingApplied = True
+            End If
+            MyBase.OnCellFormatting(e)
+        End Sub
+
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            If Not CellEditColorBegin.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorBegin
+            MyBase.OnCellBeginEdit(e)
+        End Sub
+
+        Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
+            If Not CellEditColorAfter.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorAfter
+            MyBase.OnCellEndEdit(e)
+        End Sub
+    End Class
+
+    ''' <summary>The column CreateDatePicker makes: its cells are edited with a date picker.</summary>
+    Public Class CalendarColumn
+        Inherits DataGridViewColumn
+
+        Public Sub New()
+            MyBase.New(New CalendarCell())
+        End Sub
+    End Class
+
+    Public Class CalendarCell
+        Inherits DataGridViewTextBoxCell
+
+        Public Overrides ReadOnly Property EditType As Type
+            Get
+                Return GetType(CalendarEditingControl)
+            End Get
+        End Property
+
+        Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object,
+                                                      ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            Dim picker As CalendarEditingControl = CType(DataGridView.EditingControl, CalendarEditingControl)
+            Dim format As String = dataGridViewCellStyle.Format
+            picker.Format = DateTimePickerFormat.Custom
+            picker.CustomFormat = format
+            ' A time-only format is picked with the up-down buttons.
+            picker.ShowUpDown = format IsNot Nothing AndAlso format.IndexOfAny("dMy".ToCharArray()) < 0
+            Dim value As Object = GetValue(rowIndex)
+            picker.Value = If(TypeOf value Is Date, CDate(value), If(IsDate(value), CDate(value), Date.Now))
+        End Sub
+
+        ''' <summary>The picker's text is read back in the column's format: a date, or the text in a text column.</summary>
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle,
+                                                      ByVal formattedValueTypeConverter As TypeConverter,
+                                                      ByVal valueTypeConverter As TypeConverter) As Object
+            Dim d As Date
+            If Not String.IsNullOrEmpty(cellStyle.Format) AndAlso Date.TryParseExact(CStr(formattedValue), cellStyle.Format,
+                                                       CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then
+                If ValueType Is GetType(String) Then Return formattedValue
+                Return d
+            End If
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+    End Class
+
+    Public Class CalendarEditingControl
+        Inherits DateTimePicker
+        Implements IDataGridViewEditingControl
+
+        Public Property EditingControlDataGridView As DataGridView Implements IDataGridViewEditingControl.EditingControlDataGridView
+        Public Property EditingControlRowIndex As Integer Implements IDataGridViewEditingControl.EditingControlRowIndex
+        Public Property EditingControlValueChanged As Boolean Implements IDataGridViewEditingControl.EditingControlValueChanged
+
+        Public Property EditingControlFormattedValue As Object Implements IDataGridViewEditingControl.EditingControlFormattedValue
+            Get
+                Return Value.ToString(CustomFormat, CultureInfo.InvariantCulture)
+            End Get
+            Set(ByVal value As Object)
+                Dim d As Date
+                If Date.TryParseExact(CStr(value), CustomFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Me.Value = d
+            End Set
+        End Property
+
+        Public Function GetEditingControlFormattedValue(ByVal context As DataGridViewDataErrorContexts) As Object _
+            Implements IDataGridViewEditingControl.GetEditingControlFormattedValue
+            Return EditingControlFormattedValue
+        End Function
+
+        Public Sub ApplyCellStyleToEditingControl(ByVal style As DataGridViewCellStyle) _
+            Implements IDataGridViewEditingControl.ApplyCellStyleToEditingControl
+            Font = style.Font
+            CalendarForeColor = style.ForeColor
+            CalendarMonthBackground = style.BackColor
+        End Sub
+
+        ''' <summary>The picker keeps the keys that move within it.</summary>
+        Public Function EditingControlWantsInputKey(ByVal key As Keys, ByVal dataGridViewWantsInputKey As Boolean) As Boolean _
+            Implements IDataGridViewEditingControl.EditingControlWantsInputKey
+            Select Case key And Keys.KeyCode
+                Case Keys.Left, Keys.Up, Keys.Down, Keys.Right, Keys.Home, Keys.End, Keys.PageDown, Keys.PageUp
+                    Return True
+            End Select
+            Return Not dataGridViewWantsInputKey
+        End Function
+
+        Public Sub PrepareEditingControlForEdit(ByVal selectAll As Boolean) Implements IDataGridViewEditingControl.PrepareEditingControlForEdit
+        End Sub
+
+        Public ReadOnly Property RepositionEditingControlOnValueChange As Boolean Implements IDataGridViewEditingControl.RepositionEditingControlOnValueChange
+            Get
+                Return False
+            End Get
+        End Property
+
+        Public ReadOnly Property EditingPanelCursor As Cursor Implements IDataGridViewEditingControl.EditingPanelCursor
+            Get
+                Return MyBase.Cursor
+            End Get
+        End Property
+
+        ''' <summary>A new value marks the cell changed, so the grid writes it back.</summary>
+        Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
+            EditingControlValueChanged = True
+            EditingControlDataGridView?.NotifyCurrentCellDirty(True)
+            MyBase.OnValueChanged(e)
+        End Sub
+    End Class
+End Namespace
