@@ -97,6 +97,9 @@ Public Class CustomTextBox
     End Enum
 
     Private _enabledBackColor As Color
+    ' The colour the box had before it took the focus or the mandatory colour.
+    Private _normalBackColor As Color
+    Private _mandatoryShown As Boolean
     Private _enabledForeColor As Color
 
     Public Property InputType As KTB_INPUTTYPES_SETTINGS
@@ -163,6 +166,7 @@ Public Class CustomTextBox
     End Sub
 
     Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        If Not _mandatoryShown Then _normalBackColor = BackColor
         If Not EnterFocusColor.IsEmpty Then BackColor = EnterFocusColor
         MyBase.OnEnter(e)
     End Sub
@@ -170,10 +174,11 @@ Public Class CustomTextBox
     ''' <summary>Formats the value, then colours the box, before the form's own Leave handlers run.</summary>
     Protected Overrides Sub OnLeave(ByVal e As EventArgs)
         FormatText()
-        If MandatoryField AndAlso Text.Trim.Length = 0 AndAlso Not MandatoryColor.IsEmpty Then
+        _mandatoryShown = MandatoryField AndAlso Text.Trim.Length = 0 AndAlso Not MandatoryColor.IsEmpty
+        If _mandatoryShown Then
             BackColor = MandatoryColor
-        ElseIf Not LeaveFocusColor.IsEmpty Then
-            BackColor = LeaveFocusColor
+        Else
+            BackColor = If(LeaveFocusColor.IsEmpty, _normalBackColor, LeaveFocusColor)
         End If
         MyBase.OnLeave(e)
     End Sub

@@ -86,7 +86,7 @@ Namespace CustomGridView.CustomGridView
         Public Sub CreateCombo(ByVal name As String, ByVal header As String, ByVal table As String, ByVal displayMember As String,
                                ByVal valueMember As String, ByVal connectionString As String, ByVal condition As String,
                                ByVal width As Integer, ByVal isReadOnly As Boolean, ByVal visible As Boolean, ByVal dbType As String)
-            Dim column As New DataGridViewComboBoxColumn()
+            Dim column As New DataGridViewComboBoxColumn() With {.CellTemplate = New LookupComboBoxCell()}
             Dim type As String = If(dbType.ToUpper = "S", "SQL", If(dbType.ToUpper = "A", "ACCESS", "ORACLE"))
             Dim ds As DataSet = GetdataSet("SELECT " & valueMember & ", " & displayMember & " FROM " & table & " " & condition, connectionString, type)
             If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
@@ -107,16 +107,20 @@ Namespace CustomGridView.CustomGridView
 
         ''' <summary>An unbound column of buttons showing text.</summary>
         Public Sub CreateButton(ByVal text As String, ByVal width As Integer, ByVal isReadOnly As Boolean, Optional ByVal visible As Boolean = True)
-            Dim column As New DataGridViewButtonColumn() With {.Text = text, .UseColumnTextForButtonValue = True}
-            AddColumn(column, text, "", width, isReadOnly, visible).DataPropertyName = ""
+            ' Mono sets a button or link text only on a column that is already in a grid.
+            Dim column As DataGridViewButtonColumn = CType(AddColumn(New DataGridViewButtonColumn(), text, "", width, isReadOnly, visible), DataGridViewButtonColumn)
+            column.DataPropertyName = ""
+            column.Text = text
+            column.UseColumnTextForButtonValue = True
         End Sub
 
         ''' <summary>A column of links showing text; linkBehavior is a LinkBehavior value.</summary>
         Public Sub CreateLinkButton(ByVal name As String, ByVal header As String, ByVal text As String, ByVal width As Integer,
                                     ByVal isReadOnly As Boolean, ByVal visible As Boolean, ByVal linkBehavior As Integer)
-            Dim column As New DataGridViewLinkColumn() With {.Text = text, .UseColumnTextForLinkValue = True,
-                                                              .LinkBehavior = CType(linkBehavior, LinkBehavior)}
-            AddColumn(column, name, header, width, isReadOnly, visible)
+            Dim column As DataGridViewLinkColumn = CType(AddColumn(New DataGridViewLinkColumn(), name, header, width, isReadOnly, visible), DataGridViewLinkColumn)
+            column.Text = text
+            column.UseColumnTextForLinkValue = True
+            column.LinkBehavior = CType(linkBehavior, LinkBehavior)
         End Sub
 
         ''' <summary>A column of images; layout is a DataGridViewImageCellLayout value.</summary>
@@ -126,8 +130,13 @@ Namespace CustomGridView.CustomGridView
             AddColumn(column, name, header, width, isReadOnly, visible)
         End Sub
 
+        ' Mono's grid does not write the column text of a link column: the grid does it.
         Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
-            If Not String.IsNullOrEmpty(GridDateFormat) AndAlso TypeOf e.Value Is Date AndAlso String.IsNullOrEmpty(e.CellStyle.Format) Then
+            Dim link As DataGridViewLinkColumn = TryCast(Columns(e.ColumnIndex), DataGridViewLinkColumn)
+            If link IsNot Nothing AndAlso link.UseColumnTextForLinkValue Then
+                e.Value = link.Text
+                e.FormattingApplied = True
+            ElseIf Not String.IsNullOrEmpty(GridDateFormat) AndAlso TypeOf e.Value Is Date AndAlso String.IsNullOrEmpty(e.CellStyle.Format) Then
                 e.Value = CDate(e.Value).ToString(GridDateFormat, CultureInfo.InvariantCulture)
                 e.FormattingApplied = True
             End If
@@ -145,6 +154,39 @@ Namespace CustomGridView.CustomGridView
         End Sub
     End Class
 
+    ''' <summary>
+    ''' A cell of a combo column filled from a table: it shows the DisplayMember of its value and
+    ''' stores the ValueMember of the text chosen, which Mono's combo cell does not do.
+    ''' </summary>
+    Public Class LookupComboBoxCell
+        Inherits DataGridViewComboBoxCell
+
+        Private Function Lookup(ByVal key As Object, ByVal fromMember As String, ByVal toMember As String) As Object
+            Dim table As DataTable = TryCast(DataSource, DataTable)
+            If table Is Nothing OrElse key Is Nothing OrElse IsDBNull(key) OrElse String.IsNullOrEmpty(fromMember) OrElse String.IsNullOrEmpty(toMember) Then Return Nothing
+            For Each row As DataRow In table.Rows
+                If row(fromMember).ToString() = key.ToString() Then Return row(toMember)
+            Next
+            Return Nothing
+        End Function
+
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle,
+                                                       ByVal valueTypeConverter As TypeConverter, ByVal formattedValueTypeConverter As TypeConverter,
+                                                       ByVal context As DataGridViewDataErrorContexts) As Object
+            Dim shown As Object = Lookup(value, ValueMember, DisplayMember)
+            If shown IsNot Nothing Then Return shown.ToString()
+            Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
+
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle,
+                                                      ByVal formattedValueTypeConverter As TypeConverter,
+                                                      ByVal valueTypeConverter As TypeConverter) As Object
+            Dim value As Object = Lookup(formattedValue, DisplayMember, ValueMember)
+            If value IsNot Nothing Then Return value
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+    End Class
+
     ''' <summary>The column CreateDatePicker makes: its cells are edited with a date picker.</summary>
     Public Class CalendarColumn
         Inherits DataGridViewColumn
@@ -154,8 +196,37 @@ Namespace CustomGridView.CustomGridView
         End Sub
     End Class
 
+    ''' <summary>A cell showing its value as text and edited with a CalendarEditingControl.</summary>
     Public Class CalendarCell
-        Inherits DataGridViewTextBoxCell
+        Inherits DataGridViewCell
+
+        ' Not a DataGridViewTextBoxCell: Mono's puts its own text box in place of the picker.
+        Public Overrides ReadOnly Property FormattedValueType As Type
+            Get
+                Return GetType(String)
+            End Get
+        End Property
+
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle,
+                                                       ByVal valueTypeConverter As TypeConverter, ByVal formattedValueTypeConverter As TypeConverter,
+                                                       ByVal context As DataGridViewDataErrorContexts) As Object
+            If TypeOf value Is Date Then Return CDate(value).ToString(cellStyle.Format, CultureInfo.InvariantCulture)
+            Return If(value Is Nothing OrElse IsDBNull(value), "", value.ToString())
+        End Function
+
+        ' Mono's plain cell paints no text: the cell writes its formatted value itself.
+        Protected Overrides Sub Paint(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle,
+                                      ByVal rowIndex As Integer, ByVal cellState As DataGridViewElementStates, ByVal value As Object,
+                                      ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle,
+                                      ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
+            MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText, cellStyle,
+                         advancedBorderStyle, paintParts And Not DataGridViewPaintParts.ContentForeground)
+            If (paintParts And DataGridViewPaintParts.ContentForeground) = 0 OrElse IsInEditMode Then Return
+            Dim selected As Boolean = (cellState And DataGridViewElementStates.Selected) <> 0
+            TextRenderer.DrawText(graphics, CStr(formattedValue), cellStyle.Font, cellBounds,
+                                  If(selected, cellStyle.SelectionForeColor, cellStyle.ForeColor),
+                                  TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis Or TextFormatFlags.NoPrefix)
+        End Sub
 
         Public Overrides ReadOnly Property EditType As Type
             Get
@@ -174,6 +245,13 @@ Namespace CustomGridView.CustomGridView
             picker.ShowUpDown = format IsNot Nothing AndAlso format.IndexOfAny("dMy".ToCharArray()) < 0
             Dim value As Object = GetValue(rowIndex)
             picker.Value = If(TypeOf value Is Date, CDate(value), If(IsDate(value), CDate(value), Date.Now))
+        End Sub
+
+        ' Mono's grid leaves the picker of an ended edit showing.
+        Public Overrides Sub DetachEditingControl()
+            Dim picker As Control = DataGridView?.EditingControl
+            MyBase.DetachEditingControl()
+            If picker IsNot Nothing Then picker.Visible = False
         End Sub
 
         ''' <summary>The picker's text is read back in the column's format: a date, or the text in a text column.</summary>

@@ -1,0 +1,64 @@
+Imports System.Windows.Forms
+
+''' <summary>The program's custom controls, set up as the forms set them up.</summary>
+Public Class ControlsTests
+
+    ''' <summary>Hands a typed character to the box's own key handling, as a key press does.</summary>
+    Private Class TypedTextBox
+        Inherits CustomTextBox.CustomTextBox
+
+        Public Function Takes(ByVal c As Char) As Boolean
+            Dim e As New KeyPressEventArgs(c)
+            OnKeyPress(e)
+            Return Not e.Handled
+        End Function
+    End Class
+
+    ' frm_LeaveGroup's numeric boxes: KTB_NUMERIC with no decimals.
+    <Fact>
+    Public Sub NumericTextBoxRefusesLettersAndADecimalPoint()
+        Using box As New TypedTextBox()
+            box.InputType = CustomTextBox.CustomTextBox.KTB_INPUTTYPES_SETTINGS.KTB_NUMERIC
+            box.Precision = CustomTextBox.CustomTextBox.KTB_PRECISION_SETTINGS.KTB_NO_DECIMALS
+            Assert.False(box.Takes("a"c))
+            Assert.True(box.Takes("7"c))
+            Assert.False(box.Takes("."c))
+            Assert.True(box.Takes(ChrW(8)))
+        End Using
+    End Sub
+
+#If TALLENEX Then
+    ' frmRoster_Master.Fill_Combo: the employee groups, shown by name, valued by id.
+    <Fact>
+    Public Sub ComboBoxFilledFromATableGivesTheChosenRowsValue()
+        Dim groups As New DataTable()
+        groups.Columns.Add("name")
+        groups.Columns.Add("id", GetType(Integer))
+        groups.Rows.Add("Staff", 3)
+        groups.Rows.Add("Workers", 7)
+        Using combo As New talleNex.CustomComboBox()
+            combo.LoadingType = talleNex.CustomComboBox.CaricamentoCombo.DataTable
+            combo.SourceDataString = New String() {"name", "id"}
+            combo.SourceDataTable = groups
+            combo.ValueMember = "id"
+            combo.SelectedIndex = 1
+            Assert.Equal("Workers", combo.SelectedItem.Text)
+            Assert.Equal("7", combo.SelectedValue)
+            combo.SelectedValue = 3
+            Assert.Equal(0, combo.SelectedIndex)
+        End Using
+    End Sub
+
+    ' frmAddManual_Punch.Fill_AttendanceProcess_Grid: the Day Status column.
+    <Fact>
+    Public Sub GridComboColumnOffersItsItems()
+        Dim days As New ArrayList From {"Full Day", "Half Day", "Qtr Day"}
+        Using grid As New talleNex.CustomGridView.CustomGridView.CustomGridView()
+            grid.CreateCombo("day_status", "Day Status", days, 70, False, True)
+            Dim column As DataGridViewComboBoxColumn = CType(grid.Columns("day_status"), DataGridViewComboBoxColumn)
+            Assert.Equal(days.ToArray(), column.Items.Cast(Of Object)().ToArray())
+            Assert.Equal("day_status", column.DataPropertyName)
+        End Using
+    End Sub
+#End If
+End Class
