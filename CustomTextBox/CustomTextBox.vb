@@ -63,7 +63,7 @@ Public Class CustomTextBox
         KT_PRE_NONE = -1 : KTB_INPUT_NONE = -1 : KTB_NONE = -1 : KTB_NONE_DECIMAL_SETTING = -1
         KTB_PREC_NO_PRECISION = -1 : KTB_PREC_NORMAL = -1 : KTB_PRECISION_DEFAULT = -1 : KTB_PRECISION_FREE = -1
         KTB_PRECISION_NA = -1 : KTB_PRECISION_NONE = -1 : KTB_PRECISION_SCALED = -1
-        KTB_PRECISION_SETTINGS_NONE = -1 : KTB_PS_NONE = -1 : NESSUNO = -1 : No = -1 : noPrecision = -1
+        KTB_PRECISION_SETTINGS_NONE = -1 : KTB_PS_NONE = -1 : NESSUNO = -1 : No = -1 : no_precision = -1
         NoLimit = -1 : NotApplicable = -1 : NotSpecified = -1 : NUMERIC = -1 : P_NONE = -1 : PRECISION_NONE = -1
         Precisione_Arrotonda = -1 : Standard = -1 : t_None = -1 : Text_Second = -1
         _0 = 0 : KTB_0 = 0 : KTB_INT = 0 : KTB_INTEGER_PRECISION = 0 : KTB_NO_DECIMAL = 0 : KTB_NO_DECIMALS = 0
