@@ -27,7 +27,6 @@ Public Class ControlsTests
         End Using
     End Sub
 
-#If TALLENEX Then
     ' frmRoster_Master.Fill_Combo: the employee groups, shown by name, valued by id.
     <Fact>
     Public Sub ComboBoxFilledFromATableGivesTheChosenRowsValue()
@@ -60,5 +59,4 @@ Public Class ControlsTests
             Assert.Equal("day_status", column.DataPropertyName)
         End Using
     End Sub
-#End If
 End Class
