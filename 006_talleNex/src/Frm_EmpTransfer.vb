@@ -34,29 +34,29 @@ Partial Public Class Frm_EmpTransfer
     Friend WithEvents btn_Exit As System.Windows.Forms.Button
     Friend WithEvents btn_Save As System.Windows.Forms.Button
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents ddl_text As CustomCombobox.CustomComboBox
-    Friend WithEvents ddl_company As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_text As CustomComboBox
+    Friend WithEvents ddl_company As CustomComboBox
     Friend WithEvents lbl_company As System.Windows.Forms.Label
-    Friend WithEvents ddl_branch As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_branch As CustomComboBox
     Friend WithEvents lbl_branch As System.Windows.Forms.Label
-    Friend WithEvents ddl_department As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_department As CustomComboBox
     Friend WithEvents lbl_department As System.Windows.Forms.Label
-    Friend WithEvents ddl_EmpGroup As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_EmpGroup As CustomComboBox
     Friend WithEvents lbl_empgroup As System.Windows.Forms.Label
     Friend WithEvents lbl_text As System.Windows.Forms.Label
     Friend WithEvents dgv_CurrentEmpList As CustomGridView.CustomGridView.CustomGridView
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents ddl_newtext As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_newtext As CustomComboBox
     Friend WithEvents dgv_NewEmpList As CustomGridView.CustomGridView.CustomGridView
     Friend WithEvents dtp_ApplicableFrom As System.Windows.Forms.DateTimePicker
     Friend WithEvents lbl_Appfrom As System.Windows.Forms.Label
-    Friend WithEvents ddl_SelectText As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_SelectText As CustomComboBox
     Friend WithEvents chk_All As System.Windows.Forms.CheckBox
     Friend WithEvents btn_ApplyAll As System.Windows.Forms.Button
-    Friend WithEvents ddl_CurrLeavegrp As CustomCombobox.CustomComboBox
-    Friend WithEvents ddl_NewLeavegrp As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_CurrLeavegrp As CustomComboBox
+    Friend WithEvents ddl_NewLeavegrp As CustomComboBox
     Friend WithEvents lbl_shift As System.Windows.Forms.Label
-    Friend WithEvents ddl_shift As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_shift As CustomComboBox
     ''' <summary>
     ''' Raw Win32 entry point. Sending WM_NCLBUTTONDOWN with HT_CAPTION makes Windows treat a mouse
     ''' press as a press on the window's title bar.

@@ -14,11 +14,11 @@ Partial Class frm_ReportCaller_Daily
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
     Friend WithEvents ddl_GroupBy As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_GroupBy As System.Windows.Forms.Label
-    Friend WithEvents ddl_MachineNo As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_MachineNo As CustomComboBox
     Friend WithEvents Lbl_MachineNo As System.Windows.Forms.Label
     Friend WithEvents ddl_PunchFrom As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_PunchFrom As System.Windows.Forms.Label
-    Friend WithEvents ddl_Branch As CustomCombobox.CustomComboBox
+    Friend WithEvents ddl_Branch As CustomComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents tp_DailyAtt As System.Windows.Forms.TabPage
