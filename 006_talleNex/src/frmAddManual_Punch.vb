@@ -227,7 +227,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
             dgv_Attendance.CreateTextBox("work_status", "work_status", 0, True)
             dgv_Attendance.CreateTextBox("continu_work", "work_status", 0, True)
             dgv_Attendance.CreateTextBox("shift_groupid", "shift_groupid", 0, True)
-            dgv_Attendance.CreateCombo("shift_id", "Shift", "shift_master", "disp_name", "id", G_ConString, "  where id <1000' order by id desc", 100, True, False, strDatabaseType.Substring(0, 1))
+            dgv_Attendance.CreateCombo("shift_id", "Shift", "shift_master", "disp_name", "id", G_ConString, "  where id <1000 order by id desc", 100, True, False, strDatabaseType.Substring(0, 1))
             dgv_Attendance.CreateTextBox("break_minute", "break_minute", 0, True)
             dgv_Attendance.CreateTextBox("ot_minute", "OT", 70, True, True)
             dgv_Attendance.CreateTextBox("shift_late_minute", "Late Minute", 100, True, True)
