@@ -15,5 +15,7 @@ namespace MSChart20Lib
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall | MethodImplOptions.PreserveSig, MethodCodeType=MethodCodeType.Runtime), DispId(5)]
         void Select();
+        TextLayout TextLayout { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        Location Location { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

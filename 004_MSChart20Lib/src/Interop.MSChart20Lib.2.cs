@@ -75,6 +75,147 @@ namespace MSChart20Lib {
         [DispId(1552)]
         [MethodImpl(MethodImplOptions.InternalCall)]
         void OLEDrag();
+
+        /// <summary>
+        /// Properties of the control, with the DispIds that the AxHost wrapper declares for them.
+        /// </summary>
+        [DispId(1)]
+        bool AutoIncrement { get; set; }
+
+        [DispId(2)]
+        bool RandomFill { get; set; }
+
+        [DispId(3)]
+        VtChChartType chartType { get; set; }
+
+        [DispId(4)]
+        short Column { get; set; }
+
+        [DispId(5)]
+        short ColumnCount { get; set; }
+
+        [DispId(6)]
+        string ColumnLabel { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(7)]
+        short ColumnLabelCount { get; set; }
+
+        [DispId(8)]
+        short ColumnLabelIndex { get; set; }
+
+        [DispId(9)]
+        string Data { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(10)]
+        string FootnoteText { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(11)]
+        bool Repaint { get; set; }
+
+        [DispId(12)]
+        short Row { get; set; }
+
+        [DispId(13)]
+        short RowCount { get; set; }
+
+        [DispId(14)]
+        string RowLabel { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(15)]
+        short RowLabelCount { get; set; }
+
+        [DispId(16)]
+        short RowLabelIndex { get; set; }
+
+        [DispId(17)]
+        short SeriesColumn { get; set; }
+
+        [DispId(18)]
+        VtChSeriesType SeriesType { get; set; }
+
+        [DispId(19)]
+        bool ShowLegend { get; set; }
+
+        [DispId(23)]
+        VtChDrawMode DrawMode { get; set; }
+
+        [DispId(-504)]
+        VtBorderStyle BorderStyle { get; set; }
+
+        [DispId(-514)]
+        bool Enabled { get; set; }
+
+        [DispId(-515)]
+        int hWnd { get; }
+
+        [DispId(26)]
+        Title Title { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(27)]
+        Footnote Footnote { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(28)]
+        string TitleText { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(29)]
+        bool Stacking { get; set; }
+
+        [DispId(30)]
+        VtTextLengthType TextLengthType { get; set; }
+
+        [DispId(32)]
+        bool AllowSelections { get; set; }
+
+        [DispId(33)]
+        bool AllowSeriesSelection { get; set; }
+
+        [DispId(34)]
+        bool AllowDynamicRotation { get; set; }
+
+        [DispId(35)]
+        short ActiveSeriesCount { get; }
+
+        [DispId(36)]
+        Backdrop Backdrop { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(38)]
+        Legend Legend { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(39)]
+        DataGrid DataGrid { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(40)]
+        Plot Plot { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(43)]
+        bool AllowDithering { get; set; }
+
+        [DispId(45)]
+        bool DoSetCursor { get; set; }
+
+        [DispId(47)]
+        bool Chart3d { get; }
+
+        [DispId(0)]
+        object ChartData { [return: MarshalAs(UnmanagedType.Struct)] get; [param: MarshalAs(UnmanagedType.Struct)] set; }
+
+        [DispId(71)]
+        msdatasrc.DataSource DataSource { [return: MarshalAs(UnmanagedType.Interface)] get; [param: MarshalAs(UnmanagedType.Interface)] set; }
+
+        [DispId(72)]
+        int Chart { get; }
+
+        [DispId(74)]
+        VtMousePointer MousePointer { get; set; }
+
+        [DispId(75)]
+        string DataMember { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+
+        [DispId(1550)]
+        OLEDragConstants OLEDragMode { get; set; }
+
+        [DispId(1551)]
+        OLEDropConstants OLEDropMode { get; set; }
     }
 
     /// <summary>

@@ -387,4 +387,61 @@ namespace MSChart20Lib
     /// </summary>
     [ComVisible(false)]
     public delegate void _DMSChartEvents_OLEDragDropEventHandler([In][Out][MarshalAs(UnmanagedType.Interface)] ref DataObject Data, [In][Out] ref int Effect, [In][Out] ref short Button, [In][Out] ref short Shift, [In][Out] ref float X, [In][Out] ref float Y);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_OLEDragOverEventHandler([In][Out][MarshalAs(UnmanagedType.Interface)] ref DataObject Data, [In][Out] ref int Effect, [In][Out] ref short Button, [In][Out] ref short Shift, [In][Out] ref float X, [In][Out] ref float Y, [In][Out] ref short State);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_OLEGiveFeedbackEventHandler([In][Out] ref int Effect, [In][Out] ref bool DefaultCursors);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_OLESetDataEventHandler([In][Out][MarshalAs(UnmanagedType.Interface)] ref DataObject Data, [In][Out] ref short DataFormat);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_OLEStartDragEventHandler([In][Out][MarshalAs(UnmanagedType.Interface)] ref DataObject Data, [In][Out] ref int AllowedEffects);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PlotActivatedEventHandler([In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PlotSelectedEventHandler([In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PlotUpdatedEventHandler([In] ref short updateFlags);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PointActivatedEventHandler([In] ref short Series, [In] ref short DataPoint, [In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PointLabelActivatedEventHandler([In] ref short Series, [In] ref short DataPoint, [In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PointLabelSelectedEventHandler([In] ref short Series, [In] ref short DataPoint, [In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PointLabelUpdatedEventHandler([In] ref short Series, [In] ref short DataPoint, [In] ref short updateFlags);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PointSelectedEventHandler([In] ref short Series, [In] ref short DataPoint, [In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_PointUpdatedEventHandler([In] ref short Series, [In] ref short DataPoint, [In] ref short updateFlags);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_SeriesActivatedEventHandler([In] ref short Series, [In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_SeriesSelectedEventHandler([In] ref short Series, [In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_SeriesUpdatedEventHandler([In] ref short Series, [In] ref short updateFlags);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_TitleActivatedEventHandler([In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_TitleSelectedEventHandler([In] ref short MouseFlags, out short Cancel);
+
+    [ComVisible(false)]
+    public delegate void _DMSChartEvents_TitleUpdatedEventHandler([In] ref short updateFlags);
 }

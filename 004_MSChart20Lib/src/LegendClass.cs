@@ -15,5 +15,7 @@ namespace MSChart20Lib
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall | MethodImplOptions.PreserveSig, MethodCodeType=MethodCodeType.Runtime), DispId(5)]
         public virtual extern void Select();
+        public virtual extern TextLayout TextLayout { [return: MarshalAs(UnmanagedType.Interface)] get; }
+        public virtual extern Location Location { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

@@ -6,7 +6,7 @@ namespace MSChart20Lib {
     /// </summary>
     [System.Runtime.InteropServices.TypeLibTypeAttribute(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [System.Runtime.InteropServices.ClassInterfaceAttribute(System.Runtime.InteropServices.ClassInterfaceType.None)]
-    public sealed class _DMSChartEvents_SinkHelper : _DMSChartEvents {
+    public sealed partial class _DMSChartEvents_SinkHelper : _DMSChartEvents {
         /// <summary>
         /// Each field holds one delegate instance. Plain assignment replaces any handler already
         /// set, so combine handlers with += if more than one party must receive the same event.
