@@ -1505,12 +1505,12 @@ namespace AxMSChart20Lib
 			if (ocx == null)
 				throw new AxHost.InvalidActiveXStateException("GetSelectedPart", 
 					AxHost.ActiveXInvokeKind.MethodInvoke);
-			// The out parameters must be assigned before they can be passed by ref to the
-			// component. If the component leaves any of them untouched, the caller sees 0.
+			// The out parameters start at 0; the component then assigns all five through its own
+			// out parameters.
 			part = 0; index1 = 0; index2 = 0; index3 = 0; index4 = 0;
 			// The component fills in the part and the four indexes of the current selection.
-			this.ocx.GetSelectedPart(ref part, ref index1, ref index2, 
-				ref index3, ref index4);
+			this.ocx.GetSelectedPart(out part, out index1, out index2, 
+				out index3, out index4);
 		}
 
 		/// <summary>
@@ -1535,8 +1535,8 @@ namespace AxMSChart20Lib
 			// inch, measured from the top-left of the control. For example, a point one inch right
 			// and half an inch down is xVal 1440, yVal 720.
 			part = 0; index1 = 0; index2 = 0; index3 = 0; index4 = 0;
-			this.ocx.TwipsToChartPart(xVal, yVal, ref part, ref index1, 
-				ref index2, ref index3, ref index4);
+			this.ocx.TwipsToChartPart(xVal, yVal, out part, out index1, 
+				out index2, out index3, out index4);
 		}
 
 		public virtual void OLEDrag()
