@@ -193,7 +193,7 @@ namespace AxMSChart20Lib
             g.DrawString(maxText, Font, text, area.X, plot.Y - Font.Height / 2);
             g.DrawString("0", Font, text, area.X, zero - Font.Height / 2);
             float group = (float)plot.Width / rows;
-            for (int r = 0; r < rows; r++)
+            for (int r = 0; r < rows && rows > 1; r++)
                 g.DrawString(LabelOf(rowLabels, r), Font, text, new RectangleF(plot.X + r * group, plot.Bottom + 4, group, Font.Height * 2), centred);
             if (IsLine)
             {
