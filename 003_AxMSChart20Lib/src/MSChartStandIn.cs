@@ -329,8 +329,7 @@ namespace AxMSChart20Lib
 
         private class LocationStandIn : Location
         {
-            private VtChLocationType locationType = VtChLocationType.VtChLocationTypeRight;
-            public VtChLocationType LocationType { get { return locationType; } set { locationType = value; } }
+            public VtChLocationType LocationType { get; set; } = VtChLocationType.VtChLocationTypeRight;
         }
     }
 }
