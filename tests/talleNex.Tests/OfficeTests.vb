@@ -1,0 +1,70 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports OfficeOpenXml
+
+''' <summary>
+''' The Excel export of an employee grid, through the program's own ModGeneral.ExportData_FromGrid
+''' as frmEmpMonthly_Working's Export button calls it, with the grid built as that form builds it.
+''' The save dialog and the closing question are answered as a user would.
+''' </summary>
+Public Class OfficeTests
+
+    <Fact>
+    Public Sub EmployeeGridExportWritesTheGridRowsToAWorkbook()
+        Dim table As New DataTable()
+        table.Columns.Add("emp_id", GetType(Integer))
+        table.Columns.Add("card_number")
+        table.Columns.Add("Employee Name")
+        table.Columns.Add("Total_Present", GetType(Decimal))
+        table.Rows.Add(1, "00123", "Asha Rao", 22D)
+        table.Rows.Add(2, "00456", "Vikram Shah", 19.5D)
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "export_" & Guid.NewGuid().ToString("N") & ".xls")
+
+        Using form As New Form(), grid As New CustomGridView.CustomGridView.CustomGridView()
+            grid.AllowUserToAddRows = False
+            form.Controls.Add(grid)
+            form.Show()
+            grid.DataSource = table
+            grid.CreateTextBox("emp_id", "emp_id", 0, False, False)
+            grid.CreateTextBox("card_number", "Card No", 60, True, True)
+            grid.CreateTextBox("Employee Name", "Employee Name", 150, True, True)
+            grid.CreateTextBox("Total_Present", "Present", 50, True, True)
+
+            Dim answer As New Timer With {.Interval = 300}
+            AddHandler answer.Tick, Sub() AnswerDialogs(path)
+            answer.Start()
+            ModGeneral.ExportData_FromGrid(grid, "Employee Monthly Attendance", New Label(), New ProgressBar(), New Panel())
+            answer.Stop()
+        End Using
+
+        Using package As New ExcelPackage(New IO.FileInfo(path))
+            Dim sheet = package.Workbook.Worksheets.First()
+            Dim row = Function(r As Integer) Enumerable.Range(1, 3).Select(Function(c) sheet.Cells(r, c).Text).ToArray()
+            Assert.Equal("Employee Monthly Attendance", sheet.Cells(1, 1).Text)
+            Assert.Equal({"Card No", "Employee Name", "Present"}, row(2))
+            Assert.Equal({"00123", "Asha Rao", "22"}, row(3))
+            Assert.Equal({"00456", "Vikram Shah", "19.5"}, row(4))
+            Assert.Equal(4, sheet.Dimension.End.Row)
+        End Using
+        IO.File.Delete(path)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the open save dialog to path and answers No to a question, through the fields of
+    ''' Mono's own file dialog.
+    ''' </summary>
+    Private Shared Sub AnswerDialogs(ByVal path As String)
+        Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Select Case open.GetType().Name
+                Case "DialogForm"
+                    Dim dialog = open.GetType().GetField("owner", Hidden).GetValue(open)
+                    CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
+                    CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+                Case "MessageBoxForm"
+                    open.DialogResult = DialogResult.No
+            End Select
+        Next
+    End Sub
+
+End Class
