@@ -9,8 +9,21 @@
 Imports System.Runtime.InteropServices
 
 Namespace sbxpc
+    ''' <summary>The error codes of GetLastError, as frmBackUpFingre.ErrorPrint names them.</summary>
+    Public Enum IFP_ERROR_TYPE
+        SUCCESS
+        ERR_COMPORT_ERROR
+        ERR_WRITE_FAIL
+        ERR_READ_FAIL
+        ERR_INVALID_PARAM
+        ERR_NON_CARRYOUT
+        ERR_LOG_END
+        ERR_MEMORY
+        ERR_MULTIUSER
+    End Enum
+
     Public Class SBXPCDLL
-        Private Const ComPortError As Integer = 1, NotCarriedOut As Integer = 5, LogEnd As Integer = 6
+        Private Const ComPortError As Integer = IFP_ERROR_TYPE.ERR_COMPORT_ERROR, NotCarriedOut As Integer = IFP_ERROR_TYPE.ERR_NON_CARRYOUT, LogEnd As Integer = IFP_ERROR_TYPE.ERR_LOG_END
         Private Shared ReadOnly Links As New Dictionary(Of Integer, DeviceFile)
         Private Shared lastError As Integer
         Private Shared entries As List(Of DeviceTemplate), entryAt As Integer

@@ -72,7 +72,7 @@ Partial Public Class frm_ReportCallerGraph
             ' the Catch and skips the reset further down.
             blnLoad = True
             ''''''''Theme color'''''''''
-            LeaveCrystalRectangle_2.BackColor = gBodyColorRepCaller
+            Rectangle_2.BackColor = gBodyColorRepCaller
             Rectangle_1.BackColor = gBodyColorRepCaller
             Apply_theme(Me, gHeadColorRepCaller, gBodyColorRepCaller, gGridColor, gTimeMainText, gGridRowColor, gGridRowAltColor)
             chk_AllTabs.ForeColor = Color.Black

@@ -5,6 +5,8 @@
 ''' actions can run while one is still in progress.
 ''' </summary>
 Module mWitEasy
+    ''' <summary>The licence number of the FK library that Connect_Witeasy passes on; set per brand.</summary>
+    Public lngLicNo As Long
     ''' <summary>
     ''' Returns True only when the library returns a positive value, and then stores lngDeviceCode
     ''' in intDeviceCode, which Backup_WitEasy writes into each row. An exception is shown and the

@@ -11,11 +11,11 @@
 Imports System.Runtime.CompilerServices
 Imports System.Runtime.InteropServices
 
-Public Class H_Bio
+Public Module H_Bio
     Private Const Ok As Integer = 0, NoLink As Integer = 1, NoUser As Integer = 2
     Public Const MAXFINGER As Integer = 9, MAXDAILYENTRY As Integer = 100, MAX_RECORD_TYPE As Integer = 7
-    Private Shared ReadOnly Epoch As New Date(2000, 1, 1)
-    Private Shared dev As DeviceFile
+    Private ReadOnly Epoch As New Date(2000, 1, 1)
+    Private dev As DeviceFile
 
     Public Enum RECORD_TYPE
         ENTER_ATT
@@ -50,7 +50,7 @@ Public Class H_Bio
         <MarshalAs(UnmanagedType.ByValArray, SizeConst:=4)> Public IpAddr As Byte()
     End Structure
 
-    Public Shared devInfoArray As DevInfo
+    Public devInfoArray As DevInfo
 
     Public Structure SySystemInfo
         Public cSerialNum, cManuName, cDevName, cAlgVer, cFirmwareVer As Byte()
@@ -81,49 +81,49 @@ Public Class H_Bio
     End Structure
 
     ' Connecting.
-    Public Shared Function CmdOpenDevice(ByVal kind As Integer, ByVal info As IntPtr, ByVal machineNumber As Integer, ByVal password As UInteger, ByVal flag As Integer) As Integer
+    Public Function CmdOpenDevice(ByVal kind As Integer, ByVal info As IntPtr, ByVal machineNumber As Integer, ByVal password As UInteger, ByVal flag As Integer) As Integer
         Dim d As DevInfo = Marshal.PtrToStructure(info, GetType(DevInfo))
         Return Attach(DeviceFile.FindNet(String.Join(".", d.IpAddr), d.port))
     End Function
 
-    Public Shared Function CmdOpenDeviceByUsb(ByVal deviceName As String, ByVal machineNumber As Integer, ByVal password As UInteger, ByVal flag As Integer) As Integer
+    Public Function CmdOpenDeviceByUsb(ByVal deviceName As String, ByVal machineNumber As Integer, ByVal password As UInteger, ByVal flag As Integer) As Integer
         Return Attach(DeviceFile.FindNumber(machineNumber))
     End Function
 
-    Public Shared Function OpenCom(ByVal port As String, ByVal machineNumber As Integer, ByVal baudRate As Integer) As Boolean
+    Public Function OpenCom(ByVal port As String, ByVal machineNumber As Integer, ByVal baudRate As Integer) As Boolean
         Return Attach(DeviceFile.FindNumber(machineNumber)) = Ok
     End Function
 
-    Private Shared Function Attach(ByVal d As DeviceFile) As Integer
+    Private Function Attach(ByVal d As DeviceFile) As Integer
         dev = d
         Return Linked()
     End Function
 
-    Private Shared Function Linked() As Integer
+    Private Function Linked() As Integer
         Return If(dev Is Nothing, NoLink, Ok)
     End Function
 
-    Public Shared Function CmdTestConn2Device() As Integer
+    Public Function CmdTestConn2Device() As Integer
         Return Linked()
     End Function
 
-    Public Shared Sub CloseCom()
+    Public Sub CloseCom()
         dev = Nothing
     End Sub
 
-    Public Shared Sub CloseComMain()
+    Public Sub CloseComMain()
         dev = Nothing
     End Sub
 
-    Public Shared Function CmdLockDevice() As Integer
+    Public Function CmdLockDevice() As Integer
         Return Linked()
     End Function
 
-    Public Shared Function CmdUnLockDevice() As Integer
+    Public Function CmdUnLockDevice() As Integer
         Return Linked()
     End Function
 
-    Public Shared Function pubIPAddrToByteArray(ByVal ipAddress As String, ByRef bytes As Byte()) As Integer
+    Public Function pubIPAddrToByteArray(ByVal ipAddress As String, ByRef bytes As Byte()) As Integer
         Dim parts() As String = ipAddress.Trim().Split("."c)
         For i As Integer = 0 To Math.Min(3, parts.Length - 1)
             bytes(i) = CByte(Val(parts(i)))
@@ -131,30 +131,30 @@ Public Class H_Bio
         Return Ok
     End Function
 
-    Public Shared Function HexByte2Char(ByVal value As Byte) As String
+    Public Function HexByte2Char(ByVal value As Byte) As String
         Return value.ToString("X2")
     End Function
 
     ' The clock.
-    Public Shared Function CmdGetTime(ByRef year As Integer, ByRef month As Byte, ByRef day As Byte, ByRef dayOfWeek As Byte, ByRef hour As Byte, ByRef minute As Byte, ByRef second As Byte) As Integer
+    Public Function CmdGetTime(ByRef year As Integer, ByRef month As Byte, ByRef day As Byte, ByRef dayOfWeek As Byte, ByRef hour As Byte, ByRef minute As Byte, ByRef second As Byte) As Integer
         If dev Is Nothing Then Return NoLink
         Dim c As Date = dev.Clock
         year = c.Year : month = c.Month : day = c.Day : dayOfWeek = c.DayOfWeek : hour = c.Hour : minute = c.Minute : second = c.Second
         Return Ok
     End Function
 
-    Public Shared Function CmdSetDeviceTime(ByVal year As Integer, ByVal month As Byte, ByVal day As Byte, ByVal dayOfWeek As Byte, ByVal hour As Byte, ByVal minute As Byte, ByVal second As Byte) As Integer
+    Public Function CmdSetDeviceTime(ByVal year As Integer, ByVal month As Byte, ByVal day As Byte, ByVal dayOfWeek As Byte, ByVal hour As Byte, ByVal minute As Byte, ByVal second As Byte) As Integer
         If dev Is Nothing Then Return NoLink
         dev.Clock = New Date(year, month, day, hour, minute, second)
         Return Saved()
     End Function
 
-    Private Shared Function Saved() As Integer
+    Private Function Saved() As Integer
         dev.Save()
         Return Ok
     End Function
 
-    Public Shared Function CmdGetSystemInfo(ByRef info As SySystemInfo) As Integer
+    Public Function CmdGetSystemInfo(ByRef info As SySystemInfo) As Integer
         If dev Is Nothing Then Return NoLink
         info.cSerialNum = New Byte(12) {}
         Text.Encoding.ASCII.GetBytes(Left(dev.Serial, 13)).CopyTo(info.cSerialNum, 0)
@@ -165,14 +165,14 @@ Public Class H_Bio
     End Function
 
     ' Users.
-    Public Shared Function CmdGetCount(ByRef userCount As UShort) As Integer
+    Public Function CmdGetCount(ByRef userCount As UShort) As Integer
         If dev Is Nothing Then Return NoLink
         userCount = dev.Users.Count
         Return Ok
     End Function
 
     ''' <summary>Fills the caller's array, from its element first on, with up to count user IDs.</summary>
-    Public Shared Function CmdGetAllValidUserID(ByRef first As UShort, ByVal count As UShort) As Integer
+    Public Function CmdGetAllValidUserID(ByRef first As UShort, ByVal count As UShort) As Integer
         If dev Is Nothing Then Return NoLink
         For i As Integer = 0 To Math.Min(count, dev.Users.Count) - 1
             Store(Unsafe.Add(first, i), CUShort(Val(dev.Users(i).Enroll)))
@@ -180,11 +180,11 @@ Public Class H_Bio
         Return Ok
     End Function
 
-    Private Shared Sub Store(Of T)(ByRef target As T, ByVal value As T)
+    Private Sub Store(Of T)(ByRef target As T, ByVal value As T)
         target = value
     End Sub
 
-    Public Shared Function CmdGetUserInfo(ByRef info As SyUserInfoExt, ByVal userId As UShort) As Integer
+    Public Function CmdGetUserInfo(ByRef info As SyUserInfoExt, ByVal userId As UShort) As Integer
         If dev Is Nothing Then Return NoLink
         Dim u As DeviceUser = dev.FindUser(CStr(userId))
         If u Is Nothing Then Return NoUser
@@ -199,7 +199,7 @@ Public Class H_Bio
     End Function
 
     ''' <summary>Writes the user (name, type, card and password), adding him when new.</summary>
-    Public Shared Function CmdSetUserInfo(ByRef info As SyUserInfoExt, ByVal userId As UShort) As Integer
+    Public Function CmdSetUserInfo(ByRef info As SyUserInfoExt, ByVal userId As UShort) As Integer
         If dev Is Nothing Then Return NoLink
         Dim u As DeviceUser = dev.SetUser(CStr(userId))
         u.Name = Trim(info.sUserInfo.strName) : u.Privilege = info.sUserInfo.sUserType
@@ -208,25 +208,25 @@ Public Class H_Bio
     End Function
 
     ''' <summary>Registers a user who has no fingerprint, by card or password.</summary>
-    Public Shared Function CmdReg(ByRef info As SyUserInfoExt, ByVal mode As Byte) As Integer
+    Public Function CmdReg(ByRef info As SyUserInfoExt, ByVal mode As Byte) As Integer
         Return CmdSetUserInfo(info, info.sUserInfo.wUserID)
     End Function
 
     ''' <summary>Removes the user; returns how many were removed.</summary>
-    Public Shared Function CmdDeleteUserInfo(ByVal userId As Integer, ByVal flag As Integer) As Integer
+    Public Function CmdDeleteUserInfo(ByVal userId As Integer, ByVal flag As Integer) As Integer
         If dev Is Nothing OrElse Not dev.DeleteUser(CStr(userId)) Then Return 0
         Saved()
         Return 1
     End Function
 
-    Public Shared Function CmdClearAllUser() As Integer
+    Public Function CmdClearAllUser() As Integer
         If dev Is Nothing Then Return NoLink
         dev.Users.Clear() : dev.Templates.Clear()
         Return Saved()
     End Function
 
     ' Fingerprints, numbered from 1.
-    Public Shared Function CmdGetUserFingerPrint(ByRef template As SyFingerTemplate, ByVal userId As UShort, ByVal finger As Integer) As Integer
+    Public Function CmdGetUserFingerPrint(ByRef template As SyFingerTemplate, ByVal userId As UShort, ByVal finger As Integer) As Integer
         If dev Is Nothing Then Return NoLink
         Dim t As DeviceTemplate = dev.FindTemplate(CStr(userId), finger - 1)
         If t Is Nothing Then Return NoUser
@@ -236,20 +236,20 @@ Public Class H_Bio
     End Function
 
     ''' <summary>Announces a new set of fingerprints for the user: his old ones go.</summary>
-    Public Shared Function CmdSetCountOfUserFingerPrint(ByVal userId As UShort, ByVal count As Integer) As Integer
+    Public Function CmdSetCountOfUserFingerPrint(ByVal userId As UShort, ByVal count As Integer) As Integer
         If dev Is Nothing Then Return NoLink
         dev.Templates.RemoveAll(Function(t) t.Enroll = CStr(userId) AndAlso t.Index <= MAXFINGER)
         Return Ok
     End Function
 
-    Public Shared Function CmdSetUserFingerPrint(ByRef template As SyFingerTemplate, ByVal userId As UShort, ByVal finger As Integer) As Integer
+    Public Function CmdSetUserFingerPrint(ByRef template As SyFingerTemplate, ByVal userId As UShort, ByVal finger As Integer) As Integer
         If dev Is Nothing Then Return NoLink
         dev.SetTemplate(CStr(userId), finger - 1, 0, DeviceFile.Pack(template.data))
         Return Saved()
     End Function
 
     ' The punch log.
-    Public Shared Function CmdGetCountOfValidDailyEntryRecord(ByRef count As Integer, ByRef position As Integer) As Integer
+    Public Function CmdGetCountOfValidDailyEntryRecord(ByRef count As Integer, ByRef position As Integer) As Integer
         If dev Is Nothing Then Return NoLink
         count = dev.Punches.Count
         position = dev.Punches.Where(Function(p) Not p.IsNew).Count()
@@ -257,7 +257,7 @@ Public Class H_Bio
     End Function
 
     ''' <summary>Fills the caller's array, from its element first on, with count records from start.</summary>
-    Public Shared Function CmdGetValidDailyEntryRecord(ByRef first As SyLogRecord, ByVal start As Integer, ByVal count As Integer) As Integer
+    Public Function CmdGetValidDailyEntryRecord(ByRef first As SyLogRecord, ByVal start As Integer, ByVal count As Integer) As Integer
         If dev Is Nothing Then Return NoLink
         For i As Integer = 0 To count - 1
             If start + i >= dev.Punches.Count Then Exit For
@@ -267,18 +267,18 @@ Public Class H_Bio
         Return Ok
     End Function
 
-    Public Shared Sub DecodeSyDailyEntryType(ByVal logType As Byte, ByRef recordType As Byte, ByRef verifyMode As Byte, ByRef inOutMode As Byte, ByRef reserved As Byte, ByRef workCode As Byte)
+    Public Sub DecodeSyDailyEntryType(ByVal logType As Byte, ByRef recordType As Byte, ByRef verifyMode As Byte, ByRef inOutMode As Byte, ByRef reserved As Byte, ByRef workCode As Byte)
         recordType = logType And 15 : inOutMode = recordType : verifyMode = logType \ 16 : reserved = 0 : workCode = 0
     End Sub
 
-    Public Shared Sub DecodeSyDailyEntryTime(ByVal recordTime As UInteger, ByRef second As Byte, ByRef minute As Byte, ByRef hour As Byte, ByRef day As Byte, ByRef month As Byte, ByRef year As UShort)
+    Public Sub DecodeSyDailyEntryTime(ByVal recordTime As UInteger, ByRef second As Byte, ByRef minute As Byte, ByRef hour As Byte, ByRef day As Byte, ByRef month As Byte, ByRef year As UShort)
         Dim t As Date = Epoch.AddSeconds(recordTime)
         second = t.Second : minute = t.Minute : hour = t.Hour : day = t.Day : month = t.Month : year = t.Year
     End Sub
 
-    Public Shared Function CmdClearAllDailyEntry() As Integer
+    Public Function CmdClearAllDailyEntry() As Integer
         If dev Is Nothing Then Return NoLink
         dev.Punches.Clear()
         Return Saved()
     End Function
-End Class
+End Module
