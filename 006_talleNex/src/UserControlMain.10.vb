@@ -245,7 +245,7 @@ Partial Public Class UserControlMain
     ''' A department change only filters the rows already loaded. It does not reload from the
     ''' database the way a location change does.
     ''' </summary>
-    Private Sub ddl_Master_2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Department.SelectedIndexChanged, ddl_Company.SelectedIndexChanged, ddl_EmpGroup.SelectedIndexChanged, ddl_EmpStatus.SelectedIndexChanged, ddl_Show.SelectedIndexChanged
+    Private Sub ddl_Master_2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Department.SelectedIndexChanged, ddl_Company.SelectedIndexChanged, ddl_EmpGroup.SelectedIndexChanged, ddl_EmpStatus.SelectedIndexChanged
         Filter_MasterGrid()
         Filter_Record()
     End Sub

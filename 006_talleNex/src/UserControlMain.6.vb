@@ -7,7 +7,7 @@ Partial Public Class UserControlMain
     ''' Tries to connect to each ticked device and colours its row: lime when reachable, red when
     ''' not, orange when offline or of an unhandled BIndex.
     ''' </summary>
-    Private Sub fill_color()
+    Private Sub fill_color() Handles btn_Status.Click
         Dim Connectivity As Boolean = True
         Try
             objMasterDataSet.Tables("Device").AcceptChanges()

@@ -1,7 +1,8 @@
 ''' <summary>
-''' The handlers of UserControlMain's search row, export and refresh that the first commit lacks,
-''' as UserControl_Attendance has them: typing in the list goes to the search box, which keeps
-''' the rows whose value in the current column (strFieldNm) starts with the text.
+''' The handlers of UserControlMain that the first commit lacks, as UserControl_Attendance and the
+''' device lists have them: typing in the list goes to the search box, which keeps the rows whose
+''' value in the current column (strFieldNm) starts with the text; export, refresh, the leave
+''' carry forward, the device ticks and the Assigned/Unassigned choice.
 ''' </summary>
 Partial Public Class UserControlMain
     Private Sub txt_Search_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txt_Search.TextChanged
@@ -24,12 +25,7 @@ Partial Public Class UserControlMain
     End Sub
 
     Private Sub DgvMain_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles DgvMain.KeyPress
-        If e.KeyChar = ChrW(Keys.Tab) Or e.KeyChar = ChrW(Keys.Escape) Or e.KeyChar = ChrW(Keys.Enter) Then Exit Sub
-        If e.KeyChar = ChrW(Keys.Back) Then
-            If txt_Search.Text.Length > 0 Then txt_Search.Text = txt_Search.Text.Substring(0, txt_Search.Text.Length - 1)
-        Else
-            txt_Search.Text &= e.KeyChar
-        End If
+        Data_Grid_KeyPress(txt_Search, e.KeyChar)
     End Sub
 
     Private Sub btn_Clear_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Clear.Click
@@ -45,9 +41,56 @@ Partial Public Class UserControlMain
     End Sub
 
     ''' <summary>
-    ''' Reads the list again, as a change of location does.
+    ''' Reads the list again and applies the filters, as the screen does after a dialog closes.
     ''' </summary>
     Private Sub RefreshToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshToolStripMenuItem.Click
-        ddl_Master_1_TextChanged(sender, e)
+        Fill_MasterGrid()
+        Filter_MasterGrid()
+    End Sub
+
+    ''' <summary>
+    ''' The leave carry forward of frmLeaveProcess (its LEAVE_ENTRY mode) for the leave group on
+    ''' screen; the list is read again once it closes.
+    ''' </summary>
+    Private Sub btn_LeaveProcess_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_LeaveProcess.Click
+        Try
+            Dim frmProcess As New frmLeaveProcess("LEAVE_ENTRY", "All", "All", "All", "All", ddl_LeaveGroup.Text, date_Applicable, date_Applicable, strDbtype)
+            frmProcess.ShowInTaskbar = False
+            frmProcess.ShowDialog()
+            Fill_MasterGrid()
+            Filter_MasterGrid()
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Ticks or clears every device of the list for the status check (fill_color).
+    ''' </summary>
+    Private Sub chk_AllDev_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chk_AllDev.CheckedChanged
+        Try
+            For Each Drow As DataGridViewRow In DgvMain.Rows
+                Drow.Cells("chk").Value = chk_AllDev.Checked
+            Next
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A click on a device's tick box is committed at once, so the Device table that fill_color
+    ''' selects from holds it.
+    ''' </summary>
+    Private Sub DgvMain_CellClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvMain.CellClick
+        If TypeOf DgvMain.CurrentCell Is DataGridViewCheckBoxCell Then DgvMain.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
+    ''' <summary>
+    ''' Filters the list like the other combos; on the leave lists the choice is kept in
+    ''' blnAssignNot, which Fill_MasterGrid reads to select it again after a reload.
+    ''' </summary>
+    Private Sub ddl_Show_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ddl_Show.SelectedIndexChanged
+        If Not blnLoad Then blnAssignNot = (ddl_Show.Text.Trim.ToUpper = "UNASSIGNED")
+        ddl_Master_2_TextChanged(sender, e)
     End Sub
 End Class

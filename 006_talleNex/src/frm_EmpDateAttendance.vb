@@ -235,6 +235,24 @@ Public Class frm_EmpDateAttendance
         End Try
     End Sub
 
+    ''' <summary>
+    ''' On a day column, keeps the status as loaded (Dt_Temp1), which CellEndEdit compares an edit
+    ''' with, and the date of the column, which the leave and on-duty menus assign. Each day column
+    ''' is named by the day of the month of a date from dt_Startval to dt_Endval.
+    ''' </summary>
+    Private Sub dgv_Attendance_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Attendance.CellEnter
+        Try
+            If blnLoad = True Or e.ColumnIndex < 5 Or e.RowIndex < 0 Then Exit Sub
+            dt_Selected = dt_Startval
+            Do While dt_Selected.Day <> CInt(dgv_Attendance.Columns(e.ColumnIndex).Name) And dt_Selected < dt_Endval
+                dt_Selected = dt_Selected.AddDays(1)
+            Loop
+            work_id_Last = CInt(Val(Dt_Temp1.Rows(e.RowIndex)(dgv_Attendance.Columns(e.ColumnIndex).Name).ToString))
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
+    End Sub
+
     Private Sub dgv_Attendance_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Attendance.CellEndEdit
 
         Try

@@ -98,8 +98,8 @@ Partial Public Class frm_EmployeeMaster
 
                 objRow.Item("esic_name") = IIf(IsDBNull(Dt_GetEsic.Rows(0).Item("esic_name")), "", Dt_GetEsic.Rows(0).Item("esic_name"))
 
-                ' On update the start date is taken from dtEsiStart, not from dtpEsicApp. A date
-                ' changed in the picker is not saved by this method.
+                ' On update the start date is taken from dtEsiStart, which btn_saveEsic_Click sets
+                ' to the first of the month picked in dtpEsicApp.
                 objRow.Item("esic_start_date") = IIf(String.IsNullOrEmpty(dtEsiStart), "1900-01-01", dtEsiStart)
                 objRow.Item("ee_wages") = IIf(String.IsNullOrEmpty(txt_esicEewages.Text.Trim), 0, txt_esicEewages.Text.Trim)
                 objRow.Item("er_wages") = IIf(String.IsNullOrEmpty(txt_esicErwages.Text.Trim), 0, txt_esicErwages.Text.Trim)

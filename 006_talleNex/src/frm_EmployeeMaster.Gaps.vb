@@ -114,4 +114,67 @@ Partial Public Class frm_EmployeeMaster
             ShowErrorMessage(ex)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Saves the PF details as btn_saveOt_Click saves the OT ones: an employee without an EMP_PF row
+    ''' gets one (AddPf), one with a row has it updated (UpdatePf), and PF not applicable removes it.
+    ''' </summary>
+    Private Sub btn_savePf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_savePf.Click
+        Try
+            If Not IsInvalidField(ddl_pfapplicable, ep, "PF Applicable, Can't Blank", "Required ") Then Exit Sub
+            If ddl_pfapplicable.Text.Trim = "Yes" Then
+                dtPFValidUpto = dtpPFValidity.Value.Date
+                blnPf = Not IsAlreadyExistEmpCodePF("EMP_PF", intMaxEmpId.ToString, "")
+                If blnPf Then
+                    If MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes AndAlso AddPf() Then
+                        MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
+                ElseIf MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes AndAlso UpdatePf() Then
+                    MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
+            ElseIf MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                DeleteEmpAlw("EMP_PF_DEL")
+                MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+            btn_savePf.Enabled = False
+            btn_modifyPf.Text = "&Modify"
+            ddl_pfapplicable.Enabled = False
+            Fill_Pf()
+            Disable_Pf()
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Saves the ESIC details the same way (AddEsic, UpdateEsic, EMP_ESIC_DEL). The start month and the
+    ''' validity picked on the tab reach UpdateEsic through dtEsiStart and dtEsiValidUpto.
+    ''' </summary>
+    Private Sub btn_saveEsic_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_saveEsic.Click
+        Try
+            If Not IsInvalidField(ddl_esicApplicable, ep, "ESIC Applicable, Can't Blank", "Required ") Then Exit Sub
+            If ddl_esicApplicable.Text.Trim = "Yes" Then
+                dtEsiStart = New Date(dtpEsicApp.Value.Year, dtpEsicApp.Value.Month, 1)
+                dtEsiValidUpto = dtpEsicValidity.Value.Date
+                blnEsic = Not IsAlreadyExistEmpCodePF("EMP_ESIC", intMaxEmpId.ToString, "")
+                If blnEsic Then
+                    If MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes AndAlso AddEsic() Then
+                        MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
+                ElseIf MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes AndAlso UpdateEsic() Then
+                    MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
+            ElseIf MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                DeleteEmpAlw("EMP_ESIC_DEL")
+                MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
+            End If
+            btn_saveEsic.Enabled = False
+            btn_modifyEsic.Text = "&Modify"
+            ddl_esicApplicable.Enabled = False
+            Fill_Esic()
+            Disable_Esic()
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
+    End Sub
 End Class

@@ -37,4 +37,63 @@ Partial Public Class frm_ReportCallerLoanAdvance
             ShowErrorMessage(ex)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' The Generate button, as frm_ReportCallerPT has it: the ticked employees go to frmReportsViewer
+    ''' (caller 28) as XML, with the report code of the chosen option (A or L, then S, O or D).
+    ''' </summary>
+    Private Sub btn_Generate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Generate.Click
+        Try
+            Dim Dt_TempSelection As New DataTable
+            Dim iCount As Integer
+            Dt_TempSelection.Columns.Add("employee_id", Type.GetType("System.String"))
+            dgv_EmpList.Refresh()
+            For J As Integer = 0 To dgv_EmpList.Rows.Count - 1
+                iCount = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", J).Value), 0, dgv_EmpList.Item("chk", J).Value).ToString)
+                If iCount = 1 Or iCount = -1 Then Dt_TempSelection.Rows.Add(dgv_EmpList.Item("employee_id", J).Value.ToString)
+            Next
+            If Dt_TempSelection.Rows.Count = 0 Then
+                MessageBox.Show("Please Select Employee...", "Require", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+            If ddl_FilterBy.Text.Trim = "Period Wise" AndAlso Validation() Then Exit Sub
+
+            Dt_TempSelection.TableName = "Emp"
+            Using SW As New IO.StringWriter
+                Dt_TempSelection.WriteXml(SW)
+                strEmpID = SW.ToString
+            End Using
+            If ddl_GroupBy.Text.Trim = "Without Grouping" Then
+                Parameter1 = "A"
+            ElseIf ddl_GroupBy.Text.Trim = "Group by Location" Then
+                Parameter1 = "B"
+            ElseIf ddl_GroupBy.Text.Trim = "Group by Department" Then
+                Parameter1 = "C"
+            ElseIf ddl_GroupBy.Text.Trim = "Group by Designation" Then
+                Parameter1 = "D"
+            End If
+            If rbtnAdvSummary.Checked Then
+                Parameter2 = "AS" : strSubHeader = "Advance Payment Summary"
+            ElseIf rbtnAdvoutstanding.Checked Then
+                Parameter2 = "AO" : strSubHeader = "Advance Outstanding Report"
+            ElseIf rbtnAdvdetail.Checked Then
+                Parameter2 = "AD" : strSubHeader = "Advance Payment Detail"
+            ElseIf rbtnLoanSummery.Checked Then
+                Parameter2 = "LS" : strSubHeader = "Loan Payment Summary"
+            ElseIf rbtnloanOutstanding.Checked Then
+                Parameter2 = "LO" : strSubHeader = "Loan Outstanding Report"
+            ElseIf rbtnLoandetail.Checked Then
+                Parameter2 = "LD" : strSubHeader = "Loan Payment Detail"
+            End If
+            If ddl_FilterBy.Text.Trim = "Month Wise" Then
+                Parameter3 = strSubHeader & vbCr & "For the Month of  : " & dt_Startval.ToString("MMMM/yyyy")
+            Else
+                Parameter3 = strSubHeader & vbCr & "For Period   : " & dt_Startval.ToString("dd/MM/yyyy") & " To " & dt_Endval.ToString("dd/MM/yyyy") & " "
+            End If
+            Dim objReportViewer As New frmReportsViewer(Caller, strEmpID, dt_Startval, dt_Endval, "a", "a", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
+            objReportViewer.ShowDialog()
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
+    End Sub
 End Class
