@@ -45,6 +45,9 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub ddl_DayEmpWise_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_FilterBy.SelectedIndexChanged
         Try
+            ' Setting Till below raises the pickers' ValueChanged, which calls back into this
+            ' handler; the flag holds that off.
+            blnDtp_To = True
             ' Date, Month and Year modes tie Till to From and disable it, so the report covers one
             ' unit. Only Period Wise lets the user pick Till.
             If ddl_FilterBy.Text.ToUpper.Trim = "DATE WISE" Then
@@ -99,6 +102,7 @@ Partial Public Class frmLeaveReportCaller
                 Lbl_DateTill.Enabled = False
                 dtp_Till.Value = dtp_From.Value
             End If
+            blnDtp_To = False
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

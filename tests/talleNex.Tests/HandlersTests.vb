@@ -1,0 +1,121 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports BCLWorkforce
+Imports talleNex
+
+''' <summary>
+''' The screens' buttons and lists through their own handlers, on a new Access database (the SQLite
+''' stand-in) as frmDdConfig makes it: each form is opened, set as a user sets it and its button
+''' clicked; the report viewer that a Generate button opens is read and closed, and message boxes
+''' are noted and answered.
+''' </summary>
+Public Class HandlersTests
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>A branch, department, designation and employee group, and employees 1 to 3.</summary>
+    Private Shared Sub NewDatabase()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "tn_handlers_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        G_ConString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "att.mdb") & ";Jet OLEDB:Engine Type=5;"
+        intGlobalUserID = 1
+        ' The colours that TimeMain1 sets at the start.
+        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        gHeadColorRepCaller = Color.Green : gBodyColorRepCaller = Color.LightGreen : gTimeMainText = Color.Black
+        Call New ADOX.Catalog().Create(G_ConString)
+        CreatetableAccess()
+        Dim sql As New List(Of String) From {
+            "insert into branch_master (id,name) values (91,'Pune')",
+            "insert into emp_common_master (id,name,tag_type) values (91,'Stores','department')",
+            "insert into emp_common_master (id,name,tag_type) values (92,'Accounts','department')",
+            "insert into emp_common_master (id,name,tag_type) values (93,'Clerk','designation')",
+            "insert into category_master_tra (id,name,applicable_date,rule_id,disp_pos,applied,rule_name,att_start_date) values (91,'Staff',#2024-01-01#,1,1,1,'rule',#2024-01-01#)"}
+        For Each emp As Object() In {New Object() {1, "Asha", 91}, New Object() {2, "Ravi", 91}, New Object() {3, "Meera", 92}}
+            sql.Add("insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,paygroup_id,join_date,left_date,birth_date) values (" &
+                    emp(0) & ",'E" & emp(0) & "','" & emp(1) & "','K',1,91," & emp(2) & ",93,91,'10" & emp(0) & "',1,1,#2020-01-01#,#1900-01-01#,#1990-01-01#)")
+        Next
+        Execute(sql.ToArray())
+    End Sub
+
+    Private Shared Sub Execute(ByVal ParamArray sql As String())
+        Using m As New BCLCommonMaster(G_ConString, "EMPMST", "ACCESS")
+            Assert.True(m.Execute_Multiple_Tran(sql, "ACCESS"))
+        End Using
+    End Sub
+
+    Private Shared Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>What a click left open: the report viewer and the message boxes.</summary>
+    Private Class Dialogs
+        Public ReadOnly Messages As New List(Of String)
+        Public Viewer As frmReportsViewer
+        Public Rows As DataTable
+
+        Public Function Field(ByVal name As String) As Object
+            Return GetType(frmReportsViewer).GetField(name, Hidden).GetValue(Viewer)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Runs the action with a timer that notes and answers each message box (Yes to a question)
+    ''' and keeps the report viewer it opens, with the rows of its first grid, before closing it.
+    ''' </summary>
+    Private Shared Function Answering(ByVal action As Action) As Dialogs
+        Dim seen As New Dialogs
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If open.GetType().Name = "MessageBoxForm" Then
+                        seen.Messages.Add(CStr(open.GetType().GetField("msgbox_text", Hidden).GetValue(open)))
+                        Dim buttons As MessageBoxButtons = CType(open.GetType().GetField("msgbox_buttons", Hidden).GetValue(open), MessageBoxButtons)
+                        open.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
+                    ElseIf TypeOf open Is frmReportsViewer AndAlso seen.Viewer Is Nothing AndAlso CType(GetType(frmReportsViewer).GetField("df", Hidden).GetValue(open), Form).IsDisposed Then
+                        ' Its Load has ended: the progress box it shows meanwhile is gone.
+                        seen.Viewer = CType(open, frmReportsViewer)
+                        Dim grid As DataGridView = AllControls(open).OfType(Of DataGridView)().FirstOrDefault()
+                        If grid IsNot Nothing Then seen.Rows = TryCast(grid.DataSource, DataTable)
+                        open.Close()
+                    End If
+                Next
+            End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Stop()
+        End Try
+        Return seen
+    End Function
+    ' frmLeaveReportCaller's Generate: the Leave Detail of the month for the employees left ticked.
+    <Fact>
+    Public Sub LeaveReportShowsTheLeavesOfTheTickedEmployeesInTheMonth()
+        NewDatabase()
+        Execute("insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,reason) values (1,1,20,#2024-03-05#,#2024-03-06#,'Full Day',2,'A','Wedding')",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,reason) values (2,2,22,#2024-03-12#,#2024-03-12#,'Full Day',1,'A','Fever')",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,reason) values (3,1,22,#2024-04-02#,#2024-04-02#,'Full Day',1,'A','Cold')")
+        Using form As New frmLeaveReportCaller("LEAVE", "Employee Leave Report", 8, "ACCESS")
+            Dim seen As Dialogs = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of ComboBox)(form, "ddl_FilterBy").Text = "Month Wise"
+                    Find(Of DateTimePicker)(form, "dtp_From").Value = #3/15/2024#
+                    Find(Of RadioButton)(form, "RadioButton2").Checked = True
+                    Dim employees As DataGridView = Find(Of DataGridView)(form, "dgv_EmpList")
+                    employees.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("employee_id").Value) = 2).Cells("chk").Value = 0
+                    Find(Of Button)(form, "btn_Generate").PerformClick()
+                End Sub)
+            Assert.True(seen.Messages.Count = 0, String.Join(vbLf, seen.Messages))
+            Assert.Equal(8, seen.Field("intCaller"))
+            Assert.Equal("DETAIL", seen.Field("Condition2"))
+            Assert.Equal(#3/1/2024#, seen.Field("dtpFrom"))
+            Assert.Equal({"1|20|Wedding"}, seen.Rows.Rows.Cast(Of DataRow)().Select(Function(r) r("employee_id") & "|" & r("leave_id") & "|" & r("reason")).ToArray())
+        End Using
+    End Sub
+End Class
