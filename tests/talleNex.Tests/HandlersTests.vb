@@ -19,6 +19,9 @@ Public Class HandlersTests
         Directory.CreateDirectory(dir)
         G_ConString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "att.mdb") & ";Jet OLEDB:Engine Type=5;"
         intGlobalUserID = 1
+        ' As TimeMain1 reads them from start_up.ini for an Access database.
+        blnAccess = True
+        strDbtype = "ACCESS"
         ' The colours that TimeMain1 sets at the start.
         gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
         gHeadColorRepCaller = Color.Green : gBodyColorRepCaller = Color.LightGreen : gTimeMainText = Color.Black
@@ -93,6 +96,7 @@ Public Class HandlersTests
         End Try
         Return seen
     End Function
+
     ' frmLeaveReportCaller's Generate: the Leave Detail of the month for the employees left ticked.
     <Fact>
     Public Sub LeaveReportShowsTheLeavesOfTheTickedEmployeesInTheMonth()
@@ -116,6 +120,60 @@ Public Class HandlersTests
             Assert.Equal("DETAIL", seen.Field("Condition2"))
             Assert.Equal(#3/1/2024#, seen.Field("dtpFrom"))
             Assert.Equal({"1|20|Wedding"}, seen.Rows.Rows.Cast(Of DataRow)().Select(Function(r) r("employee_id") & "|" & r("leave_id") & "|" & r("reason")).ToArray())
+        End Using
+    End Sub
+
+    ' UserControlMain's employee list: the status combo filters the rows, typing in the list searches
+    ' the column of the current cell, and Clear empties the search.
+    <Fact>
+    Public Sub EmployeeListFiltersByStatusAndSearchesTheCurrentColumn()
+        NewDatabase()
+        Execute("update employees set left_date=#2024-02-01# where employee_id=3")
+        Using form As New Form(), list As New UserControlMain("EMPMST", "Employee Information")
+            form.Controls.Add(list)
+            Dim seen As Dialogs = Answering(
+                Sub()
+                    form.Show()
+                    Dim grid As DataGridView = Find(Of DataGridView)(list, "DgvMain")
+                    Dim Names = Function() String.Join(",", grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Employee Name").Value).Trim()))
+                    Dim status As ComboBox = Find(Of ComboBox)(list, "ddl_EmpStatus")
+                    Assert.Equal("Asha K,Ravi K", Names())
+                    status.SelectedIndex = status.FindStringExact("Left")
+                    Assert.Equal("Meera K", Names())
+                    status.SelectedIndex = status.FindStringExact("All")
+                    grid.CurrentCell = grid.Rows(0).Cells("Employee Name")
+                    GetType(Control).GetMethod("OnKeyPress", Hidden).Invoke(grid, {New KeyPressEventArgs("r"c)})
+                    Assert.Equal("Ravi K", Names())
+                    Find(Of Button)(list, "btn_Clear").PerformClick()
+                    Assert.Equal("Asha K,Ravi K,Meera K", Names())
+                End Sub)
+            Assert.True(seen.Messages.Count = 0, String.Join(vbLf, seen.Messages))
+        End Using
+    End Sub
+
+    ' frm_ReportCallerPf's Generate: the PF report of the month, by department, for the employees
+    ' left ticked. The PF data itself is SQL Server's: on Access the viewer finds none, and the
+    ' screen's employee filter (a PF validity clause only SQL Server has) reports an error.
+    <Fact>
+    Public Sub PfReportAsksForTheChosenReportOfTheMonthForTheTickedEmployees()
+        NewDatabase()
+        Using form As New frm_ReportCallerPf("PF", "EPF Report", 0, "ACCESS")
+            Dim seen As Dialogs = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of RadioButton)(form, "rbtnPFReport").Checked = True
+                    Find(Of ComboBox)(form, "ddl_GroupBy").Text = "Group by Department"
+                    Find(Of DateTimePicker)(form, "dtp_From").Value = #3/15/2024#
+                    Dim employees As DataGridView = Find(Of DataGridView)(form, "dgv_EmpList")
+                    employees.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("employee_id").Value) = 2).Cells("chk").Value = 0
+                    Find(Of Button)(form, "btn_Generate").PerformClick()
+                End Sub)
+            Assert.Equal(29, seen.Field("intCaller"))
+            Assert.Equal({"C", "PF"}, {seen.Field("Condition1"), seen.Field("Condition2")})
+            Assert.Equal({#3/1/2024#, #3/31/2024#}, {seen.Field("dtpFrom"), seen.Field("dtpTo")})
+            Dim chosen As New DataSet()
+            chosen.ReadXml(New StringReader(CStr(seen.Field("strEmpID"))))
+            Assert.Equal({"1", "3"}, chosen.Tables("Emp").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("employee_id"))).ToArray())
         End Using
     End Sub
 End Class
