@@ -6,3 +6,4 @@ Imports System.Reflection
 <Assembly: AssemblyProduct("talleNex")>
 <Assembly: AssemblyVersion("3.0.12.0")>
 <Assembly: AssemblyFileVersion("3.0.12.0")>
+<Assembly: System.Runtime.CompilerServices.InternalsVisibleTo("talleNex.Tests")>
