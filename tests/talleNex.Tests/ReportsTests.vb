@@ -2,7 +2,6 @@ Imports BCLWorkforce
 
 ' The DAL keeps the connection string of its report helpers in one shared field
 ' (DalModuleFunction.strConstring), so tests that open other databases must not run alongside.
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' The reports' data as frmReportsViewer fetches it: the caller form stages the chosen employees
