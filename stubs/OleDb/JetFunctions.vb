@@ -409,6 +409,30 @@ Namespace Global.System.Data.OleDb
             Return If(Null(a), Nothing, CObj(Math.Round(CDbl(a(0)), If(a.Length > 1, CInt(a(1)), 0))))
         End Function
     End Class
+    <SqliteFunction(Name:="chr", Arguments:=1, FuncType:=FunctionType.Scalar)>
+    Friend Class FnChr : Inherits JetFunction
+        Protected Overrides Function Calc(ByVal a As Object()) As Object
+            Return If(Null(a), Nothing, Chr(CInt(a(0))))
+        End Function
+    End Class
+    ''' <summary>Jet's \: both sides rounded to whole numbers, the quotient truncated.</summary>
+    <SqliteFunction(Name:="jetidiv", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class FnIntDiv : Inherits JetFunction
+        Protected Overrides Function Calc(ByVal a As Object()) As Object
+            If a(0) Is Nothing OrElse a(1) Is Nothing Then Return Nothing
+            Return CLng(a(0)) \ CLng(a(1))
+        End Function
+    End Class
+    ''' <summary>Jet's -: a date less days is a date, a date less a date the days between.</summary>
+    <SqliteFunction(Name:="jetsub", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class FnSubtract : Inherits JetFunction
+        Protected Overrides Function Calc(ByVal a As Object()) As Object
+            If a(0) Is Nothing OrElse a(1) Is Nothing Then Return Nothing
+            If TypeOf a(0) Is Date AndAlso TypeOf a(1) Is Date Then Return CDate(a(0)).ToOADate() - CDate(a(1)).ToOADate()
+            If TypeOf a(0) Is Date Then Return Date.FromOADate(CDate(a(0)).ToOADate() - CDbl(a(1)))
+            Return a(0) - a(1)
+        End Function
+    End Class
     ''' <summary>Jet's &amp;: Null is '', numbers and dates as CStr; all Null gives Null.</summary>
     <SqliteFunction(Name:="jetcat", Arguments:=-1, FuncType:=FunctionType.Scalar)>
     Friend Class FnConcat : Inherits JetFunction

@@ -238,25 +238,67 @@ Namespace Global.System.Data.OleDb
         Private Shared Function IsArith(ByVal s As String) As Boolean
             Return s = "+" OrElse s = "-" OrElse s = "*" OrElse s = "/" OrElse s = "%"
         End Function
-        ''' <summary>The operand of &amp; ending at j: terms joined by arithmetic, which binds tighter.</summary>
-        Private Shared Function OperandStart(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+        ''' <summary>The operand of &amp; ending at j: terms joined by arithmetic, which binds tighter;
+        ''' or by the operators ops only.</summary>
+        Private Shared Function OperandStart(ByVal t As IList(Of String), ByVal j As Integer, Optional ByVal ops As String() = Nothing) As Integer
             Dim k As Integer = PrimaryStart(t, j)
-            While k >= 2 AndAlso IsArith(t(k - 1)) AndAlso IsOperandEnd(t(k - 2))
+            While k >= 2 AndAlso If(ops Is Nothing, IsArith(t(k - 1)), ops.Contains(t(k - 1))) AndAlso IsOperandEnd(t(k - 2))
                 k = PrimaryStart(t, k - 2)
             End While
             If k >= 1 AndAlso (t(k - 1) = "-" OrElse t(k - 1) = "+") AndAlso (k < 2 OrElse Not IsOperandEnd(t(k - 2))) Then k -= 1
             Return k
         End Function
-        Private Shared Function OperandEnd(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+        Private Shared Function OperandEnd(ByVal t As IList(Of String), ByVal j As Integer, Optional ByVal ops As String() = Nothing) As Integer
             Dim k As Integer = PrimaryEnd(t, j)
-            While k + 2 < t.Count AndAlso IsArith(t(k + 1))
+            While k + 2 < t.Count AndAlso If(ops Is Nothing, IsArith(t(k + 1)), ops.Contains(t(k + 1)))
                 k = PrimaryEnd(t, k + 2)
             End While
             Return k
         End Function
+        ''' <summary>True for an operand that gives text: a literal, a text function, an iif or switch
+        ''' with a text result, or a bracketed expression that joins text.</summary>
         Private Shared Function IsText(ByVal t As IList(Of String), ByVal a As Integer, ByVal b As Integer) As Boolean
             If a = b Then Return t(a).StartsWith("'")
-            Return b > a + 1 AndAlso t(a + 1) = "(" AndAlso TextFunctions.Contains(t(a)) AndAlso Match(t, a + 1) = b
+            If t(a) = "(" AndAlso Match(t, a) = b Then Return IsTextExpr(t, a + 1, b - 1)
+            If b <= a + 1 OrElse t(a + 1) <> "(" OrElse Match(t, a + 1) <> b Then Return False
+            If TextFunctions.Contains(t(a)) Then Return True
+            Dim isSwitch As Boolean = t(a).Equals("switch", StringComparison.OrdinalIgnoreCase)
+            If Not isSwitch AndAlso Not t(a).Equals("iif", StringComparison.OrdinalIgnoreCase) Then Return False
+            Dim p As Integer = a + 2, n As Integer = 0
+            For k As Integer = a + 2 To b
+                If t(k) = "(" Then k = Match(t, k)
+                If k = b OrElse t(k) = "," Then
+                    ' The results: the 2nd and 3rd arguments of iif, every 2nd one of switch.
+                    If n Mod 2 = 1 OrElse (n = 2 AndAlso Not isSwitch) Then
+                        If IsTextExpr(t, p, k - 1) Then Return True
+                    End If
+                    n += 1
+                    p = k + 1
+                End If
+            Next
+            Return False
+        End Function
+        Private Shared Function IsTextExpr(ByVal t As IList(Of String), ByVal a As Integer, ByVal b As Integer) As Boolean
+            If a > b Then Return False
+            If PrimaryEnd(t, a) = b Then Return IsText(t, a, b)
+            For k As Integer = a To b
+                If t(k) = "(" Then k = Match(t, k)
+                If t(k) = "||" Then Return True
+            Next
+            Return False
+        End Function
+        ''' <summary>Turns the operator at i into name(left, right); ops bind tighter. Returns
+        ''' where the call starts.</summary>
+        Private Shared Function ToCall(ByVal t As List(Of String), ByVal i As Integer, ByVal name As String, ByVal ops As String()) As Integer
+            Dim s As Integer = OperandStart(t, i - 1, ops), e As Integer = OperandEnd(t, i + 1, ops)
+            Dim c As New List(Of String) From {name, "("}
+            c.AddRange(Slice(t, s, i - 1))
+            c.Add(",")
+            c.AddRange(Slice(t, i + 1, e))
+            c.Add(")")
+            t.RemoveRange(s, e - s + 1)
+            t.InsertRange(s, c)
+            Return s
         End Function
 
         ''' <summary>Jet names, keywords and operators that SQLite spells otherwise.</summary>
@@ -290,6 +332,23 @@ Namespace Global.System.Data.OleDb
                     t.InsertRange(e, {"LIMIT", n})
                 End If
             Next
+            ' a \ b, Jet's integer division, becomes jetidiv(a, b); a - b becomes jetsub(a, b), which
+            ' also takes days from a date and gives the days between two dates, as in Jet.
+            Dim bs As Integer = t.IndexOf("\")
+            While bs > 0
+                ToCall(t, bs, "jetidiv", {"*", "/"})
+                bs = t.IndexOf("\")
+            End While
+            If Up(t, 0) <> "CREATE" AndAlso Up(t, 0) <> "ALTER" Then
+                Dim m As Integer = 1
+                While m < t.Count - 1
+                    If t(m) = "-" AndAlso IsOperandEnd(t(m - 1)) AndAlso Not (Char.IsDigit(t(m - 1)(0)) AndAlso Char.IsDigit(t(m + 1)(0))) Then
+                        m = ToCall(t, m, "jetsub", {"*", "/", "%"})
+                    Else
+                        m += 1
+                    End If
+                End While
+            End If
             ' a & b & c becomes jetcat(a, b, c): Null counts as '', numbers and dates as VB's CStr.
             Dim amp As Integer = t.IndexOf("&")
             While amp > 0
@@ -308,12 +367,20 @@ Namespace Global.System.Data.OleDb
                 t.InsertRange(s, parts)
                 amp = t.IndexOf("&")
             End While
-            ' + beside text joins text (and gives Null with a Null), as in Jet.
-            For i As Integer = 1 To t.Count - 2
-                If t(i) = "+" AndAlso IsOperandEnd(t(i - 1)) Then
-                    If IsText(t, PrimaryStart(t, i - 1), i - 1) OrElse IsText(t, i + 1, PrimaryEnd(t, i + 1)) Then t(i) = "||"
-                End If
-            Next
+            ' + beside text, or in a chain that joins text, joins text (and gives Null with a Null), as in Jet.
+            Dim joined As Boolean
+            Do
+                joined = False
+                For i As Integer = 1 To t.Count - 2
+                    If t(i) = "+" AndAlso IsOperandEnd(t(i - 1)) Then
+                        Dim a As Integer = PrimaryStart(t, i - 1), b As Integer = PrimaryEnd(t, i + 1)
+                        If IsText(t, a, i - 1) OrElse IsText(t, i + 1, b) OrElse (a > 0 AndAlso t(a - 1) = "||") OrElse (b + 1 < t.Count AndAlso t(b + 1) = "||") Then
+                            t(i) = "||"
+                            joined = True
+                        End If
+                    End If
+                Next
+            Loop While joined
         End Sub
 #End Region
 

@@ -1,30 +1,69 @@
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports System.Windows.Forms
 Imports BCLWorkforce
-Imports DALWorkforce
 
 ''' <summary>
-''' The Access database as the program uses it (provider "ACCESS"), on the SQLite stand-in:
-''' a new file, the schema, masters and an employee saved and read back through the DAL and BCL,
-''' and the Jet SQL forms the program sends.
+''' A test of the program's own code. The code reports a failure in a message box, which waits
+''' for a click under Xvfb: the box is closed and the test fails with its text.
 ''' </summary>
-Public Class DatabaseTests
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+    Private ReadOnly shown As New List(Of String)
+    Private ReadOnly watch As New Timer With {.Interval = 250}
 
-    Private Shared Function NewDatabase() As String
+    Protected Sub New()
+        AddHandler watch.Tick, AddressOf CloseMessages
+        watch.Start()
+    End Sub
+
+    Private Sub CloseMessages(ByVal sender As Object, ByVal e As EventArgs)
+        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+            Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(box)
+            shown.Add(box.Text & ": " & Convert.ToString(text))
+            box.DialogResult = DialogResult.Cancel
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        watch.Dispose()
+        Assert.True(shown.Count = 0, "The program showed: " & String.Join(" | ", shown))
+    End Sub
+
+    ''' <summary>A new Access database as frmDdConfig's Apply makes it: the file, then
+    ''' CreatetableAccess on the program's connection string (tables and default data).</summary>
+    Friend Shared Function NewDatabase() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "talleNex_db_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
-        ' The connection string as frmDdConfig forms it.
         Dim cs As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & folder & "\talleNex.mdb;Jet OLEDB:Engine Type=5;  Jet OLEDB:Database Password=pw;"
         Call New ADOX.Catalog().Create(cs)
-        Assert.True(New BCLCommonMaster(cs, "EMPMST", "ACCESS").Execute_Multiple_Tran(DatabaseSchema.Statements, "ACCESS"))
+        G_ConString = cs
+        ModMain.CreatetableAccess()
         Return cs
     End Function
 
-    Private Shared Function Query(ByVal cs As String, ByVal sql As String) As DataTable
+    Friend Shared Function Query(ByVal cs As String, ByVal sql As String) As DataTable
         Dim ds As New DataSet()
         Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")
             m.ExecuteQuery(sql, "", ds, "ACCESS")
         End Using
         Return ds.Tables(0)
     End Function
+
+    Friend Shared Sub Execute(ByVal cs As String, ByVal ParamArray sql As String())
+        Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")
+            Assert.True(m.Execute_Multiple_Tran(sql, "ACCESS"))
+        End Using
+    End Sub
+End Class
+
+''' <summary>
+''' The Access database as the program uses it (provider "ACCESS"), on the SQLite stand-in: the
+''' schema and the Admin user of the first start, the release upgrade, masters and an employee
+''' saved and read back through the DAL and BCL, and the Jet SQL forms the program sends.
+''' </summary>
+Public Class DatabaseTests
+    Inherits ProgramTest
 
     Private Shared Sub AddMaster(ByVal cs As String, ByVal tag As String, ByVal ParamArray values() As Object)
         Using m As New BCLCommonMaster(cs, tag, "ACCESS")
@@ -38,6 +77,7 @@ Public Class DatabaseTests
         End Using
     End Sub
 
+    ''' <summary>An employee of the default department (1), designation (2) and grade (3).</summary>
     Private Shared Sub AddEmployee(ByVal cs As String, ByVal id As Integer, ByVal code As String, ByVal lname As Object, ByVal joined As Date)
         AddMaster(cs, "EMPMST", "employee_id", id, "employee_code", code, "employee_fname", "Emp" & id, "employee_lname", lname,
                   "gender", "Male", "comp_id", 1, "branch_id", 1, "department_id", 1, "designation_id", 2, "grade_id", 3,
@@ -45,24 +85,43 @@ Public Class DatabaseTests
                   "Emp_Height_cms", 170.5)
     End Sub
 
-    ''' <summary>A department, designation, grade and branch, as the master forms save them.</summary>
-    Private Shared Function WithMasters() As String
-        Dim cs As String = NewDatabase()
-        AddMaster(cs, "DEPARTMENT", "id", 1, "name", "Sales", "tag_type", "DEPARTMENT", "disp_name", "Sales Dept")
-        AddMaster(cs, "DESIGNATION", "id", 2, "name", "Clerk", "tag_type", "DESIGNATION")
-        AddMaster(cs, "GRADE", "id", 3, "name", "A", "tag_type", "GRADE")
-        AddMaster(cs, "BRANCH", "id", 1, "name", "Head Office")
-        Return cs
+    Private Shared Function Release(ByVal cs As String) As Integer
+        Return CInt(Query(cs, "select max(rel_id) from release_info").Rows(0)(0))
     End Function
 
     <Fact>
-    Public Sub Schema_IsCreatedOnANewFile_AndAFailingBatchIsRolledBack()
+    Public Sub CreatetableAccess_CreatesEveryTableAndTheDefaultData()
+        Dim cs As String = NewDatabase()
+        Dim tables = ModMain.AccessTableQueries().Cast(Of String)().
+            Select(Function(q) Regex.Match(q, "^\s*create\s+table\s+\[?(\w+)", RegexOptions.IgnoreCase)).
+            Where(Function(m) m.Success).Select(Function(m) m.Groups(1).Value).ToList()
+        Assert.True(tables.Count > 80)
+        Assert.Empty(tables.Where(Function(t) Not ModMain.TableExist(t, cs, "ACCESS")))
+        Assert.Equal("Demo Company", Query(cs, "select company_nm from company_detail where id=1").Rows(0)(0))
+        Assert.Equal(13, Release(cs))
+    End Sub
+
+    <Fact>
+    Public Sub Release_Access_UpgradesADatabaseOfRelease10()
+        Dim cs As String = NewDatabase()
+        ' The database as release 10 left it.
+        Execute(cs, "drop table SpecialHolidayEntry", "alter table tran_deviceattrec drop column Temperature",
+                "alter table tran_deviceattrec_denied drop column Temperature", "delete from release_info where rel_id > 10")
+        ModMain.Release_Access(10)
+        Assert.Equal(13, Release(cs))
+        Assert.True(ModMain.TableExist("SpecialHolidayEntry", cs, "ACCESS"))
+        Execute(cs, "insert into tran_deviceattrec (Punch_month,Emp_id,Att_PunchRecDate,Dev_Id,comp_id) values (#03/01/2024#,1,#03/01/2024 09:00#,'1',1)")
+        Assert.Equal(0.0, Query(cs, "select Temperature from tran_deviceattrec").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub AFailingBatchIsRolledBack_AndAFailingQueryRaisesTheError()
         Dim cs As String = NewDatabase()
         Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")
-            Assert.False(m.Execute_Multiple_Tran({"insert into emp_common_master (id,name,tag_type) values (9,'X','GRADE')",
-                                                 "insert into emp_common_master (id,name,tag_type) values (9,'Y','GRADE')"}, "ACCESS"))
+            Assert.False(m.Execute_Multiple_Tran({"insert into emp_common_master (id,name,tag_type) values (90,'X','GRADE')",
+                                                 "insert into emp_common_master (id,name,tag_type) values (90,'Y','GRADE')"}, "ACCESS"))
         End Using
-        Assert.Equal(0, Query(cs, "select * from emp_common_master").Rows.Count)
+        Assert.Equal(0, Query(cs, "select * from emp_common_master where id=90").Rows.Count)
         Dim ex = Assert.ThrowsAny(Of Exception)(Sub() Query(cs, "select * from no_such_table"))
         Assert.Contains("no such table", ex.Message)
     End Sub
@@ -70,39 +129,34 @@ Public Class DatabaseTests
     <Fact>
     Public Sub AdminUser_AddedAsOnFirstStart_CanLogIn()
         Dim cs As String = NewDatabase()
-        Using u As New BCLUser(cs, "ACCESS")
-            Dim ds As DataSet = u.GetNewUserDS()
-            Dim row As DataRow = ds.Tables("User").NewRow()
-            row("id") = 1
-            row("login_name") = "Admin"
-            row("user_password") = "x9#Q"
-            row("login_type") = "Admin"
-            row("permission_id") = 0
-            ds.Tables("User").Rows.Add(row)
-            Assert.True(u.AddUser(ds, "ACCESS"))
+        blnAccess = True
+        blnSqlServer = False
+        Using config As New frmDdConfig()
+            Assert.True(config.Add_User(cs))
         End Using
-        ' As frmLogin does, with its own instance (the DAL keeps its last command).
+        ' As frmLogin asks, with the password encrypted.
         Using u As New BCLUser(cs, "ACCESS")
             Dim id As Integer = 0
-            Assert.Equal(0, u.CanLogIn("Admin", "wrong", id, "ACCESS"))
-            Assert.NotEqual(0, u.CanLogIn("Admin", "x9#Q", id, "ACCESS"))
+            Assert.NotEqual(-1, u.CanLogIn("Admin", EncryptData("wrong"), id, "ACCESS"))
+            Assert.Equal(-1, u.CanLogIn("Admin", EncryptData("calvitra"), id, "ACCESS"))
             Assert.Equal(1, id)
         End Using
     End Sub
 
     <Fact>
     Public Sub Department_AddedThroughDal_IsFoundByNameWithoutCase()
-        Dim cs As String = WithMasters()
+        Dim cs As String = NewDatabase()
+        AddMaster(cs, "DEPARTMENT", "id", 40, "name", "Sales", "tag_type", "DEPARTMENT", "disp_name", "Sales Dept")
         Using m As New BCLCommonMaster(cs, "DEPARTMENT", "ACCESS")
             Assert.True(m.IsAlreadyMasterName("SALES", 0, 0, "ACCESS"))
-            Assert.False(m.IsAlreadyMasterName("SALES", 1, 0, "ACCESS"))
+            Assert.False(m.IsAlreadyMasterName("SALES", 40, 0, "ACCESS"))
             Assert.Equal("Sales Dept", m.GetMasterByName("sales", 0, 0, "ACCESS").Tables("Master_info").Rows(0)("disp_name"))
         End Using
     End Sub
 
     <Fact>
     Public Sub Employee_SavedThroughBcl_IsReadBackById()
-        Dim cs As String = WithMasters()
+        Dim cs As String = NewDatabase()
         AddEmployee(cs, 7, "E007", DBNull.Value, #2/15/2020#)
         Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")
             Dim row As DataRow = m.GetMasterById(7, Nothing, "ACCESS").Tables("Master_info").Rows(0)
@@ -118,7 +172,7 @@ Public Class DatabaseTests
 
     <Fact>
     Public Sub JetQueries_ReturnTheRightRows()
-        Dim cs As String = WithMasters()
+        Dim cs As String = NewDatabase()
         AddEmployee(cs, 1, "7", DBNull.Value, #1/15/2020#)
         AddEmployee(cs, 2, "12", "Smith", #2/1/2020#)
         AddEmployee(cs, 3, "A3", "Day", #3/1/2020#)
