@@ -3,36 +3,46 @@ Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 Imports BCLWorkforce
 
-''' <summary>
-''' A test of the program's own code. The code reports a failure in a message box, which waits
-''' for a click under Xvfb: the box is closed and the test fails with its text.
-''' </summary>
-Public MustInherit Class ProgramTest
-    Implements IDisposable
-    Private ReadOnly shown As New List(Of String)
-    Private ReadOnly watch As New Timer With {.Interval = 250}
+' The program reports a failure in a message box, which waits for a click under Xvfb: in every
+' test a box that nobody answers is closed, and the test fails with its text.
+<Assembly: NoMessageBox>
 
-    Protected Sub New()
+Public NotInheritable Class NoMessageBoxAttribute
+    Inherits Sdk.BeforeAfterTestAttribute
+    Private ReadOnly shown As New List(Of String)
+    Private ReadOnly seen As New HashSet(Of Form)
+    Private watch As Timer
+
+    Public Overrides Sub Before(ByVal methodUnderTest As MethodInfo)
+        shown.Clear()
+        seen.Clear()
+        watch = New Timer With {.Interval = 1500}
         AddHandler watch.Tick, AddressOf CloseMessages
         watch.Start()
     End Sub
 
+    ''' <summary>Closes the boxes that were open at the last tick too: a test's own answer comes first.</summary>
     Private Sub CloseMessages(ByVal sender As Object, ByVal e As EventArgs)
         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+            If seen.Add(box) Then Continue For
             Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(box)
             shown.Add(box.Text & ": " & Convert.ToString(text))
             box.DialogResult = DialogResult.Cancel
         Next
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub After(ByVal methodUnderTest As MethodInfo)
         watch.Dispose()
         Assert.True(shown.Count = 0, "The program showed: " & String.Join(" | ", shown))
     End Sub
+End Class
+
+''' <summary>The database of the tests that run the program's own code.</summary>
+Friend Module ProgramDatabase
 
     ''' <summary>A new Access database as frmDdConfig's Apply makes it: the file, then
     ''' CreatetableAccess on the program's connection string (tables and default data).</summary>
-    Friend Shared Function NewDatabase() As String
+    Function NewDatabase() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "talleNex_db_" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         Dim cs As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & folder & "\talleNex.mdb;Jet OLEDB:Engine Type=5;  Jet OLEDB:Database Password=pw;"
@@ -42,7 +52,7 @@ Public MustInherit Class ProgramTest
         Return cs
     End Function
 
-    Friend Shared Function Query(ByVal cs As String, ByVal sql As String) As DataTable
+    Function Query(ByVal cs As String, ByVal sql As String) As DataTable
         Dim ds As New DataSet()
         Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")
             m.ExecuteQuery(sql, "", ds, "ACCESS")
@@ -50,12 +60,12 @@ Public MustInherit Class ProgramTest
         Return ds.Tables(0)
     End Function
 
-    Friend Shared Sub Execute(ByVal cs As String, ByVal ParamArray sql As String())
+    Sub Execute(ByVal cs As String, ByVal ParamArray sql As String())
         Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")
             Assert.True(m.Execute_Multiple_Tran(sql, "ACCESS"))
         End Using
     End Sub
-End Class
+End Module
 
 ''' <summary>
 ''' The Access database as the program uses it (provider "ACCESS"), on the SQLite stand-in: the
@@ -63,7 +73,6 @@ End Class
 ''' saved and read back through the DAL and BCL, and the Jet SQL forms the program sends.
 ''' </summary>
 Public Class DatabaseTests
-    Inherits ProgramTest
 
     Private Shared Sub AddMaster(ByVal cs As String, ByVal tag As String, ByVal ParamArray values() As Object)
         Using m As New BCLCommonMaster(cs, tag, "ACCESS")
