@@ -412,7 +412,7 @@ Namespace Global.System.Data.OleDb
     <SqliteFunction(Name:="chr", Arguments:=1, FuncType:=FunctionType.Scalar)>
     Friend Class FnChr : Inherits JetFunction
         Protected Overrides Function Calc(ByVal a As Object()) As Object
-            Return If(Null(a), Nothing, Chr(CInt(a(0))))
+            Return If(Null(a), Nothing, CStr(Chr(CInt(a(0)))))
         End Function
     End Class
     ''' <summary>Jet's \: both sides rounded to whole numbers, the quotient truncated.</summary>

@@ -118,6 +118,7 @@ Public Class ReportsTests
         Next
         ' Another month's pay stays out.
         sql.Add("insert into emp_allowance_master (month_date,employee_id,alw_id,alw_name,alw_nature,alw_amount,alw_value) values (#02/29/2024#,1,1,'Basic','E',10000,500)")
+        sql.Add("update company_detail set addressL1='1 Main St',city_nm='Pune',state_nm='MH',pin_code='411001',country_nm='India',phone_no='123',email_id='a@b.in',website='b.in' where id=1")
         Execute(cs, sql.ToArray())
 
         Dim ds As DataSet = Report(cs, 4, Selected(1, 2), #3/1/2024#, #3/31/2024#)
@@ -126,14 +127,16 @@ Public Class ReportsTests
         Assert.Equal({"10802", "10801"}, Column(slip, "paid"))
         Assert.Equal({"1080", "1080"}, Column(slip, "ded_amt"))
         Assert.Equal("Demo Company", slip.Rows(0)("Company Name"))
+        Assert.Equal("1 Main St , Pune, MH-411001, India" & vbCr & "Ph : 123, Email : a@b.in, Website : b.in", slip.Rows(0)("Comp_Address"))
         Assert.Equal({"1|Basic|9001", "1|HRA|1800.4", "2|Basic|9002", "2|HRA|1800.4"},
                      ds.Tables("Emp_Earning").Rows.Cast(Of DataRow).Select(Function(r) r("employee_id") & "|" & r("alw_name") & "|" & r("paid")).ToArray())
         Assert.Equal({"PF", "PF"}, Column(ds.Tables("Emp_Deduction"), "alw_name"))
         ' Seven attendance lines an employee (all three: this list isn't narrowed to the chosen ones).
         Dim summary As DataTable = ds.Tables("Emp_att_summary")
         Assert.Equal(21, summary.Rows.Count)
-        Assert.Equal({"Working", "On Duty", "Holidays", "Weekly Off", "Leave", "Absent", "Total Attendance"}, Column(summary, "day_status").Take(7).ToArray())
-        Assert.Equal("20", Convert.ToString(summary.Rows(0)("days")))
+        Dim lines As DataRow() = summary.Select("employee_id = 1", "sno")
+        Assert.Equal({"Working", "On Duty", "Holidays", "Weekly Off", "Leave", "Absent", "Total Attendance"}, lines.Select(Function(r) CStr(r("day_status"))).ToArray())
+        Assert.Equal("20", Convert.ToString(lines(0)("days")))
     End Sub
 
     <Fact>
