@@ -198,7 +198,7 @@ Partial Module ModGeneral
                     intReturnValue = objDevice.BulkRecordInsert(DataTable, "dbo." & strstaticTable & "", strDbtype)
                 End Using
             ElseIf strDbtype.ToUpper = "ACCESS" Then
-                If TableExist(strstaticTable, G_ConString, "SQL") Then
+                If TableExist(strstaticTable, G_ConString, strDbtype) Then
                     strQry = "drop table " & strstaticTable & ""
                     Using objDevice As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbtype)
                         objDevice.DeleteBackup(strQry, strDbtype)
@@ -274,7 +274,7 @@ Partial Module ModGeneral
                     End Using
 
                 ElseIf strDbtype.ToUpper = "ACCESS" Then
-                    If TableExist(strstaticTable, G_ConString, "SQL") Then
+                    If TableExist(strstaticTable, G_ConString, strDbtype) Then
                         strQry = "drop table " & strstaticTable & ""
                         Using objDevice As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbtype)
                             objDevice.DeleteBackup(strQry, strDbtype)
@@ -363,7 +363,7 @@ Partial Module ModGeneral
                     End Using
 
                 ElseIf strDbtype.ToUpper = "ACCESS" Then
-                    If TableExist(strstaticTable, G_ConString, "SQL") Then
+                    If TableExist(strstaticTable, G_ConString, strDbtype) Then
                         strQry = "drop table " & strstaticTable & ""
                         Using objDevice As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbtype)
                             objDevice.DeleteBackup(strQry, strDbtype)
