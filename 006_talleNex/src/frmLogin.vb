@@ -33,9 +33,10 @@ Public Class frmLogin
             ' is passed through EncryptData, so the stored value must be in that encrypted form.
             If objUser.CanLogIn(txtUserName.Text.Trim(), EncryptData(txtPassword.Text.Trim()), intGlobalUserID, strDbtype) = -1 Then
                 strLoginUser_Name = txtUserName.Text.Trim()
-                ' The form is disposed before the wizard and panels load. The rest of this block
-                ' uses only globals and myStartupForm, never this form's controls.
-                Me.Dispose()
+                ' The form is closed before the wizard and panels load, which ends its dialog once
+                ' this handler returns. The rest of this block uses only globals and myStartupForm,
+                ' never this form's controls.
+                Me.Close()
 
                 If blnWizardOn Then
                     Dim objfrmWizard As New frmWizard(strDbtype)
