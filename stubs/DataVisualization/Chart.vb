@@ -11,7 +11,7 @@ Imports System.ComponentModel
 Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
     Public Enum SeriesChartType
-        StackedColumn = 10
+        StackedColumn
     End Enum
 
     Public MustInherit Class ChartNamedElement
