@@ -102,7 +102,8 @@ Module m_Variable
     Public strGlobalDbName As String = "talleNex"
     Public cirOrec As Integer
 
-    Public strLicConString As String = "Server=203.0.113.10,1433;Database=EFM_License;User Id=lic;Password=<LICENSE_DB_PASSWORD>;Integrated Security=false;"
+    ' The licence server's connection string is a setting (App.config).
+    Public strLicConString As String = My.Settings.strLicConString
 
     Public int_TranIdGlobal As Integer
 

@@ -63,5 +63,27 @@ Namespace My
                 Return CType(Me("talleNexConnectionString"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Server=203.0.113.10,1433;Database=EFM_License;User Id=lic;Password=<LICENSE_DB_PASSWORD>;Integrated Security=false;")>  _
+        Public ReadOnly Property strLicConString() As String
+            Get
+                Return CType(Me("strLicConString"),String)
+            End Get
+        End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.talleNex.My.MySettings
+            Get
+                Return Global.talleNex.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
