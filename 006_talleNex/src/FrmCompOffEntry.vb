@@ -165,7 +165,7 @@ Public Class FrmCompOffEntry
                 ElseIf rbtn_CompoffOT.Checked Then
                     If Dt_CompoffTaken.Rows.Count = 0 Then
                         MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        Me.Dispose()
+                        Me.Close()
                         Exit Sub
                     End If
                 End If
@@ -232,7 +232,7 @@ Public Class FrmCompOffEntry
 
 #Region "Form Header"
     Private Sub btn_Exit_Click(sender As System.Object, e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -956,7 +956,7 @@ Public Class FrmCompOffEntry
                     If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         If AddCompoffLeaveEntry() Then
                             MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Exit Sub
@@ -966,7 +966,7 @@ Public Class FrmCompOffEntry
                     If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         If UpdateCompoffEntry() Then
                             MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If

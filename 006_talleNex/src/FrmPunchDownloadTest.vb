@@ -847,7 +847,7 @@ Public Class frmPunchDownloadTest
                 Exit Sub
             End If
             blnDownload = True
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
         End Try

@@ -74,7 +74,7 @@ Partial Public Class Frm_ApplyRateToAlw
 
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' The form is disposed before the home screen is shown.
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 
@@ -246,7 +246,7 @@ Partial Public Class Frm_ApplyRateToAlw
                 If MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     If ApplyToEmp() Then
                         MessageBox.Show("Data saved successfully!!!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error occured while saving data", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub

@@ -332,7 +332,7 @@ Partial Public Class Frm_EmpTransfer
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' The form is disposed only after a successful save; on failure it stays
                         ' open with the selections kept.
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If

@@ -499,7 +499,7 @@ Partial Public Class Frm_EmpTransfer
                 Exit Sub
             End If
         End If
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
     ''''************************ GRAPHIC FORM VIEW PUROPOSE ***************************''''

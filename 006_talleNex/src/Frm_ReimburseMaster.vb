@@ -109,7 +109,7 @@ Public Class frm_ReimburseMaster
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Function AddCommonMaster() As Boolean
@@ -179,7 +179,7 @@ Public Class frm_ReimburseMaster
                 If MessageBox.Show(ModGeneral.ConfirmationMessage(m_Variable.MessageBoxMessage.Save), ModGeneral.GetCaption(m_Variable.Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     If AddCommonMaster() = True Then
                         MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Save), ModGeneral.GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             ElseIf blnEdit Then
@@ -187,14 +187,14 @@ Public Class frm_ReimburseMaster
                 ' stays open if the update fails.
                 If m_Variable.blnWizardOn Then
                     If UpdateCommonMaster() = False Then Exit Sub
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     If MessageBox.Show(ModGeneral.ConfirmationMessage(m_Variable.MessageBoxMessage.Update), ModGeneral.GetCaption(m_Variable.Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         If UpdateCommonMaster() = True Then
                             If m_Variable.blnWizardOn = False Then
                                 MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Update), ModGeneral.GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             Exit Sub
                         End If

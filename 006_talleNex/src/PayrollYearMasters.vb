@@ -160,7 +160,7 @@ Public MustInherit Class PayrollYearMaster
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
 

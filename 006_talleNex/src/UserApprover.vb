@@ -157,7 +157,7 @@ Public Class UserApprover
         End If
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If DgvMain.RowCount = 0 Then Exit Sub

@@ -22,7 +22,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Dispose()
+        Me.Close()
         Me.Close()
     End Sub
 
@@ -33,7 +33,7 @@ Public Class frmAbout
 
     Private Sub btn_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close.Click
         ' Disposing closes this form before control returns to the home screen.
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 

@@ -445,7 +445,7 @@ Public Class frmAccessCtrl
 
     Private Sub btnExit_Click(sender As System.Object, e As System.EventArgs) Handles btnExit.Click
         ' The form is disposed before MYHome shows the home screen.
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 

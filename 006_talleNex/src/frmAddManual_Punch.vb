@@ -64,7 +64,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
             ' There is no device to record punches against, so the form closes straight away.
             If cboDeviceName.Items.Count = 0 Then
                 MessageBox.Show("Device Not Found....", "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
             If strFormType.ToUpper = "PUNCH_CORRECTION" Then
@@ -299,7 +299,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
             End If
         Else
             If (MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Close), GetCaption(Caption.Close), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
-                Me.Dispose()
+                Me.Close()
             End If
         End If
     End Sub
@@ -539,7 +539,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
                                 End Using
                                 df.Dispose()
                                 MessageBox.Show("Punch Updated For Selected Employee...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                Me.Dispose()
+                                Me.Close()
                             End If
                         End Using
                         Exit Sub

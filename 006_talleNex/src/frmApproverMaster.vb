@@ -81,14 +81,14 @@ Public Class frmApproverMaster
 
                 ' The form closes only after a confirmed, successful save. Answering No, or a
                 ' failed save, leaves it open.
-                Me.Dispose()
+                Me.Close()
             End If
         End If
 
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Called by the UserApprover dialog. Only the first row is used, and an empty table leaves the

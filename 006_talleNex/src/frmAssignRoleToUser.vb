@@ -175,7 +175,7 @@ Public Class frmAssignRoleToUser
     End Sub
 
     Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub btn_Assign_Click(sender As Object, e As EventArgs) Handles btn_Assign.Click
         'Assign Role to user

@@ -103,7 +103,7 @@ Public Class frmAutoDownConfig
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Public Sub New(Optional ByVal strDbType As String = "SQL")

@@ -466,7 +466,7 @@ ByVal e As System.EventArgs) Handles Me.Resize
     ''' </summary>
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

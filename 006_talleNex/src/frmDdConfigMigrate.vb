@@ -191,7 +191,7 @@ Public Class frmDdConfigMigrate
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         If MessageBox.Show("Are You Sure To Close....", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Me.Close()
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     Private Sub frmDdConfigMigrate_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -200,7 +200,7 @@ Public Class frmDdConfigMigrate
             ' defaults to "SQL".
             If (strDatabaseType <> "SQL") Then
                 MessageBox.Show("Please configure Payroll with SQL Server for migration Access to SQL", "Require", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Me.Dispose()
+                Me.Close()
             End If
             ddl_DatabaseType.Items.Clear()
             ddl_DatabaseType.Items.Add("MS-ACCESS")
@@ -343,7 +343,7 @@ Public Class frmDdConfigMigrate
                     sub_update(G_ConString)
                     df.Dispose()
                     MessageBox.Show("Data migrated successfully", "Migrated", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                     Application.Exit()
                 End If
             End If

@@ -966,7 +966,7 @@ NoDevice:
 
         End If
         ' The form is disposed before control returns to the home screen.
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 

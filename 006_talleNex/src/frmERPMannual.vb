@@ -26,7 +26,7 @@ Public Class frmERPMannual
                 Dim fileNotFound As String
                 fileNotFound = "Oracle Db Setting ini not found"
                 MessageBox.Show(fileNotFound, "Require", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
             If System.IO.File.Exists(G_AplPath & "\Oraclestart_up.ini") = True Then
@@ -101,7 +101,7 @@ Public Class frmERPMannual
     End Sub
 
     Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click

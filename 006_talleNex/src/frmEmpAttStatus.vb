@@ -77,6 +77,6 @@ Public Class frmEmpAttStatus
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

@@ -650,7 +650,7 @@ Partial Public Class frmEmpFrmDevice
                 LabelTotal.Visible = False
             Else
                 blnDownload = True
-                Me.Dispose()
+                Me.Close()
                 myStartupForm.MYHome()
             End If
 

@@ -125,7 +125,7 @@ Public Class frmEmpMonthly_Working
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -631,7 +631,7 @@ Public Class frmEmpUpDown
 
                     ' After a Yes answer the form is closed whether or not any rows were inserted.
                     ' Answering No leaves it open.
-                    Me.Dispose()
+                    Me.Close()
                 End If
             ElseIf strOpTag = "RESTORE" Then
                 ' RESTORE counts again on dsEnrolls using the renamed "sel" column, not the copy
@@ -824,7 +824,7 @@ Public Class frmEmpUpDown
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' Exit disposes the form.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub ResetRow_Status()

@@ -169,12 +169,12 @@ Public Class frmExGratiaProcess
         ElseIf blnChanged = True Then
             If MessageBox.Show("Configuration have changed, Do you want to save ", "Select No to Discard", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 btn_Save_Click(sender, e)
-                Me.Dispose()
+                Me.Close()
             Else
-                Me.Dispose()
+                Me.Close()
             End If
         ElseIf MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Close), GetCaption(Caption.Close), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     '' ===================================================
@@ -257,7 +257,7 @@ Public Class frmExGratiaProcess
                     Dim intResultTra As Integer = BCL.BulkRecordInsert(dt_grid, "emp_allowance_tra", "SQL")
                     If intResult > 0 Or intResultTra > 0 Then
                         MessageBox.Show("Total " & Convert.ToUInt64(intResult) & " Employee Ex-Gratia Inserted", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Insert Employee Attendance Failed", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
@@ -457,7 +457,7 @@ Public Class frmExGratiaProcess
                 End Using
             Next
             MessageBox.Show("Employee Ex-Gratia Deleted successfully....", "Delete", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -23,7 +23,7 @@ Public Class frmFTPMannual
         Try
             If File.Exists(G_AplPath & "\FTPstart_up.ini") = False Then
                 MessageBox.Show("FTP Setting ini not found", "Require", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
             If File.Exists(G_AplPath & "\FTPstart_up.ini") = True Then
@@ -94,7 +94,7 @@ Public Class frmFTPMannual
         End Try
     End Sub
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Save.Click
         Try
@@ -102,7 +102,7 @@ Public Class frmFTPMannual
             ExportData_FromGrid(tblDataSQL)
             UploadFile(strFilePath)
             InsertLog()
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -118,7 +118,7 @@ Public Class frmFtpSetting
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub btn_Save_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Save.Click
         'Add Server Info.
@@ -139,7 +139,7 @@ Public Class frmFtpSetting
 
             If SaveEncriptFile(G_AplPath & "\FTPstart_up.ini", strFTP_ServerInfo) = True Then
                 MessageBox.Show("FTP Settings Save Successfully...!", "Record saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
             Else
                 MessageBox.Show("Sorry...! FTP Settings not applied...!", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Exit Sub

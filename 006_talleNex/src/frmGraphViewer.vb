@@ -452,7 +452,7 @@ Public Class frmGraphViewer
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Disposing the form also closes it.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub ddl_Company_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Company.SelectedIndexChanged

@@ -446,7 +446,7 @@ Public Class frmGroup_Assignment
 
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Disposing closes the form once the save succeeds.
-                        Me.Dispose()
+                        Me.Close()
 
                     Else
                         MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -486,7 +486,7 @@ Public Class frmGroup_Assignment
                     If m_Variable.blnWizardOn = False Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
-                    Me.Dispose()
+                    Me.Close()
 
                 Else
                     MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -504,7 +504,7 @@ Public Class frmGroup_Assignment
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 

@@ -765,7 +765,7 @@ Public Class frmImportEmp
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' The form is disposed before the home screen is shown again.
-        Me.Dispose()
+        Me.Close()
         ModMain.myStartupForm.MYHome()
     End Sub
 

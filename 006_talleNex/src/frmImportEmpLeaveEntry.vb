@@ -242,7 +242,7 @@ Public Class frmImportEmpLeaveEntry
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
 
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 

@@ -478,7 +478,7 @@ Public Class frmImportSalaryEmp
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' The form is disposed before the home screen is shown, so nothing on this form should be
         ' used after this line.
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
     Private Sub dgvDisp_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDisp.CellEnter

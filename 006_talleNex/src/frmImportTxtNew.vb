@@ -828,7 +828,7 @@ Public Class frmImportTxtNew
             lbl_TotalEmp.Text = ""
             lbl_TotalRecord.Text = ""
         Else
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         End If
     End Sub

@@ -88,7 +88,7 @@ Public Class frmLeaveProcess
                 ElseIf strMasterTag.ToUpper() = "LEAVEGROUP_REMOVE" Then
                     MessageBox.Show("Sorry No Record found to Remove Leave", "No Record found", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 End If
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
             Dim dateist As Date
@@ -770,7 +770,7 @@ Public Class frmLeaveProcess
         InitializeComponent()
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Sets chk to 1 or 0 on every grid row, and each change is counted by RowCheckBoxClick.
@@ -834,7 +834,7 @@ Public Class frmLeaveProcess
                         End Using
 
                         MessageBox.Show("Leave processed successfully", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                         Exit Sub
                     End If
                 End If
@@ -850,7 +850,7 @@ Public Class frmLeaveProcess
                     End Using
 
                     MessageBox.Show("Leave processed successfully", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             ElseIf strMasterTag.ToUpper() = "EMPASSIGN" Then
                 Dim date_entry As Date
@@ -865,7 +865,7 @@ Public Class frmLeaveProcess
                     PunchingGenralBcl.DML_Punch(strstaticTable, dt_Applicable, Now.Date, strDatabaseType, intpaygrp)
                 End Using
                 MessageBox.Show("Paygroup Assign Successfully", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
             ElseIf strMasterTag.ToUpper() = "EMPNEWALW" Then
                 Dim date_entry As Date
                 date_entry = New Date(Me.dtp_ApplicableDate.Value.Year, Me.dtp_ApplicableDate.Value.Month, 1)
@@ -879,7 +879,7 @@ Public Class frmLeaveProcess
                     PunchingGenralBcl.DML_Punch(strstaticTable, dt_Applicable, Now.Date, strDatabaseType, intpaygrp)
                 End Using
                 MessageBox.Show("New Allowances Allow Successfully To Employee", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
             ElseIf strMasterTag.ToUpper() = "EMP_REMOVE_ALW" Then
                 ' Unlike the other modes, answering No here also closes the form.
                 If MessageBox.Show("Are you sure you want to delete selected employee allowances ?", GetCaption(Caption.Delete), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
@@ -888,9 +888,9 @@ Public Class frmLeaveProcess
                         PunchingGenralBcl.DML_Punch(strstaticTable, Now.Date, Now.Date, strDatabaseType, intpaygrp)
                     End Using
                     MessageBox.Show("Allowances Successfully Delete To Employee", "Delete", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
-                    Me.Dispose()
+                    Me.Close()
                     Exit Sub
                 End If
             ElseIf strMasterTag.ToUpper() = "EMP_OVERRIGHT_ALW" Then
@@ -906,7 +906,7 @@ Public Class frmLeaveProcess
                     PunchingGenralBcl.DML_Punch(strstaticTable, dt_Applicable, Now.Date, strDatabaseType, intpaygrp)
                 End Using
                 MessageBox.Show("Overright The Allowances  To Employee", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
             ElseIf strMasterTag.ToUpper() = "OTGROUP" Then
                 ' No confirmation is asked here, and the form stays open after OT processing.
                 Using objOtgrp As New BCLWorkforce.BCLCommonMaster(G_ConString, strMasterTag, strDatabaseType, 1)
@@ -921,7 +921,7 @@ Public Class frmLeaveProcess
                     End Using
 
                     MessageBox.Show("Leave Process successfully", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
 
                     Exit Sub
@@ -935,7 +935,7 @@ Public Class frmLeaveProcess
                     End Using
 
                     MessageBox.Show("Leave Override successfully", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
 
                     Exit Sub
@@ -946,7 +946,7 @@ Public Class frmLeaveProcess
                         PunchingGenralBcl.DML_Punch(strstaticTable, dt_Applicable, Now.Date, strDatabaseType, int_LeaveGroup)
                     End Using
                     MessageBox.Show("Leave Remove Successfully", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End If
         Catch ex As Exception

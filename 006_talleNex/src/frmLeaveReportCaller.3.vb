@@ -398,7 +398,7 @@ Partial Public Class frmLeaveReportCaller
         Try
             ' The form is disposed before the home screen is shown. Nothing on this form may be
             ' used after this line.
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -38,7 +38,7 @@ Partial Public Class frmLevEncashEntry
                 MsgBox(ex.Message)
             End Try
             MessageBox.Show(ResultMessage(If(blnNew, MessageBoxMessage.Save, MessageBoxMessage.Update)), GetCaption(If(blnNew, Caption.Save, Caption.Update)), MessageBoxButtons.OK, MessageBoxIcon.Information)
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

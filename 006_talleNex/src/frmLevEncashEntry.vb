@@ -80,7 +80,7 @@ Public Class frmLevEncashEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Me.Close()
-                    Me.Dispose()
+                    Me.Close()
                     Exit Sub
                 End If
 
@@ -91,7 +91,7 @@ Public Class frmLevEncashEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Me.Close()
-                    Me.Dispose()
+                    Me.Close()
                     Exit Sub
                 End If
                 Fill_All_Combo()
@@ -618,7 +618,7 @@ Public Class frmLevEncashEntry
     'Close and Dispose the Form
     Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
         ' Disposing also removes the form from the screen.
-        Me.Dispose()
+        Me.Close()
     End Sub
     'Initializing the form's value & Controls
     Public Sub New()

@@ -127,7 +127,7 @@ Public Class frmLevEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Me.Close()
-                    Me.Dispose()
+                    Me.Close()
                     Exit Sub
                 End If
 
@@ -152,7 +152,7 @@ Public Class frmLevEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Me.Close()
-                    Me.Dispose()
+                    Me.Close()
                     Exit Sub
                 End If
 
@@ -897,7 +897,7 @@ Public Class frmLevEntry
                 End Using
                 If blnResult Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -920,7 +920,7 @@ Public Class frmLevEntry
                             End Try
 
                             MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
@@ -946,7 +946,7 @@ Public Class frmLevEntry
                             End If
                             Call FillGrid_LeaveTaken()
                             MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
@@ -960,7 +960,7 @@ Public Class frmLevEntry
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Leaves the mode and employee fields unset.

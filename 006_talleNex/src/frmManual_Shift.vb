@@ -135,7 +135,7 @@ Private Sub UpdateShift_Schedule()
                     MsgBox(ex.Message)
                 End Try
                 MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -144,7 +144,7 @@ Private Sub UpdateShift_Schedule()
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -120,7 +120,7 @@ Public Class frmOracleConfig
             If SaveEncriptFile(G_AplPath + "\Oraclestart_up.ini", Ora_strServerInfo) = True Then
                 MessageBox.Show("Database Settings Save Successfully...!", "Record saved",
                   MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
 
             Else
                 MessageBox.Show("Sorry...! Database Settings not applied...!", "Try again",
@@ -135,11 +135,11 @@ Public Class frmOracleConfig
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)

@@ -234,7 +234,7 @@ Public Class frmPFSetting
 	''' Closes without asking, dropping unsaved input.
 	''' </summary>
 	Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-		Me.Dispose()
+		Me.Close()
 	End Sub
 	''' <summary>
 	''' The form closes only after a successful save; on failure it stays open with the entered
@@ -248,7 +248,7 @@ Public Class frmPFSetting
 			If MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
 				If AddPFConfig() = True Then
 					MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-					Me.Dispose()
+					Me.Close()
 				End If
 			End If
 		ElseIf blnEdit Then
@@ -262,7 +262,7 @@ Public Class frmPFSetting
 				If m_Variable.blnWizardOn = False Then
 					MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
 				End If
-				Me.Dispose()
+				Me.Close()
 			Else
 				' UpdatePFconfig has already shown its own message by now, so the user sees two.
 				MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -633,7 +633,7 @@ Public Class frmPunchDownload
             Else
                 blnDownload = True
                 ' The form is disposed before the home screen is shown.
-                Me.Dispose()
+                Me.Close()
                 myStartupForm.MYHome()
             End If
         Catch ex As Exception

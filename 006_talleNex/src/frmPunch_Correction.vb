@@ -1133,7 +1133,7 @@ Public Class frmPunch_Correction
                         If Value = True Then
                             df.Dispose()
                             MessageBox.Show(("Punch Updated For Selected Employee" & "...!"), "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             If dgv_Attendance.RowCount = 0 Then Exit Sub
                             df.Dispose()
@@ -1170,11 +1170,11 @@ Public Class frmPunch_Correction
                 End If
                 ' Every Yes path that reaches here closes the form, whether the save succeeded or
                 ' not.
-                Me.Dispose()
+                Me.Close()
             ElseIf Value = vbNo Then
                 btn_Exit.Text = "E&xit"
                 df.Dispose()
-                Me.Dispose()
+                Me.Close()
             ElseIf Value = vbCancel Then
                 btn_Exit.Text = "E&xit"
                 df.Dispose()

@@ -33,7 +33,7 @@ Public Class frmQueryAnalyzer
                 ShowAll()
                 txtQuery.Focus()
             ElseIf strPassword.ToUpper = "CANCEL" Then
-                Me.Dispose()
+                Me.Close()
                 myStartupForm.MYHome()
             Else
                 ' ACTIVATE on a SQL database keeps the form open with the query controls still
@@ -42,7 +42,7 @@ Public Class frmQueryAnalyzer
 
                 Else
                     MessageBox.Show("Please Enter Correct Password", GetCaption(Caption.Require), MessageBoxButtons.OKCancel, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                     myStartupForm.MYHome()
                 End If
             End If
@@ -156,7 +156,7 @@ Public Class frmQueryAnalyzer
     End Sub
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

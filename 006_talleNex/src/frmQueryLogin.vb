@@ -36,14 +36,14 @@ Public Class frmQueryLogin
             End If
         Else
             ' Only plain mode closes here; renewal mode stays open after a wrong password.
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Subscribers see "CANCEL" on cancel, so a typed password "CANCEL" looks the same.
         RaiseEvent getPassword("CANCEL")
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub txtPassword_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtPassword.KeyDown
@@ -51,7 +51,7 @@ Public Class frmQueryLogin
             ' Key value 13 is Enter; it raises the event and closes the form in either mode.
             If e.KeyValue = 13 Then
                 RaiseEvent getPassword(txtPassword.Text)
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
 

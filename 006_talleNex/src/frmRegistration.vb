@@ -272,10 +272,10 @@ Public Class frmRegistration
         If strActStatus = "D" Then
             System.Windows.Forms.Application.Exit()
         ElseIf strActStatus = String.Empty Then
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         ElseIf strActStatus = "A" Then
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         End If
     End Sub

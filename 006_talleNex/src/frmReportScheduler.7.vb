@@ -80,7 +80,7 @@ Partial Public Class frmReportScheduler
         Try
             ' Dispose follows Close so the form's resources are released at once.
             Me.Close()
-            Me.Dispose()
+            Me.Close()
 
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -80,7 +80,7 @@ Public Class frmReportsViewer
             rd.Close()
             rd.Dispose()
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Fetches the result set for the caller through BCLDevice into objEmpDataSet. The Cond values
@@ -326,7 +326,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MessageBox.Show("Payslip Save Successfully", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                Me.Dispose()
+                                Me.Close()
                             End If
                         Else
                             crReports.ReportSource = rd

@@ -1010,7 +1010,7 @@ Public Class frmRoster_Master
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         If MessageBox.Show("Are You Sure To Close....", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Me.Close()
-            Me.Dispose()
+            Me.Close()
         End If
 
     End Sub
@@ -1307,7 +1307,7 @@ Public Class frmRoster_Master
                                 df.Dispose()
 
                                 MessageBox.Show("Please check, no data found for selected period ", "Data not found", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                Me.Dispose()
+                                Me.Close()
                                 Exit Sub
                             Else
                                 ' The table name carries the dbo schema only for SQL. Every other
@@ -1343,7 +1343,7 @@ Public Class frmRoster_Master
                         df.Dispose()
 
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 Else
                     Exit Sub
@@ -1365,7 +1365,7 @@ Public Class frmRoster_Master
                         df.Dispose()
 
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If

@@ -291,7 +291,7 @@ Public Class frmSchdeuler
                     Dim blnadded As Boolean = AddAllowanceGroup()
                     If blnadded = True Then
                         MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Save), ModGeneral.GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             ElseIf blnEdit = True Then
@@ -299,7 +299,7 @@ Public Class frmSchdeuler
                     Dim blnUpdated As Boolean = UpdateAllowanceGroup()
                     If blnUpdated = True Then
                         MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Update), ModGeneral.GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If

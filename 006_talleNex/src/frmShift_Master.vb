@@ -551,7 +551,7 @@ Public Class frmShift_Master
                         df.Dispose()
                         MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
 
@@ -574,7 +574,7 @@ Public Class frmShift_Master
                         MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
 
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -892,10 +892,10 @@ Public Class frmShift_Master
             ' blnApplyChanges is set only by adding or deleting a break, so edits to other fields
             ' close without asking.
             If MessageBox.Show("Are you sure to cancel the changes made in shift break", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Me.Dispose()
+                Me.Close()
             End If
         Else
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

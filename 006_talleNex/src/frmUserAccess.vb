@@ -132,7 +132,7 @@ Public Class frmUserAccess
                 Dt_View = OBJBLLUser.Execute_SP_User("USERBYID", Me.strDatabaseType, 0, intUserid, Me.strDatabaseType).Tables("User_info")
                 If Dt_View.Rows.Count = 0 Then
                     MsgBox("There is no user access found  for user " & strLoginName, vbExclamation)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End Using
             Dim dc_Full As Object
@@ -373,7 +373,7 @@ Public Class frmUserAccess
         InitializeComponent()
     End Sub
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub dgv_disp_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_disp.CellClick
         Dim objButtonCell As DataGridViewButtonCell
@@ -801,7 +801,7 @@ Public Class frmUserAccess
             MsgBox(ex.Message)
         Finally
             ' The form closes after every save attempt, whether it succeeded or not.
-            Me.Dispose()
+            Me.Close()
         End Try
     End Sub
 #End Region

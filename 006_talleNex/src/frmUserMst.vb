@@ -386,7 +386,7 @@ Public Class frmUserMst
                             End If
                         End If
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
                 Exit Sub
@@ -399,7 +399,7 @@ Public Class frmUserMst
                                 Call Save_Image(strFile, intMaxMstId, "User_Photo", "image for User", strDatabaseType)
                             End If
                             MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             Call MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
@@ -458,7 +458,7 @@ Public Class frmUserMst
 
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cboUserType_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboUserType.KeyPress

@@ -267,7 +267,7 @@ Public Class frmWizard
                     ' disposed.
                     m_Variable.blnWizardOn = False
                     blnDevice = False
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End If
         Catch ex As Exception

@@ -171,7 +171,7 @@ Public Class frm_Adjustment
                             MessageBox.Show("Record Saved", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             ' The form is disposed only after a successful save. On failure it
                             ' stays open with the entries intact.
-                            Me.Dispose()
+                            Me.Close()
                         End If
                     End If
 
@@ -234,7 +234,7 @@ Public Class frm_Adjustment
     End Sub
 
     Private Sub btn_Exit_Click(sender As System.Object, e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub BorderPaint(sender As Object, e As System.Windows.Forms.PaintEventArgs)
         Dim ctr As Control

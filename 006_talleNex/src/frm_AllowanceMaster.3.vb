@@ -92,7 +92,7 @@ Partial Public Class frm_AllowanceMaster
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Closes the form without saving.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -108,7 +108,7 @@ Partial Public Class frm_AllowanceMaster
                 ' AddAllowanceMaster returned False. The form stays open unless both succeed.
                 If AddAllowanceMaster() And AddFormulaMaster() Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End If
         ElseIf blnEdit Then
@@ -119,7 +119,7 @@ Partial Public Class frm_AllowanceMaster
                     If blnWizardOn = False Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If

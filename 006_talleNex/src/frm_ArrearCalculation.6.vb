@@ -77,7 +77,7 @@ Partial Public Class frm_ArrearCalculation
 
                 If intCnt > 0 Then
                     MessageBox.Show("Arrear processed Successfully!!!!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error occured while processing!!!!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub

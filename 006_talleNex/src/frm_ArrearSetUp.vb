@@ -249,7 +249,7 @@ Public Class frm_ArrearSetUp
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Disposing closes the form. There is no separate Close call.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btn_SelectAllowance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_SelectAllowance.Click
@@ -388,7 +388,7 @@ Public Class frm_ArrearSetUp
                 ' when the master insert returns False.
                 If AddArrearMaster() = True And AddFormulaMaster() = True Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End If
         ElseIf blnEdit = True Then
@@ -402,7 +402,7 @@ Public Class frm_ArrearSetUp
                         If blnWizardOn = False Then
                             MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
-                        Me.Dispose()
+                        Me.Close()
 
                     Else
                         MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

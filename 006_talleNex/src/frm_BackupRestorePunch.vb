@@ -314,7 +314,7 @@ Public Class frm_BackupRestorePunch
 
             Else
                 ' The form is disposed before the home screen is shown.
-                Me.Dispose()
+                Me.Close()
                 myStartupForm.MYHome()
             End If
 

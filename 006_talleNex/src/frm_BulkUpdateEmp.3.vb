@@ -342,7 +342,7 @@ Partial Public Class frm_BulkUpdateEmp
         Try
             ' Dispose closes and releases the form, but the handler keeps running, so the home
             ' screen is still shown after it.
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             MsgBox(ex.Message)

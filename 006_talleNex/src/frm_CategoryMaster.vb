@@ -617,7 +617,7 @@ Public Class frm_CategoryMaster
                         Call Add_WeeklyOff_II()
                         Call Add_AutoShift()
                         MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Save), ModGeneral.GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 Else
                     Disable_DataGrid()
@@ -639,7 +639,7 @@ Public Class frm_CategoryMaster
                     MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Update), ModGeneral.GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 End If
-                Me.Dispose()
+                Me.Close()
 
             End If
         Catch ex As Exception
@@ -945,7 +945,7 @@ Public Class frm_CategoryMaster
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         If MessageBox.Show(ModGeneral.ConfirmationMessage(m_Variable.MessageBoxMessage.Close), ModGeneral.GetCaption(m_Variable.Caption.Close), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     Private Sub TextBox_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)

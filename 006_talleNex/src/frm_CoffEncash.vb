@@ -467,7 +467,7 @@ Public Class frm_CoffEncash
                 MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     If AddCoffEncashEntry() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
@@ -479,7 +479,7 @@ Public Class frm_CoffEncash
                  MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     If UpdateCoffEncashEntry() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
@@ -657,7 +657,7 @@ Public Class frm_CoffEncash
         SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
     Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>

@@ -187,7 +187,7 @@ Public Class frm_CommonMaster
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Dispose closes the form and releases its components. Both Exit and a successful save end
         ' this way.
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Returns True only when every check passes; each Exit Function returns False. Order: name
@@ -329,7 +329,7 @@ Public Class frm_CommonMaster
                 If MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     If AddCommonMaster() Then
                         MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
                 'Edit old
@@ -341,12 +341,12 @@ Public Class frm_CommonMaster
                             If m_Variable.blnWizardOn = False Then
                                 MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                             End If
-                            Me.Dispose()
+                            Me.Close()
                         End If
                     End If
                 Else
                     If UpdateCommonMaster() Then
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             End If

@@ -457,7 +457,7 @@ Public Class frm_Company
     ''' Closes the form without saving.
     ''' </summary>
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' A new company is saved without a logo because the logo link is hidden in New mode. In Edit
@@ -474,7 +474,7 @@ Public Class frm_Company
                         Add_CompRules()
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' Disposing closes the form once the save succeeds.
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
@@ -495,7 +495,7 @@ Public Class frm_Company
                     If Not blnWizardOn Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If

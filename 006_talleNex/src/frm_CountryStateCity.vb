@@ -217,7 +217,7 @@ Public Class frm_CountryStateCity
         End Try
     End Sub
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' Every Exit Function path returns the default False. True is returned only when every check
@@ -417,7 +417,7 @@ Public Class frm_CountryStateCity
                     ' its message.
                     If AddCSC_Master() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
 
@@ -425,7 +425,7 @@ Public Class frm_CountryStateCity
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     If UpdateCSC_Master() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         ' UpdateCSC_Master has already shown its own message, so a failed update
                         ' shows two boxes.

@@ -175,7 +175,7 @@ Partial Public Class frm_CustomReport_Caller
             If ddl_Report_Name.Items.Count = 0 Then
                 MessageBox.Show("Please create report template from utilty menu", "Report Template Not Found", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 ' With no templates the form is closed here, and the rest of the setup never runs.
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
 

@@ -86,7 +86,7 @@ Partial Public Class frm_CustomReport_Caller
         Try
             ' The form is disposed before MYHome runs; code after Dispose in this handler must not
             ' touch the form's controls.
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

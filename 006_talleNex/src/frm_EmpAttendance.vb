@@ -305,7 +305,7 @@ Public Class frm_EmpAttendance
                 MessageBox.Show("Punch Updated For Selected Employee...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                 ' The form closes after a successful save, so the reloaded Dt_EmpPunch is not
                 ' shown here.
-                Me.Dispose()
+                Me.Close()
             End If
             btn_Exit.Text = "E&xit"
         Catch ex As Exception
@@ -349,7 +349,7 @@ Public Class frm_EmpAttendance
                     Dt_EmpPunch = objCommon.Execute_StoredProcedure("D", dt_Startval, dt_Endval, 0, strDatabaseType, 0, "").Tables("Attendance_info")
                 End Using
                 MessageBox.Show(ResultMessage(MessageBoxMessage.Delete), GetCaption(Caption.Delete), MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -893,7 +893,7 @@ Public Class frm_EmpAttendance
                     Exit Sub
                 End If
             ElseIf btn_Exit.Text = "E&xit" Then
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -351,7 +351,7 @@ Public Class frm_EmpAttendanceDaily
 
                 MessageBox.Show("Punch Updated For Selected Employee...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' The form closes after saving, and the grid is not reloaded.
-                Me.Dispose()
+                Me.Close()
             End If
             Me.btn_Exit.Text = "E&xit"
         Catch ex As Exception
@@ -400,7 +400,7 @@ Public Class frm_EmpAttendanceDaily
                 End Using
                 MessageBox.Show(ResultMessage(MessageBoxMessage.Delete), GetCaption(Caption.Delete), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
@@ -789,7 +789,7 @@ Public Class frm_EmpAttendanceDaily
                     Dt_Attendance.RejectChanges()
                 End If
             ElseIf btn_Exit.Text = "E&xit" Then
-                Me.Dispose()
+                Me.Close()
             End If
 
         Catch ex As Exception

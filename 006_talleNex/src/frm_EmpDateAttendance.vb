@@ -156,7 +156,7 @@ Public Class frm_EmpDateAttendance
                 MessageBox.Show("Punch Updated For Selected Employee...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' The form closes right after saving, so the returned table is never bound to the
                 ' grid.
-                Me.Dispose()
+                Me.Close()
             End If
             btn_Exit.Text = "E&xit"
         Catch ex As Exception
@@ -391,7 +391,7 @@ Public Class frm_EmpDateAttendance
                     Exit Sub
                 End If
             ElseIf btn_Exit.Text = "E&xit" Then
-                Me.Dispose()
+                Me.Close()
             End If
 
         Catch ex As Exception

@@ -484,7 +484,7 @@ Public Class frm_EmpMonthlyAttendance
                     Exit Sub
                 End If
             ElseIf btn_Exit.Text = "E&xit" Then
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -275,7 +275,7 @@ Partial Public Class frm_EmpNomination
         ' The button caption, including its & mnemonic, acts as the mode flag. Any change to the
         ' captions assigned elsewhere must be matched here.
         If btn_Exit.Text.ToUpper = "E&XIT" Then
-            Me.Dispose()
+            Me.Close()
         ElseIf btn_Exit.Text.ToUpper = "&CANCEL" Then
             ' Load runs before Clear_Control, so the fields end up empty while the browsing-state
             ' buttons are restored.

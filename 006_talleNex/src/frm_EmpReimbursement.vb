@@ -468,7 +468,7 @@ Public Class frm_EmpReimbursement
                     If blnReportAdded Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), ModGeneral.GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' The form is disposed right after a successful save.
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Insert Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
@@ -486,7 +486,7 @@ Public Class frm_EmpReimbursement
 
                 If blnReportUpdated Then
                     If Not m_Variable.blnWizardOn Then MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If

@@ -347,7 +347,7 @@ Public Class frm_EmpSalary
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message())
         End Try

@@ -201,7 +201,7 @@ Partial Public Class frm_EmpTransferReport
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
             ' The form is disposed before the home screen is shown.
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -320,7 +320,7 @@ Partial Public Class frm_EmployeeMaster
                         Grp_Experience.Enabled = True
                         ' Disposing closes the form once the save has succeeded. A failed add
                         ' leaves the form open with no message here.
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             ElseIf blnEdit = True Then
@@ -341,7 +341,7 @@ Partial Public Class frm_EmployeeMaster
                             ModMain.Save_Image(strFile, intMaxEmpId, "Employee_Photo", "image for employee", strDatabaseType)
                         End If
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If

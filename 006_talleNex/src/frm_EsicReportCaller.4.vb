@@ -438,7 +438,7 @@ Partial Public Class frm_EsicReportCaller
         Try
             ' The form is disposed before the home screen is shown, so its tables are not kept
             ' alive behind it.
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

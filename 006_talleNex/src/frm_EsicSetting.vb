@@ -159,7 +159,7 @@ Public Class frm_EsicSetting
     End Sub
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Closes without a prompt, so unsaved input is discarded.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Save.Click
@@ -170,7 +170,7 @@ Public Class frm_EsicSetting
             If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                 If AddESICConfig() Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End If
         ElseIf blnEdit Then
@@ -184,7 +184,7 @@ Public Class frm_EsicSetting
                 If blnWizardOn = False Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
-                Me.Dispose()
+                Me.Close()
             Else
                 ' This shows after the exception message already raised inside UpdateESICconfig.
                 MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

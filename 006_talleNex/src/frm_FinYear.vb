@@ -58,7 +58,7 @@ Partial Public Class frm_FinYear
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     If AddFinyear() Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             ElseIf blnEdit Then
@@ -66,7 +66,7 @@ Partial Public Class frm_FinYear
                     If UpdateFinYear() Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -76,7 +76,7 @@ Partial Public Class frm_FinYear
         End Try
     End Sub
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim tempControl As Control

@@ -70,7 +70,7 @@ Partial Public Class frm_GratuityCalculation
                 ' retry.
                 If bln_Input > 0 Then
                     MessageBox.Show("Gratuity processed Successfully!!!!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error occured while processing!!!!", "Error", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub

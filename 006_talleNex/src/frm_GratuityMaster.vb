@@ -152,7 +152,7 @@ Public Class frm_GratuityMaster
     ''' </summary>
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         'Close the Form no need for writing any code
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Save.Click
@@ -163,7 +163,7 @@ Public Class frm_GratuityMaster
             If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 If AddArrearMaster() = True Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End If
         ElseIf blnEdit Then
@@ -180,7 +180,7 @@ Public Class frm_GratuityMaster
                 End If
                 ' The form is only disposed after a successful update. A failed update leaves it
                 ' open with the values entered.
-                Me.Dispose()
+                Me.Close()
             Else
                 MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If

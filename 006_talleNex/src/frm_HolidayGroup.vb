@@ -199,14 +199,14 @@ Public Class frm_HolidayGroup
                     ' one inserted row.
                     If AddHolidayGroup() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             ElseIf blnEdit Then
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     UpdateHolidayGroup()
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 End If
             End If
         Catch ex As Exception
@@ -277,7 +277,7 @@ Public Class frm_HolidayGroup
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)

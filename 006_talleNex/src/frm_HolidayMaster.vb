@@ -209,7 +209,7 @@ Public Class frm_HolidayMaster
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' The form closes only after a successful save. If the save fails, the
                         ' entries stay on screen.
-                        Me.Dispose()
+                        Me.Close()
                         Exit Sub
 
                     End If
@@ -224,7 +224,7 @@ Public Class frm_HolidayMaster
                     If UpdateHoliday_Master() Then
 
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
 
                     Else
                         MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -261,7 +261,7 @@ Public Class frm_HolidayMaster
     End Sub
 
     Private Sub btn_Exit_Click(sender As System.Object, e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
         Dim ctl = DirectCast(sender, Control)

@@ -339,7 +339,7 @@ Partial Public Class frm_LeaveGroup
                     If AddLeaveGroup() Then
                         AddLeaveRule()
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
 
                     End If
                 End If
@@ -358,7 +358,7 @@ Partial Public Class frm_LeaveGroup
                                 Attendance_Process_All()
                             End If
                         End If
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             End If

@@ -374,13 +374,13 @@ Partial Public Class frm_LeaveGroup
             If MessageBox.Show("Configuration have changed, Do you want to save ", "Select No to Discard", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 ' Save runs first and the form closes whatever its result.
                 btn_Save_Click(sender, e)
-                Me.Dispose()
+                Me.Close()
 
             Else
-                Me.Dispose()
+                Me.Close()
             End If
         Else
-            Me.Dispose()
+            Me.Close()
         End If
 
     End Sub

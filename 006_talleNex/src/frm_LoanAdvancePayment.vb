@@ -84,7 +84,7 @@ Public Class frm_LoanAdvancePayment
             ' Modify and view have nothing to show without earlier entries, so the form closes.
             If Dt_advance.Rows.Count = 0 Then
                MessageBox.Show("No record found", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-               Me.Dispose()
+               Me.Close()
                Exit Sub
             End If
          ElseIf strCallType.ToUpper = "VIEW" Then
@@ -105,7 +105,7 @@ Public Class frm_LoanAdvancePayment
             End If
             If Dt_advance.Rows.Count = 0 Then
                MessageBox.Show("No record found", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-               Me.Dispose()
+               Me.Close()
                Exit Sub
             End If
          End If
@@ -588,7 +588,7 @@ Public Class frm_LoanAdvancePayment
 #Region "Button Click Events"
 #Region "btn_Exit_Click"
    Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-      Me.Dispose()
+      Me.Close()
    End Sub
 #End Region
 

@@ -517,7 +517,7 @@ Public Class frm_PTmaster
 
                 End If
                 MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
             End If
         ElseIf blnEdit Then
 
@@ -534,7 +534,7 @@ Public Class frm_PTmaster
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
-                Me.Dispose()
+                Me.Close()
             Else
                 MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -896,7 +896,7 @@ Public Class frm_PTmaster
     End Function
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub ddl_dedpton_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_dedpton.SelectedIndexChanged

@@ -106,7 +106,7 @@ Public Class frm_PerquisitesDetails
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Closes without saving; unsaved grid edits are discarded.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Save.Click
@@ -117,7 +117,7 @@ Public Class frm_PerquisitesDetails
                 End If
                 ' After a Yes the form closes whether or not the insert reported success; No
                 ' leaves it open.
-                Me.Dispose()
+                Me.Close()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -102,7 +102,7 @@ Public Class frm_PtApplicablState
                 MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' The form is disposed only after a successful save. On failure the user can
                 ' retry.
-                Me.Dispose()
+                Me.Close()
             End If
         End If
     End Sub
@@ -131,7 +131,7 @@ Public Class frm_PtApplicablState
 
     End Function
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 

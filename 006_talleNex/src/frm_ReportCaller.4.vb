@@ -369,7 +369,7 @@ Partial Public Class frm_ReportCaller
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -255,7 +255,7 @@ Partial Public Class frm_ReportCallerGraph
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Exit.Click
         Try
             ' The form is disposed before control returns to the home screen.
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             Call ShowErrorMessage(ex)

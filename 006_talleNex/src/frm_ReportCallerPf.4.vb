@@ -59,7 +59,7 @@ Partial Public Class frm_ReportCallerPf
         Try
             ' The form is disposed before MYHome is called. The call runs inside the same Try, so
             ' an error from either step is reported through ShowErrorMessage.
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

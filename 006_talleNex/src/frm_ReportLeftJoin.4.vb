@@ -381,7 +381,7 @@ Partial Public Class frm_ReportLeftJoin
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Me.Dispose()
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             Call ShowErrorMessage(ex)

@@ -103,7 +103,7 @@ Partial Public Class frm_SalaryIncrement
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Closing this form returns to the home screen.
-        Me.Dispose()
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 

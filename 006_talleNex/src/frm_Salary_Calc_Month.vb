@@ -138,7 +138,7 @@ Public Class frm_Salary_Calc_Month
                         MessageBox.Show("Data Saved Successfully!!!!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         ' The dialog is closed only after a successful save. On failure it stays
                         ' open with the entered values.
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         Exit Sub
                     End If
@@ -146,7 +146,7 @@ Public Class frm_Salary_Calc_Month
                 ElseIf strCallType.ToUpper = "MODIFY" Then
                     If Modify_Calc_Month() = True Then
                         MessageBox.Show("Data Saved Successfully!!!!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         Exit Sub
                     End If
@@ -222,7 +222,7 @@ Public Class frm_Salary_Calc_Month
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Public Function Add_Calc_Month() As Boolean

@@ -512,7 +512,7 @@ Public Class frm_ShiftReschedule
             If blnResult Then
                 MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Save), ModGeneral.GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' The form is closed only after a reported success.
-                Me.Dispose()
+                Me.Close()
             Else
                 MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -855,7 +855,7 @@ Public Class frm_ShiftReschedule
     End Sub
    
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
         ' After the form is disposed, the home screen is shown again.
         myStartupForm.MYHome()
     End Sub

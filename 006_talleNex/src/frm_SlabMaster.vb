@@ -343,7 +343,7 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
                     ' because it sets intSlabId, which the formula and range saves use.
                     If AddSlabMaster() = True And AddFormulaMaster() = True And AddSlabMaster_tra() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Insert Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
@@ -356,7 +356,7 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
                 End If
                 If UpdateSlabMaster() = True And AddFormulaMaster() = True And AddSlabMaster_tra() = True Then
                     If Not m_Variable.blnWizardOn Then MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error during Update Process !", "Require", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Exit Sub
@@ -763,7 +763,7 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
 
 #Region "Bender"
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim ctrl As Control

@@ -111,7 +111,7 @@ Public Class frm_SmsApi
                             ' The form closes only when both the master row and the field rows are
                             ' saved. If the field save fails, the master row is already written
                             ' and the form stays open.
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             MessageBox.Show("Error Saving in Transaction !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
@@ -123,7 +123,7 @@ Public Class frm_SmsApi
                     If EditApi() Then
                         If AddTransaction() Then
                             MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Me.Dispose()
+                            Me.Close()
                         Else
                             MessageBox.Show("Error Updating in Transaction !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return
@@ -456,7 +456,7 @@ Public Class frm_SmsApi
 
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -108,7 +108,7 @@ Public Class frm_SpecialHolidayEntry
 
         ' Disposing the form also closes it. The tables passed to the constructor are not disposed
         ' here.
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 

@@ -100,7 +100,7 @@ Public Class frm_TemplateMaster
     ''' <remarks></remarks>
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         ' Disposing the form closes it.
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub btn_tmView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_tmView.Click
         Preview()
@@ -119,7 +119,7 @@ Public Class frm_TemplateMaster
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' After a save succeeds the form is closed. After a failure it stays open so
                     ' the user can try again.
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error Saving !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -129,7 +129,7 @@ Public Class frm_TemplateMaster
             If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 If updateTemplate() Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Dispose()
+                    Me.Close()
                 Else
                     MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 

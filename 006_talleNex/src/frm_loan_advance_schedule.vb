@@ -73,7 +73,7 @@ Public Class frm_loan_advance_schedule
             Call Fill_Grid()
             If Dt_receive.Rows.Count = 0 Then
                 MessageBox.Show("No record found", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
                 Exit Sub
             End If
             ' check_cal runs after readOnlyGrid, so its hold and salary locks override
@@ -118,7 +118,7 @@ Public Class frm_loan_advance_schedule
                 If updateschedule() = True Then
                     If UpdateAdvancePayment() = True Then
                         MessageBox.Show("Record Saved", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Record Not Saved", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
@@ -486,7 +486,7 @@ Public Class frm_loan_advance_schedule
         Else
 
             If MessageBox.Show(ConfirmationMessage(m_Variable.MessageBoxMessage.Close), GetCaption(m_Variable.Caption.Close), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                Me.Dispose()
+                Me.Close()
             End If
         End If
     End Sub

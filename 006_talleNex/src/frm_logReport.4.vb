@@ -39,7 +39,7 @@ Partial Public Class frm_logReport
         Try
             ' Dispose follows Close because a form shown with ShowDialog is only hidden by Close.
             Me.Close()
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -263,7 +263,7 @@ Public Class frmuseremployee
         End Try
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' This narrows Dt_Record to the row whose employee_id was last set by CellEnter.
@@ -396,7 +396,7 @@ Public Class frmuseremployee
         Filter_Record()
         If Dt_Filter_Record.Rows.Count > 0 Then
             RaiseEvent _GetSelectedEmp(Dt_Filter_Record)
-            Me.Dispose()
+            Me.Close()
         Else
             MessageBox.Show("Please select Employee !", "Employee not select  ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
@@ -477,7 +477,7 @@ Public Class frmuseremployee
         Filter_Record()
         If Dt_Filter_Record.Rows.Count > 0 Then
             RaiseEvent _GetSelectedEmp(Dt_Filter_Record)
-            Me.Dispose()
+            Me.Close()
         Else
             MessageBox.Show("Please select Employee !", "Employee not select  ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
