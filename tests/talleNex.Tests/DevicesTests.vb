@@ -1,7 +1,8 @@
 ' The punch-download job on a stand-in ZKTeco terminal (stubs/zkemkeeper over stubs/DeviceFile):
-' mZKteco connects and reads the log into the tables of frmPunchDownload, which its Access save
-' path stages and moves into Tran_DeviceAttRec of a new database.
+' frmPunchDownload lists the device, mZKteco connects and reads the log into the form's tables, and
+' its Access save path stages them and moves them into Tran_DeviceAttRec of a new database.
 Imports System.Data.OleDb
+Imports System.Drawing
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports BCLWorkforce
@@ -22,7 +23,7 @@ Public Class DevicesTests
             "punch|101|2024-03-04 18:05:00|1|1|1"})
         Environment.SetEnvironmentVariable("TALLENEX_DEVICE_FILE", deviceFile)
 
-        ' A new database as frmDdConfig makes it, and two employees holding cards 101 and 102.
+        ' A new database as frmDdConfig makes it, two employees holding cards 101 and 102, and the terminal.
         G_ConString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "att.mdb") & ";Jet OLEDB:Engine Type=5;"
         Call New ADOX.Catalog().Create(G_ConString)
         CreatetableAccess()
@@ -34,28 +35,37 @@ Public Class DevicesTests
                 "insert into emp_common_master (id,name,tag_type) values (92,'Clerk','designation')",
                 "insert into category_master_tra (id,name,applicable_date,rule_id,disp_pos,applied,rule_name,att_start_date) values (91,'Staff',#2024-01-01#,1,1,1,'rule',#2024-01-01#)",
                 "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (1,'E1','Asha','K',1,91,91,92,91,'101',1)",
-                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (2,'E2','Ravi','M',1,91,91,92,91,'102',1)"}
+                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id) values (2,'E2','Ravi','M',1,91,91,92,91,'102',1)",
+                "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_WorkingStat,Product,Brand,BIndex,IsCloud) values (2,'2','Gate','91','IN/OUT','NETWORK','Finger','127.0.0.1',4370,0,0,0,'ONLINE','K40','ZKTeco',2,0)"}
                 Call New OleDbCommand(sql, c).ExecuteNonQuery()
             Next
         End Using
 
-        ' The download of frmPunchDownload.DownloadAll_DeviceRecord for a ZKTeco device (BIndex 2).
+        ' The form lists the device at load (Fill_DeviceInfo); btnDownload_Click reads the employees,
+        ' builds the punch tables and downloads the ticked devices (DownloadAll_DeviceRecord).
+        ' The theme colours that the main window sets at its load (TimeMain1_Load).
+        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        gGridRowColor = Color.White : gGridRowAltColor = Color.FromArgb(255, 255, 128)
         Dim form As New frmPunchDownload("ACCESS")
+        form.Show()
+        CType(form.Controls.Find("dtpFrom", True)(0), DateTimePicker).Value = #3/1/2024#
+        CType(form.Controls.Find("dtpTo", True)(0), DateTimePicker).Value = #3/31/2024#
         Dim own As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-        GetType(frmPunchDownload).GetMethod("Grid_Dataset", own).Invoke(form, Nothing)
-        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", own).GetValue(form)
-        Dim employees As DataSet
+        Dim devices As DataTable = GetType(frmPunchDownload).GetField("Dt_Device", own).GetValue(form)
+        devices.Select("Dev_Name='Gate'")(0)("chk") = 1
         Using d As New BCLDevice(G_ConString, 0, "ACCESS")
-            employees = d.GetDeviceEmployee("ACCESS")
+            GetType(frmPunchDownload).GetField("Ds_Emp", own).SetValue(form, d.GetDeviceEmployee("ACCESS"))
         End Using
-        Dim logCount As Integer
-        Assert.True(mZKteco.Connect_Zkeeper("1", "127.0.0.1", "NETWORK", 4370, 0, 0, 0, 0))
-        Assert.NotEqual(0, mZKteco.DownloadPunch_Zkeeper("1", "IN/OUT", "", False, #3/1/2024#, #3/31/2024#, grid, employees, "Finger", logCount, New Label()))
-        mZKteco.axCZKEM1.Disconnect()
-        Assert.Equal(3, logCount)
+        GetType(frmPunchDownload).GetMethod("Grid_Dataset", own).Invoke(form, Nothing)
+        GetType(frmPunchDownload).GetField("intLogCount", own).SetValue(form, 0)
+        GetType(frmPunchDownload).GetMethod("DownloadAll_DeviceRecord", own).Invoke(form, {devices.DefaultView.ToTable().Copy()})
+        Assert.Equal(3, GetType(frmPunchDownload).GetField("intLogCount", own).GetValue(form))
+        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", own).GetValue(form)
+        form.Close()
 
         ' The Access save of btnDownload_Click: a staging copy of Tran_DeviceAttRec, then InsertAttendance.
         Dim staging As String = Create_RandomTableName()
+        Drop_Table(staging, "ACCESS")
         Using d As New BCLDevice(G_ConString, 0, "ACCESS")
             d.DeleteBackup("select * into " & staging & " from Tran_DeviceAttRec where 1=2", "ACCESS")
             Assert.Equal(3, d.BulkRecordInsert(grid.Tables("Tbl_Punch"), staging, "ACCESS"))
@@ -68,6 +78,6 @@ Public Class DevicesTests
         End Using
         Assert.Equal(3, rows.Rows.Count)
         Dim seen = rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("Emp_id"), r("Card_Number"), CDate(r("Att_PunchRecDate")).ToString("yyyy-MM-dd HH:mm"), r("Dev_Id"), r("Dev_Verify"))).ToArray()
-        Assert.Equal({"1|101|2024-03-04 09:02|1|Fp", "2|102|2024-03-04 09:10|1|Card", "1|101|2024-03-04 18:05|1|Fp"}, seen)
+        Assert.Equal({"1|101|2024-03-04 09:02|2|Fp", "2|102|2024-03-04 09:10|2|Card", "1|101|2024-03-04 18:05|2|Fp"}, seen)
     End Sub
 End Class
