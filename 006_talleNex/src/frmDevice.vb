@@ -134,9 +134,10 @@ Public Class frmDevice
 
                 If AddDevice() Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ' Disposing closes the form only after a successful save. On failure the form
-                    ' stays open with the entered values.
-                    Me.Dispose()
+                    ' The form closes only after a successful save. On failure it stays open with
+                    ' the entered values. Closing, not disposing, ends the dialog, so the forms that
+                    ' ShowDialog disabled are enabled again (under Mono only FormClosed does that).
+                    Me.Close()
                 Else
                     MessageBox.Show("Error Saving !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
@@ -149,7 +150,7 @@ Public Class frmDevice
             End If
             If UpdateDevice() Then
                 MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Me.Dispose()
+                Me.Close()
             Else
                 MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
@@ -523,7 +524,7 @@ Public Class frmDevice
         Fill_Category(strBrand)
     End Sub
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cboDirection_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
