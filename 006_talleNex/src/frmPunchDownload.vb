@@ -632,8 +632,10 @@ Public Class frmPunchDownload
                 Exit Sub
             Else
                 blnDownload = True
-                ' The form is disposed before the home screen is shown.
-                Me.Dispose()
+                ' The form is closed before the home screen is shown. Closing, not disposing,
+                ' ends a dialog so that the forms ShowDialog disabled are enabled again (under
+                ' Mono only FormClosed does that); shown inside the main window, it is disposed.
+                Me.Close()
                 myStartupForm.MYHome()
             End If
         Catch ex As Exception
