@@ -134,8 +134,9 @@ Public Class frmDevice
 
                 If AddDevice() Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    ' Disposing closes the form only after a successful save. On failure the form
-                    ' stays open with the entered values.
+                    ' The form closes only after a successful save. On failure it stays open with
+                    ' the entered values. Closing, not disposing, ends the dialog, so the forms that
+                    ' ShowDialog disabled are enabled again (under Mono only FormClosed does that).
                     Me.Close()
                 Else
                     MessageBox.Show("Error Saving !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
