@@ -18,6 +18,9 @@ Namespace Global.System.Data.OleDb
             "sum", "count", "first", "last", "min", "max", "avg"}
         Private Shared ReadOnly TextTypes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
             "TEXT", "MEMO", "CHAR", "VARCHAR", "NCHAR", "NVARCHAR", "NTEXT", "LONGTEXT", "STRING", "LONGCHAR"}
+        ' MSysObjects (made by OleDbConnection.Open) notes when each table was created, and forgets dropped ones.
+        Friend Const Created As String = "INSERT INTO MSysObjects (Name, DateCreate) SELECT name, datetime('now', 'localtime') FROM sqlite_master WHERE type = 'table' AND name NOT IN (SELECT Name FROM MSysObjects)"
+        Friend Const Dropped As String = "DELETE FROM MSysObjects WHERE Name NOT IN (SELECT name FROM sqlite_master)"
 
         ''' <summary>The SQLite statements for one Jet statement, run in order. Parameters become
         ''' @p1, @p2 ... in order of first appearance of their names.</summary>
@@ -51,6 +54,8 @@ Namespace Global.System.Data.OleDb
                     If t.Count > 3 AndAlso t(1).ToUpperInvariant() = "TABLE" Then Return CreateTable(t)
                 Case "ALTER"
                     If t.Count > 4 AndAlso t(3).ToUpperInvariant() = "ADD" Then Return AlterAdd(t)
+                Case "DROP"
+                    If Up(t, 1) = "TABLE" Then Return New List(Of String) From {Join(t), Dropped}
             End Select
             Return New List(Of String) From {Join(t)}
         End Function
@@ -419,7 +424,7 @@ Namespace Global.System.Data.OleDb
                     cols.Add("[" & name & "] " & decl)
                 Next
             End Using
-            Return New List(Of String) From {"CREATE TABLE " & table & " (" & String.Join(", ", cols) & ")", "INSERT INTO " & table & " " & sel}
+            Return New List(Of String) From {"CREATE TABLE " & table & " (" & String.Join(", ", cols) & ")", Created, "INSERT INTO " & table & " " & sel}
         End Function
 
         ''' <summary>DELETE a.* FROM a INNER JOIN b ... deletes the rows of a that the join selects.</summary>
@@ -609,6 +614,7 @@ Namespace Global.System.Data.OleDb
             Next
             r.AddRange(Slice(t, close, t.Count - 1))
             extra.Insert(0, Join(r))
+            extra.Add(Created)
             Return extra
         End Function
 

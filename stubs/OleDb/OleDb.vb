@@ -84,13 +84,16 @@ Namespace Global.System.Data.OleDb
         End Property
         Public Overrides ReadOnly Property DataSource As String
             Get
-                Dim b As New DbConnectionStringBuilder()
-                b.ConnectionString = strConnection
-                Dim v As Object = Nothing
-                If b.TryGetValue("Data Source", v) Then Return CStr(v)
-                Return ""
+                Return Setting("Data Source")
             End Get
         End Property
+        Private Function Setting(ByVal key As String) As String
+            Dim b As New DbConnectionStringBuilder()
+            b.ConnectionString = strConnection
+            Dim v As Object = Nothing
+            If b.TryGetValue(key, v) Then Return CStr(v)
+            Return ""
+        End Function
         Public Overrides ReadOnly Property Database As String
             Get
                 Return ""
@@ -113,18 +116,22 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
-        ''' <summary>The file must exist, as with Jet; ADOX.Catalog.Create makes a new one.</summary>
+        ''' <summary>The file must exist, as with Jet; ADOX.Catalog.Create makes a new one. A workbook
+        ''' (Extended Properties naming Excel) is read into a database in memory (JetExcel.vb).
+        ''' MSysObjects keeps the time the stand-in created each table, as Jet's keeps DateCreate.</summary>
         Public Overrides Sub Open()
             If State = ConnectionState.Open Then Throw New InvalidOperationException("The connection is already open.")
-            Dim path As String = DataSource
+            Dim path As String = DataSource.Trim()
             If IO.Path.DirectorySeparatorChar = "/"c Then path = path.Replace("\"c, "/"c)
             If path = "" OrElse Not File.Exists(path) Then Throw New OleDbException("Could not find file '" & DataSource & "'.")
+            Dim excel As Boolean = Setting("Extended Properties").IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0
             Try
-                Inner = New SqliteConnection("Data Source=" & path & ";Default Timeout=30")
+                Inner = New SqliteConnection("Data Source=" & If(excel, ":memory:", path & ";Default Timeout=30"))
                 Inner.Open()
-                Using c As New SqliteCommand("PRAGMA foreign_keys=ON", Inner)
+                Using c As New SqliteCommand("PRAGMA foreign_keys=ON; CREATE TABLE IF NOT EXISTS MSysObjects (Name text PRIMARY KEY COLLATE NOCASE, DateCreate datetime)", Inner)
                     c.ExecuteNonQuery()
                 End Using
+                If excel Then JetExcel.Load(Inner, path, Setting("Extended Properties"))
             Catch ex As Exception
                 Inner = Nothing
                 Throw OleDbException.From(ex)
@@ -165,7 +172,7 @@ Namespace Global.System.Data.OleDb
             Return CreateCommand()
         End Function
 
-        ''' <summary>Tables: TABLE_NAME and TABLE_TYPE (TABLE or VIEW); Columns: TABLE_NAME,
+        ''' <summary>Tables: TABLE_NAME, TABLE_TYPE (TABLE or VIEW) and DATE_CREATED; Columns: TABLE_NAME,
         ''' COLUMN_NAME, ORDINAL_POSITION (from 1), DATA_TYPE and IS_NULLABLE. The third restriction
         ''' is the table name, compared without case.</summary>
         Public Function GetOleDbSchemaTable(ByVal schema As Guid, ByVal restrictions As Object()) As DataTable
@@ -176,7 +183,8 @@ Namespace Global.System.Data.OleDb
                 dt.Columns.Add(c, GetType(String))
             Next
             Dim tables As New DataTable()
-            Using c As New SqliteCommand("SELECT name, upper(type) FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%' AND (@t IS NULL OR name = @t COLLATE NOCASE) ORDER BY name", Inner)
+            Using c As New SqliteCommand("SELECT m.name, upper(m.type), o.DateCreate FROM sqlite_master m LEFT JOIN MSysObjects o ON o.Name = m.name " &
+                                         "WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite%' AND m.name <> 'MSysObjects' AND (@t IS NULL OR m.name = @t COLLATE NOCASE) ORDER BY m.name", Inner)
                 c.Parameters.Add(New SqliteParameter("@t", If(tableName, CObj(DBNull.Value))))
                 tables.Load(c.ExecuteReader())
             End Using
@@ -196,11 +204,16 @@ Namespace Global.System.Data.OleDb
                 Next
             Else
                 dt.Columns.Add("TABLE_TYPE", GetType(String))
+                dt.Columns.Add("DATE_CREATED", GetType(Date))
                 For Each t As DataRow In tables.Rows
-                    dt.Rows.Add(Nothing, Nothing, t(0), t(1))
+                    Dim created = JetValue.AsDate(t(2))
+                    dt.Rows.Add(Nothing, Nothing, t(0), t(1), If(created.HasValue, CObj(created.Value), DBNull.Value))
                 Next
             End If
             Return dt
+        End Function
+        Public Overrides Function GetSchema(ByVal collectionName As String) As DataTable
+            Return GetSchema(collectionName, Nothing)
         End Function
         Public Overrides Function GetSchema(ByVal collectionName As String, ByVal restrictionValues As String()) As DataTable
             If String.Equals(collectionName, "Columns", StringComparison.OrdinalIgnoreCase) Then Return GetOleDbSchemaTable(OleDbSchemaGuid.Columns, restrictionValues)
@@ -532,7 +545,9 @@ Namespace Global.System.Data.OleDb
                 Dim n As Integer = 0
                 For Each s As String In Statements()
                     Using c = Sqlite(s)
-                        n = c.ExecuteNonQuery()
+                        Dim k As Integer = c.ExecuteNonQuery()
+                        ' The count is the statement's own, not that of the note in MSysObjects.
+                        If s <> JetSql.Created AndAlso s <> JetSql.Dropped Then n = k
                     End Using
                 Next
                 Return n

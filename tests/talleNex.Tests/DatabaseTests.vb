@@ -204,4 +204,47 @@ Public Class DatabaseTests
             Assert.Equal("Last", r.Rows(0)("week_no"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Login_DropsTheStagingTablesOfEarlierDaysOnly()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "select employee_id as emp_id into Emp_Selected_Random1 from employees",
+                "create table Emp_Selected_Random2 (emp_id number)")
+        ' Random1 as if made yesterday: Jet's MSysObjects keeps when each table was created.
+        Execute(cs, "update MSysObjects set DateCreate = #" & Now.AddDays(-1).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "# where Name = 'Emp_Selected_Random1'")
+        ' As TimeMain1 does after every login.
+        Using m As New BCLCommonMaster(cs, "DROP_EMP_SELECTED", "ACCESS", 1)
+            Assert.True(m.DML_Punch("", "01/01/1900", "01/01/1900", "ACCESS", 0))
+        End Using
+        Assert.False(ModMain.TableExist("Emp_Selected_Random1", cs, "ACCESS"))
+        Assert.True(ModMain.TableExist("Emp_Selected_Random2", cs, "ACCESS"))
+    End Sub
+
+    <Fact>
+    Public Sub LeaveEntryWorkbook_IsReadWithItsHeadersAndRowsThatHaveACode()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "leave_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        Using package As New OfficeOpenXml.ExcelPackage(New IO.FileInfo(path))
+            Dim sheet = package.Workbook.Worksheets.Add("Leave")
+            Dim cells = {New Object() {"Employee Name", "Employee Code", "Leave Type", "Leave From", "Leave Till", "Duration", "Approved By", "Reason", "Remarks"},
+                         New Object() {"Asha", 7, "CL", "05/03/2024", "06/03/2024", "Full Day", "Admin", "Fever", "ok"},
+                         New Object() {"Blank", Nothing, "CL", "07/03/2024", "07/03/2024", "Half Day", "Admin", "", ""},
+                         New Object() {"Ravi", 12, "EL", "11/03/2024", "11/03/2024", "Half Day", "Admin", "Trip", ""}}
+            For r As Integer = 0 To cells.Length - 1
+                For c As Integer = 0 To 8
+                    sheet.Cells(r + 1, c + 1).Value = cells(r)(c)
+                Next
+            Next
+            package.Save()
+        End Using
+        ' As frmImportEmpLeaveEntry reads the workbook that the user picks.
+        Dim ds As New DataSet(), message As String = ""
+        Using m As New BCLCommonMaster(NewDatabase(), "IMPORT_EMP_LEAVE_ENTRY", "ACCESS", 1)
+            Assert.True(m.func_GetExlData(path, ds, message), message)
+        End Using
+        Dim t = ds.Tables(0)
+        Assert.Equal(9, t.Columns.Count)
+        Assert.Equal({"7", "12"}, t.Rows.Cast(Of DataRow)().Select(Function(r) r("Employee Code")).ToArray())
+        Assert.Equal({"05/03/2024", "Half Day"}, {t.Rows(0)("Leave From"), t.Rows(1)("Duration")})
+        IO.File.Delete(path)
+    End Sub
 End Class
