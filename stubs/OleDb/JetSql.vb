@@ -38,6 +38,7 @@ Namespace Global.System.Data.OleDb
                 End If
             Next
             If names.Count > paramCount Then Throw New OleDbException("No value given for one or more required parameters.")
+            InnerAliases(t)
             Rewrite(t)
             If t.Count = 0 Then Return New List(Of String) From {""}
             Select Case t(0).ToUpperInvariant()
@@ -46,6 +47,18 @@ Namespace Global.System.Data.OleDb
                 Case "SELECT"
                     Dim into As Integer = FindTop(t, "INTO", 1)
                     If into > 0 Then Return MakeTable(t, into, cmd)
+                Case "INSERT"
+                    ' INSERT INTO t SELECT ... fills the fields of the select's names, as Jet does.
+                    If Up(t, 1) = "INTO" AndAlso Up(t, 3) = "SELECT" Then
+                        Dim cols As New List(Of String)
+                        Using c = cmd.Sqlite(Join(Slice(t, 3, t.Count - 1))), r = c.ExecuteReader(CommandBehavior.SchemaOnly)
+                            For i As Integer = 0 To r.FieldCount - 1
+                                cols.Add(If(cols.Count = 0, "(", ",") & "[" & r.GetName(i) & "]")
+                            Next
+                        End Using
+                        t.InsertRange(3, cols)
+                        t.Insert(3 + cols.Count, ")")
+                    End If
                 Case "DELETE"
                     Return New List(Of String) From {Join(Delete(t))}
                 Case "UPDATE"
@@ -390,6 +403,107 @@ Namespace Global.System.Data.OleDb
 #End Region
 
 #Region "Statements"
+        ''' <summary>Qualified names whose qualifier is not in scope at their level, as the program's
+        ''' outer queries name the aliases inside their derived tables. In an ORDER BY such a name is
+        ''' the output column of that name; elsewhere it is the column of the derived table that
+        ''' holds the alias. Both as in Jet.</summary>
+        Private Shared Sub InnerAliases(ByVal t As List(Of String))
+            Dim s As Integer = -1
+            Do
+                s = t.FindIndex(s + 1, Function(w) w.Equals("SELECT", StringComparison.OrdinalIgnoreCase))
+                If s < 0 Then Exit Do
+                Dim fromAt As Integer = FindTop(t, "FROM", s + 1), fromEnd As Integer
+                If fromAt < 0 Then Continue Do
+                Dim derived As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                Dim scope = FromScope(t, fromAt, fromEnd, derived)
+                Dim levelEnd As Integer = EndOfLevel(t, s)
+                ' The names that the subqueries of this select define for themselves.
+                Dim inner As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+                For n As Integer = s + 1 To levelEnd - 1
+                    If (n < fromAt OrElse n >= fromEnd) AndAlso Up(t, n) = "SELECT" AndAlso FindTop(t, "FROM", n + 1) > 0 Then inner.UnionWith(FromScope(t, FindTop(t, "FROM", n + 1), 0, Nothing))
+                Next
+                Dim orderAt As Integer = FindTop(t, "ORDER", fromEnd)
+                If FindTop(t, "UNION", s + 1) >= 0 OrElse (s > 0 AndAlso Up(t, s - 1).StartsWith("UNION")) OrElse Up(t, s - 2) = "UNION" Then orderAt = -1
+                Dim into As Integer = FindTop(t, "INTO", s + 1)
+                Dim first As Integer = s + If(Up(t, s + 1).StartsWith("DISTINCT"), 2, 1)
+                If Up(t, first) = "TOP" Then first += 2
+                Dim items = SplitTop(Slice(t, first, If(into > 0 AndAlso into < fromAt, into, fromAt) - 1))
+                Dim j As Integer = s + 1
+                While j + 2 < levelEnd
+                    If j = fromAt Then
+                        j = fromEnd
+                        Continue While
+                    End If
+                    Dim q As String = Unbracket(t(j))
+                    If IsName(t(j)) AndAlso t(j + 1) = "." AndAlso IsName(t(j + 2)) AndAlso t(j - 1) <> "." AndAlso Not scope.Contains(q) AndAlso Not inner.Contains(q) Then
+                        Dim expr = If(orderAt > 0 AndAlso j > orderAt, OutputColumn(items, Unbracket(t(j + 2))), Nothing)
+                        If expr IsNot Nothing Then
+                            t.RemoveRange(j, 3)
+                            t.InsertRange(j, expr)
+                            levelEnd += expr.Count - 3
+                            j += expr.Count - 1
+                        ElseIf derived.ContainsKey(q) Then
+                            t(j) = derived(q)
+                        End If
+                    End If
+                    j += 1
+                End While
+            Loop
+        End Sub
+
+        ''' <summary>The index of the ) that closes the level of s, or the end.</summary>
+        Private Shared Function EndOfLevel(ByVal t As IList(Of String), ByVal s As Integer) As Integer
+            Dim d As Integer = 0
+            For i As Integer = s To t.Count - 1
+                If t(i) = "(" Then d += 1
+                If t(i) = ")" Then d -= 1
+                If d < 0 Then Return i
+            Next
+            Return t.Count
+        End Function
+
+        ''' <summary>The tables and aliases of the FROM clause at fromAt, not those inside its
+        ''' subqueries; derived gets the names in scope inside each derived table, with its alias.</summary>
+        Private Shared Function FromScope(ByVal t As List(Of String), ByVal fromAt As Integer, ByRef fromEnd As Integer, ByVal derived As Dictionary(Of String, String)) As HashSet(Of String)
+            fromEnd = EndOfLevel(t, fromAt)
+            For Each w In {"WHERE", "GROUP", "HAVING", "ORDER", "UNION"}
+                Dim k As Integer = FindTop(t, w, fromAt)
+                If k > 0 AndAlso k < fromEnd Then fromEnd = k
+            Next
+            Dim scope As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            For i As Integer = fromAt + 1 To fromEnd - 1
+                If t(i) = "(" AndAlso Up(t, i + 1) = "SELECT" Then
+                    Dim m As Integer = Match(t, i), innerFrom As Integer = FindTop(t, "FROM", i + 2)
+                    Dim a As Integer = m + If(Up(t, m + 1) = "AS", 2, 1)
+                    If derived IsNot Nothing AndAlso innerFrom > 0 AndAlso a < fromEnd AndAlso IsName(t(a)) Then
+                        For Each n In FromScope(t, innerFrom, 0, Nothing)
+                            derived(n) = t(a)
+                        Next
+                    End If
+                    i = m
+                ElseIf IsName(t(i)) Then
+                    scope.Add(Unbracket(t(i)))
+                End If
+            Next
+            Return scope
+        End Function
+
+        ''' <summary>The expression of the output column named col, or Nothing.</summary>
+        Private Shared Function OutputColumn(ByVal items As List(Of List(Of String)), ByVal col As String) As List(Of String)
+            For Each item In items
+                Dim asAt As Integer = FindTop(item, "AS", 0)
+                If Not Unbracket(item(item.Count - 1)).Equals(col, StringComparison.OrdinalIgnoreCase) OrElse
+                   (asAt < 0 AndAlso item.Count > 1 AndAlso item(item.Count - 2) <> ".") Then Continue For
+                Dim expr As New List(Of String)(If(asAt > 0, Slice(item, 0, asAt - 1), item))
+                If expr.Count > 1 AndAlso Not (expr.Count = 3 AndAlso expr(1) = ".") Then
+                    expr.Insert(0, "(")
+                    expr.Add(")")
+                End If
+                Return expr
+            Next
+            Return Nothing
+        End Function
+
         ''' <summary>SELECT ... INTO t: the table takes the declared types of the columns, and
         ''' datetime, double or text for computed ones, from the values the select returns.</summary>
         Private Shared Function MakeTable(ByVal t As List(Of String), ByVal into As Integer, ByVal cmd As OleDbCommand) As List(Of String)

@@ -674,7 +674,7 @@ Namespace Global.System.Data.OleDb
             For i As Integer = 0 To Math.Min(st.Rows.Count, types.Length) - 1
                 st.Rows(i)("DataType") = types(i)
                 ' A counter is filled by SQLite: the command builder leaves it out of its INSERT.
-                If String.Equals(CStr(st.Rows(i)("DataTypeName")), "counter", StringComparison.OrdinalIgnoreCase) Then st.Rows(i)("IsAutoIncrement") = True
+                If String.Equals(TryCast(st.Rows(i)("DataTypeName"), String), "counter", StringComparison.OrdinalIgnoreCase) Then st.Rows(i)("IsAutoIncrement") = True
             Next
             Return st
         End Function

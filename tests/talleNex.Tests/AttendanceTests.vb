@@ -1,0 +1,33 @@
+' The attendance-process job on the Access database: frmPunchDownload's "Process attendance" (Yes)
+' hands the downloaded employees to DalModuleFunction.Attendance_Process_All, which turns the
+' punches of Tran_DeviceAttRec into the daily rows of FinalDay_Attendance.
+Imports System.Reflection
+Imports talleNex
+
+Public Class AttendanceTests
+    <Fact>
+    Public Sub ProcessAttendance_TurnsTheDaysPunchesIntoInAndOutTimes()
+        Dim cs As String = NewDatabase()
+        ' Two employees of the default category, shift and groups, and their punches of one Monday.
+        Dim emp As String = "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,holiday_group,leave_group,autoshift_alwd,join_date,left_date,is_active) values ({0},'E{0}','Emp{0}',1,1,1,2,3,1,'10{0}',1,25,0,0,'No',#01/01/2020#,#01/01/1900#,1)"
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,{0},'10{0}',#03/05/2024#,#03/04/2024 {1}#,'1',1,'IN/OUT',#03/04/2024 {1}#,'Fp','D','A',0,1,1)"
+        Execute(cs, String.Format(emp, 1), String.Format(emp, 2),
+                String.Format(punch, 1, "09:02"), String.Format(punch, 1, "13:30"), String.Format(punch, 1, "18:05"),
+                String.Format(punch, 2, "10:10"), String.Format(punch, 2, "17:45"))
+
+        ' The employees and the period of the downloaded punches, as the form keeps them.
+        Dim form As New frmPunchDownload("ACCESS")
+        Dim own As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        GetType(frmPunchDownload).GetMethod("Grid_Dataset", own).Invoke(form, Nothing)
+        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", own).GetValue(form)
+        For Each id As Integer In {1, 2}
+            grid.Tables("Emp_Punch").Rows.Add("E" & id, "10" & id, "Emp" & id, "Delhi", "Default Dept.", "Default Desig.", #3/4/2024 9:00:00 AM#, id, 1, #3/4/2024#, #3/4/2024#)
+        Next
+        GetType(frmPunchDownload).GetMethod("Attendance_Process_All", own).Invoke(form, Nothing)
+        form.Dispose()
+
+        ' The first and last punch of the day, the minutes between, and late and early against the 10:00-18:30 shift.
+        Dim days = Query(cs, "select emp_id, in_time, out_time, tot_min, shift_late_minute, early_dep_minute, work_id from finalday_attendance where att_month=#03/04/2024# order by emp_id")
+        Assert.Equal({"1|09:02|18:05|543|-58|25|1005", "2|10:10|17:45|455|10|45|1005"}, days.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("emp_id"), CDate(r("in_time")).ToString("HH:mm"), CDate(r("out_time")).ToString("HH:mm"), r("tot_min"), r("shift_late_minute"), r("early_dep_minute"), r("work_id"))).ToArray())
+    End Sub
+End Class
