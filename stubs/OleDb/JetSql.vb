@@ -417,6 +417,10 @@ Namespace Global.System.Data.OleDb
                 Dim derived As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
                 Dim scope = FromScope(t, fromAt, fromEnd, derived)
                 Dim levelEnd As Integer = EndOfLevel(t, s)
+                ' A correlated name of an enclosing select is in scope too.
+                For p As Integer = 0 To s - 1
+                    If Up(t, p) = "SELECT" AndAlso EndOfLevel(t, p) > s AndAlso FindTop(t, "FROM", p + 1) > 0 Then scope.UnionWith(FromScope(t, FindTop(t, "FROM", p + 1), 0, Nothing))
+                Next
                 ' The names that the subqueries of this select define for themselves.
                 Dim inner As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
                 For n As Integer = s + 1 To levelEnd - 1

@@ -223,7 +223,7 @@ Namespace Global.System.Data.OleDb
 
     Public NotInheritable Class OleDbTransaction
         Inherits DbTransaction
-        Private ReadOnly conn As OleDbConnection
+        Private conn As OleDbConnection   ' Nothing once committed or rolled back
         Friend ReadOnly Inner As SqliteTransaction
         Friend Sub New(ByVal connection As OleDbConnection, ByVal tx As SqliteTransaction)
             conn = connection
@@ -247,6 +247,7 @@ Namespace Global.System.Data.OleDb
         Public Overrides Sub Commit()
             Try
                 Inner.Commit()
+                conn = Nothing
             Catch ex As Exception
                 Throw OleDbException.From(ex)
             End Try
@@ -254,6 +255,7 @@ Namespace Global.System.Data.OleDb
         Public Overrides Sub Rollback()
             Try
                 Inner.Rollback()
+                conn = Nothing
             Catch ex As Exception
                 Throw OleDbException.From(ex)
             End Try
