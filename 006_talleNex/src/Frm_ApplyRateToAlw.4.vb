@@ -73,7 +73,7 @@ Partial Public Class Frm_ApplyRateToAlw
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' The form is disposed before the home screen is shown.
+        ' The form is closed before the home screen is shown.
         Me.Close()
         myStartupForm.MYHome()
     End Sub
@@ -237,7 +237,7 @@ Partial Public Class Frm_ApplyRateToAlw
     End Sub
 
     ''' <summary>
-    ''' The form is disposed only after a confirmed and successful save. On failure it stays open so
+    ''' The form is closed only after a confirmed and successful save. On failure it stays open so
     ''' the user can retry.
     ''' </summary>
     Private Sub btn_ApplyEmp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_ApplyEmp.Click

@@ -330,7 +330,7 @@ Partial Public Class Frm_EmpTransfer
 
                     If AddEmployeeStatus() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ' The form is disposed only after a successful save; on failure it stays
+                        ' The form is closed only after a successful save; on failure it stays
                         ' open with the selections kept.
                         Me.Close()
                     Else

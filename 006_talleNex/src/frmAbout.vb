@@ -32,7 +32,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub btn_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close.Click
-        ' Disposing closes this form before control returns to the home screen.
+        ' This form is closed before control returns to the home screen.
         Me.Close()
         myStartupForm.MYHome()
     End Sub

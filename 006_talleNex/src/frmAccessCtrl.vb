@@ -444,7 +444,7 @@ Public Class frmAccessCtrl
     End Sub
 
     Private Sub btnExit_Click(sender As System.Object, e As System.EventArgs) Handles btnExit.Click
-        ' The form is disposed before MYHome shows the home screen.
+        ' The form is closed before MYHome shows the home screen.
         Me.Close()
         myStartupForm.MYHome()
     End Sub

@@ -461,7 +461,7 @@ ByVal e As System.EventArgs) Handles Me.Resize
         End Try
     End Sub
     ''' <summary>
-    ''' The form is disposed before MYHome runs, so nothing after Dispose may touch this form's
+    ''' The form is closed before MYHome runs, so nothing after Close may touch this form's
     ''' controls.
     ''' </summary>
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click

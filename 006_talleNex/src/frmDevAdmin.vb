@@ -965,7 +965,7 @@ NoDevice:
             FK_DisConnect(1)
 
         End If
-        ' The form is disposed before control returns to the home screen.
+        ' The form is closed before control returns to the home screen.
         Me.Close()
         myStartupForm.MYHome()
     End Sub

@@ -636,7 +636,7 @@ Partial Public Class frmEmpFrmDevice
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
-            ' A Cancel caption only resets the screen. Any other caption disposes the form and
+            ' A Cancel caption only resets the screen. Any other caption closes the form and
             ' returns to the home screen.
             If btnExit.Text = "&Cancel" Then
                 btnDownload.Enabled = True

@@ -823,7 +823,7 @@ Public Class frmEmpUpDown
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' Exit disposes the form.
+        ' Exit closes the form.
         Me.Close()
     End Sub
 

@@ -451,7 +451,6 @@ Public Class frmGraphViewer
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' Disposing the form also closes it.
         Me.Close()
     End Sub
 

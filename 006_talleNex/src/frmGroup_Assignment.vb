@@ -445,7 +445,7 @@ Public Class frmGroup_Assignment
                         df.Dispose()
 
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ' Disposing closes the form once the save succeeds.
+                        ' The form closes once the save succeeds.
                         Me.Close()
 
                     Else

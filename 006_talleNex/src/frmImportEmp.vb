@@ -764,7 +764,7 @@ Public Class frmImportEmp
 #Region "Exit Button Click Event"
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' The form is disposed before the home screen is shown again.
+        ' The form is closed before the home screen is shown again.
         Me.Close()
         ModMain.myStartupForm.MYHome()
     End Sub

@@ -476,7 +476,7 @@ Public Class frmImportSalaryEmp
 
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' The form is disposed before the home screen is shown, so nothing on this form should be
+        ' The form is closed before the home screen is shown, so nothing on this form should be
         ' used after this line.
         Me.Close()
         myStartupForm.MYHome()

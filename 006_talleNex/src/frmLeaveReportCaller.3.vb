@@ -396,7 +396,7 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub btn_Exit_Click(sender As System.Object, e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed before the home screen is shown. Nothing on this form may be
+            ' The form is closed before the home screen is shown. Nothing on this form may be
             ' used after this line.
             Me.Close()
             myStartupForm.MYHome()

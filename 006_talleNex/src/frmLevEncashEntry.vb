@@ -615,9 +615,8 @@ Public Class frmLevEncashEntry
 
 
     'Function Called when Clicked on Exit Button
-    'Close and Dispose the Form
+    'Close the Form
     Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
-        ' Disposing also removes the form from the screen.
         Me.Close()
     End Sub
     'Initializing the form's value & Controls

@@ -78,7 +78,6 @@ Partial Public Class frmReportScheduler
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' Dispose follows Close so the form's resources are released at once.
             Me.Close()
             Me.Close()
 

@@ -320,7 +320,7 @@ Public Class frmReportsViewer
                         ' reports it before any report is shown.
                         If Condition6 = True And Condition4 = True Then
                             ' In export mode the report is never given to the viewer. After a
-                            ' successful save the form is disposed. If the save fails, the form
+                            ' successful save the form is closed. If the save fails, the form
                             ' stays open with an empty viewer.
                             If ExportPdfPayslip() Then
                                 df.Close()

@@ -264,7 +264,7 @@ Public Class frmWizard
                 Else
                     frmDevice.btnSave_Click(sender, e)
                     ' Finishing clears the global wizard-on flag before the wizard form is
-                    ' disposed.
+                    ' closed.
                     m_Variable.blnWizardOn = False
                     blnDevice = False
                     Me.Close()

@@ -169,7 +169,7 @@ Public Class frm_Adjustment
 
                         If InsertAdjust() Then
                             MessageBox.Show("Record Saved", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            ' The form is disposed only after a successful save. On failure it
+                            ' The form is closed only after a successful save. On failure it
                             ' stays open with the entries intact.
                             Me.Close()
                         End If

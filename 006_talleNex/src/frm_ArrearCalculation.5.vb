@@ -95,7 +95,7 @@ Partial Public Class frm_ArrearCalculation
 
 
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' The form is disposed before control returns to the home screen, so it must not be used
+        ' The form is closed before control returns to the home screen, so it must not be used
         ' after this line.
         Me.Close()
         myStartupForm.MYHome()

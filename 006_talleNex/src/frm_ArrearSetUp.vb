@@ -248,7 +248,6 @@ Public Class frm_ArrearSetUp
     End Function
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' Disposing closes the form. There is no separate Close call.
         Me.Close()
     End Sub
 

@@ -313,7 +313,7 @@ Public Class frm_BackupRestorePunch
                 Me.lbl_TotalFinger.Text = ""
 
             Else
-                ' The form is disposed before the home screen is shown.
+                ' The form is closed before the home screen is shown.
                 Me.Close()
                 myStartupForm.MYHome()
             End If

@@ -340,7 +340,7 @@ Partial Public Class frm_BulkUpdateEmp
 #Region "Exit Button Code"
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' Dispose closes and releases the form, but the handler keeps running, so the home
+            ' Close removes the form, but the handler keeps running, so the home
             ' screen is still shown after it.
             Me.Close()
             myStartupForm.MYHome()

@@ -456,7 +456,7 @@ Public Class frm_CoffEncash
     End Sub
 
     ''' <summary>
-    ''' Dispose closes the form after a successful save. On failure the form stays open.
+    ''' The form closes after a successful save. On failure the form stays open.
     ''' </summary>
     Private Sub btn_Save_Click(sender As Object, e As EventArgs) Handles btn_Save.Click
         Try

@@ -185,7 +185,7 @@ Public Class frm_CommonMaster
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' Dispose closes the form and releases its components. Both Exit and a successful save end
+        ' Close ends the form. Both Exit and a successful save end
         ' this way.
         Me.Close()
     End Sub

@@ -473,7 +473,7 @@ Public Class frm_Company
                     If AddCompany() = True Then
                         Add_CompRules()
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ' Disposing closes the form once the save succeeds.
+                        ' The form closes once the save succeeds.
                         Me.Close()
                     Else
                         MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -84,7 +84,7 @@ Partial Public Class frm_CustomReport_Caller
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed before MYHome runs; code after Dispose in this handler must not
+            ' The form is closed before MYHome runs; code after Close in this handler must not
             ' touch the form's controls.
             Me.Close()
             myStartupForm.MYHome()

@@ -467,7 +467,7 @@ Public Class frm_EmpReimbursement
                     blnReportAdded = Add_Update_ReimbTra()
                     If blnReportAdded Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), ModGeneral.GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ' The form is disposed right after a successful save.
+                        ' The form is closed right after a successful save.
                         Me.Close()
                     Else
                         MessageBox.Show("Error during Insert Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -200,7 +200,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed before the home screen is shown.
+            ' The form is closed before the home screen is shown.
             Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception

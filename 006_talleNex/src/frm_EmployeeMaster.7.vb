@@ -318,7 +318,7 @@ Partial Public Class frm_EmployeeMaster
                         Grp_Deduction.Enabled = True
                         Grp_Qualification.Enabled = True
                         Grp_Experience.Enabled = True
-                        ' Disposing closes the form once the save has succeeded. A failed add
+                        ' The form closes once the save has succeeded. A failed add
                         ' leaves the form open with no message here.
                         Me.Close()
                     End If

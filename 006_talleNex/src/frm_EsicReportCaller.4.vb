@@ -436,7 +436,7 @@ Partial Public Class frm_EsicReportCaller
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed before the home screen is shown, so its tables are not kept
+            ' The form is closed before the home screen is shown, so its tables are not kept
             ' alive behind it.
             Me.Close()
             myStartupForm.MYHome()

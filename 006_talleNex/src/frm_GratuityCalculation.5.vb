@@ -183,7 +183,7 @@ Partial Public Class frm_GratuityCalculation
 
     '// For Exit on Click Button
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' The form is disposed before the home screen is shown.
+        ' The form is closed before the home screen is shown.
         Me.Close()
         myStartupForm.MYHome()
     End Sub

@@ -148,7 +148,7 @@ Public Class frm_GratuityMaster
         End Using
     End Function
     ''' <summary>
-    ''' Disposing closes the form without saving.
+    ''' Closes the form without saving.
     ''' </summary>
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         'Close the Form no need for writing any code
@@ -178,7 +178,7 @@ Public Class frm_GratuityMaster
                 If Not blnWizardOn Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
-                ' The form is only disposed after a successful update. A failed update leaves it
+                ' The form is only closed after a successful update. A failed update leaves it
                 ' open with the values entered.
                 Me.Close()
             Else

@@ -334,7 +334,7 @@ Partial Public Class frm_LeaveGroup
 
             If blnNew Then
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                    ' Rules are added only after the group rows are written. The form is disposed
+                    ' Rules are added only after the group rows are written. The form is closed
                     ' once the success message is closed.
                     If AddLeaveGroup() Then
                         AddLeaveRule()

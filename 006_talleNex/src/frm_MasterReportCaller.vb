@@ -213,7 +213,7 @@ Public Class frm_MasterReportCaller
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed, then control returns to the start form.
+            ' The form is closed, then control returns to the start form.
             Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception

@@ -100,7 +100,7 @@ Public Class frm_PtApplicablState
 
             If AddPtStateList() Then
                 MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ' The form is disposed only after a successful save. On failure the user can
+                ' The form is closed only after a successful save. On failure the user can
                 ' retry.
                 Me.Close()
             End If

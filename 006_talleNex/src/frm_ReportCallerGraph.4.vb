@@ -254,7 +254,7 @@ Partial Public Class frm_ReportCallerGraph
     End Sub
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed before control returns to the home screen.
+            ' The form is closed before control returns to the home screen.
             Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception

@@ -88,7 +88,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
     Private Sub btn_Exit_Click_1(ByVal sender As Object, ByVal e As EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed before the home screen is shown.
+            ' The form is closed before the home screen is shown.
             Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception

@@ -57,7 +57,7 @@ Partial Public Class frm_ReportCallerPf
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed before MYHome is called. The call runs inside the same Try, so
+            ' The form is closed before MYHome is called. The call runs inside the same Try, so
             ' an error from either step is reported through ShowErrorMessage.
             Me.Close()
             myStartupForm.MYHome()

@@ -856,7 +856,7 @@ Public Class frm_ShiftReschedule
    
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Me.Close()
-        ' After the form is disposed, the home screen is shown again.
+        ' After the form is closed, the home screen is shown again.
         myStartupForm.MYHome()
     End Sub
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)

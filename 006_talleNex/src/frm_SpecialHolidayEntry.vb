@@ -106,7 +106,7 @@ Public Class frm_SpecialHolidayEntry
 #Region "Form Controls"
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnExit.Click
 
-        ' Disposing the form also closes it. The tables passed to the constructor are not disposed
+        ' The tables passed to the constructor are not disposed
         ' here.
         Me.Close()
 

@@ -178,7 +178,7 @@ Public Class frm_TemplateConfiq
 
                     If AddtTemplate() = True Then
                         MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ' Disposing closes the form only after a successful save.
+                        ' The form closes only after a successful save.
                         Me.Close()
                     Else
                         MessageBox.Show("Error Saving !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

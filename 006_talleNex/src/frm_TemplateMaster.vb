@@ -99,7 +99,6 @@ Public Class frm_TemplateMaster
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' Disposing the form closes it.
         Me.Close()
     End Sub
     Private Sub btn_tmView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_tmView.Click

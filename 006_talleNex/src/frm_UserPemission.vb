@@ -143,7 +143,7 @@ Public Class frm_UserPemission
     Public Const HT_CAPTION As Integer = &H2
 
     ''' <summary>
-    ''' Close then Dispose, the same order the save paths use.
+    ''' Closes the form, as the save paths do.
     ''' </summary>
     Private Sub btn_Exit_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
@@ -506,7 +506,7 @@ Public Class frm_UserPemission
                 If MessageBox.Show("Do You Wish To Save, User Permission Master", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     If AddUserPermission() Then
                         MessageBox.Show("User Permission Master Successfully Saved", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
-                        ' The form closes and is disposed only after a successful save. On failure
+                        ' The form closes only after a successful save. On failure
                         ' it stays open with the selections intact.
                         Me.Close()
                         Me.Close()

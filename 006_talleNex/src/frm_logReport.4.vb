@@ -37,7 +37,6 @@ Partial Public Class frm_logReport
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' Dispose follows Close because a form shown with ShowDialog is only hidden by Close.
             Me.Close()
             Me.Close()
         Catch ex As Exception

@@ -388,7 +388,7 @@ Public Class frmuseremployee
 
     ''' <summary>
     ''' The opener receives a table holding the chosen employee's row. The event is raised before
-    ''' Dispose, so handlers run while the form still exists.
+    ''' Close, so handlers run while the form is still open.
     ''' </summary>
     Public Event _GetSelectedEmp(ByVal dtTable As DataTable)
     Private Sub btnok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnok.Click
