@@ -148,10 +148,10 @@ Public Class UserApprover
         If DgvMain.RowCount = 0 Then Exit Sub
         Call Filter_Record()
         If Dt_Filter_Record.Rows.Count > 0 Then
-            ' The event is raised before Dispose so handlers receive the one-row table while the
-            ' form still exists.
+            ' The event is raised before Close so handlers receive the one-row table while the
+            ' form is still open.
             RaiseEvent _GetSelectedUser(Dt_Filter_Record)
-            Dispose()
+            Close()
         Else
             MessageBox.Show("Please select User !", "User not select  ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
@@ -164,7 +164,7 @@ Public Class UserApprover
         Call Filter_Record()
         If Dt_Filter_Record.Rows.Count > 0 Then
             RaiseEvent _GetSelectedUser(Dt_Filter_Record)
-            Dispose()
+            Close()
         Else
             MessageBox.Show("Please select User !", "User not select  ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If

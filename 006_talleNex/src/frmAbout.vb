@@ -23,7 +23,7 @@ Public Class frmAbout
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
-        Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

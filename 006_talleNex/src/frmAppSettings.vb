@@ -143,7 +143,7 @@ Public Class frmAppSettings
             RaiseEvent MyEvent("NO")
         End If
         ' The event is raised before Dispose, so handlers run while the form still exists.
-        Dispose()
+        Close()
         myStartupForm.MYHome()
 
     End Sub

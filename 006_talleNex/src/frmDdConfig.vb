@@ -193,7 +193,7 @@ Public Class frmDdConfig
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         If (MessageBox.Show("Are You Sure To Close....", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes) Then
-            Dispose()
+            Close()
             If Not (System.IO.File.Exists(G_AplPath + "\start_up.ini")) Then
                 Application.Exit()
             Else
@@ -526,7 +526,7 @@ Public Class frmDdConfig
                             End If
                         End If
                         MessageBox.Show("Database Settings Save Successfully...!", "Record saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Dispose()
+                        Close()
                     Else
                         MessageBox.Show("Sorry...! Database Settings not applied...!", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
@@ -640,7 +640,7 @@ Public Class frmDdConfig
                                 blnDbAppled = True
 
                             End If
-                            Dispose()
+                            Close()
                         Else
                             MessageBox.Show("Sorry...! Database Settings not applied...!", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
@@ -708,7 +708,7 @@ Public Class frmDdConfig
 
                             blnDbAppled = True
                         End If
-                        Dispose()
+                        Close()
                     Else
                         MessageBox.Show("Sorry...! Database Settings not applied...!", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If

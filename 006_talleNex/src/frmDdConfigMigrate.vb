@@ -191,7 +191,7 @@ Public Class frmDdConfigMigrate
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         If MessageBox.Show("Are You Sure To Close....", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Me.Close()
-            Me.Close()
+            Me.Dispose()
         End If
     End Sub
     Private Sub frmDdConfigMigrate_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

@@ -80,7 +80,7 @@ Public Class frmLevEncashEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Me.Close()
-                    Me.Close()
+                    Me.Dispose()
                     Exit Sub
                 End If
 
@@ -91,7 +91,7 @@ Public Class frmLevEncashEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Me.Close()
-                    Me.Close()
+                    Me.Dispose()
                     Exit Sub
                 End If
                 Fill_All_Combo()

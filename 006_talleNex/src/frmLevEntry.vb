@@ -127,7 +127,7 @@ Public Class frmLevEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Me.Close()
-                    Me.Close()
+                    Me.Dispose()
                     Exit Sub
                 End If
 
@@ -152,7 +152,7 @@ Public Class frmLevEntry
                 If Dt_EmpLeave_Taken.Rows.Count = 0 And blnNew = False Then
                     MessageBox.Show("No Record Found for Selected Employee ", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Me.Close()
-                    Me.Close()
+                    Me.Dispose()
                     Exit Sub
                 End If
 

@@ -186,7 +186,7 @@ Public Class frmOtConfig
                     ' returns False. The success message and Dispose need both to be True.
                     If AddOTConfig() And AddFormulaMaster() Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Dispose()
+                        Close()
                     End If
 
                 End If
@@ -202,7 +202,7 @@ Public Class frmOtConfig
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
 
-                    Dispose()
+                    Close()
                 Else
                     MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If

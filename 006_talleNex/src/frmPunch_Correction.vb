@@ -116,7 +116,7 @@ Public Class frmPunch_Correction
             ' With no device rows the form closes at once.
             If Dt_Device.Rows.Count = 0 Then
                 MessageBox.Show("Device Not Configured....", "Confirmation", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Dispose()
+                Close()
                 Exit Sub
             End If
             ' Raised while blnload is True, so ddl_punchType_SelectedIndexChanged does not reload
@@ -427,7 +427,7 @@ Public Class frmPunch_Correction
                     Exit Sub
                 End If
             ElseIf btn_Exit.Text = "E&xit" Then
-                Dispose()
+                Close()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

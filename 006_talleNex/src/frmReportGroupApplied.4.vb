@@ -138,7 +138,7 @@ Partial Public Class frmReportGroupApplied
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
             Me.Close()
-            Me.Close()
+            Me.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

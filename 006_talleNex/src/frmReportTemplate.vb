@@ -72,7 +72,7 @@ Public Class frmReportTemplate
                 Exit Sub
             End If
             
-            Dispose()
+            Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -164,7 +164,7 @@ Public Class frmReportTemplate
                     If AddTemplate() Then
                         If AddTemplateTrans() Then
                             MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Dispose()
+                            Close()
                         Else
                             Using objMas As New BCLCommonMaster(G_ConString, "DELETREPORT", strDatabaseType)
                                 objMas.DeleteMaster(intTemplateID.ToString(), Now.Date, 0, strDatabaseType)
@@ -179,7 +179,7 @@ Public Class frmReportTemplate
                     If updateTemplate() Then
                         If AddTemplateTrans() Then
                             MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                            Dispose()
+                            Close()
                         Else
                             Using objMas As New BCLCommonMaster(G_ConString, "DELETREPORT")
                                 objMas.DeleteMaster(intTemplateID.ToString())

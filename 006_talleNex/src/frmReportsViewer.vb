@@ -104,7 +104,7 @@ Public Class frmReportsViewer
     End Sub
     ''' <summary>
     ''' Each caller value picks which query runs, which table feeds the report, which report class
-    ''' is shown and which parameters it gets. An empty result shows a message and disposes the
+    ''' is shown and which parameters it gets. An empty result shows a message and closes the
     ''' form.
     ''' </summary>
     Private Sub frmReportsViewer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -128,13 +128,13 @@ Public Class frmReportsViewer
                         End If
 
                         ' Only the first table is checked. An empty result shows the message,
-                        ' disposes the form and leaves. The Finally below still closes the
+                        ' closes the form and leaves. The Finally below still closes the
                         ' progress form.
                         If objEmpDataSet.Tables(0).Rows.Count = 0 Then
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -204,7 +204,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -236,7 +236,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         ' Template names are compared case-sensitively here, unlike the ToUpper
@@ -345,7 +345,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -413,7 +413,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                                Dispose()
+                                Close()
                                 Exit Sub
                             End If
 
@@ -438,7 +438,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                                Dispose()
+                                Close()
                                 Exit Sub
                             End If
 
@@ -460,7 +460,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                                Dispose()
+                                Close()
                                 Exit Sub
                             End If
 
@@ -481,7 +481,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                                Dispose()
+                                Close()
                                 Exit Sub
                             End If
 
@@ -536,7 +536,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -566,7 +566,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         If Condition2.ToUpper = "LEAVEREGISTER" Then
@@ -604,7 +604,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rpt_LeaveReport
@@ -631,7 +631,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -660,7 +660,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -786,7 +786,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rpt_Memo
@@ -817,7 +817,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rpt_memoCont
@@ -844,7 +844,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rpt_ContLate
@@ -872,7 +872,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MsgBox("Sorry... No Record Found !", MsgBoxStyle.Exclamation, "Record not Found")
-                                Dispose()
+                                Close()
                                 Exit Sub
                             End If
                             rd = New rpt_TimeLossDaily
@@ -888,7 +888,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MsgBox("Sorry... No Record Found !", MsgBoxStyle.Exclamation, "Record not Found")
-                                Dispose()
+                                Close()
                                 Exit Sub
                             End If
                             rd = New rpt_OverTime
@@ -915,7 +915,7 @@ Public Class frmReportsViewer
                             ' Unlike the other cases, the progress form is not closed here; the
                             ' Finally of the Load handler closes it.
                             MsgBox("Sorry... No Record Found ! ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -949,7 +949,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rptLeftJoinEmp
@@ -977,7 +977,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rpt_emp_image
@@ -999,7 +999,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rpt_Emp_Working_Left
@@ -1024,7 +1024,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
 
                         End If
@@ -1050,7 +1050,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rpt_LoanAdvance
@@ -1081,7 +1081,7 @@ Public Class frmReportsViewer
                                 df.Close()
                                 df.Dispose()
                                 MsgBox("Sorry... No Record Found !   ", MsgBoxStyle.Exclamation, "Record not Found")
-                                Dispose()
+                                Close()
                                 Exit Sub
                             End If
                         End If
@@ -1227,7 +1227,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !           ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -1301,7 +1301,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !   ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         ' EMP_SUMMARY and PT_CHALLAN use rpt_PTReport with a fourth parameter. All
@@ -1341,7 +1341,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !   ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
 
@@ -1367,7 +1367,7 @@ Public Class frmReportsViewer
                             df.Close()
                             df.Dispose()
                             MsgBox("Sorry... No Record Found !   ", MsgBoxStyle.Exclamation, "Record not Found")
-                            Dispose()
+                            Close()
                             Exit Sub
                         End If
                         rd = New rptEmpTemperature

@@ -1010,7 +1010,7 @@ Public Class frmRoster_Master
     Private Sub btn_Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         If MessageBox.Show("Are You Sure To Close....", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Me.Close()
-            Me.Close()
+            Me.Dispose()
         End If
 
     End Sub

@@ -356,7 +356,7 @@ Public Class frmSchdeuler
                 End If
                 If blnFlag > 0 Then
                     MessageBox.Show(ModGeneral.ResultMessage(m_Variable.MessageBoxMessage.Save), ModGeneral.GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Dispose()
+                    Close()
                 Else
                     MessageBox.Show("Insert Scheduler Master  Failed", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If

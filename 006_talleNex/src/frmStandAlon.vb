@@ -585,7 +585,7 @@ EndSub:
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Dispose()
+        Close()
         myStartupForm.MYHome()
     End Sub
 

@@ -488,13 +488,13 @@ Public Class frmWizard
     End Sub
 
     ''' <summary>
-    ''' Exiting disposes the wizard without saving the step on screen. Steps already passed with
+    ''' Exiting closes the wizard without saving the step on screen. Steps already passed with
     ''' Next stay saved.
     ''' </summary>
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
             If (MessageBox.Show("Are you sure to exit from master configuration wizard...", "Master data configuration", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
-                Dispose()
+                Close()
             End If
 
         Catch ex As Exception

@@ -266,7 +266,7 @@ Public Class frm_EmpMonthlyAttendance
                 MessageBox.Show("Punch Updated For Selected Employee...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' The form closes after saving, so the grid is not redrawn from the returned
                 ' table.
-                Dispose()
+                Close()
             End If
             btn_Exit.Text = "E&xit"
         Catch ex As Exception
@@ -581,7 +581,7 @@ Public Class frm_EmpMonthlyAttendance
                     Dt_Attendance = objCommon.Execute_StoredProcedure("S", dt_Startval, Nothing, 1, strDatabaseType, 0, "").Tables("Attendance_info")
                 End Using
                 MessageBox.Show("Punch Deleted For Selected Employee...!", "Record Deleted", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                Dispose()
+                Close()
             End If
             btn_Exit.Text = "E&xit"
         Catch ex As Exception

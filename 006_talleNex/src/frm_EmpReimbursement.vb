@@ -646,7 +646,7 @@ Public Class frm_EmpReimbursement
 
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        Dispose()
+        Close()
     End Sub
 
 

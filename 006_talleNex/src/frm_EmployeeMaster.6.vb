@@ -223,7 +223,7 @@ Partial Public Class frm_EmployeeMaster
         ' Only a Yes answer closes the form; No leaves it open with its entries unchanged.
         If MessageBox.Show("Are you sure to Exit ?", "Please Confirm to Exit.", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             Me.Close()
-            Me.Close()
+            Me.Dispose()
         End If
     End Sub
 

@@ -392,7 +392,7 @@ Partial Public Class frm_ReportCallerMemo
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            Dispose()
+            Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -46,7 +46,7 @@ Partial Public Class frm_ReportCallerPT
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
             ' The form is disposed before the home screen is shown.
-            Dispose()
+            Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             Call ShowErrorMessage(ex)

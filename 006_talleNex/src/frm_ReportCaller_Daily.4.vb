@@ -498,7 +498,7 @@ Partial Public Class frm_ReportCaller_Daily
     Private Sub btn_Exit_Click(sender As System.Object, e As System.EventArgs) Handles btn_Exit.Click
         Try
             ' The form is disposed before the home screen is shown.
-            Dispose()
+            Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             Call ShowErrorMessage(ex)

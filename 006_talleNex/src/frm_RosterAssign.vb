@@ -252,7 +252,7 @@ Public Class frm_RosterAssign
     Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
         If MessageBox.Show("Are You Sure To Close....", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Me.Close()
-            Me.Close()
+            Me.Dispose()
             myStartupForm.MYHome()
         End If
     End Sub

@@ -449,7 +449,7 @@ Partial Public Class frm_SalaryIncrement
                 If SaveIncrement() = True Then
                     MessageBox.Show("Data Saved Successfully!!!!", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' The form closes after a successful save.
-                    Dispose()
+                    Close()
                 Else
                     MessageBox.Show("Error occured while saving the data", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub

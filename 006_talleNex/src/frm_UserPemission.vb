@@ -148,7 +148,7 @@ Public Class frm_UserPemission
     Private Sub btn_Exit_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
             Me.Close()
-            Me.Close()
+            Me.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
 
@@ -509,7 +509,7 @@ Public Class frm_UserPemission
                         ' The form closes only after a successful save. On failure
                         ' it stays open with the selections intact.
                         Me.Close()
-                        Me.Close()
+                        Me.Dispose()
                     Else
                         Exit Sub
                     End If
@@ -528,7 +528,7 @@ Public Class frm_UserPemission
                         MessageBox.Show("User Permission Updated Successfully", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 
                         Me.Close()
-                        Me.Close()
+                        Me.Dispose()
                     Else
                         MessageBox.Show("Error during Update Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub

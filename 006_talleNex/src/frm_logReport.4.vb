@@ -38,7 +38,7 @@ Partial Public Class frm_logReport
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
             Me.Close()
-            Me.Close()
+            Me.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
