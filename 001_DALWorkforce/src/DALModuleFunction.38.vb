@@ -299,20 +299,20 @@ Partial Module DalModuleFunction
                         ' Row_num left-pads numeric employee codes with zeros to 49 characters so
                         ' they sort as numbers, e.g. "7" before "12". Non-numeric codes sort as
                         ' trimmed text.
-                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  and dev_id = @Device_Code and punch_tag=@Punch_Tag order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
+                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  and dev_id = @Device_Code and punch_tag=@Punch_Tag order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code]))"
                         cmd.Parameters.Add("@Device_Code", OleDbType.VarWChar).Value = strDevice_Code
                         ' In the result, punch_tag is 1 for 'Device' punches and 0 for all others.
                         ' strPunchTag must therefore be numeric text such as "1" or "0". Other
                         ' text makes CDbl throw, and the error is only shown.
                         cmd.Parameters.Add("@Punch_Tag", OleDbType.Double).Value = CDbl(strPunchTag)
                     ElseIf strDevice_Code.Trim.Length = 0 And strPunchTag.Trim.Length > 0 Then
-                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  and punch_tag=@Punch_Tag order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
+                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  and punch_tag=@Punch_Tag order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code]))"
                         cmd.Parameters.Add("@Punch_Tag", OleDbType.Double).Value = CDbl(strPunchTag)
                     ElseIf strDevice_Code.Trim.Length > 0 And strPunchTag.Trim.Length = 0 Then
-                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  and dev_id = @Device_Code order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
+                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  and dev_id = @Device_Code order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code]))"
                         cmd.Parameters.Add("@Device_Code", OleDbType.VarWChar).Value = strDevice_Code
                     Else
-                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
+                        cmd.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strMainQuery & " where employee_id > 0  order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code]))"
                     End If
                     InitializeDataAdapter(cmd, "ACCESS")
                     AccessDataAdapter.Fill(AccessDs, "Present_Absent")
