@@ -330,9 +330,9 @@ Partial Public Class Frm_EmpTransfer
 
                     If AddEmployeeStatus() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        ' The form is disposed only after a successful save; on failure it stays
+                        ' The form is closed only after a successful save; on failure it stays
                         ' open with the selections kept.
-                        Me.Dispose()
+                        Me.Close()
                     Else
                         MessageBox.Show("Error during Save Process !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If

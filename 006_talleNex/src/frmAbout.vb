@@ -22,8 +22,8 @@ Public Class frmAbout
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
@@ -32,8 +32,8 @@ Public Class frmAbout
     End Sub
 
     Private Sub btn_close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_close.Click
-        ' Disposing closes this form before control returns to the home screen.
-        Me.Dispose()
+        ' This form is closed before control returns to the home screen.
+        Me.Close()
         myStartupForm.MYHome()
     End Sub
 

@@ -451,8 +451,7 @@ Public Class frmGraphViewer
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' Disposing the form also closes it.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub ddl_Company_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Company.SelectedIndexChanged

@@ -615,10 +615,9 @@ Public Class frmLevEncashEntry
 
 
     'Function Called when Clicked on Exit Button
-    'Close and Dispose the Form
+    'Close the Form
     Private Sub btn_Exit_Click(sender As Object, e As EventArgs) Handles btn_Exit.Click
-        ' Disposing also removes the form from the screen.
-        Me.Dispose()
+        Me.Close()
     End Sub
     'Initializing the form's value & Controls
     Public Sub New()

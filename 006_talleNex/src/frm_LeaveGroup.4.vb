@@ -334,12 +334,12 @@ Partial Public Class frm_LeaveGroup
 
             If blnNew Then
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                    ' Rules are added only after the group rows are written. The form is disposed
+                    ' Rules are added only after the group rows are written. The form is closed
                     ' once the success message is closed.
                     If AddLeaveGroup() Then
                         AddLeaveRule()
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        Me.Dispose()
+                        Me.Close()
 
                     End If
                 End If
@@ -358,7 +358,7 @@ Partial Public Class frm_LeaveGroup
                                 Attendance_Process_All()
                             End If
                         End If
-                        Me.Dispose()
+                        Me.Close()
                     End If
                 End If
             End If

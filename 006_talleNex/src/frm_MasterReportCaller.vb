@@ -213,8 +213,8 @@ Public Class frm_MasterReportCaller
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
-            ' The form is disposed, then control returns to the start form.
-            Me.Dispose()
+            ' The form is closed, then control returns to the start form.
+            Me.Close()
             myStartupForm.MYHome()
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -263,7 +263,7 @@ Public Class frmuseremployee
         End Try
     End Sub
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     ''' <summary>
     ''' This narrows Dt_Record to the row whose employee_id was last set by CellEnter.
@@ -388,7 +388,7 @@ Public Class frmuseremployee
 
     ''' <summary>
     ''' The opener receives a table holding the chosen employee's row. The event is raised before
-    ''' Dispose, so handlers run while the form still exists.
+    ''' Close, so handlers run while the form is still open.
     ''' </summary>
     Public Event _GetSelectedEmp(ByVal dtTable As DataTable)
     Private Sub btnok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnok.Click
@@ -396,7 +396,7 @@ Public Class frmuseremployee
         Filter_Record()
         If Dt_Filter_Record.Rows.Count > 0 Then
             RaiseEvent _GetSelectedEmp(Dt_Filter_Record)
-            Me.Dispose()
+            Me.Close()
         Else
             MessageBox.Show("Please select Employee !", "Employee not select  ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
@@ -477,7 +477,7 @@ Public Class frmuseremployee
         Filter_Record()
         If Dt_Filter_Record.Rows.Count > 0 Then
             RaiseEvent _GetSelectedEmp(Dt_Filter_Record)
-            Me.Dispose()
+            Me.Close()
         Else
             MessageBox.Show("Please select Employee !", "Employee not select  ", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If

@@ -18,6 +18,9 @@ Namespace Global.System.Data.OleDb
             "sum", "count", "first", "last", "min", "max", "avg"}
         Private Shared ReadOnly TextTypes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
             "TEXT", "MEMO", "CHAR", "VARCHAR", "NCHAR", "NVARCHAR", "NTEXT", "LONGTEXT", "STRING", "LONGCHAR"}
+        ' MSysObjects (made by OleDbConnection.Open) notes when each table was created, and forgets dropped ones.
+        Friend Const Created As String = "INSERT INTO MSysObjects (Name, DateCreate) SELECT name, datetime('now', 'localtime') FROM sqlite_master WHERE type = 'table' AND name NOT IN (SELECT Name FROM MSysObjects)"
+        Friend Const Dropped As String = "DELETE FROM MSysObjects WHERE Name NOT IN (SELECT name FROM sqlite_master)"
 
         ''' <summary>The SQLite statements for one Jet statement, run in order. Parameters become
         ''' @p1, @p2 ... in order of first appearance of their names.</summary>
@@ -35,6 +38,7 @@ Namespace Global.System.Data.OleDb
                 End If
             Next
             If names.Count > paramCount Then Throw New OleDbException("No value given for one or more required parameters.")
+            InnerAliases(t)
             Rewrite(t)
             If t.Count = 0 Then Return New List(Of String) From {""}
             Select Case t(0).ToUpperInvariant()
@@ -43,6 +47,18 @@ Namespace Global.System.Data.OleDb
                 Case "SELECT"
                     Dim into As Integer = FindTop(t, "INTO", 1)
                     If into > 0 Then Return MakeTable(t, into, cmd)
+                Case "INSERT"
+                    ' INSERT INTO t SELECT ... fills the fields of the select's names, as Jet does.
+                    If Up(t, 1) = "INTO" AndAlso Up(t, 3) = "SELECT" Then
+                        Dim cols As New List(Of String)
+                        Using c = cmd.Sqlite(Join(Slice(t, 3, t.Count - 1))), r = c.ExecuteReader(CommandBehavior.SchemaOnly)
+                            For i As Integer = 0 To r.FieldCount - 1
+                                cols.Add(If(cols.Count = 0, "(", ",") & "[" & r.GetName(i) & "]")
+                            Next
+                        End Using
+                        t.InsertRange(3, cols)
+                        t.Insert(3 + cols.Count, ")")
+                    End If
                 Case "DELETE"
                     Return New List(Of String) From {Join(Delete(t))}
                 Case "UPDATE"
@@ -51,6 +67,8 @@ Namespace Global.System.Data.OleDb
                     If t.Count > 3 AndAlso t(1).ToUpperInvariant() = "TABLE" Then Return CreateTable(t)
                 Case "ALTER"
                     If t.Count > 4 AndAlso t(3).ToUpperInvariant() = "ADD" Then Return AlterAdd(t)
+                Case "DROP"
+                    If Up(t, 1) = "TABLE" Then Return New List(Of String) From {Join(t), Dropped}
             End Select
             Return New List(Of String) From {Join(t)}
         End Function
@@ -238,25 +256,67 @@ Namespace Global.System.Data.OleDb
         Private Shared Function IsArith(ByVal s As String) As Boolean
             Return s = "+" OrElse s = "-" OrElse s = "*" OrElse s = "/" OrElse s = "%"
         End Function
-        ''' <summary>The operand of &amp; ending at j: terms joined by arithmetic, which binds tighter.</summary>
-        Private Shared Function OperandStart(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+        ''' <summary>The operand of &amp; ending at j: terms joined by arithmetic, which binds tighter;
+        ''' or by the operators ops only.</summary>
+        Private Shared Function OperandStart(ByVal t As IList(Of String), ByVal j As Integer, Optional ByVal ops As String() = Nothing) As Integer
             Dim k As Integer = PrimaryStart(t, j)
-            While k >= 2 AndAlso IsArith(t(k - 1)) AndAlso IsOperandEnd(t(k - 2))
+            While k >= 2 AndAlso If(ops Is Nothing, IsArith(t(k - 1)), ops.Contains(t(k - 1))) AndAlso IsOperandEnd(t(k - 2))
                 k = PrimaryStart(t, k - 2)
             End While
             If k >= 1 AndAlso (t(k - 1) = "-" OrElse t(k - 1) = "+") AndAlso (k < 2 OrElse Not IsOperandEnd(t(k - 2))) Then k -= 1
             Return k
         End Function
-        Private Shared Function OperandEnd(ByVal t As IList(Of String), ByVal j As Integer) As Integer
+        Private Shared Function OperandEnd(ByVal t As IList(Of String), ByVal j As Integer, Optional ByVal ops As String() = Nothing) As Integer
             Dim k As Integer = PrimaryEnd(t, j)
-            While k + 2 < t.Count AndAlso IsArith(t(k + 1))
+            While k + 2 < t.Count AndAlso If(ops Is Nothing, IsArith(t(k + 1)), ops.Contains(t(k + 1)))
                 k = PrimaryEnd(t, k + 2)
             End While
             Return k
         End Function
+        ''' <summary>True for an operand that gives text: a literal, a text function, an iif or switch
+        ''' with a text result, or a bracketed expression that joins text.</summary>
         Private Shared Function IsText(ByVal t As IList(Of String), ByVal a As Integer, ByVal b As Integer) As Boolean
             If a = b Then Return t(a).StartsWith("'")
-            Return b > a + 1 AndAlso t(a + 1) = "(" AndAlso TextFunctions.Contains(t(a)) AndAlso Match(t, a + 1) = b
+            If t(a) = "(" AndAlso Match(t, a) = b Then Return IsTextExpr(t, a + 1, b - 1)
+            If b <= a + 1 OrElse t(a + 1) <> "(" OrElse Match(t, a + 1) <> b Then Return False
+            If TextFunctions.Contains(t(a)) Then Return True
+            Dim isSwitch As Boolean = t(a).Equals("switch", StringComparison.OrdinalIgnoreCase)
+            If Not isSwitch AndAlso Not t(a).Equals("iif", StringComparison.OrdinalIgnoreCase) Then Return False
+            Dim p As Integer = a + 2, n As Integer = 0
+            For k As Integer = a + 2 To b
+                If t(k) = "(" Then k = Match(t, k)
+                If k = b OrElse t(k) = "," Then
+                    ' The results: the 2nd and 3rd arguments of iif, every 2nd one of switch.
+                    If n Mod 2 = 1 OrElse (n = 2 AndAlso Not isSwitch) Then
+                        If IsTextExpr(t, p, k - 1) Then Return True
+                    End If
+                    n += 1
+                    p = k + 1
+                End If
+            Next
+            Return False
+        End Function
+        Private Shared Function IsTextExpr(ByVal t As IList(Of String), ByVal a As Integer, ByVal b As Integer) As Boolean
+            If a > b Then Return False
+            If PrimaryEnd(t, a) = b Then Return IsText(t, a, b)
+            For k As Integer = a To b
+                If t(k) = "(" Then k = Match(t, k)
+                If t(k) = "||" Then Return True
+            Next
+            Return False
+        End Function
+        ''' <summary>Turns the operator at i into name(left, right); ops bind tighter. Returns
+        ''' where the call starts.</summary>
+        Private Shared Function ToCall(ByVal t As List(Of String), ByVal i As Integer, ByVal name As String, ByVal ops As String()) As Integer
+            Dim s As Integer = OperandStart(t, i - 1, ops), e As Integer = OperandEnd(t, i + 1, ops)
+            Dim c As New List(Of String) From {name, "("}
+            c.AddRange(Slice(t, s, i - 1))
+            c.Add(",")
+            c.AddRange(Slice(t, i + 1, e))
+            c.Add(")")
+            t.RemoveRange(s, e - s + 1)
+            t.InsertRange(s, c)
+            Return s
         End Function
 
         ''' <summary>Jet names, keywords and operators that SQLite spells otherwise.</summary>
@@ -290,6 +350,23 @@ Namespace Global.System.Data.OleDb
                     t.InsertRange(e, {"LIMIT", n})
                 End If
             Next
+            ' a \ b, Jet's integer division, becomes jetidiv(a, b); a - b becomes jetsub(a, b), which
+            ' also takes days from a date and gives the days between two dates, as in Jet.
+            Dim bs As Integer = t.IndexOf("\")
+            While bs > 0
+                ToCall(t, bs, "jetidiv", {"*", "/"})
+                bs = t.IndexOf("\")
+            End While
+            If Up(t, 0) <> "CREATE" AndAlso Up(t, 0) <> "ALTER" Then
+                Dim m As Integer = 1
+                While m < t.Count - 1
+                    If t(m) = "-" AndAlso IsOperandEnd(t(m - 1)) AndAlso Not (Char.IsDigit(t(m - 1)(0)) AndAlso Char.IsDigit(t(m + 1)(0))) Then
+                        m = ToCall(t, m, "jetsub", {"*", "/", "%"})
+                    Else
+                        m += 1
+                    End If
+                End While
+            End If
             ' a & b & c becomes jetcat(a, b, c): Null counts as '', numbers and dates as VB's CStr.
             Dim amp As Integer = t.IndexOf("&")
             While amp > 0
@@ -308,16 +385,129 @@ Namespace Global.System.Data.OleDb
                 t.InsertRange(s, parts)
                 amp = t.IndexOf("&")
             End While
-            ' + beside text joins text (and gives Null with a Null), as in Jet.
-            For i As Integer = 1 To t.Count - 2
-                If t(i) = "+" AndAlso IsOperandEnd(t(i - 1)) Then
-                    If IsText(t, PrimaryStart(t, i - 1), i - 1) OrElse IsText(t, i + 1, PrimaryEnd(t, i + 1)) Then t(i) = "||"
-                End If
-            Next
+            ' + beside text, or in a chain that joins text, joins text (and gives Null with a Null), as in Jet.
+            Dim joined As Boolean
+            Do
+                joined = False
+                For i As Integer = 1 To t.Count - 2
+                    If t(i) = "+" AndAlso IsOperandEnd(t(i - 1)) Then
+                        Dim a As Integer = PrimaryStart(t, i - 1), b As Integer = PrimaryEnd(t, i + 1)
+                        If IsText(t, a, i - 1) OrElse IsText(t, i + 1, b) OrElse (a > 0 AndAlso t(a - 1) = "||") OrElse (b + 1 < t.Count AndAlso t(b + 1) = "||") Then
+                            t(i) = "||"
+                            joined = True
+                        End If
+                    End If
+                Next
+            Loop While joined
         End Sub
 #End Region
 
 #Region "Statements"
+        ''' <summary>Qualified names whose qualifier is not in scope at their level, as the program's
+        ''' outer queries name the aliases inside their derived tables. In an ORDER BY such a name is
+        ''' the output column of that name; elsewhere it is the column of the derived table that
+        ''' holds the alias. Both as in Jet.</summary>
+        Private Shared Sub InnerAliases(ByVal t As List(Of String))
+            Dim s As Integer = -1
+            Do
+                s = t.FindIndex(s + 1, Function(w) w.Equals("SELECT", StringComparison.OrdinalIgnoreCase))
+                If s < 0 Then Exit Do
+                Dim fromAt As Integer = FindTop(t, "FROM", s + 1), fromEnd As Integer
+                If fromAt < 0 Then Continue Do
+                Dim derived As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+                Dim scope = FromScope(t, fromAt, fromEnd, derived)
+                Dim levelEnd As Integer = EndOfLevel(t, s)
+                ' A correlated name of an enclosing select is in scope too.
+                For p As Integer = 0 To s - 1
+                    If Up(t, p) = "SELECT" AndAlso EndOfLevel(t, p) > s AndAlso FindTop(t, "FROM", p + 1) > 0 Then scope.UnionWith(FromScope(t, FindTop(t, "FROM", p + 1), 0, Nothing))
+                Next
+                ' The names that the subqueries of this select define for themselves.
+                Dim inner As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+                For n As Integer = s + 1 To levelEnd - 1
+                    If (n < fromAt OrElse n >= fromEnd) AndAlso Up(t, n) = "SELECT" AndAlso FindTop(t, "FROM", n + 1) > 0 Then inner.UnionWith(FromScope(t, FindTop(t, "FROM", n + 1), 0, Nothing))
+                Next
+                Dim orderAt As Integer = FindTop(t, "ORDER", fromEnd)
+                If FindTop(t, "UNION", s + 1) >= 0 OrElse (s > 0 AndAlso Up(t, s - 1).StartsWith("UNION")) OrElse Up(t, s - 2) = "UNION" Then orderAt = -1
+                Dim into As Integer = FindTop(t, "INTO", s + 1)
+                Dim first As Integer = s + If(Up(t, s + 1).StartsWith("DISTINCT"), 2, 1)
+                If Up(t, first) = "TOP" Then first += 2
+                Dim items = SplitTop(Slice(t, first, If(into > 0 AndAlso into < fromAt, into, fromAt) - 1))
+                Dim j As Integer = s + 1
+                While j + 2 < levelEnd
+                    If j = fromAt Then
+                        j = fromEnd
+                        Continue While
+                    End If
+                    Dim q As String = Unbracket(t(j))
+                    If IsName(t(j)) AndAlso t(j + 1) = "." AndAlso IsName(t(j + 2)) AndAlso t(j - 1) <> "." AndAlso Not scope.Contains(q) AndAlso Not inner.Contains(q) Then
+                        Dim expr = If(orderAt > 0 AndAlso j > orderAt, OutputColumn(items, Unbracket(t(j + 2))), Nothing)
+                        If expr IsNot Nothing Then
+                            t.RemoveRange(j, 3)
+                            t.InsertRange(j, expr)
+                            levelEnd += expr.Count - 3
+                            j += expr.Count - 1
+                        ElseIf derived.ContainsKey(q) Then
+                            t(j) = derived(q)
+                        End If
+                    End If
+                    j += 1
+                End While
+            Loop
+        End Sub
+
+        ''' <summary>The index of the ) that closes the level of s, or the end.</summary>
+        Private Shared Function EndOfLevel(ByVal t As IList(Of String), ByVal s As Integer) As Integer
+            Dim d As Integer = 0
+            For i As Integer = s To t.Count - 1
+                If t(i) = "(" Then d += 1
+                If t(i) = ")" Then d -= 1
+                If d < 0 Then Return i
+            Next
+            Return t.Count
+        End Function
+
+        ''' <summary>The tables and aliases of the FROM clause at fromAt, not those inside its
+        ''' subqueries; derived gets the names in scope inside each derived table, with its alias.</summary>
+        Private Shared Function FromScope(ByVal t As List(Of String), ByVal fromAt As Integer, ByRef fromEnd As Integer, ByVal derived As Dictionary(Of String, String)) As HashSet(Of String)
+            fromEnd = EndOfLevel(t, fromAt)
+            For Each w In {"WHERE", "GROUP", "HAVING", "ORDER", "UNION"}
+                Dim k As Integer = FindTop(t, w, fromAt)
+                If k > 0 AndAlso k < fromEnd Then fromEnd = k
+            Next
+            Dim scope As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            For i As Integer = fromAt + 1 To fromEnd - 1
+                If t(i) = "(" AndAlso Up(t, i + 1) = "SELECT" Then
+                    Dim m As Integer = Match(t, i), innerFrom As Integer = FindTop(t, "FROM", i + 2)
+                    Dim a As Integer = m + If(Up(t, m + 1) = "AS", 2, 1)
+                    If derived IsNot Nothing AndAlso innerFrom > 0 AndAlso a < fromEnd AndAlso IsName(t(a)) Then
+                        For Each n In FromScope(t, innerFrom, 0, Nothing)
+                            derived(n) = t(a)
+                        Next
+                    End If
+                    i = m
+                ElseIf IsName(t(i)) Then
+                    scope.Add(Unbracket(t(i)))
+                End If
+            Next
+            Return scope
+        End Function
+
+        ''' <summary>The expression of the output column named col, or Nothing.</summary>
+        Private Shared Function OutputColumn(ByVal items As List(Of List(Of String)), ByVal col As String) As List(Of String)
+            For Each item In items
+                Dim asAt As Integer = FindTop(item, "AS", 0)
+                If Not Unbracket(item(item.Count - 1)).Equals(col, StringComparison.OrdinalIgnoreCase) OrElse
+                   (asAt < 0 AndAlso item.Count > 1 AndAlso item(item.Count - 2) <> ".") Then Continue For
+                Dim expr As New List(Of String)(If(asAt > 0, Slice(item, 0, asAt - 1), item))
+                If expr.Count > 1 AndAlso Not (expr.Count = 3 AndAlso expr(1) = ".") Then
+                    expr.Insert(0, "(")
+                    expr.Add(")")
+                End If
+                Return expr
+            Next
+            Return Nothing
+        End Function
+
         ''' <summary>SELECT ... INTO t: the table takes the declared types of the columns, and
         ''' datetime, double or text for computed ones, from the values the select returns.</summary>
         Private Shared Function MakeTable(ByVal t As List(Of String), ByVal into As Integer, ByVal cmd As OleDbCommand) As List(Of String)
@@ -352,7 +542,7 @@ Namespace Global.System.Data.OleDb
                     cols.Add("[" & name & "] " & decl)
                 Next
             End Using
-            Return New List(Of String) From {"CREATE TABLE " & table & " (" & String.Join(", ", cols) & ")", "INSERT INTO " & table & " " & sel}
+            Return New List(Of String) From {"CREATE TABLE " & table & " (" & String.Join(", ", cols) & ")", Created, "INSERT INTO " & table & " " & sel}
         End Function
 
         ''' <summary>DELETE a.* FROM a INNER JOIN b ... deletes the rows of a that the join selects.</summary>
@@ -542,6 +732,7 @@ Namespace Global.System.Data.OleDb
             Next
             r.AddRange(Slice(t, close, t.Count - 1))
             extra.Insert(0, Join(r))
+            extra.Add(Created)
             Return extra
         End Function
 
