@@ -47,7 +47,10 @@ Namespace CustomGridView.CustomGridView
 
         Private Function AddColumn(ByVal column As DataGridViewColumn, ByVal name As String, ByVal header As String,
                                    ByVal width As Integer, ByVal isReadOnly As Boolean, ByVal visible As Boolean) As DataGridViewColumn
-            If Columns.Contains(name) Then Columns.Remove(name)
+            ' A column's name matches without case, as in .NET; Mono's Columns.Contains minds case.
+            For Each old As DataGridViewColumn In Columns.Cast(Of DataGridViewColumn)().Where(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase)).ToList()
+                Columns.Remove(old)
+            Next
             column.Name = name
             column.DataPropertyName = name
             column.HeaderText = header

@@ -59,4 +59,19 @@ Public Class ControlsTests
             Assert.Equal("day_status", column.DataPropertyName)
         End Using
     End Sub
+
+    ' UserControlMain's employee list: the table's Row_num is hidden by the column made as row_num.
+    <Fact>
+    Public Sub GridColumnReplacesTheDataColumnOfItsNameWhateverTheCase()
+        Dim employees As New DataTable()
+        employees.Columns.Add("Row_num")
+        employees.Rows.Add("0001")
+        Using form As New Form(), grid As New talleNex.CustomGridView.CustomGridView.CustomGridView()
+            form.Controls.Add(grid)
+            grid.DataSource = employees
+            grid.CreateTextBox("row_num", "row_num", 50, False, False)
+            Assert.Equal(1, grid.Columns.Count)
+            Assert.False(grid.Columns(0).Visible)
+        End Using
+    End Sub
 End Class
