@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Builds the controls that UserControlMain.Designer.vb declares; the first commit holds their
-''' declarations only. From the top: the header (title and action buttons), the search row, the
-''' filter row (company, location, department, group, leave group, status) or, for devices, the
-''' connection legend, then the list and a footer with the record count and export progress.
+''' declarations only. From the top: the header (title and action buttons), the search row (with the
+''' record count), the filter row (company, location, department, group, leave group, status) or, for devices, the
+''' connection legend, then the list and the export progress bar, shown while exporting.
 ''' Main_Load moves and hides these per form tag.
 ''' </summary>
 Partial Class UserControlMain
@@ -43,7 +43,10 @@ Partial Class UserControlMain
         Lbl_Show = NewLabel("Lbl_Show", "Show", 470) : Lbl_Show.Visible = False
         ddl_Show = NewCombo("ddl_Show", 520, 120) : ddl_Show.Visible = False
         chk_AllDev = New CheckBox With {.Name = "chk_AllDev", .Text = "All Devices", .AutoSize = True, .Location = New Point(660, 3), .Visible = False}
-        pnlSearch.Controls.AddRange(New Control() {lbl_Search, txt_Search, btn_Clear, btn_LeaveProcess, Lbl_Show, ddl_Show, chk_AllDev})
+        ' The record count stands in the search row: the export bar below is shown only while exporting.
+        Label1 = NewLabel("Label1", "Total Record(s) :", 770)
+        lbl_TotalRecord = NewLabel("lbl_TotalRecord", "0", 875)
+        pnlSearch.Controls.AddRange(New Control() {lbl_Search, txt_Search, btn_Clear, btn_LeaveProcess, Lbl_Show, ddl_Show, chk_AllDev, Label1, lbl_TotalRecord})
 
         pnlFilter = New Panel With {.Name = "pnlFilter", .Dock = DockStyle.Top, .Height = 27}
         lbl_Company = NewLabel("lbl_Company", "Company", 3)
@@ -69,12 +72,10 @@ Partial Class UserControlMain
         Label7 = NewLabel("Label7", "Offline", 247)
         pnlDev.Controls.AddRange(New Control() {LblConIcon, Label5, LblDisConIcon, Label6, LblOflineIcon, Label7})
 
-        pnl_Export = New Panel With {.Name = "pnl_Export", .Dock = DockStyle.Bottom, .Height = 24}
-        Label1 = NewLabel("Label1", "Total Record(s) :", 3)
-        lbl_TotalRecord = NewLabel("lbl_TotalRecord", "0", 110)
-        lbl_proPer = NewLabel("lbl_proPer", "", 200)
-        pro_Export = New ProgressBar With {.Name = "pro_Export", .Location = New Point(250, 3), .Size = New Size(200, 18), .Visible = False}
-        pnl_Export.Controls.AddRange(New Control() {Label1, lbl_TotalRecord, lbl_proPer, pro_Export})
+        pnl_Export = New Panel With {.Name = "pnl_Export", .Dock = DockStyle.Bottom, .Height = 24, .Visible = False}
+        lbl_proPer = NewLabel("lbl_proPer", "", 3)
+        pro_Export = New ProgressBar With {.Name = "pro_Export", .Location = New Point(50, 3), .Size = New Size(200, 18), .Visible = False}
+        pnl_Export.Controls.AddRange(New Control() {lbl_proPer, pro_Export})
 
         DgvMain = New CustomGridView.CustomGridView.CustomGridView(components) With {.Name = "DgvMain", .Dock = DockStyle.Fill, .ContextMenuStrip = CMS_Master, .AllowUserToAddRows = False}
 
