@@ -545,9 +545,11 @@ Namespace Global.System.Data.OleDb
             Return New List(Of String) From {"CREATE TABLE " & table & " (" & String.Join(", ", cols) & ")", Created, "INSERT INTO " & table & " " & sel}
         End Function
 
-        ''' <summary>DELETE a.* FROM a INNER JOIN b ... deletes the rows of a that the join selects.</summary>
+        ''' <summary>DELETE a.* FROM a INNER JOIN b ... deletes the rows of a that the join selects;
+        ''' DELETE FROM t a WHERE ... takes the alias with AS, which SQLite wants there.</summary>
         Private Shared Function Delete(ByVal t As List(Of String)) As List(Of String)
             Dim from As Integer = FindTop(t, "FROM", 1)
+            If from = 1 AndAlso t.Count > 3 AndAlso IsName(t(3)) Then t.Insert(3, "AS")
             If from <= 1 Then Return t
             Dim target = Slice(t, 1, from - 1)
             Dim rest = Slice(t, from + 1, t.Count - 1)
