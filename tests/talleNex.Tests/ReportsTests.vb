@@ -167,4 +167,25 @@ Public Class ReportsTests
         Assert.Equal({"Demo Company|1|1"}, byCompany.Rows.Cast(Of DataRow).Select(Function(r) r("Department") & "|" & r("Permanent") & "|" & r("Probation")).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub LeaveSummary_TakesTheLeavesOfTheRangeAndThoseEarlierInTheLeaveYear()
+        Dim cs As String = NewEmployees()
+        Dim sql As New List(Of String) From {"update employees set category_id=1"}
+        For Each e As Integer In {1, 2}
+            sql.Add("insert into emp_leave (employee_id,leave_id,opening,balance,for_year) values (" & e & ",20,12,12,#04/01/2024#)")
+            sql.Add("insert into emp_leave (employee_id,leave_id,opening,balance,for_year) values (" & e & ",22,12,12,#04/01/2024#)")
+        Next
+        ' The leave year starts in April: the February day belongs to the year before.
+        For Each l As Object() In {New Object() {1, 1, 20, "02/12/2024", "02/12/2024", "Full Day"}, New Object() {2, 1, 20, "04/15/2024", "04/15/2024", "Full Day"},
+                                   New Object() {3, 1, 20, "05/06/2024", "05/07/2024", "Full Day"}, New Object() {4, 2, 22, "05/13/2024", "05/13/2024", "Half Day"}}
+            sql.Add("insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,is_approved) values (" & l(0) & "," & l(1) & "," & l(2) & ",#" & l(3) & "#,#" & l(4) & "#,'" & l(5) & "','A')")
+        Next
+        Execute(cs, sql.ToArray())
+
+        ' frmLeaveReportCaller's default option, Leave Summary, for May and every leave type.
+        Dim summary As DataTable = Report(cs, 8, Selected(1, 2), #5/1/2024#, #5/31/2024#, "PREVIOUSTAKEN", "20,21,22,23", "").Tables("Emp_Leave")
+        Assert.Equal({"9|CL|12|0|0|12", "9|SL|12|0|0.5|11.5", "10|CL|12|1|2|9", "10|SL|12|0|0|12"},
+                     summary.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("Employee Code"), r("disp_name"), r("opening"), r("previous taken"), r("taken"), r("balance"))).ToArray())
+    End Sub
+
 End Class
