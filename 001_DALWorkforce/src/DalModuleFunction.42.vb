@@ -47,7 +47,7 @@ Partial Module DalModuleFunction
                 ' Each employee's latest for_year starts the leave year. dtEnd is one year later
                 ' minus one day, so a year starting on the 1st ends on the last day of the
                 ' previous month, twelve months on.
-                sqlCommand1.CommandText = "select a.employee_id,max(a.for_year) as dtStart,dateadd('d',-1,(dateadd('yyyy',1,max(a.for_year))) )  as dtEnd into " & TmpLeaveTableForDateDiff & "  from emp_leave a inner join TempEmp b on a.employee_id=b.empid group by a.employee_id"
+                sqlCommand1.CommandText = "select a.employee_id,max(a.for_year) as dtStart,dateadd('d',-1,(dateadd('yyyy',1,max(a.for_year))) )  as dtEnd into " & TmpLeaveTableForDateDiff & "  from emp_leave a inner join " & Tmp_EmpTable & " b on a.employee_id=b.emp_id group by a.employee_id"
                 sqlCommand1.ExecuteNonQuery()
                 sqlCommand1.CommandText = "create table  " & Tmp_NumTable & "(num number)"
                 sqlCommand1.ExecuteNonQuery()
