@@ -38,6 +38,7 @@ Namespace Global.System.Data.OleDb
                 End If
             Next
             If names.Count > paramCount Then Throw New OleDbException("No value given for one or more required parameters.")
+            UnionOrder(t)
             InnerAliases(t)
             Rewrite(t)
             If t.Count = 0 Then Return New List(Of String) From {""}
@@ -403,6 +404,26 @@ Namespace Global.System.Data.OleDb
 #End Region
 
 #Region "Statements"
+        ''' <summary>An ORDER BY that ends a part of a UNION before the last is dropped: Jet takes it
+        ''' and sorts the whole union by the last part's ORDER BY, which SQLite does too.</summary>
+        Private Shared Sub UnionOrder(ByVal t As List(Of String))
+            Dim u As Integer = t.FindIndex(Function(w) w.Equals("UNION", StringComparison.OrdinalIgnoreCase))
+            While u > 0
+                Dim d As Integer = 0, k As Integer = u - 1, orderAt As Integer = -1
+                While k >= 0 AndAlso Not (d = 0 AndAlso (t(k) = "(" OrElse Up(t, k) = "UNION"))
+                    If t(k) = ")" Then d += 1
+                    If t(k) = "(" Then d -= 1
+                    If d = 0 AndAlso Up(t, k) = "ORDER" AndAlso Up(t, k + 1) = "BY" Then orderAt = k
+                    k -= 1
+                End While
+                If orderAt > 0 Then
+                    t.RemoveRange(orderAt, u - orderAt)
+                    u = orderAt
+                End If
+                u = t.FindIndex(u + 1, Function(w) w.Equals("UNION", StringComparison.OrdinalIgnoreCase))
+            End While
+        End Sub
+
         ''' <summary>Qualified names whose qualifier is not in scope at their level, as the program's
         ''' outer queries name the aliases inside their derived tables. In an ORDER BY such a name is
         ''' the output column of that name; elsewhere it is the column of the derived table that
