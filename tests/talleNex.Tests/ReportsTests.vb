@@ -188,4 +188,23 @@ Public Class ReportsTests
                      summary.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("Employee Code"), r("disp_name"), r("opening"), r("previous taken"), r("taken"), r("balance"))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub AttendanceGraph_CountsTheChosenEmployeesDaysAndWholeLeavesOfTheRange()
+        Dim cs As String = NewEmployees()
+        Dim leave = Function(id As Integer, emp As Integer, type As Integer, from As String, till As String) "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,is_approved,leave_group) values (" & id & "," & emp & "," & type & ",#" & from & "#,#" & till & "#,'Full Day','A',1)"
+        Execute(cs, Attendance(1, #3/4/2024#, 1005, 480, "Full Day"), Attendance(2, #3/4/2024#, 1004, 0, "Full Day"),
+                Attendance(1, #3/5/2024#, 1001, 0, "Full Day"), Attendance(2, #3/5/2024#, 1005, 480, "Full Day"),
+                Attendance(3, #3/5/2024#, 1005, 480, "Full Day"), Attendance(1, #4/1/2024#, 1004, 0, "Full Day"),
+                "update employees set leave_group=1", leave(1, 1, 20, "03/04/2024", "03/04/2024"), leave(2, 2, 20, "03/06/2024", "03/07/2024"),
+                leave(3, 1, 21, "03/20/2024", "03/20/2024"), leave(4, 2, 21, "03/29/2024", "04/02/2024"), leave(5, 3, 20, "03/05/2024", "03/05/2024"))
+
+        ' Daily Performance (Cond2 1) grouped by location (Cond1 "B"): the union of three counts, of
+        ' the chosen employees' days in the range (not employee 3's, nor 4/1).
+        Dim days As DataTable = Report(cs, 23, "1,2", #3/1/2024#, #3/31/2024#, "B", "1", "", Selected(1, 2), "PN~BY~LN").Tables("DAILYPERFORMANCEGRAPH")
+        Assert.Equal({"Absent|1|Delhi", "Present|2|Delhi", "Weekly_Off|1|Delhi"}, days.Select("", "OFFTYPE").Select(Function(r) r("OFFTYPE") & "|" & r("VALUE") & "|" & r("BRANCHNAME")).ToArray())
+        ' Leave wise (Cond2 5): only the leaves that lie wholly in the range count.
+        Dim leaves As DataTable = Report(cs, 23, "1,2", #3/1/2024#, #3/31/2024#, "A", "5", "", Selected(1, 2), "PN~BY~LN").Tables("DAILYPERFORMANCEGRAPH")
+        Assert.Equal({"CL|2", "EL|1"}, leaves.Select("", "OFFTYPE").Select(Function(r) r("OFFTYPE") & "|" & r("Value")).ToArray())
+    End Sub
+
 End Class
