@@ -14,6 +14,7 @@ Namespace Global.System.Data.OleDb
         Private Shared ReadOnly TextFunctions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
             "trim", "ltrim", "rtrim", "jetleft", "jetright", "mid", "format", "cstr", "ucase", "lcase", "string", "space",
             "chr", "replace", "jetcat", "str"}
+        Private Shared ReadOnly Comparisons As New HashSet(Of String) From {"=", "<>", "<", ">", "<=", ">="}
         Private Shared ReadOnly Aggregates As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
             "sum", "count", "first", "last", "min", "max", "avg"}
         Private Shared ReadOnly TextTypes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
@@ -22,22 +23,23 @@ Namespace Global.System.Data.OleDb
         Friend Const Created As String = "INSERT INTO MSysObjects (Name, DateCreate) SELECT name, datetime('now', 'localtime') FROM sqlite_master WHERE type = 'table' AND name NOT IN (SELECT Name FROM MSysObjects)"
         Friend Const Dropped As String = "DELETE FROM MSysObjects WHERE Name NOT IN (SELECT name FROM sqlite_master)"
 
-        ''' <summary>The SQLite statements for one Jet statement, run in order. Parameters become
-        ''' @p1, @p2 ... in order of first appearance of their names.</summary>
-        Public Shared Function Translate(ByVal sql As String, ByVal cmd As OleDbCommand, ByVal paramCount As Integer) As List(Of String)
+        ''' <summary>The SQLite statements for one Jet statement, run in order. Parameters, and the bare
+        ''' names in unresolved, become @p1, @p2 ... in order of first appearance of their names.</summary>
+        Public Shared Function Translate(ByVal sql As String, ByVal cmd As OleDbCommand, ByVal paramCount As Integer, ByVal unresolved As ICollection(Of String)) As List(Of String)
             Dim t = Tokenize(sql.Trim().TrimEnd(";"c))
             Dim names As New List(Of String)
             For i As Integer = 0 To t.Count - 1
-                If t(i) = "?" OrElse t(i).StartsWith("@") Then
-                    Dim k As Integer = If(t(i) = "?", -1, names.FindIndex(Function(n) String.Equals(n, t(i), StringComparison.OrdinalIgnoreCase)))
+                If t(i) = "?" OrElse t(i).StartsWith("@") OrElse (unresolved.Contains(Unbracket(t(i))) AndAlso Up(t, i - 1) <> "." AndAlso Up(t, i + 1) <> "." AndAlso Up(t, i - 1) <> "AS") Then
+                    Dim k As Integer = If(t(i) = "?", -1, names.FindIndex(Function(n) String.Equals(n, Unbracket(t(i)), StringComparison.OrdinalIgnoreCase)))
                     If k < 0 Then
-                        names.Add(t(i))
+                        names.Add(Unbracket(t(i)))
                         k = names.Count - 1
                     End If
                     t(i) = "@p" & (k + 1)
                 End If
             Next
             If names.Count > paramCount Then Throw New OleDbException("No value given for one or more required parameters.")
+            DateLiterals(t)
             UnionOrder(t)
             InnerAliases(t)
             Rewrite(t)
@@ -75,8 +77,8 @@ Namespace Global.System.Data.OleDb
         End Function
 
 #Region "Tokens"
-        ''' <summary>Splits Jet SQL into tokens. 'text' and "text" become SQLite strings (dates
-        ''' written as text and #date# in the stored form), [a.b] two names and [select ...]. a subquery.</summary>
+        ''' <summary>Splits Jet SQL into tokens. 'text' and "text" become SQLite strings (#date# in
+        ''' the stored form), [a.b] two names and [select ...]. a subquery.</summary>
         Public Shared Function Tokenize(ByVal s As String) As List(Of String)
             Dim t As New List(Of String)
             Dim i As Integer = 0
@@ -99,7 +101,7 @@ Namespace Global.System.Data.OleDb
                         sb.Append(If(s(j) = "'"c, "''", s(j).ToString()))
                         j += 1
                     End While
-                    t.Add("'" & JetValue.DateTextToDb(sb.ToString().Substring(1)) & "'")
+                    t.Add(sb.Append("'").ToString())
                     i = j + 1
                 ElseIf c = "["c Then
                     Dim j As Integer = s.IndexOf("]"c, i)
@@ -318,6 +320,24 @@ Namespace Global.System.Data.OleDb
             t.RemoveRange(s, e - s + 1)
             t.InsertRange(s, c)
             Return s
+        End Function
+
+        ''' <summary>Text written as a date ('01/01/1900', '01-01-1900 00:00:00') takes the stored form,
+        ''' in which the stand-in keeps dates and text written as a date; but compared with what Format
+        ''' makes of a date it stays text, as in Jet.</summary>
+        Private Shared Sub DateLiterals(ByVal t As List(Of String))
+            For i As Integer = 0 To t.Count - 1
+                If Not t(i).StartsWith("'") Then Continue For
+                Dim s As String = t(i).Substring(1, t(i).Length - 2)
+                Dim d As String = JetValue.DateTextToDb(s)
+                If d = s Then Continue For
+                If i >= 2 AndAlso Comparisons.Contains(t(i - 1)) AndAlso IsFormat(t, PrimaryStart(t, i - 2), i - 2) Then Continue For
+                If i + 2 < t.Count AndAlso Comparisons.Contains(t(i + 1)) AndAlso IsFormat(t, i + 2, PrimaryEnd(t, i + 2)) Then Continue For
+                t(i) = "'" & d & "'"
+            Next
+        End Sub
+        Private Shared Function IsFormat(ByVal t As IList(Of String), ByVal a As Integer, ByVal b As Integer) As Boolean
+            Return Up(t, a) = "FORMAT" AndAlso Up(t, a + 1) = "(" AndAlso Match(t, a + 1) = b
         End Function
 
         ''' <summary>Jet names, keywords and operators that SQLite spells otherwise.</summary>

@@ -538,21 +538,33 @@ Namespace Global.System.Data.OleDb
             Return c
         End Function
 
-        Private Function Statements() As List(Of String)
-            Return JetSql.Translate(CommandText, Me, params.Count)
+        ''' <summary>Runs the statements of the text. A bare name that SQLite can't resolve is a
+        ''' parameter, as Jet takes it: it takes a parameter by its first appearance, with the others.</summary>
+        Private Function Run(Of T)(ByVal work As Func(Of List(Of String), T)) As T
+            Dim unresolved As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+            Do
+                Try
+                    Return work(JetSql.Translate(CommandText, Me, params.Count, unresolved))
+                Catch ex As SqliteException
+                    Dim m = Text.RegularExpressions.Regex.Match(ex.Message, "no such column: (\w+)\s*$")
+                    If Not m.Success OrElse Not unresolved.Add(m.Groups(1).Value) Then Throw
+                End Try
+            Loop
         End Function
 
         Public Overrides Function ExecuteNonQuery() As Integer
             Try
-                Dim n As Integer = 0
-                For Each s As String In Statements()
-                    Using c = Sqlite(s)
-                        Dim k As Integer = c.ExecuteNonQuery()
-                        ' The count is the statement's own, not that of the note in MSysObjects.
-                        If s <> JetSql.Created AndAlso s <> JetSql.Dropped Then n = k
-                    End Using
-                Next
-                Return n
+                Return Run(Function(list)
+                               Dim n As Integer = 0
+                               For Each s As String In list
+                                   Using c = Sqlite(s)
+                                       Dim k As Integer = c.ExecuteNonQuery()
+                                       ' The count is the statement's own, not that of the note in MSysObjects.
+                                       If s <> JetSql.Created AndAlso s <> JetSql.Dropped Then n = k
+                                   End Using
+                               Next
+                               Return n
+                           End Function)
             Catch ex As Exception When Not TypeOf ex Is InvalidOperationException
                 Throw OleDbException.From(ex)
             End Try
@@ -571,15 +583,16 @@ Namespace Global.System.Data.OleDb
         End Function
         Protected Overrides Function ExecuteDbDataReader(ByVal behavior As CommandBehavior) As DbDataReader
             Try
-                Dim list = Statements()
-                For i As Integer = 0 To list.Count - 2
-                    Using c = Sqlite(list(i))
-                        c.ExecuteNonQuery()
-                    End Using
-                Next
-                Dim cmd = Sqlite(list(list.Count - 1))
-                Dim r = cmd.ExecuteReader(behavior And Not CommandBehavior.CloseConnection)
-                Return New OleDbDataReader(r, cmd, If((behavior And CommandBehavior.CloseConnection) <> 0, conn, Nothing))
+                Return Run(Function(list)
+                               For i As Integer = 0 To list.Count - 2
+                                   Using c = Sqlite(list(i))
+                                       c.ExecuteNonQuery()
+                                   End Using
+                               Next
+                               Dim cmd = Sqlite(list(list.Count - 1))
+                               Dim r = cmd.ExecuteReader(behavior And Not CommandBehavior.CloseConnection)
+                               Return New OleDbDataReader(r, cmd, If((behavior And CommandBehavior.CloseConnection) <> 0, conn, Nothing))
+                           End Function)
             Catch ex As Exception When Not TypeOf ex Is InvalidOperationException
                 Throw OleDbException.From(ex)
             End Try

@@ -30,4 +30,19 @@ Public Class AttendanceTests
         Dim days = Query(cs, "select emp_id, in_time, out_time, tot_min, shift_late_minute, early_dep_minute, work_id from finalday_attendance where att_month=#03/04/2024# order by emp_id")
         Assert.Equal({"1|09:02|18:05|543|-58|25|1005", "2|10:10|17:45|455|10|45|1005"}, days.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("emp_id"), CDate(r("in_time")).ToString("HH:mm"), CDate(r("out_time")).ToString("HH:mm"), r("tot_min"), r("shift_late_minute"), r("early_dep_minute"), r("work_id"))).ToArray())
     End Sub
+
+    ''' <summary>The employee list of the manual punch and attendance process screens
+    ''' (UserControl_Attendance.Fill_EmployeeGrid, "EMPPUNCH"): those who joined by the end and had not
+    ''' left before the start; 01/01/1900 is "not left".</summary>
+    <Fact>
+    Public Sub PunchScreenEmployeeList_HoldsTheEmployeesWorkingInTheRange()
+        Dim cs As String = NewDatabase()
+        Dim emp As String = "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,join_date,left_date) values ({0},'E{0}','Emp{0}',1,1,1,2,3,1,'10{0}',#{1}#,#{2}#)"
+        Execute(cs, String.Format(emp, 1, "01/01/2020", "01/01/1900"), String.Format(emp, 2, "01/01/2020", "03/15/2024"),
+                String.Format(emp, 3, "01/01/2020", "12/31/2023"), String.Format(emp, 4, "04/10/2024", "01/01/1900"))
+        Using bcl As New BCLWorkforce.BCLCommonMaster(cs, "EMPPUNCH", "ACCESS", 1)
+            Dim list As DataTable = bcl.Execute_StoredProcedure("0", #3/1/2024#, #3/31/2024#, 0, "ACCESS", 0, "").Tables("Attendance_info")
+            Assert.Equal({"E1", "E2"}, list.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Employee Code"))).ToArray())
+        End Using
+    End Sub
 End Class

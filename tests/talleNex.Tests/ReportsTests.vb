@@ -207,4 +207,18 @@ Public Class ReportsTests
         Assert.Equal({"CL|2", "EL|1"}, leaves.Select("", "OFFTYPE").Select(Function(r) r("OFFTYPE") & "|" & r("Value")).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub OverTimeDateWise_ListsTheOvertimeOfTheChosenEmployeesAllowedIt()
+        Dim cs As String = NewEmployees()
+        Dim ot = Function(emp As Integer, day As Date, minutes As Integer) Attendance(emp, day, 1005, 480, "Full Day").Replace(",1,0,0,0,1005", ",1," & minutes & ",0,0,1005")
+        Execute(cs, "update employees set ot_alwd='Yes' where employee_id in (1,2)", ot(1, #3/4/2024#, 135), ot(2, #3/4/2024#, 0),
+                ot(1, #3/5/2024#, 60), ot(1, #3/6/2024#, 30), ot(3, #3/4/2024#, 45))
+
+        ' Caller 21 with "Over Time DateWise" (Cond2 DATEWISE): employee 3 isn't allowed overtime, and 3/6 is out of the range.
+        Dim days As DataTable = Report(cs, 21, Selected(1, 2, 3), #3/4/2024#, #3/5/2024#, "", "DATEWISE").Tables("Salary_Report")
+        Assert.Equal({"9", "10", "10"}, Column(days, "Employee_Code"))
+        Assert.Equal({"04|2:15", "05|1:00"}, days.Select("employee_id=1", "sno").Select(Function(r) r("sno") & "|" & r("day_status")).ToArray())
+        Assert.Equal("0", days.Rows(0)("day_status"))
+    End Sub
+
 End Class
