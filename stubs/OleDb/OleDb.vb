@@ -439,7 +439,7 @@ Namespace Global.System.Data.OleDb
     End Class
 
     ''' <summary>Runs its Jet SQL on the connection's SQLite file. Parameters bind by position:
-    ''' the n-th distinct @name (or the n-th ?) of the text takes the n-th parameter.</summary>
+    ''' the n-th distinct @name (or the n-th ?, or unresolved name) of the text takes the n-th parameter.</summary>
     Public NotInheritable Class OleDbCommand
         Inherits DbCommand
         Implements ICloneable
@@ -538,8 +538,8 @@ Namespace Global.System.Data.OleDb
             Return c
         End Function
 
-        ''' <summary>Runs the statements of the text. A bare name that SQLite can't resolve is a
-        ''' parameter, as Jet takes it: it takes a parameter by its first appearance, with the others.</summary>
+        ''' <summary>Runs the statements of the text. Jet takes a bare name it can't resolve for a
+        ''' parameter: a name that SQLite reports so is made one, and the text runs again.</summary>
         Private Function Run(Of T)(ByVal work As Func(Of List(Of String), T)) As T
             Dim unresolved As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
             Do
