@@ -69,7 +69,7 @@ Namespace CustomGridView.CustomGridView
         Public Sub CreateCheckBox(ByVal name As String, ByVal header As String, ByVal width As Integer, ByVal isReadOnly As Boolean,
                                   Optional ByVal visible As Boolean = True, Optional ByVal threeState As Boolean = False,
                                   Optional ByVal frozen As Boolean = False)
-            Dim column As New DataGridViewCheckBoxColumn() With {.ThreeState = threeState}
+            Dim column As New DataGridViewCheckBoxColumn() With {.CellTemplate = New NumberCheckBoxCell(), .ThreeState = threeState}
             AddColumn(column, name, header, width, isReadOnly, visible).Frozen = frozen
         End Sub
 
@@ -146,6 +146,15 @@ Namespace CustomGridView.CustomGridView
             MyBase.OnCellFormatting(e)
         End Sub
 
+        ''' <summary>
+        ''' Commits the edit of the current cell when it holds one, as .NET does. Mono's CommitEdit
+        ''' writes a clean cell back too, raising CellValueChanged again: the forms that commit in
+        ''' their CellValueChanged handlers then looped until the stack overflowed.
+        ''' </summary>
+        Public Shadows Function CommitEdit(ByVal context As DataGridViewDataErrorContexts) As Boolean
+            Return Not IsCurrentCellDirty OrElse MyBase.CommitEdit(context)
+        End Function
+
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             If Not CellEditColorBegin.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorBegin
             MyBase.OnCellBeginEdit(e)
@@ -154,6 +163,53 @@ Namespace CustomGridView.CustomGridView
         Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
             If Not CellEditColorAfter.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorAfter
             MyBase.OnCellEndEdit(e)
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' The cell CreateCheckBox makes. The forms keep 1 and 0 in their tick columns, and Mono's check
+    ''' box knows only Boolean values: it drew a 1 unticked and a click ticked it again. While the box
+    ''' is drawn, clicked or edited, the cell gives it a number as a Boolean, ticked when not 0.
+    ''' </summary>
+    Public Class NumberCheckBoxCell
+        Inherits DataGridViewCheckBoxCell
+
+        Private forBox As Boolean
+
+        Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
+            Dim value As Object = MyBase.GetValue(rowIndex)
+            If forBox AndAlso Not ThreeState AndAlso IsNumeric(value) Then Return CDbl(value) <> 0
+            Return value
+        End Function
+
+        Private Sub ForTheBox(ByVal action As Action)
+            Dim outer As Boolean = forBox
+            forBox = True
+            Try
+                action()
+            Finally
+                forBox = outer
+            End Try
+        End Sub
+
+        Protected Overrides Sub Paint(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle,
+                                      ByVal rowIndex As Integer, ByVal cellState As DataGridViewElementStates, ByVal value As Object,
+                                      ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle,
+                                      ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
+            ForTheBox(Sub() MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, value, formattedValue, errorText,
+                                         cellStyle, advancedBorderStyle, paintParts))
+        End Sub
+
+        Protected Overrides Sub OnContentClick(ByVal e As DataGridViewCellEventArgs)
+            ForTheBox(Sub() MyBase.OnContentClick(e))
+        End Sub
+
+        Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs, ByVal rowIndex As Integer)
+            ForTheBox(Sub() MyBase.OnKeyUp(e, rowIndex))
+        End Sub
+
+        Public Overrides Sub PrepareEditingCellForEdit(ByVal selectAll As Boolean)
+            ForTheBox(Sub() MyBase.PrepareEditingCellForEdit(selectAll))
         End Sub
     End Class
 

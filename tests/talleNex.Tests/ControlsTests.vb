@@ -60,6 +60,32 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    ' frm_ReportCaller_Daily's employee list: a tick of a 0 row, committed again in CellValueChanged.
+    <Fact>
+    Public Sub GridTickCommittedInCellValueChangedIsWrittenOnce()
+        Dim employees As New DataTable()
+        employees.Columns.Add("chk", GetType(Integer))
+        employees.Rows.Add(0)
+        Using form As New Form(), grid As New talleNex.CustomGridView.CustomGridView.CustomGridView()
+            form.Controls.Add(grid)
+            grid.DataSource = employees
+            grid.CreateCheckBox("chk", "", 30, False, True, False, False)
+            Dim changes As Integer = 0
+            AddHandler grid.CellValueChanged, Sub(sender, e)
+                                                  changes += 1
+                                                  If changes < 5 Then grid.CommitEdit(DataGridViewDataErrorContexts.Commit)
+                                              End Sub
+            Dim cell As DataGridViewCheckBoxCell = CType(grid.Rows(0).Cells("chk"), DataGridViewCheckBoxCell)
+            grid.CurrentCell = cell
+            grid.BeginEdit(False)
+            cell.EditingCellFormattedValue = True
+            cell.EditingCellValueChanged = True
+            grid.EndEdit()
+            Assert.Equal(1, changes)
+            Assert.Equal(1, employees.Rows(0)("chk"))
+        End Using
+    End Sub
+
     ' UserControlMain's employee list: the table's Row_num is hidden by the column made as row_num.
     <Fact>
     Public Sub GridColumnReplacesTheDataColumnOfItsNameWhateverTheCase()
