@@ -149,7 +149,8 @@ Namespace CustomGridView.CustomGridView
         ''' <summary>
         ''' Commits the edit of the current cell when it holds one, as .NET does. Mono's CommitEdit
         ''' writes a clean cell back too, raising CellValueChanged again: the forms that commit in
-        ''' their CellValueChanged handlers then looped until the stack overflowed.
+        ''' their CellValueChanged handlers then looped until the stack overflowed. (Mono never marks
+        ''' a cell dirty; its grid commits an edit when the cell or the grid is left.)
         ''' </summary>
         Public Shadows Function CommitEdit(ByVal context As DataGridViewDataErrorContexts) As Boolean
             Return Not IsCurrentCellDirty OrElse MyBase.CommitEdit(context)
