@@ -156,6 +156,16 @@ Namespace CustomGridView.CustomGridView
             Return Not IsCurrentCellDirty OrElse MyBase.CommitEdit(context)
         End Function
 
+        ''' <summary>
+        ''' The cell of the column of that name, which matches without case as in .NET (the device
+        ''' list's CellEnter asks for Dev_id in the column Dev_Id); Mono's Item(name, row) minds case.
+        ''' </summary>
+        Default Public Overloads ReadOnly Property Item(ByVal columnName As String, ByVal rowIndex As Integer) As DataGridViewCell
+            Get
+                Return Rows(rowIndex).Cells(columnName)
+            End Get
+        End Property
+
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             If Not CellEditColorBegin.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorBegin
             MyBase.OnCellBeginEdit(e)

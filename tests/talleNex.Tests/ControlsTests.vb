@@ -100,4 +100,18 @@ Public Class ControlsTests
             Assert.False(grid.Columns(0).Visible)
         End Using
     End Sub
+
+    ' UserControlMain's device list: CellEnter reads Dev_id and Dev_code from the columns Dev_Id and Dev_Code.
+    <Fact>
+    Public Sub GridFindsACellByColumnNameWhateverTheCase()
+        Dim devices As New DataTable()
+        devices.Columns.Add("Dev_Id")
+        devices.Rows.Add("2")
+        Using form As New Form(), grid As New talleNex.CustomGridView.CustomGridView.CustomGridView()
+            form.Controls.Add(grid)
+            grid.DataSource = devices
+            grid.CreateTextBox("Dev_Id", "Dev Id", 120, True, False)
+            Assert.Equal("2", grid.Item("Dev_id", 0).Value)
+        End Using
+    End Sub
 End Class
