@@ -93,6 +93,9 @@ Namespace CustomGridView.CustomGridView
             Dim type As String = If(dbType.ToUpper = "S", "SQL", If(dbType.ToUpper = "A", "ACCESS", "ORACLE"))
             Dim ds As DataSet = GetdataSet("SELECT " & valueMember & ", " & displayMember & " FROM " & table & " " & condition, connectionString, type)
             If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
+                ' A shown expression (frmPunch_Correction's trim(Dev_name) on Access) comes back
+                ' under a name of the provider's: the second column is the one shown.
+                If Not ds.Tables(0).Columns.Contains(displayMember) AndAlso ds.Tables(0).Columns.Count > 1 Then ds.Tables(0).Columns(1).ColumnName = displayMember
                 column.DataSource = ds.Tables(0)
                 column.DisplayMember = displayMember
                 column.ValueMember = valueMember

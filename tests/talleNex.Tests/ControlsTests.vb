@@ -114,4 +114,20 @@ Public Class ControlsTests
             Assert.Equal("2", grid.Item("Dev_id", 0).Value)
         End Using
     End Sub
+
+    ' frmPunch_Correction on Access: the device column shows trim(Dev_name) of the punch's Dev_Code.
+    <Fact>
+    Public Sub GridLookupComboShowsAnExpression()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "update device_info set Dev_name='Gate  ' where Dev_Code='1'")
+        Using form As New Form(), grid As New talleNex.CustomGridView.CustomGridView.CustomGridView()
+            Dim punches As New DataTable()
+            punches.Columns.Add("dev_id")
+            punches.Rows.Add("1")
+            form.Controls.Add(grid)
+            grid.DataSource = punches
+            grid.CreateCombo("dev_id", "Device", "device_info", "trim(Dev_name)", "Dev_Code", cs, "", 150, False, True, "A")
+            Assert.Equal("Gate", grid.Rows(0).Cells("dev_id").FormattedValue)
+        End Using
+    End Sub
 End Class
