@@ -159,6 +159,28 @@ Namespace CustomGridView.CustomGridView
             Return Not IsCurrentCellDirty OrElse MyBase.CommitEdit(context)
         End Function
 
+        Private boundList As IBindingList
+
+        ''' <summary>
+        ''' Mono's grid reads a bound column by the place of its field in the list, taken when the
+        ''' column is bound, and binds again only when the data source changes; .NET binds again when
+        ''' a field is moved or removed. UserControl_Attendance moves its tick column to the front
+        ''' after binding, and the ticks then read and wrote another field: the grid binds again.
+        ''' </summary>
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            If boundList IsNot Nothing Then RemoveHandler boundList.ListChanged, AddressOf BoundListChanged
+            boundList = TryCast(If(TypeOf DataSource Is IListSource, CType(DataSource, IListSource).GetList(), DataSource), IBindingList)
+            If boundList IsNot Nothing Then AddHandler boundList.ListChanged, AddressOf BoundListChanged
+            MyBase.OnDataSourceChanged(e)
+        End Sub
+
+        Private Sub BoundListChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs)
+            If e.ListChangedType <> ListChangedType.PropertyDescriptorChanged AndAlso e.ListChangedType <> ListChangedType.PropertyDescriptorDeleted Then Return
+            Dim source As Object = DataSource
+            DataSource = Nothing
+            DataSource = source
+        End Sub
+
         ''' <summary>
         ''' The cell of the column of that name, which matches without case as in .NET (the device
         ''' list's CellEnter asks for Dev_id in the column Dev_Id); Mono's Item(name, row) minds case.

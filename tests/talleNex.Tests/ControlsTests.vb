@@ -130,4 +130,22 @@ Public Class ControlsTests
             Assert.Equal("Gate", grid.Rows(0).Cells("dev_id").FormattedValue)
         End Using
     End Sub
+
+    ' UserControl_Attendance's employee list: its tick column, added and moved to the front after binding.
+    <Fact>
+    Public Sub GridTickColumnMovedAfterBindingReadsItsOwnField()
+        Dim employees As New DataTable()
+        employees.Columns.Add("Employee Code")
+        employees.Rows.Add("E1")
+        Using form As New Form(), grid As New talleNex.CustomGridView.CustomGridView.CustomGridView()
+            form.Controls.Add(grid)
+            grid.DataSource = employees
+            employees.Columns.Add("chk", GetType(Integer)).DefaultValue = 0
+            employees.Rows(0)("chk") = 1
+            grid.CreateCheckBox("chk", "", 30, False, True, False, False)
+            employees.Columns("chk").SetOrdinal(0)
+            Assert.Equal(1, grid.Rows(0).Cells("chk").Value)
+            Assert.Equal("E1", grid.Rows(0).Cells("Employee Code").Value)
+        End Using
+    End Sub
 End Class
