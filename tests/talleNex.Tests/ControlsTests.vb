@@ -148,4 +148,20 @@ Public Class ControlsTests
             Assert.Equal("E1", grid.Rows(0).Cells("Employee Code").Value)
         End Using
     End Sub
+
+    ' frmAddManual_Punch's device list names company_nm, which GetDevice doesn't select.
+    <Fact>
+    Public Sub ComboLeavesAColumnTheTableLacksEmpty()
+        Dim devices As New DataTable()
+        devices.Columns.Add("Dev_Name")
+        devices.Columns.Add("Dev_Code")
+        devices.Rows.Add("Gate", "2")
+        Using combo As New talleNex.CustomComboBox()
+            combo.LoadingType = talleNex.CustomComboBox.CaricamentoCombo.DataTable
+            combo.SourceDataString = New String() {"Dev_Name", "company_nm", "Dev_Code"}
+            combo.SourceDataTable = devices
+            combo.SelectedIndex = 0
+            Assert.Equal({"Gate", "", "2"}, {combo.SelectedItem.Col1, combo.SelectedItem.Col2, combo.SelectedItem.Col3})
+        End Using
+    End Sub
 End Class
