@@ -256,7 +256,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
             cboDeviceName.Items.Clear()
             cboDeviceName.LoadingType = CustomComboBox.CaricamentoCombo.DataTable
             With cboDeviceName
-                ' Save and Apply read SelectedItem.Col3 and use it as the device code, so Dev_Code
+                ' Save and Apply read SelectedItem.Col4 and use it as the device code, so Dev_Code
                 ' must stay fourth in this list. The designer's ColumnWidth gives that fourth
                 ' column a width of 0.
                 .SourceDataString = New String(3) {"Dev_Name", "Dev_Location", "company_nm", "Dev_Code"}
@@ -323,7 +323,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
                     Dim intDevid_Loc As Integer
                     strTableName = Create_RandomTableName()
                     Dim arrsql(2) As String
-                    strDev_Code = cboDeviceName.SelectedItem.Col3
+                    strDev_Code = cboDeviceName.SelectedItem.Col4
                     Dim drg As DataRow() = Dt_Device.Select("dev_code='" & strDev_Code & "'")
                     ' When no device row matches the code, intDevid_Loc stays 0, and 0 is then
                     ' written as dev_location.
@@ -591,7 +591,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
                 If MessageBox.Show("Are You Sure To Apply For All Employee....?", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                     btn_Save.Enabled = True
                     btn_Export.Enabled = True
-                    strDev_Code = cboDeviceName.SelectedItem.Col3
+                    strDev_Code = cboDeviceName.SelectedItem.Col4
                     For intRec = 0 To dgv_Attendance.RowCount - 1
                         Dim dt_PunchDt As New DateTime(dtp_InTime.Value.Year, dtp_InTime.Value.Month, dtp_InTime.Value.Day)
                         dgv_Attendance.Item("punch_month", intRec).Value = dt_PunchDt
