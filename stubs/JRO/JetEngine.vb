@@ -2,7 +2,6 @@
 ' JetEngine.CompactDatabase, to back up the Access database into a compacted copy. Here the
 ' database is the SQLite file that the System.Data.OleDb stand-in (stubs/OleDb) opens, and SQLite's
 ' VACUUM INTO writes the compacted copy to the destination's Data Source.
-Imports System.Data.Common
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports Mono.Data.Sqlite
@@ -19,8 +18,8 @@ Namespace Global.JRO
 
         ''' <summary>Fails, as Jet does, when the source is missing or the destination exists.</summary>
         Public Sub CompactDatabase(ByVal SourceConnection As String, ByVal Destconnection As String) Implements JetEngine.CompactDatabase
-            Dim strSource As String = DataSource(SourceConnection)
-            Dim strDest As String = DataSource(Destconnection)
+            Dim strSource As String = New System.Data.OleDb.OleDbConnection(SourceConnection).FilePath
+            Dim strDest As String = New System.Data.OleDb.OleDbConnection(Destconnection).FilePath
             If Not File.Exists(strSource) Then Throw New COMException("Could not find file '" & strSource & "'.")
             If File.Exists(strDest) Then Throw New COMException("Database '" & strDest & "' already exists.")
             Using c As New SqliteConnection("Data Source=" & strSource)
@@ -31,14 +30,6 @@ Namespace Global.JRO
                 End Using
             End Using
         End Sub
-
-        Private Shared Function DataSource(ByVal connectString As String) As String
-            Dim b As New DbConnectionStringBuilder()
-            b.ConnectionString = connectString
-            Dim path As String = CStr(b("Data Source"))
-            If IO.Path.DirectorySeparatorChar = "/"c Then path = path.Replace("\"c, "/"c)
-            Return path
-        End Function
     End Class
 
 End Namespace

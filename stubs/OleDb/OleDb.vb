@@ -87,6 +87,15 @@ Namespace Global.System.Data.OleDb
                 Return Setting("Data Source")
             End Get
         End Property
+        ''' <summary>The file that Data Source names, the program's backslashes made slashes here;
+        ''' ADOX and JRO find their files the same way.</summary>
+        Friend ReadOnly Property FilePath As String
+            Get
+                Dim path As String = DataSource.Trim()
+                If IO.Path.DirectorySeparatorChar = "/"c Then path = path.Replace("\"c, "/"c)
+                Return path
+            End Get
+        End Property
         Private Function Setting(ByVal key As String) As String
             Dim b As New DbConnectionStringBuilder()
             b.ConnectionString = strConnection
@@ -121,8 +130,7 @@ Namespace Global.System.Data.OleDb
         ''' MSysObjects keeps the time the stand-in created each table, as Jet's keeps DateCreate.</summary>
         Public Overrides Sub Open()
             If State = ConnectionState.Open Then Throw New InvalidOperationException("The connection is already open.")
-            Dim path As String = DataSource.Trim()
-            If IO.Path.DirectorySeparatorChar = "/"c Then path = path.Replace("\"c, "/"c)
+            Dim path As String = FilePath
             If path = "" OrElse Not File.Exists(path) Then Throw New OleDbException("Could not find file '" & DataSource & "'.")
             Dim excel As Boolean = Setting("Extended Properties").IndexOf("Excel", StringComparison.OrdinalIgnoreCase) >= 0
             Try
