@@ -68,7 +68,7 @@ Partial Module ModMain
 
     Private Sub ShowDebugOutput(ByVal ex As Exception)
         Dim dbg As New frmDebug
-        Dim ErStr As String = "Application Error Exception Message : " & ex.Message.ToString() & vbNewLine & " StackTrace : " & ex.StackTrace.ToString & vbNewLine & " Data : " & ex.Message.ToString & vbNewLine & "' Source : " & ex.Source.ToString & ""
+        Dim ErStr As String = "Application Error Exception Message : " & ex.Message.ToString() & vbNewLine & " StackTrace : " & ex.StackTrace.ToString & vbNewLine & " Data : " & ex.Message.ToString & vbNewLine & "' Source : " & ex.Source & ""
         dbg.rtfError.AppendText(ErStr)
         ' Modal, so the failing thread waits until the dialog is closed.
         dbg.ShowDialog()
