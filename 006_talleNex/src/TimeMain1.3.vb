@@ -119,6 +119,7 @@ Partial Public Class TimeMain1
             intX = IIf((pnlMain.Width - objForm.Width) / 2 <= 0, 0, (pnlMain.Width - objForm.Width) / 2)
             intY = IIf((pnlMain.Height - objForm.Height) / 2 <= 0, 0, (pnlMain.Height - objForm.Height) / 2)
             If intX > 0 And intY > 0 Then
+                objForm.StartPosition = FormStartPosition.Manual
                 objForm.Location = New Point(intX, intY)
                 objForm.TopLevel = False
                 pnlMain.Controls.Add(objForm)
