@@ -352,12 +352,15 @@ Partial Public Class TimeMain1
                         If My.Computer.FileSystem.DirectoryExists(G_strDbPath) = False Then
                             My.Computer.FileSystem.CreateDirectory(G_strDbPath)
                         End If
-                        Dim objSecurity As DirectorySecurity = Directory.GetAccessControl(G_strDbPath)
-                        Dim [everyoneSID] As New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
-                        objSecurity.AddAccessRule(New FileSystemAccessRule([everyoneSID], FileSystemRights.FullControl, _
-                        InheritanceFlags.None, PropagationFlags.InheritOnly, _
-                        AccessControlType.Allow))
-                        Directory.SetAccessControl(G_strDbPath, objSecurity)
+                        ' Windows ACLs: Mono has none and raises PlatformNotSupportedException.
+                        If Environment.OSVersion.Platform = PlatformID.Win32NT Then
+                            Dim objSecurity As DirectorySecurity = Directory.GetAccessControl(G_strDbPath)
+                            Dim [everyoneSID] As New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
+                            objSecurity.AddAccessRule(New FileSystemAccessRule([everyoneSID], FileSystemRights.FullControl, _
+                            InheritanceFlags.None, PropagationFlags.InheritOnly, _
+                            AccessControlType.Allow))
+                            Directory.SetAccessControl(G_strDbPath, objSecurity)
+                        End If
                         df = New MyProgress
                         df.show_data("Please Wait ...Processing")
                         Me.Cursor = Cursors.Hand
