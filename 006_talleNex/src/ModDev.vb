@@ -252,7 +252,7 @@ Module ModDev
             If intFingerNo < 50 Then
                 ' The template is read from the device before the duplicate check, so entries
                 ' already backed up are still transferred.
-                intError = GetEnrollData1(inti, intEnrollNo, intFingerNo, intPrivilige, pntrFPData.ToInt32, intPassword)
+                intError = GetEnrollData1(inti, intEnrollNo, intFingerNo, intPrivilige, pntrFPData, intPassword)
                 If intError <> -1 Then
                     blnDataFound = False
                     strResultMsg = "GetEnrollData"
@@ -407,7 +407,7 @@ NextEnroll:
         Do While GetAllUserID(inti, intEnrollNo, intDeviceNo, intFingerNo, intPrivilige, intPassword) = -1
             blnDataFound = True
             If intFingerNo < 50 Then
-                intError = GetEnrollData1(inti, intEnrollNo, intFingerNo, intPrivilige, pntrFPData.ToInt32, intPassword)
+                intError = GetEnrollData1(inti, intEnrollNo, intFingerNo, intPrivilige, pntrFPData, intPassword)
                 If intError <> -1 Then
                     blnDataFound = False
                     strResultMsg = "GetEnrollData"
@@ -579,7 +579,7 @@ NextEnroll:
                 ' Pins the decoded buffer so SetEnrollData1 gets a fixed address for it.
                 h = System.Runtime.InteropServices.GCHandle.Alloc(arrintFPData, System.Runtime.InteropServices.GCHandleType.Pinned)
                 pntrFPData = h.AddrOfPinnedObject()
-                intError = SetEnrollData1(inti1, intEnrollNo, intFingerNo, intPrivilige, pntrFPData.ToInt32, intPassword)
+                intError = SetEnrollData1(inti1, intEnrollNo, intFingerNo, intPrivilige, pntrFPData, intPassword)
 
                 If intError <> -1 Then
                     bytDataFound = False
@@ -652,7 +652,7 @@ NextEnroll:
             Do
                 If intFingerNo < 50 Then
 
-                    intError = GetEnrollData1(inti1, intEnrollNo, intFingerNo, intPrivilige, pntrFPData.ToInt32, intPassword)
+                    intError = GetEnrollData1(inti1, intEnrollNo, intFingerNo, intPrivilige, pntrFPData, intPassword)
 
                     Dim dr1 As DataRow
                     dr1 = Ds_Permission.Tables(0).NewRow
@@ -1172,7 +1172,7 @@ Finish:
                     If intFingerNo >= 50 Then Exit Do
 
 
-                    test = GetEnrollData1(intDeviceCode, intEnrollNo, intFingerNo, intPrivilige, pntrFPData.ToInt32, intPassword)
+                    test = GetEnrollData1(intDeviceCode, intEnrollNo, intFingerNo, intPrivilige, pntrFPData, intPassword)
 
 
                     Dim dr1 As DataRow
@@ -1368,7 +1368,7 @@ Finish:
 
                             ' PhotoData is parsed from the reply held in strCmdheader into the
                             ' pinned 8192-byte buffer.
-                            res = XML_ParseBinaryLong(strCmdheader, "PhotoData", dataEmpImage.ToInt32, gCompressPhotoSize)
+                            res = XML_ParseBinaryLong(strCmdheader, "PhotoData", dataEmpImage, gCompressPhotoSize)
                         End If
                 End Select
 
@@ -1474,7 +1474,7 @@ Finish:
                                         Else
                                             h1 = Runtime.InteropServices.GCHandle.Alloc(bytPhotoData, Runtime.InteropServices.GCHandleType.Pinned)
                                             pntrPhotoData = h1.AddrOfPinnedObject()
-                                            test2 = XML_ParseBinaryLong(strCmdheader, "PhotoData", pntrPhotoData.ToInt32, gCompressPhotoSize)
+                                            test2 = XML_ParseBinaryLong(strCmdheader, "PhotoData", pntrPhotoData, gCompressPhotoSize)
                                         End If
                                 End Select
                                 strPunch_Time = intYear.ToString() + "/" + String.Format(intMonth, "0#") + "/" + String.Format(intDay, "0#") + " " + String.Format(intHour, "0#") + ":" + String.Format(intMin, "0#")

@@ -189,7 +189,7 @@ Namespace sbxpc
         ''' Reads one enrolment: a password (10) or card (11) into password, a template into the
         ''' buffer at dataAddress.
         ''' </summary>
-        Public Shared Function GetEnrollData1(ByVal machineNumber As Integer, ByVal enrollNumber As Integer, ByVal backupNumber As Integer, ByRef privilege As Integer, ByVal dataAddress As Integer, ByRef password As Integer) As Boolean
+        Public Shared Function GetEnrollData1(ByVal machineNumber As Integer, ByVal enrollNumber As Integer, ByVal backupNumber As Integer, ByRef privilege As Integer, ByVal dataAddress As IntPtr, ByRef password As Integer) As Boolean
             Dim d As DeviceFile = Dev(machineNumber)
             If d Is Nothing Then Return False
             Dim text As String = d.GetEnrollment(CStr(enrollNumber), backupNumber)
@@ -200,18 +200,18 @@ Namespace sbxpc
             Else
                 Dim data(TemplateSize(backupNumber) - 1) As Byte
                 DeviceFile.Unpack(text, data)
-                Marshal.Copy(data, 0, New IntPtr(dataAddress), data.Length)
+                Marshal.Copy(data, 0, dataAddress, data.Length)
             End If
             Return True
         End Function
 
-        Public Shared Function SetEnrollData1(ByVal machineNumber As Integer, ByVal enrollNumber As Integer, ByVal backupNumber As Integer, ByVal privilege As Integer, ByVal dataAddress As Integer, ByVal password As Integer) As Boolean
+        Public Shared Function SetEnrollData1(ByVal machineNumber As Integer, ByVal enrollNumber As Integer, ByVal backupNumber As Integer, ByVal privilege As Integer, ByVal dataAddress As IntPtr, ByVal password As Integer) As Boolean
             Dim d As DeviceFile = Dev(machineNumber)
             If d Is Nothing Then Return False
             Dim text As String = If(password = 0, "", CStr(password))
             If backupNumber <> DeviceFile.PasswordIndex AndAlso backupNumber <> DeviceFile.CardIndex Then
                 Dim data(TemplateSize(backupNumber) - 1) As Byte
-                Marshal.Copy(New IntPtr(dataAddress), data, 0, data.Length)
+                Marshal.Copy(dataAddress, data, 0, data.Length)
                 text = DeviceFile.Pack(data)
             End If
             d.SetEnrollment(CStr(enrollNumber), backupNumber, privilege, text)
@@ -300,7 +300,7 @@ Namespace sbxpc
         End Function
 
         ''' <summary>No request succeeds on the stand-in, so no reply holds the field.</summary>
-        Public Shared Function XML_ParseBinaryLong(ByVal command As String, ByVal tag As String, ByVal address As Integer, ByVal size As Integer) As Boolean
+        Public Shared Function XML_ParseBinaryLong(ByVal command As String, ByVal tag As String, ByVal address As IntPtr, ByVal size As Integer) As Boolean
             Return False
         End Function
     End Class
