@@ -986,7 +986,7 @@ NextEnroll:
             If test = True Then
                 ' Items 1 to 13 are all read, but only 1, 2, 12 and 13 are kept.
                 For inti = 1 To 13
-                    test = GetDeviceInfo(intDeviceCode, inti, arrIntData(0))
+                    test = talleNex.sbxpc.SBXPCDLL.GetDeviceInfo(intDeviceCode, inti, arrIntData(0))
                     If test = False Then
                         GoTo Finish
                     Else

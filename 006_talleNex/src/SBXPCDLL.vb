@@ -94,6 +94,14 @@ Namespace sbxpc
             Return True
         End Function
 
+        ''' <summary>Item 2 is the machine number; the stand-in keeps no other settings (0).</summary>
+        Public Shared Function GetDeviceInfo(ByVal machineNumber As Integer, ByVal info As Integer, ByRef value As Integer) As Boolean
+            Dim d As DeviceFile = Dev(machineNumber)
+            If d Is Nothing Then Return False
+            value = If(info = 2, d.Number, 0)
+            Return True
+        End Function
+
         ''' <summary>1 managers, 2 users, 3 fingerprints, 4 passwords, 5 admin logs, 6 punches, 7 cards, 9 faces.</summary>
         Public Shared Function GetDeviceStatus(ByVal machineNumber As Integer, ByVal status As Integer, ByRef value As Integer) As Boolean
             Dim d As DeviceFile = Dev(machineNumber)
