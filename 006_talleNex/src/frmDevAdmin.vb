@@ -780,6 +780,7 @@ NoDevice:
 
             HideWorking()
             If strOrg <> String.Empty Then
+                txtCompDisp.Text = strOrg
                 MessageBox.Show("Get Organisation name successfully", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("Sorry... Operation Fail", "Try Again", MessageBoxButtons.OK, MessageBoxIcon.Information)
