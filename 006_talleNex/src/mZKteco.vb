@@ -286,6 +286,7 @@ Module mZKteco
 
                     intPrivilige = IIf(IsDBNull(drw("Privilige")) = True, "", drw("Privilige"))
                     strPassword = IIf(IsDBNull(drw("Password")) = True, "", drw("Password"))
+                    strEmpName = IIf(IsDBNull(drw("EnrollName")) = True, "", drw("EnrollName"))
                     ' "0" is what Backup_ZKteco stores for an empty password.
                     If strPassword = "0" Then strPassword = ""
                     blnStatus = drw("User_EnbStat")
@@ -297,8 +298,6 @@ Module mZKteco
                     ' so it must be set before that call. An empty or "0" card is not staged.
                     If (strCardData <> "") And (strCardData <> "0") Then axCZKEM1.SetStrCardNumber(strCardData) ''Get Card No 
 
-                    ' strEmpName is never assigned in this method, so users are written with an
-                    ' empty name.
                     If axCZKEM1.SSR_SetUserInfo(intDeviceCode, strCardNo, strEmpName, strPassword, intPrivilige, blnStatus) = True Then
                         ' VB runs only the first matching Case. "Face & Finger" always takes this
                         ' finger branch, so its face rows (Finger_No 50) never reach the face
