@@ -775,7 +775,7 @@ Public Class frmPunch_Correction
                         blnValChange = True
                         blnAdd = True
                         btn_Exit.Text = "&Cancel"
-                        dgv_Attendance.Rows(dgv_Attendance.CurrentRow.Index).DefaultCellStyle.BackColor = Color.LightBlue
+                        dgv_Attendance.Rows(dgv_Attendance.RowCount - 1).DefaultCellStyle.BackColor = Color.LightBlue
                         Exit Sub
                     End If
                     ' Inserted into the table at the current grid index, which places it above the
@@ -792,7 +792,7 @@ Public Class frmPunch_Correction
                     dgv_Attendance.Rows(dgv_Attendance.CurrentRow.Index).DefaultCellStyle.BackColor = Color.LightBlue
                 ElseIf e.KeyCode = Keys.F10 And dgv_Attendance.Rows.Count > 0 Then
                     If (MessageBox.Show("Do You Want to Remove Selected Punch", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
-                        dgv_Attendance.Rows.RemoveAt((dgv_Attendance.CurrentCell.RowIndex))
+                        CType(dgv_Attendance.Rows(dgv_Attendance.CurrentCell.RowIndex).DataBoundItem, DataRowView).Delete()
                         dgv_Attendance.Refresh()
                         blnValChange = True
                     End If
@@ -857,7 +857,7 @@ Public Class frmPunch_Correction
                         dgv_Attendance.Focus()
                         blnAdd = True
                         btn_Exit.Text = "&Cancel"
-                        dgv_Attendance.Rows(dgv_Attendance.CurrentRow.Index).DefaultCellStyle.BackColor = Color.LightBlue
+                        dgv_Attendance.Rows(dgv_Attendance.RowCount - 1).DefaultCellStyle.BackColor = Color.LightBlue
                         Exit Sub
                     End If
                     ' Raw punches are inserted below the current row (index + 1) with its punch
@@ -872,7 +872,7 @@ Public Class frmPunch_Correction
                     dgv_Attendance.Rows(dgv_Attendance.CurrentRow.Index).DefaultCellStyle.BackColor = Color.LightBlue
                 ElseIf e.KeyCode = Keys.F10 And dgv_Attendance.Rows.Count > 0 Then
                     If (MessageBox.Show("Do You Want to Remove Selected Punch", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
-                        dgv_Attendance.Rows.RemoveAt((dgv_Attendance.CurrentCell.RowIndex))
+                        CType(dgv_Attendance.Rows(dgv_Attendance.CurrentCell.RowIndex).DataBoundItem, DataRowView).Delete()
                         dgv_Attendance.Refresh()
                     End If
                 End If
