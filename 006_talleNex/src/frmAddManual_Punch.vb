@@ -384,11 +384,11 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
 
                         Dim dtAttBulk As New DataTable
                         Dim intEmp_id As Integer
-                        ' dtAttBulk is the same DataTable object as Dt_Attendance, not a copy, so
-                        ' the columns removed below also vanish from the grid's data source.
+                        ' dtAttBulk is a new table of the rows as the grid shows them, edits
+                        ' included, so the columns removed below stay in the grid's data source.
                         ' Remove throws when a column is absent, so the PUNCH_DAILY result must
                         ' contain all five names.
-                        dtAttBulk = Dt_Attendance
+                        dtAttBulk = Dt_Attendance.DefaultView.ToTable()
                         dtAttBulk.Columns.Remove("holiday_group")
                         dtAttBulk.Columns.Remove("leave_group")
                         dtAttBulk.Columns.Remove("Employee Code")
