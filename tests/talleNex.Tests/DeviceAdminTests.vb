@@ -1,0 +1,196 @@
+' The device screens and the punch screens on stand-in terminals (stubs/DeviceFile) and a new
+' Access database: the SBXPC enrolment backup and restore (ModDev), Device Admin's device info and
+' company name (frmDevAdmin), the ZKTeco restore (mZKteco), and the punches that Employee Wise
+' (frmPunch_Correction) and Date Wise (frmAddManual_Punch) save.
+Imports System.Drawing
+Imports System.Reflection
+Imports System.Text
+Imports System.Windows.Forms
+Imports BCLWorkforce
+Imports talleNex
+
+Public Class DeviceAdminTests
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>
+    ''' A device file of these lines, and a new database with employee 1 (Asha K, card 101) and two
+    ''' terminals: device 2 a ZKTeco at 127.0.0.1:4370, device 3 an SBXPC at 127.0.0.1:5005.
+    ''' </summary>
+    Private Shared Function Setup(ByVal ParamArray deviceLines() As String) As String
+        Dim cs As String = NewDatabase()
+        Dim deviceFile As String = Path.Combine(Path.GetTempPath(), "tn_devadmin_" & Guid.NewGuid().ToString("N") & ".txt")
+        File.WriteAllLines(deviceFile, deviceLines)
+        Environment.SetEnvironmentVariable("TALLENEX_DEVICE_FILE", deviceFile)
+        intGlobalUserID = 1
+        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        gGridRowColor = Color.White : gGridRowAltColor = Color.FromArgb(255, 255, 128)
+        Execute(cs,
+            "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,join_date,left_date) values (1,'E1','Asha','K',1,1,1,2,1,'101',1,#2020-01-01#,#1900-01-01#)",
+            "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_WorkingStat,Product,Brand,BIndex,IsCloud) values (2,'2','Gate','1','IN/OUT','NETWORK','Finger','127.0.0.1',4370,0,0,0,'ONLINE','K40','ZKTeco',2,0)",
+            "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_WorkingStat,Product,Brand,BIndex,IsCloud) values (3,'3','Store','1','IN/OUT','NETWORK','Finger','127.0.0.1',5005,0,0,0,'ONLINE','SBXPC','SmackBio',1,0)")
+        Return deviceFile
+    End Function
+
+    ''' <summary>
+    ''' Runs the action while a timer notes each message box and answers it (Yes to a question);
+    ''' an error that a window's message loop meets (the program's error window) is noted too.
+    ''' </summary>
+    Private Shared Function Answering(ByVal action As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) seen.Add(e.Exception.Message)
+        AddHandler Application.ThreadException, onError
+        Dim answer As New Timer With {.Interval = 200}
+        AddHandler answer.Tick,
+            Sub()
+                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                    seen.Add(CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box)))
+                    Dim buttons As MessageBoxButtons = CType(box.GetType().GetField("msgbox_buttons", Hidden).GetValue(box), MessageBoxButtons)
+                    box.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
+                Next
+            End Sub
+        answer.Start()
+        Try
+            action()
+        Finally
+            answer.Stop()
+            RemoveHandler Application.ThreadException, onError
+        End Try
+        Return seen
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>The device file's template line of this terminal's user, or Nothing.</summary>
+    Private Shared Function TemplateOf(ByVal deviceFile As String, ByVal deviceLine As Integer, ByVal enroll As String) As String
+        Return File.ReadAllLines(deviceFile).Skip(deviceLine).TakeWhile(Function(l, i) i = 0 OrElse Not l.StartsWith("device|")).FirstOrDefault(Function(l) l.StartsWith("template|" & enroll & "|"))
+    End Function
+
+    ' ModDev.Backup_SmackBio reads each finger template into a pinned buffer and Restore_SmackBio
+    ' sends it back from one: the address goes whole to the SBXPC wrapper (a 64-bit process).
+    <Fact>
+    Public Sub SbxpcFingerprintBackupAndRestoreCarryTheTemplate()
+        Dim template(353) As Integer
+        For i As Integer = 0 To 353
+            template(i) = (i - 100) * 70001
+        Next
+        Dim bytes(template.Length * 4 - 1) As Byte
+        Buffer.BlockCopy(template, 0, bytes, 0, bytes.Length)
+        Dim deviceFile As String = Setup(
+            "device|3|127.0.0.1|5005|SB0003|",
+            "user|101|Asha||0|1|",
+            "template|101|0|0|" & Convert.ToBase64String(bytes),
+            "device|4|127.0.0.1|5006|SB0004|")
+
+        Dim screen As New frmBackUpFingre("ACCESS")
+        GetType(frmBackUpFingre).GetMethod("CreateTable", Hidden).Invoke(screen, Nothing)
+        Dim backup As DataTable = GetType(frmBackUpFingre).GetField("dbEnrollTble", Hidden).GetValue(screen)
+        Assert.True(Connect_SecurEye("3", "127.0.0.1", "NETWORK", 5005, 0, 0, 0, 0))
+        backup = Backup_SmackBio(backup, "3", "ACCESS")
+        Assert.Equal({"3|101|Asha K|0"}, backup.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("Device_Id"), r("Enroll_No"), r("EnrollName"), r("Finger_No"))).ToArray())
+        Dim data As Byte() = backup.Rows(0)("FP_Data_Binary")
+        ' Five bytes an integer: a sign byte (1 for zero or more), then the absolute value big-endian.
+        Assert.Equal({0, 0, 106, 208, 36}, data.Skip(0).Take(5).Select(Function(b) CInt(b)).ToArray())
+        Assert.Equal({1, 0, 1, 17, 113}, data.Skip(101 * 5).Take(5).Select(Function(b) CInt(b)).ToArray())
+
+        Assert.True(Connect_SecurEye("4", "127.0.0.1", "NETWORK", 5006, 0, 0, 0, 0))
+        Dim failed As DataTable = Restore_SmackBio(4, "Finger", backup, backup.Clone(), False)
+        Assert.Equal(0, failed.Rows.Count)
+        Assert.Equal("template|101|0|0|" & Convert.ToBase64String(bytes), TemplateOf(deviceFile, 4, "101"))
+    End Sub
+
+    ' frmDevAdmin on an SBXPC terminal: Get Device Info fills the labels and Get Company Name shows
+    ' the name that the terminal's display holds.
+    <Fact>
+    Public Sub DeviceAdminShowsTheSbxpcInfoAndCompanyName()
+        Setup("device|3|127.0.0.1|5005|SB0003|Sunrise Foods",
+              "user|101|Asha||1|1|",
+              "punch|101|2024-03-04 09:02:00|1|0|1")
+        Using form As New frmDevAdmin("ACCESS")
+            Dim info As String() = Nothing
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Dim devices As CustomComboBox = Find(Of CustomComboBox)(form, "cboDeviceName")
+                    devices.SelectedIndex = Enumerable.Range(0, devices.Items.Count).First(Function(i) CStr(devices.Items(i).Col1) = "Store")
+                    Find(Of Button)(form, "btnConnect").PerformClick()
+                    Find(Of Button)(form, "btnGetDevInfo").PerformClick()
+                    info = {"lblDevId", "lblUserCnt", "lblTotRec", "txt_DevSno"}.Select(Function(n) Find(Of Control)(form, n).Text).ToArray()
+                    Find(Of Button)(form, "btnGetCompany").PerformClick()
+                End Sub)
+            Assert.Equal({"Device information fetch successfully", "Get Organisation name successfully"}, seen.ToArray())
+            Assert.Equal({"3", "1", "1", "SB0003"}, info)
+            Assert.Equal("Sunrise Foods", Find(Of Control)(form, "txtCompDisp").Text)
+        End Using
+    End Sub
+
+    ' The restore screen's Access rows (GetEmployee4Restore) written back by mZKteco.Restore_ZKteco:
+    ' the user comes back with the name, card and template of the backup row.
+    <Fact>
+    Public Sub ZktecoRestoreWritesTheBackedUpName()
+        Dim deviceFile As String = Setup("device|1|127.0.0.1|4370|ZK0001|")
+        Execute(G_ConString, "insert into Mst_DevBackup (Device_Id,Enroll_No,EnrollName,Finger_No,Privilige_,Password_,CardData,FP_Data_String,Backup_Date,User_EnbStat,User_Flag,FaceLength) values ('2','101','Asha K',0,0,0,'5501','TPL101',#2024-03-04#,1,1,6)")
+        Dim rows As DataTable
+        Using d As New BCLDevice(G_ConString, 0, "ACCESS")
+            rows = d.GetEmployee4Restore("2", "restore", "ACCESS")
+        End Using
+        Assert.True(Connect_Zkeeper(2, "127.0.0.1", "NETWORK", 4370, 0, 0, 0, 0))
+        Dim failed As DataTable = Restore_ZKteco("Finger", rows, rows.Clone())
+        axCZKEM1.Disconnect()
+        Assert.Equal(0, failed.Rows.Count)
+        Assert.Equal({"device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha K||0|1|5501", "template|101|0|1|TPL101"}, File.ReadAllLines(deviceFile))
+    End Sub
+
+    ' Employee Wise Punch (frmPunch_Correction, raw punches): F10 takes a punch off the grid, F9 on the
+    ' grid left empty adds one, and Save leaves in Tran_DeviceAttRec the punches that the grid shows.
+    <Fact>
+    Public Sub EmployeeWisePunchRemovesAndAddsPunches()
+        Setup("device|1|127.0.0.1|4370|ZK0001|")
+        Execute(G_ConString, "insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,remarks,tran_id,shift_id) values (#2024-03-04#,1,'101',#2024-03-04#,#2024-03-04 09:02:00#,'2',1,'IN/OUT',#2024-03-04 09:02:00#,'Fp','Device','A',0,1,'',0,1)")
+        Using form As New frmPunch_Correction(1, "Asha K", "MODIFY", #3/1/2024#, #3/31/2024#, "101", 1, 0, "PUNCH_CORRECTION", "ACCESS")
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_Attendance")
+            Dim Press = Sub(key As Keys) GetType(Control).GetMethod("OnKeyDown", Hidden).Invoke(grid, {New KeyEventArgs(key)})
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Assert.Equal(1, grid.RowCount)
+                    grid.CurrentCell = grid.Item("att_punchrecdate", 0)
+                    Press(Keys.F10)
+                    Assert.Equal(0, grid.RowCount)
+                    Press(Keys.F9)
+                    Assert.Equal(1, grid.RowCount)
+                    grid.Item("att_punchrecdate", 0).Value = #3/5/2024 10:15:00 AM#
+                    Find(Of Button)(form, "btn_Save").PerformClick()
+                End Sub)
+            Assert.Equal({"Do You Want to Remove Selected Punch", ConfirmationMessage(MessageBoxMessage.Save), "Punch Updated For Selected Employee...!"}, seen.ToArray())
+        End Using
+        Dim punches As DataTable = Query(G_ConString, "select Att_PunchRecDate, Punch_Tag from Tran_DeviceAttRec where Emp_id=1")
+        Assert.Equal({"2024-03-05 10:15|Manual"}, punches.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd HH:mm") & "|" & r(1)).ToArray())
+    End Sub
+
+    ' Date Wise Punch (frmAddManual_Punch): Apply sets the day's in and out times of the ticked
+    ' employees and Save stores them as two punches, with no error on the way.
+    <Fact>
+    Public Sub DateWisePunchSavesTheInAndOutPunches()
+        Setup("device|1|127.0.0.1|4370|ZK0001|")
+        Dim chosen As New DataTable
+        chosen.Columns.Add("employee_id", GetType(Integer))
+        chosen.Rows.Add(1)
+        CraeteStaticBulk_EmpTable(chosen, "ACCESS", "TABLE", "Emp")
+        Using form As New frmAddManual_Punch("MODIFY", #3/4/2024#, New StringBuilder("1"), 0, "PUNCH_CORRECTION", "ACCESS")
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of DateTimePicker)(form, "dtp_InTime").Value = #3/4/2024 9:00:00 AM#
+                    Find(Of DateTimePicker)(form, "dtp_OutTime").Value = #3/4/2024 6:00:00 PM#
+                    Find(Of Button)(form, "btn_Apply").PerformClick()
+                    Find(Of Button)(form, "btn_Save").PerformClick()
+                    Application.DoEvents()
+                End Sub)
+            Assert.Equal({"Are You Sure To Apply For All Employee....?", ConfirmationMessage(MessageBoxMessage.Save), "Punch Updated For Selected Employee...!"}, seen.ToArray())
+        End Using
+        Dim punches As DataTable = Query(G_ConString, "select Att_PunchRecDate, Dev_Id from Tran_DeviceAttRec where Emp_id=1 order by Att_PunchRecDate")
+        Assert.Equal({"2024-03-04 09:00|1", "2024-03-04 18:00|1"}, punches.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd HH:mm") & "|" & r(1)).ToArray())
+    End Sub
+End Class
