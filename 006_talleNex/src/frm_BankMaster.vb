@@ -294,7 +294,7 @@ Public Class frm_BankMaster
                 objDataRow("contact_email") = Trim(txt_ContactEmail.Text.Trim())
 
                 objDataRow("remarks") = Trim(txt_Remarks.Text.Trim())
-                ' is_active is stored as 1 or 0.
+                ' is_active is given as 1 or 0, which a Yes/No field keeps as True or False.
                 objDataRow("is_active") = IIf(Me.chk_IsActive.Checked = True, 1, 0)
 
                 ' A new record sets creation date and user only. mdate and muser stay null until

@@ -789,16 +789,15 @@ Namespace Global.System.Data.OleDb
             For Each def In SplitTop(defs)
                 Dim extra As New List(Of String)
                 r.Add("ALTER TABLE " & t(2) & " ADD COLUMN " & Join(ColumnDef(def, t(2), extra)))
-                If extra.Count > 0 Then
-                    r.Add("UPDATE " & t(2) & " SET " & def(0) & " = rowid")
-                    r.AddRange(extra)
-                End If
+                If def(1) = "counter" Then r.Add("UPDATE " & t(2) & " SET " & def(0) & " = rowid")
+                r.AddRange(extra)
             Next
             Return r
         End Function
 
         ''' <summary>One column of Jet DDL: no WITH COMPRESSION, text compares without case, a
-        ''' counter is filled by a trigger (added to extra), DEFAULT now() is the local time.</summary>
+        ''' counter is filled and a Yes/No kept as Jet keeps it by triggers (added to extra), DEFAULT
+        ''' now() is the local time.</summary>
         Private Shared Function ColumnDef(ByVal def As List(Of String), ByVal table As String, ByVal extra As List(Of String)) As List(Of String)
             If def.Count < 2 OrElse {"CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK"}.Contains(Up(def, 0)) Then Return def
             For i As Integer = def.Count - 2 To 0 Step -1
@@ -815,6 +814,12 @@ Namespace Global.System.Data.OleDb
                           " = (SELECT IFNULL(MAX(" & def(0) & "), 0) + 1 FROM " & table & ") WHERE rowid = NEW.rowid; END")
             ElseIf TextTypes.Contains(typ) Then
                 def.InsertRange(If(Up(def, 2) = "(", Match(def, 2) + 1, 2), {"COLLATE", "NOCASE"})
+            ElseIf typ = "YESNO" Then
+                ' Jet keeps any value but 0 given to a Yes/No field as True, -1.
+                For Each e In {"INSERT", "UPDATE OF " & def(0)}
+                    extra.Add("CREATE TRIGGER [" & Unbracket(table) & "_" & Unbracket(def(0)) & "_" & e.Split(" "c)(0).ToLowerInvariant() & "] AFTER " & e & " ON " & table &
+                              " FOR EACH ROW WHEN NEW." & def(0) & " NOT IN (0, -1) BEGIN UPDATE " & table & " SET " & def(0) & " = -1 WHERE rowid = NEW.rowid; END")
+                Next
             End If
             Dim dflt As Integer = def.FindIndex(Function(s) s.Equals("DEFAULT", StringComparison.OrdinalIgnoreCase))
             If dflt > 0 AndAlso Up(def, dflt + 1) = "NOW" AndAlso Up(def, dflt + 2) = "(" Then

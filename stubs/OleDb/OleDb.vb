@@ -608,7 +608,8 @@ Namespace Global.System.Data.OleDb
     End Class
 
     ''' <summary>Returns columns with Jet's types: datetime as Date (also for computed columns
-    ''' whose first value is a stored date), number and computed numbers as Double.</summary>
+    ''' whose first value is a stored date), number and computed numbers as Double, YesNo as
+    ''' Boolean.</summary>
     Public NotInheritable Class OleDbDataReader
         Inherits DbDataReader
         Private ReadOnly r As SqliteDataReader

@@ -1,0 +1,43 @@
+' The program's Access SQL as Jet takes it, through the program's own DAL calls: Yes/No fields,
+' 0x, a statement in parentheses, transactions, the type of a computed column without rows; and
+' the Access queries of Change Payroll Month.
+Imports BCLWorkforce
+Imports talleNex
+
+Public Class JetStandInTests
+
+    ''' <summary>A row of the tag's master as its form builds it, saved through AddMaster.</summary>
+    Private Shared Sub AddMaster(ByVal cs As String, ByVal tag As String, ByVal ParamArray values() As Object)
+        Using m As New BCLCommonMaster(cs, tag, "ACCESS")
+            Dim ds As DataSet = m.GetNewMasterDS()
+            Dim row As DataRow = ds.Tables("Master_info").NewRow()
+            ' The form's empty text boxes give ''.
+            For Each c As DataColumn In row.Table.Columns
+                If c.DataType Is GetType(String) Then row(c) = ""
+            Next
+            For i As Integer = 0 To values.Length - 1 Step 2
+                row(CStr(values(i))) = values(i + 1)
+            Next
+            ds.Tables("Master_info").Rows.Add(row)
+            Assert.True(m.AddMaster(ds, "ACCESS"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub YesNoField_GivenOne_IsTrue()
+        Dim cs As String = NewDatabase()
+        ' A ticked box, as frm_BankMaster and frm_Salary_Calc_Month give it: 1.
+        AddMaster(cs, "BANKMST", "id", 1, "bank_name", "City Bank", "is_active", 1, "cdate", Now, "cuser", 1)
+        ' A new month taken as the calculation month, which the other months give up first.
+        Execute(cs, "update Calc_month set isCalcMonth= 0 where id<>2")
+        AddMaster(cs, "CALC_MONTH", "id", 2, "att_month", #3/1/2024#, "iscalcMonth", 1, "IsCalcSalary", 1, "cuser", 1, "cdate", Today)
+        ' frm_BankMaster ticks its box where is_active = True.
+        Using m As New BCLCommonMaster(cs, "BANKMST", "ACCESS")
+            Assert.True(m.GetMaster(0, "ACCESS").Tables("Master_info").Rows(0)("is_active") = True)
+        End Using
+        ' The attendance month of Attendance Process and the home screen (isCalcMonth=True).
+        Using m As New BCLCommonMaster(cs, "CALC_MONTH_FOR_ATTEN", "ACCESS")
+            Assert.Equal(#3/1/2024#, m.GetMasterById(0, Nothing, "ACCESS", 0).Tables(0).Rows(0)("att_month"))
+        End Using
+    End Sub
+End Class
