@@ -139,6 +139,16 @@ Namespace Global.System.Data.OleDb
                     i = j
                 ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso i + 1 < s.Length AndAlso Char.IsDigit(s(i + 1)) AndAlso (t.Count = 0 OrElse Not IsOperandEnd(t(t.Count - 1)))) Then
                     Dim j As Integer = i + 1
+                    If c = "0"c AndAlso j < s.Length AndAlso Char.ToLowerInvariant(s(j)) = "x"c Then
+                        ' 0x… is binary, 0x alone the empty value: SQLite's X'…'.
+                        j += 1
+                        While j < s.Length AndAlso Uri.IsHexDigit(s(j))
+                            j += 1
+                        End While
+                        t.Add("X'" & s.Substring(i + 2, j - i - 2) & "'")
+                        i = j
+                        Continue While
+                    End If
                     While j < s.Length AndAlso (Char.IsDigit(s(j)) OrElse s(j) = "."c)
                         j += 1
                     End While

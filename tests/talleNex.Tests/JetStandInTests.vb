@@ -40,4 +40,20 @@ Public Class JetStandInTests
             Assert.Equal(#3/1/2024#, m.GetMasterById(0, Nothing, "ACCESS", 0).Tables(0).Rows(0)("att_month"))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub UserMaster_ListsTheUsersWithoutAPhoto()
+        Dim cs As String = NewDatabase()
+        blnAccess = True
+        blnSqlServer = False
+        Using config As New frmDdConfig()
+            Assert.True(config.Add_User(cs))
+        End Using
+        ' Its query gives 0x for a missing photo.
+        Using u As New BCLUser(cs, "ACCESS")
+            Dim users As DataTable = u.GetUser_Info("ACCESS").Tables("Users_info")
+            Assert.Equal("Admin", users.Rows(0)("login_name"))
+            Assert.Empty(DirectCast(users.Rows(0)("img_data"), Byte()))
+        End Using
+    End Sub
 End Class
