@@ -56,4 +56,18 @@ Public Class JetStandInTests
             Assert.Empty(DirectCast(users.Rows(0)("img_data"), Byte()))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub FingerBackup_ReachesTheBackup_AndRestoreListsTheTargetDevices()
+        Dim cs As String = NewDatabase()
+        ' A second terminal beside the first start's device 1 (Attendance), of the same BIndex.
+        Execute(cs, "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_WorkingStat,Product,BIndex) values (2,'2','Store','1','ONLINE','SY-150',1)",
+                "insert into Temp_Mst_DevBackup (Device_Id,Enroll_No,EnrollName,Finger_No,Privilige_,Backup_Date) values ('1','101','Asha',0,0,#03/04/2024#)")
+        ' As frmBackUpFingre after the fingers are staged, and frm_BackupRestorePunch for device 1.
+        Using d As New BCLDevice(cs, 0, "ACCESS")
+            d.InsertDeviceBackUP("InsertDeviceBackUP", "ACCESS", "")
+            Assert.Equal("101", Query(cs, "select Enroll_No from Mst_DevBackup").Rows(0)(0))
+            Assert.Equal({"Attendance", "Store"}, d.GetToDevice(1, "ACCESS").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Dev_Name"))).ToArray())
+        End Using
+    End Sub
 End Class
