@@ -171,7 +171,7 @@ Namespace Global.System.Data.OleDb
         End Function
         Protected Overrides Function BeginDbTransaction(ByVal isolationLevel As IsolationLevel) As DbTransaction
             If Inner Is Nothing Then Throw New InvalidOperationException("The connection is not open.")
-            Return New OleDbTransaction(Me, Inner.BeginTransaction())
+            Return New OleDbTransaction(Me)
         End Function
         Public Shadows Function CreateCommand() As OleDbCommand
             Return New OleDbCommand("", Me)
@@ -229,14 +229,20 @@ Namespace Global.System.Data.OleDb
         End Function
     End Class
 
+    ''' <summary>Takes no lock when it begins, as Jet: the SQLite transaction begins at the first
+    ''' statement that writes, and the reads before it lock nothing.</summary>
     Public NotInheritable Class OleDbTransaction
         Inherits DbTransaction
         Private conn As OleDbConnection   ' Nothing once committed or rolled back
-        Friend ReadOnly Inner As SqliteTransaction
-        Friend Sub New(ByVal connection As OleDbConnection, ByVal tx As SqliteTransaction)
+        Private tx As SqliteTransaction   ' Nothing until the first write
+        Friend Sub New(ByVal connection As OleDbConnection)
             conn = connection
-            Inner = tx
         End Sub
+        ''' <summary>The SQLite transaction for a statement, begun by the first that writes.</summary>
+        Friend Function Inner(ByVal sql As String) As SqliteTransaction
+            If tx Is Nothing AndAlso conn IsNot Nothing AndAlso Not sql.StartsWith("SELECT", StringComparison.OrdinalIgnoreCase) Then tx = conn.Inner.BeginTransaction()
+            Return tx
+        End Function
         Public Shadows ReadOnly Property Connection As OleDbConnection
             Get
                 Return conn
@@ -254,7 +260,7 @@ Namespace Global.System.Data.OleDb
         End Property
         Public Overrides Sub Commit()
             Try
-                Inner.Commit()
+                If tx IsNot Nothing Then tx.Commit()
                 conn = Nothing
             Catch ex As Exception
                 Throw OleDbException.From(ex)
@@ -262,14 +268,14 @@ Namespace Global.System.Data.OleDb
         End Sub
         Public Overrides Sub Rollback()
             Try
-                Inner.Rollback()
+                If tx IsNot Nothing Then tx.Rollback()
                 conn = Nothing
             Catch ex As Exception
                 Throw OleDbException.From(ex)
             End Try
         End Sub
         Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-            If disposing Then Inner.Dispose()
+            If disposing AndAlso tx IsNot Nothing Then tx.Dispose()
             MyBase.Dispose(disposing)
         End Sub
     End Class
@@ -539,7 +545,7 @@ Namespace Global.System.Data.OleDb
         Friend Function Sqlite(ByVal sql As String) As SqliteCommand
             If conn Is Nothing OrElse conn.Inner Is Nothing Then Throw New InvalidOperationException("ExecuteReader requires an open and available Connection. The connection's current state is closed.")
             Dim c As New SqliteCommand(sql, conn.Inner)
-            If tx IsNot Nothing Then c.Transaction = tx.Inner
+            If tx IsNot Nothing Then c.Transaction = tx.Inner(sql)
             For i As Integer = 0 To params.Count - 1
                 c.Parameters.Add(New SqliteParameter("@p" & (i + 1), params(i).StoredValue()))
             Next
