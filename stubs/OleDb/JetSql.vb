@@ -323,6 +323,22 @@ Namespace Global.System.Data.OleDb
             Next
             Return False
         End Function
+        ''' <summary>For each column of a select, whether its expression gives text, as Jet types a
+        ''' column by its expression; Nothing when the list doesn't hold count columns.</summary>
+        Public Shared Function TextColumns(ByVal sql As String, ByVal count As Integer) As Boolean()
+            Dim t = Tokenize(sql)
+            If Up(t, 0) <> "SELECT" Then Return Nothing
+            Dim first As Integer = If(Up(t, 1) = "DISTINCT", 2, 1)
+            Dim fromAt As Integer = FindTop(t, "FROM", first)
+            Dim items = SplitTop(Slice(t, first, If(fromAt < 0, t.Count, fromAt) - 1))
+            If items.Count <> count Then Return Nothing
+            Dim text(count - 1) As Boolean
+            For i As Integer = 0 To count - 1
+                Dim asAt As Integer = FindTop(items(i), "AS", 0)
+                text(i) = IsTextExpr(items(i), 0, If(asAt < 0, items(i).Count, asAt) - 1)
+            Next
+            Return text
+        End Function
         ''' <summary>Turns the operator at i into name(left, right); ops bind tighter. Returns
         ''' where the call starts.</summary>
         Private Shared Function ToCall(ByVal t As List(Of String), ByVal i As Integer, ByVal name As String, ByVal ops As String()) As Integer

@@ -615,7 +615,7 @@ Namespace Global.System.Data.OleDb
 
     ''' <summary>Returns columns with Jet's types: datetime as Date (also for computed columns
     ''' whose first value is a stored date), number and computed numbers as Double, YesNo as
-    ''' Boolean.</summary>
+    ''' Boolean, computed text as String even with no rows.</summary>
     Public NotInheritable Class OleDbDataReader
         Inherits DbDataReader
         Private ReadOnly r As SqliteDataReader
@@ -633,6 +633,8 @@ Namespace Global.System.Data.OleDb
         Private Sub ReadAhead()
             pending = If(r.FieldCount > 0 AndAlso r.Read(), 1, 0)
             types = New Type(r.FieldCount - 1) {}
+            ' With no row to go by, a computed column of text is typed by its expression, as Jet does.
+            Dim text As Boolean() = If(pending = 0, JetSql.TextColumns(cmd.CommandText, r.FieldCount), Nothing)
             For i As Integer = 0 To r.FieldCount - 1
                 Dim decl As String = r.GetDataTypeName(i).ToLowerInvariant()
                 Dim t As Type = r.GetFieldType(i)
@@ -642,6 +644,8 @@ Namespace Global.System.Data.OleDb
                     Dim v As Object = r.GetValue(i)
                     If TypeOf v Is Long OrElse TypeOf v Is Double Then t = GetType(Double)
                     If TypeOf v Is String AndAlso JetValue.IsStoredDate(CStr(v)) Then t = GetType(Date)
+                ElseIf decl = "" AndAlso text IsNot Nothing AndAlso text(i) Then
+                    t = GetType(String)
                 End If
                 types(i) = t
             Next

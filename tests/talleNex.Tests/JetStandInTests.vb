@@ -82,4 +82,15 @@ Public Class JetStandInTests
         End Using
         Assert.Equal(1, Query(cs, "select * from finalday_attendance where emp_id=1 and att_month=#03/04/2024#").Rows.Count)
     End Sub
+
+    <Fact>
+    Public Sub ShiftBreaks_OfANewShift_CountByName()
+        Dim cs As String = NewDatabase()
+        ' frmShift_Master's break list of a shift without breaks, and its check for a duplicate name.
+        Using m As New BCLCommonMaster(cs, "SHIFTBREAK", "ACCESS", 1)
+            Dim breaks As DataTable = m.GetMasterById(99, CDate("01/01/1900"), "ACCESS", 0).Tables("Master_info")
+            breaks.Rows.Add(1, 99, "BRK-1")
+            Assert.Equal(1, CInt(breaks.Compute("count(name)", "name='BRK-1'")))
+        End Using
+    End Sub
 End Class
