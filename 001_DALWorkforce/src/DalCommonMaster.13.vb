@@ -808,6 +808,9 @@ Partial Public Class DalCommonMaster
             ElseIf strMasterTag.ToUpper = "ISCALCSALARY" Then
                 ' Same check as ISCALCMONTH, but for the IsCalcSalary flag.
                 SQL = "select * from calc_month where id <> " & intEmpId.ToString() & " and isCalcSalary=true"
+            ElseIf strMasterTag.ToUpper = "PAYROLL_YEAR" Then
+                ' Distinct calculation years, newest first.
+                SQL = "select distinct year(att_month) as PayrollYear from Calc_Month order by year(att_month) desc"
             ElseIf strMasterTag.ToUpper = "SELECT_EMPGRP" Then
                 ' GROUP BY gives one row per category name and id, and chk starts at 1.
                 SQL = "SELECT 1 as chk,iif(ISNULL(name),'',name) as name,id FROM category_master_tra GROUP BY name,id ORDER BY name"

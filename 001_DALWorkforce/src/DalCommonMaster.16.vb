@@ -199,8 +199,10 @@ Partial Public Class DalCommonMaster
             InitializeCommand(strDbtype)
             ' Parameters are added in this order: MasterName, Master_Id, PARENT_ID, then Date_App.
             ' OLE DB binds them by position, not by name, so the placeholders in a query must
-            ' appear in that same order.
-            AddParameter("@MasterName", System.Data.OleDb.OleDbType.Char, 100, MasterName)
+            ' appear in that same order. DUP_CALC_MONTH names no MasterName and gets none.
+            If strMasterTag.ToUpper <> "DUP_CALC_MONTH" Then
+                AddParameter("@MasterName", System.Data.OleDb.OleDbType.Char, 100, MasterName)
+            End If
             AddParameter("@Master_Id", System.Data.OleDb.OleDbType.Integer, 32, Master_Id)
             ' Only CITY binds intParentId. Its query names the parent third, after MasterName and
             ' Master_Id.

@@ -42,6 +42,21 @@ Public Class JetStandInTests
     End Sub
 
     <Fact>
+    Public Sub ChangePayrollMonth_ListsItsYears_AndFindsAMonthTakenTwice()
+        Dim cs As String = NewDatabase()
+        ' The first start's month (id 1, this month) and March 2024.
+        AddMaster(cs, "CALC_MONTH", "id", 2, "att_month", #3/1/2024#, "iscalcMonth", 0, "IsCalcSalary", 0, "cuser", 1, "cdate", Today)
+        Using m As New BCLCommonMaster(cs, "PAYROLL_YEAR", "ACCESS", 1)
+            Assert.Equal({Today.Year, 2024}, m.GetMaster(0, "ACCESS").Tables("Master_info").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("PayrollYear"))).ToArray())
+        End Using
+        ' frm_Salary_Calc_Month's check for a new month (id 3).
+        Using form As New frm_Salary_Calc_Month("NEW", Nothing, "ACCESS")
+            Assert.True(form.IsAlreadyExistMonth(#3/1/2024#, 3))
+            Assert.False(form.IsAlreadyExistMonth(#4/1/2024#, 3))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub UserMaster_ListsTheUsersWithoutAPhoto()
         Dim cs As String = NewDatabase()
         blnAccess = True
