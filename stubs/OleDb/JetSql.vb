@@ -27,6 +27,11 @@ Namespace Global.System.Data.OleDb
         ''' names in unresolved, become @p1, @p2 ... in order of first appearance of their names.</summary>
         Public Shared Function Translate(ByVal sql As String, ByVal cmd As OleDbCommand, ByVal paramCount As Integer, ByVal unresolved As ICollection(Of String)) As List(Of String)
             Dim t = Tokenize(sql.Trim().TrimEnd(";"c))
+            ' Jet runs a statement in parentheses, (select ...), as the statement.
+            While t.Count > 1 AndAlso t(0) = "(" AndAlso Match(t, 0) = t.Count - 1
+                t.RemoveAt(t.Count - 1)
+                t.RemoveAt(0)
+            End While
             Dim names As New List(Of String)
             For i As Integer = 0 To t.Count - 1
                 If t(i) = "?" OrElse t(i).StartsWith("@") OrElse (unresolved.Contains(Unbracket(t(i))) AndAlso Up(t, i - 1) <> "." AndAlso Up(t, i + 1) <> "." AndAlso Up(t, i - 1) <> "AS") Then
@@ -139,6 +144,16 @@ Namespace Global.System.Data.OleDb
                     i = j
                 ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso i + 1 < s.Length AndAlso Char.IsDigit(s(i + 1)) AndAlso (t.Count = 0 OrElse Not IsOperandEnd(t(t.Count - 1)))) Then
                     Dim j As Integer = i + 1
+                    If c = "0"c AndAlso j < s.Length AndAlso Char.ToLowerInvariant(s(j)) = "x"c Then
+                        ' 0x… is binary, 0x alone the empty value: SQLite's X'…'.
+                        j += 1
+                        While j < s.Length AndAlso Uri.IsHexDigit(s(j))
+                            j += 1
+                        End While
+                        t.Add("X'" & s.Substring(i + 2, j - i - 2) & "'")
+                        i = j
+                        Continue While
+                    End If
                     While j < s.Length AndAlso (Char.IsDigit(s(j)) OrElse s(j) = "."c)
                         j += 1
                     End While
@@ -307,6 +322,22 @@ Namespace Global.System.Data.OleDb
                 If t(k) = "||" Then Return True
             Next
             Return False
+        End Function
+        ''' <summary>For each column of a select, whether its expression gives text, as Jet types a
+        ''' column by its expression; Nothing when the list doesn't hold count columns.</summary>
+        Public Shared Function TextColumns(ByVal sql As String, ByVal count As Integer) As Boolean()
+            Dim t = Tokenize(sql)
+            If Up(t, 0) <> "SELECT" Then Return Nothing
+            Dim first As Integer = If(Up(t, 1) = "DISTINCT", 2, 1)
+            Dim fromAt As Integer = FindTop(t, "FROM", first)
+            Dim items = SplitTop(Slice(t, first, If(fromAt < 0, t.Count, fromAt) - 1))
+            If items.Count <> count Then Return Nothing
+            Dim text(count - 1) As Boolean
+            For i As Integer = 0 To count - 1
+                Dim asAt As Integer = FindTop(items(i), "AS", 0)
+                text(i) = IsTextExpr(items(i), 0, If(asAt < 0, items(i).Count, asAt) - 1)
+            Next
+            Return text
         End Function
         ''' <summary>Turns the operator at i into name(left, right); ops bind tighter. Returns
         ''' where the call starts.</summary>
@@ -789,16 +820,15 @@ Namespace Global.System.Data.OleDb
             For Each def In SplitTop(defs)
                 Dim extra As New List(Of String)
                 r.Add("ALTER TABLE " & t(2) & " ADD COLUMN " & Join(ColumnDef(def, t(2), extra)))
-                If extra.Count > 0 Then
-                    r.Add("UPDATE " & t(2) & " SET " & def(0) & " = rowid")
-                    r.AddRange(extra)
-                End If
+                If def(1) = "counter" Then r.Add("UPDATE " & t(2) & " SET " & def(0) & " = rowid")
+                r.AddRange(extra)
             Next
             Return r
         End Function
 
         ''' <summary>One column of Jet DDL: no WITH COMPRESSION, text compares without case, a
-        ''' counter is filled by a trigger (added to extra), DEFAULT now() is the local time.</summary>
+        ''' counter is filled and a Yes/No kept as Jet keeps it by triggers (added to extra), DEFAULT
+        ''' now() is the local time.</summary>
         Private Shared Function ColumnDef(ByVal def As List(Of String), ByVal table As String, ByVal extra As List(Of String)) As List(Of String)
             If def.Count < 2 OrElse {"CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK"}.Contains(Up(def, 0)) Then Return def
             For i As Integer = def.Count - 2 To 0 Step -1
@@ -815,6 +845,12 @@ Namespace Global.System.Data.OleDb
                           " = (SELECT IFNULL(MAX(" & def(0) & "), 0) + 1 FROM " & table & ") WHERE rowid = NEW.rowid; END")
             ElseIf TextTypes.Contains(typ) Then
                 def.InsertRange(If(Up(def, 2) = "(", Match(def, 2) + 1, 2), {"COLLATE", "NOCASE"})
+            ElseIf typ = "YESNO" Then
+                ' Jet keeps any value but 0 given to a Yes/No field as True, -1.
+                For Each e In {"INSERT", "UPDATE OF " & def(0)}
+                    extra.Add("CREATE TRIGGER [" & Unbracket(table) & "_" & Unbracket(def(0)) & "_" & e.Split(" "c)(0).ToLowerInvariant() & "] AFTER " & e & " ON " & table &
+                              " FOR EACH ROW WHEN NEW." & def(0) & " NOT IN (0, -1) BEGIN UPDATE " & table & " SET " & def(0) & " = -1 WHERE rowid = NEW.rowid; END")
+                Next
             End If
             Dim dflt As Integer = def.FindIndex(Function(s) s.Equals("DEFAULT", StringComparison.OrdinalIgnoreCase))
             If dflt > 0 AndAlso Up(def, dflt + 1) = "NOW" AndAlso Up(def, dflt + 2) = "(" Then
