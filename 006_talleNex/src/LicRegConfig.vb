@@ -572,6 +572,11 @@ Module LicRegConfig
                 MessageBox.Show("Trial License configuration not applied... Contact system administrator!", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return False
             End If
+            ' The values of the trial just written, as ValidateActivatedLic reads them back.
+            m_Variable.strProdSerial = strProdId
+            m_Variable.dtValidity = dtValidTill
+            m_Variable.intValid_Machine = intValidMachine
+            m_Variable.intValid_Emp = intValidEmp
             Return True
         Catch ex As Exception
             MsgBox(ex.Message.ToString)
