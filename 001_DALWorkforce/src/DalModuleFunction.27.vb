@@ -42,7 +42,7 @@ Partial Module DalModuleFunction
                 ' day count. A leave from the 3rd to the 5th yields offsets 0, 1 and 2. taken is 1
                 ' for full day, 0.5 for half day, 0.75 for 3/4 day and 0.25 for any other status.
                 ' Only leave_id 1006 and employees in Emp_TableNm are kept.
-                adoCmd.CommandText = "SELECT a.employee_id,a.leave_id,a.leave_status, dateadd('d',b.num,a.leave_from) as strdate,switch(leave_status ='full day',1,leave_status='half day',0.5,leave_status='3/4 day',0.75,true,0.25) as taken ,a.leave_from as FromDate, a.leave_till as ToDate into " & el & " FROM ((emp_leave_entry AS a  inner join " + et + " b on (b.num between 0 and datediff('d',a.leave_from,a.leave_till)))) inner join " & Emp_TableNm & " k on a.employee_id=k.emp_id  where a.leave_id=1006 and ( (a.leave_from between cdate(@dt_Start) and cdate(@dt_End)) or (a.leave_till between cdate(@dt_Start) and cdate(@dt_End) ) )"
+                adoCmd.CommandText = "SELECT a.employee_id,a.leave_id,a.leave_status, dateadd('d',b.num,a.leave_from) as strdate,switch(leave_status ='full day',1,leave_status='half day',0.5,leave_status='3/4 day',0.75,true,0.25) as taken ,a.leave_from as FromDate, a.leave_till as ToDate,a.reason into " & el & " FROM ((emp_leave_entry AS a  inner join " + et + " b on (b.num between 0 and datediff('d',a.leave_from,a.leave_till)))) inner join " & Emp_TableNm & " k on a.employee_id=k.emp_id  where a.leave_id=1006 and ( (a.leave_from between cdate(@dt_Start) and cdate(@dt_End)) or (a.leave_till between cdate(@dt_Start) and cdate(@dt_End) ) )"
                 adoCmd.ExecuteNonQuery()
                 adoCmd.CommandText = "alter table " & el & " add column sno autoincrement"
                 adoCmd.ExecuteNonQuery()
@@ -51,7 +51,7 @@ Partial Module DalModuleFunction
                 ' that day's taken. The where clause drops expanded days outside the range. For
                 ' example, a leave from 30 Jan to 2 Feb in a February report keeps only 1 and 2
                 ' Feb. The final query sums the monthly totals.
-                adoCmd.CommandText = "select sno, employee_id,leave_id,sum(taken) as MM,format(strdate,'mm') as cMonth,format(strdate,'mmmm') as cMonthName,format(strdate,'yyyy') as cYear into " & em1 & " from  " & el & " where strdate between cdate(@dt_Start) and cdate(@dt_End) group by sno,employee_id,leave_id,format(strdate,'mm'),format(strdate,'mmmm'),format(strdate,'yyyy')"
+                adoCmd.CommandText = "select sno, employee_id,leave_id,reason,sum(taken) as MM,format(strdate,'mm') as cMonth,format(strdate,'mmmm') as cMonthName,format(strdate,'yyyy') as cYear into " & em1 & " from  " & el & " where strdate between cdate(@dt_Start) and cdate(@dt_End) group by sno,employee_id,leave_id,reason,format(strdate,'mm'),format(strdate,'mmmm'),format(strdate,'yyyy')"
                 adoCmd.ExecuteNonQuery()
                 ' Numeric codes are left-padded with zeros to 49 characters so that a text sort
                 ' follows numeric order. For example, "7" becomes 48 zeros then "7" and sorts
