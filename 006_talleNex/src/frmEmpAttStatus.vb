@@ -23,7 +23,7 @@ Public Class frmEmpAttStatus
     ''' </summary>
     Public Sub New(ByVal strStatusTag As String, Optional ByVal strDbType As String = "SQL")
         strTag = strStatusTag
-        strDbtype = strDbType
+        Me.strDbtype = strDbType
         FormBorderStyle = FormBorderStyle.None
         StartPosition = FormStartPosition.CenterParent
         ShowInTaskbar = False
