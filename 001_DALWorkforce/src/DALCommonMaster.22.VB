@@ -185,6 +185,7 @@ Partial Public Class DalCommonMaster
                         Return sp_getReportGroup(strConstring, intReportGroupID, dtApplyFrom, strCaller, strTag, strDbType)
                     Case "reportmaster"
                         SQL = "select distinct a.sno,a.id as report_id,a.header_id ,trim(a.report_name) as report_name ,trim(a.header) as header ,a.caller_id, a.daily as daily,  a.weekly as weekly, a.monthly   as monthly,  a.yearly  as yearly  from Report_Master a  order by a.id"
+                        InitializeCommand("ACCESS")
                 End Select
             Else
                 Select Case strCaller.ToLower.Trim

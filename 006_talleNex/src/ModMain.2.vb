@@ -238,6 +238,15 @@ Partial Module ModMain
             listQuery.Add("CREATE TABLE tbl_smsapi_tran([sno] counter NOT NULL,[mst_id] number NOT NULL,[field_name] Text(50)  WITH COMPRESSION,	[field_value] Text(50)  WITH COMPRESSION,[is_fixed] Text(3)  WITH COMPRESSION,[tag] Text(50)  WITH COMPRESSION ) ")
 
             listQuery.Add("CREATE TABLE Report_Master([sno] counter NOT NULL,[id] number NOT NULL,[header_id] number NULL,	[report_name] text  WITH COMPRESSION,[header] text  WITH COMPRESSION,[caller_id] number NULL,[daily] number NULL,[weekly] number NULL,[monthly] number NULL,[yearly] number NULL )")
+            ' The reports a schedule can name: the top row (header_id 0) of frmReportScheduler's tree,
+            ' then the attendance report callers, caller_id being the caller number they open with.
+            Dim strReportMaster As String = "insert into Report_Master (id,header_id,report_name,header,caller_id,daily,weekly,monthly,yearly) values "
+            listQuery.Add(strReportMaster & "(0,0,'All Reports','All Reports',0,1,1,1,1)")
+            listQuery.Add(strReportMaster & "(1,1,'Daily Attendance Report','Attendance Report',0,1,1,1,1)")
+            listQuery.Add(strReportMaster & "(2,1,'Monthly Attendance Report','Attendance Report',6,1,1,1,1)")
+            listQuery.Add(strReportMaster & "(3,1,'Employee Leave Report','Attendance Report',8,1,1,1,1)")
+            listQuery.Add(strReportMaster & "(4,1,'Employee On-Duty Report','Attendance Report',9,1,1,1,1)")
+            listQuery.Add(strReportMaster & "(5,1,'Employee Scheduler Report','Attendance Report',10,1,1,1,1)")
             ' id is a supplied primary key, and Card_No is required.
             listQuery.Add("CREATE TABLE tbl_FaceBackup([Sno]  counter NOT NULL,[id] number primary key NOT NULL,[Dev_Code] Text(50) with compression,[Card_No] Text(50) with compression NOT NULL,[Face_Data] memo,[Backup_Date] datetime NULL ) ")
             ' Card_No is nullable here but NOT NULL in tbl_FaceBackup, so rows copied across need
