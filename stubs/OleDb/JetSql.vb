@@ -27,6 +27,8 @@ Namespace Global.System.Data.OleDb
         ''' names in unresolved, become @p1, @p2 ... in order of first appearance of their names.</summary>
         Public Shared Function Translate(ByVal sql As String, ByVal cmd As OleDbCommand, ByVal paramCount As Integer, ByVal unresolved As ICollection(Of String)) As List(Of String)
             Dim t = Tokenize(sql.Trim().TrimEnd(";"c))
+            ' A select in parentheses alone runs as the select, as in Jet (sp_getReportGroup's scalars).
+            If Up(t, 1) = "SELECT" AndAlso Up(t, 0) = "(" AndAlso Match(t, 0) = t.Count - 1 Then t = Slice(t, 1, t.Count - 2)
             Dim names As New List(Of String)
             For i As Integer = 0 To t.Count - 1
                 If t(i) = "?" OrElse t(i).StartsWith("@") OrElse (unresolved.Contains(Unbracket(t(i))) AndAlso Up(t, i - 1) <> "." AndAlso Up(t, i + 1) <> "." AndAlso Up(t, i - 1) <> "AS") Then
