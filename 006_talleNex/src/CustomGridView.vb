@@ -191,6 +191,17 @@ Namespace CustomGridView.CustomGridView
             End Get
         End Property
 
+        ''' <summary>
+        ''' Mono raises CellClick before the click toggles a check box, .NET after it: a tick that a
+        ''' CellClick handler writes (frmReportGroupSetTransaction ticks the clicked row) stands, as
+        ''' in .NET, where Mono's toggle then undid it.
+        ''' </summary>
+        Protected Overrides Sub OnCellClick(ByVal e As DataGridViewCellEventArgs)
+            Dim box = TryCast(If(e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0, Rows(e.RowIndex).Cells(e.ColumnIndex), Nothing), NumberCheckBoxCell)
+            If box IsNot Nothing Then box.Written = False
+            MyBase.OnCellClick(e)
+        End Sub
+
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             If Not CellEditColorBegin.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorBegin
             MyBase.OnCellBeginEdit(e)
@@ -236,7 +247,21 @@ Namespace CustomGridView.CustomGridView
                                          cellStyle, advancedBorderStyle, paintParts))
         End Sub
 
+        ''' <summary>Set when the value is written: by a CellClick handler, if set after the grid cleared it.</summary>
+        Friend Written As Boolean
+
+        ''' <summary>
+        ''' A value written while the cell is edited shows in the edit, as in .NET; Mono's edit kept
+        ''' its old tick and wrote it back when the edit ended.
+        ''' </summary>
+        Protected Overrides Function SetValue(ByVal rowIndex As Integer, ByVal value As Object) As Boolean
+            Written = True
+            If IsInEditMode AndAlso Not ThreeState AndAlso IsNumeric(value) Then EditingCellFormattedValue = CDbl(value) <> 0
+            Return MyBase.SetValue(rowIndex, value)
+        End Function
+
         Protected Overrides Sub OnContentClick(ByVal e As DataGridViewCellEventArgs)
+            If Written Then Return
             ForTheBox(Sub() MyBase.OnContentClick(e))
         End Sub
 
