@@ -1163,6 +1163,9 @@ Partial Public Class UserControlMain
             ' This line is reached only when no error jumped to the outer handler and the leave
             ' branch did not exit early. In every other case the loading flag stays True.
             blnLoad = False
+            ' Mono enters the first cell while the list is bound, when CellEnter is skipped: it is
+            ' entered here, so that the record id is that of the row selected.
+            If DgvMain.CurrentCell IsNot Nothing Then DgvMain_CellEnter(DgvMain, New DataGridViewCellEventArgs(DgvMain.CurrentCell.ColumnIndex, DgvMain.CurrentCell.RowIndex))
 
             ' With visual styles enabled, the header BackColor set below is not drawn. Turning
             ' them off lets gHeadColor and the white text show.

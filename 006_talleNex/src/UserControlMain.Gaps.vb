@@ -8,12 +8,21 @@ Partial Public Class UserControlMain
     Private Sub txt_Search_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txt_Search.TextChanged
         Try
             If blnLoad Then Exit Sub
+            ' Each new filter makes the grid enter its first column, which CellEnter takes as the
+            ' column searched: the column searched is kept, and its cell in the first row entered again.
+            Dim strSearchField As String = strFieldNm
             Filter_MasterGrid()
             Dim dvList As DataView = TryCast(DgvMain.DataSource, DataView)
             If dvList Is Nothing AndAlso TypeOf DgvMain.DataSource Is DataTable Then dvList = CType(DgvMain.DataSource, DataTable).DefaultView
-            If dvList Is Nothing OrElse String.IsNullOrEmpty(strFieldNm) OrElse txt_Search.Text.Trim = "" Then Exit Sub
-            Dim strSearch As String = "Convert([" & strFieldNm & "],'System.String') Like '" & txt_Search.Text.Trim.Replace("'", "''") & "%'"
-            dvList.RowFilter = If(dvList.RowFilter = "", strSearch, "(" & dvList.RowFilter & ") and " & strSearch)
+            If dvList IsNot Nothing AndAlso Not String.IsNullOrEmpty(strSearchField) AndAlso txt_Search.Text.Trim <> "" Then
+                Dim strSearch As String = "Convert([" & strSearchField & "],'System.String') Like '" & txt_Search.Text.Trim.Replace("'", "''") & "%'"
+                dvList.RowFilter = If(dvList.RowFilter = "", strSearch, "(" & dvList.RowFilter & ") and " & strSearch)
+            End If
+            strFieldNm = strSearchField
+            If DgvMain.Columns.Contains(strFieldNm) Then
+                lbl_Search.Text = "Search On " & DgvMain.Columns(strFieldNm).HeaderText
+                If DgvMain.RowCount > 0 Then DgvMain.CurrentCell = DgvMain(strFieldNm, 0)
+            End If
             lbl_TotalRecord.Text = DgvMain.RowCount
         Catch ex As Exception
             ShowErrorMessage(ex)
