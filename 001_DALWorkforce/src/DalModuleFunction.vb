@@ -75,7 +75,7 @@ Partial Module DalModuleFunction
                     cmd.CommandText = "delete from emp_working_tra where employee_id=" & Master_Id.ToString & "  "
                     cmd.ExecuteNonQuery()
 
-                    cmd.CommandText = "delete from emp_leave_entry where id=" & Master_Id.ToString & "  "
+                    cmd.CommandText = "delete from emp_leave_entry where employee_id=" & Master_Id.ToString & "  "
                     cmd.ExecuteNonQuery()
 
                     cmd.CommandText = "delete from emp_leave where employee_id=" & Master_Id.ToString & "  "
