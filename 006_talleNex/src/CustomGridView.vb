@@ -191,6 +191,37 @@ Namespace CustomGridView.CustomGridView
             End Get
         End Property
 
+        ''' <summary>
+        ''' A cell given to a row's Cells(i) takes the place of the one there, as in .NET; Mono's grid
+        ''' inserts it before that one, which then stands in the next column (frmUserAccess's +/-
+        ''' buttons moved every cell of the row along, and the next read of one failed): the cell
+        ''' pushed along is taken out. Mono adds the rows of a data source without RowsAdded, so the
+        ''' rows are followed once bound too.
+        ''' </summary>
+        Protected Overrides Sub OnRowsAdded(ByVal e As DataGridViewRowsAddedEventArgs)
+            For i As Integer = e.RowIndex To e.RowIndex + e.RowCount - 1
+                FollowCells(Rows(i))
+            Next
+            MyBase.OnRowsAdded(e)
+        End Sub
+
+        Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
+            For Each row As DataGridViewRow In Rows
+                FollowCells(row)
+            Next
+            MyBase.OnDataBindingComplete(e)
+        End Sub
+
+        Private Sub FollowCells(ByVal row As DataGridViewRow)
+            RemoveHandler row.Cells.CollectionChanged, AddressOf RowCellsChanged
+            AddHandler row.Cells.CollectionChanged, AddressOf RowCellsChanged
+        End Sub
+
+        Private Sub RowCellsChanged(ByVal sender As Object, ByVal e As CollectionChangeEventArgs)
+            Dim cells As DataGridViewCellCollection = CType(sender, DataGridViewCellCollection)
+            If e.Action = CollectionChangeAction.Add AndAlso cells.Count > ColumnCount Then cells.RemoveAt(CType(e.Element, DataGridViewCell).ColumnIndex + 1)
+        End Sub
+
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             If Not CellEditColorBegin.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorBegin
             MyBase.OnCellBeginEdit(e)
