@@ -211,9 +211,9 @@ Partial Module DalModuleFunction
                 cmd.CommandText = ("select a.sno,a.id as form_id,a.module_id,trim(a.ModuleType) as ModuleType ,trim(a.displayname) as Form_Name,trim(b.displayname) as permission_name,b.controlId  into " & Tempcte & " from  ((form_master a  left  join Form_Control_Master b on a.id=b.formID )left  join user_access_master c on (a.id=c.formID and c.userid=" + userid.ToString + " ) ) order by a.module_id,b.formid,b.controlid")
                 cmd.ExecuteNonQuery()
                 ' Crosstab with one row per form. The IN list fixes the columns New, Modify, View,
-                ' Delete and Export even when a name is absent. A cell is 1 when the summed
+                ' Delete and Export even when a name is absent. A cell is 1 when the role's summed
                 ' value_data is above 0, otherwise 0.
-                cmd.CommandText = ("TRANSFORM iif(sum(c.value_data)>0,1,0) as permission     select a.sno,a.form_id,a.module_id,a.ModuleType,a.Form_Name from " & Tempcte & "  a left join user_access_master c on a.controlId=c.controlId and a.form_id=c.formid group by a.sno,a.form_id,a.module_id,a.ModuleType,a.Form_Name order by a.module_id,a.form_id PIVOT a.permission_name  IN (New,Modify,View,Delete,Export);")
+                cmd.CommandText = ("TRANSFORM iif(sum(c.value_data)>0,1,0) as permission     select a.sno,a.form_id,a.module_id,a.ModuleType,a.Form_Name from " & Tempcte & "  a left join user_access_master c on (a.controlId=c.controlId and a.form_id=c.formid and c.userid=" + userid.ToString + ") group by a.sno,a.form_id,a.module_id,a.ModuleType,a.Form_Name order by a.module_id,a.form_id PIVOT a.permission_name  IN (New,Modify,View,Delete,Export);")
                 InitializeDataAdapter(cmd, "ACCESS")
                 AccessDataAdapter.Fill(ds, "User_info")
                 transaction.Rollback()
