@@ -292,6 +292,7 @@ Partial Module ModMain
 
             ' Group 1 takes every rule row written above.
             listQuery.Add("insert into category_master_tra(id,name,applicable_date,rule_id,disp_pos,applied,rule_name,time_value,deduct_value,remarks,first_weekly_off,second_weekly_off,att_start_date) select id, name,applicable_date,rule_id,disp_pos,applied,rule_name,time_value,deduct_value,remarks,first_weekly_off,second_weekly_off,att_start_date from category_master")
+            listQuery.AddRange(UserAccessQueries())
             Insert_Multiple_Tran(G_ConString, listQuery, strDbType)
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -95,6 +95,24 @@ Partial Public Class UserControlMain
     End Sub
 
     ''' <summary>
+    ''' The Role list's Assign Rights and View Rights links open frmUserAccess for the role clicked,
+    ''' to give its rights or to view them, as Modify and View open it on the USERACCESS list.
+    ''' </summary>
+    Private Sub DgvMain_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvMain.CellContentClick
+        Try
+            If strFrmTag.ToUpper <> "ROLE" OrElse e.RowIndex < 0 OrElse Not TypeOf DgvMain.Columns(e.ColumnIndex) Is DataGridViewLinkColumn Then Exit Sub
+            Filter_Record()
+            Dim frmUseraccess As New frmUserAccess(If(DgvMain.Columns(e.ColumnIndex).Name = "assign", "MODIFY", "VIEW"), strFormName, intMaster_Id, Dt_Filter_Record, strDbtype)
+            frmUseraccess.intUserid = Dt_Filter_Record.Rows(0).Item("id")
+            frmUseraccess.strLoginName = Dt_Filter_Record.Rows(0).Item("name")
+            frmUseraccess.ShowInTaskbar = False
+            frmUseraccess.ShowDialog()
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Filters the list like the other combos; on the leave lists the choice is kept in
     ''' blnAssignNot, which Fill_MasterGrid reads to select it again after a reload.
     ''' </summary>

@@ -1,10 +1,73 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports BCLWorkforce
 Imports talleNex
 
 ''' <summary>
-''' The employee delete on a new Access database.
+''' The employee delete and the user rights on a new Access database: the rights of a role given
+''' and shown through the Role list's links, and the menus that a user of that role then gets.
 ''' </summary>
 Public Class UsersMastersTests
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>A new database, as the program's session holds it for an Access install.</summary>
+    Private Shared Function NewSession() As String
+        Dim cs As String = NewDatabase()
+        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
+        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Execute(cs, "insert into emp_common_master (id,name,tag_type,disp_name,remarks) values (40,'Clerk','ROLE','','')")
+        Return cs
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Function FormId(ByVal cs As String, ByVal node As String) As Integer
+        Return CInt(Query(cs, "select id from form_master where childctrname='" & node & "'").Rows(0)(0))
+    End Function
+
+    ''' <summary>The rights that frmUserAccess lists for a form: New, Modify, View, Delete, Export.</summary>
+    Private Shared Function Rights(ByVal access As frmUserAccess, ByVal form As Integer) As String
+        Dim row As DataRow = CType(Find(Of DataGridView)(access, "dgv_disp").DataSource, DataTable).Select("form_id=" & form)(0)
+        Return String.Join("", {"new", "modify", "view", "delete", "export"}.Select(Function(c) CInt(row(c)).ToString()))
+    End Function
+
+    ''' <summary>
+    ''' Clicks the link of the list's first row in the column, runs the action on the frmUserAccess
+    ''' that it opens, then clicks the button (once the timer's tick is over, so that its message
+    ''' boxes are answered); gives back their texts.
+    ''' </summary>
+    Private Shared Function ClickRights(ByVal list As UserControlMain, ByVal column As String, ByVal action As Action(Of frmUserAccess), ByVal button As String) As List(Of String)
+        Dim grid As DataGridView = Find(Of DataGridView)(list, "DgvMain")
+        Dim messages As New List(Of String)
+        Dim handled As Boolean
+        Dim watch As New Timer With {.Interval = 200}
+        AddHandler watch.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                    If open.GetType().Name = "MessageBoxForm" Then
+                        messages.Add(CStr(open.GetType().GetField("msgbox_text", Hidden).GetValue(open)))
+                        open.DialogResult = DialogResult.OK
+                    ElseIf TypeOf open Is frmUserAccess AndAlso open.Visible AndAlso Not handled Then
+                        handled = True
+                        action(CType(open, frmUserAccess))
+                        open.BeginInvoke(New Action(AddressOf Find(Of Button)(open, button).PerformClick))
+                    End If
+                Next
+            End Sub
+        watch.Start()
+        Try
+            grid.CurrentCell = grid(column, 0)
+            GetType(DataGridView).GetMethod("OnCellContentClick", Hidden).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, 0)})
+        Finally
+            watch.Stop()
+        End Try
+        Assert.True(handled, "frmUserAccess did not open")
+        Return messages
+    End Function
+
     ' The employee list's Delete (BCLCommonMaster EMPMST on Access) removes the leave entries of
     ' the employee deleted and keeps another's, whose entry id is the deleted employee's id.
     <Fact>
@@ -19,5 +82,70 @@ Public Class UsersMastersTests
         End Using
         Assert.Equal(0, Query(cs, "select count(*) from employees where employee_id=1").Rows(0)(0))
         Assert.Equal({"1|2"}, Query(cs, "select id,employee_id from emp_leave_entry").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+
+    ' The Role list's Assign Rights opens frmUserAccess for the role clicked, listing the forms of
+    ' the set-up and none of another role's rights; Save keeps the rights ticked, and View Rights
+    ' shows them, read-only.
+    <Fact>
+    Public Sub RoleListLinksGiveAndShowTheRightsOfTheRoleClicked()
+        Dim cs As String = NewSession()
+        Dim department As Integer = FormId(cs, "menuDepartment"), grade As Integer = FormId(cs, "menuGrade")
+        ' Another role's right, which the Clerk's rights do not show.
+        Execute(cs, "insert into user_access_master (userid,username,id,formid,controlid,value_data,sno) values (41,'Cashier',1," & grade & ",1,'1',1)")
+        Using form As New Form(), list As New UserControlMain("ROLE", "Access Role", "menuRoleMaster")
+            form.Controls.Add(list)
+            form.Show()
+            Dim saved As List(Of String) = ClickRights(list, "assign",
+                Sub(access)
+                    Assert.Equal("Clerk", Find(Of Label)(access, "lbl_SelecteRole").Text)
+                    Find(Of CheckBox)(access, "chk_ExpandAll").Checked = True
+                    Assert.Equal("00000", Rights(access, grade))
+                    Dim grid As DataGridView = Find(Of DataGridView)(access, "dgv_disp")
+                    Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("form_id").Value) = department)
+                    row.Cells("new").Value = 1
+                    row.Cells("view").Value = 1
+                End Sub, "btn_Save")
+            Assert.Equal({"Record successfully saved !"}, saved)
+            Dim shown As List(Of String) = ClickRights(list, "view_rights",
+                Sub(access)
+                    Assert.False(Find(Of Button)(access, "btn_Save").Enabled)
+                    Assert.Equal("10100", Rights(access, department))
+                    Assert.Equal("00000", Rights(access, grade))
+                End Sub, "btn_Exit")
+            Assert.Empty(shown)
+        End Using
+        Assert.Equal({department & "|1", department & "|3"}, Query(cs, "select formid,controlid from user_access_master where userid=40 order by controlid").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+
+    ' A user of a role with rights (as INSERTRIGHT keeps them) gets the main menu's sections and
+    ' nodes that the set-up's forms tie them to, and the list's buttons of the rights given.
+    <Fact>
+    Public Sub UserOfARoleGetsTheMenusAndButtonsOfItsRights()
+        Dim cs As String = NewSession()
+        Dim sql As New List(Of String) From {"insert into role_user_relation (roleid,userid) values (40,2)"}
+        For Each right As Object() In {New Object() {"menuDepartment", 1}, New Object() {"menuDepartment", 3}, New Object() {"menuDailyReport", 3}}
+            sql.Add("insert into user_access_master (userid,username,id,formid,controlid,value_data,sno) values (40,'Clerk',1," & FormId(cs, CStr(right(0))) & "," & right(1) & ",'1'," & right(1) & ")")
+        Next
+        Execute(cs, sql.ToArray())
+        intGlobalUserID = 2
+        Try
+            Using form As New Form(), menu As New MyMenu("ACCESS")
+                form.Controls.Add(menu)
+                form.Show()
+                Assert.Equal({True, True, False, False}, {"btnMaster", "btnAttendanceReport", "btnShiftSetting", "btnSundryMaster"}.Select(Function(b) Find(Of Button)(menu, b).Enabled).ToArray())
+                Dim master As TreeView = Find(Of TreeView)(menu, "tvMaster")
+                Assert.Equal(Color.Black, master.Nodes("menuDepartment").ForeColor)
+                Assert.Equal(Color.Silver, master.Nodes("menuGrade").ForeColor)
+                Assert.Equal(Color.Black, Find(Of TreeView)(menu, "tvAttendanceReport").Nodes("menuDailyReport").ForeColor)
+            End Using
+            Using form As New Form(), list As New UserControlMain("DEPARTMENT", "Department Information", "menuDepartment")
+                form.Controls.Add(list)
+                form.Show()
+                Assert.Equal({True, False, True, False, False}, {"btn_New", "btn_Modify", "btn_View", "btn_Delete", "btn_Export"}.Select(Function(b) Find(Of Button)(list, b).Enabled).ToArray())
+            End Using
+        Finally
+            intGlobalUserID = 1
+        End Try
     End Sub
 End Class
