@@ -281,6 +281,11 @@ Partial Module ModMain
             listQuery.Add(strTblTemplateconfig2 & "(12,'Present','present','Attendance Details','Present','SMS','<<Employee Name>><<Employee Code>>','')")
             listQuery.Add(strTblTemplateconfig2 & "(13,'Real Time Punch','Real Time Punch','Real Time Punch','Real Time Punch','SMS','Dear Sir, <<Employee Name>> - <<Employee Code>> is present on time : <<Punch Time>> Company Name.','')")
             listQuery.Add(strTblTemplateconfig2 & "(14,'Real Time Punch','Real Time Punch','Real Time Punch','Real Time Punch','Email','Mr. <<Employee Name>> - <<Employee Code>> is reached at office on time : <<Punch Time>>  at Company Name.','')")
+            ' The fields that a template's list offers, those that the FIELDTYPE queries name.
+            Dim strTemplateField As String = "insert into tbl_TemplateField_Master (fieldname,tagtype) values "
+            For Each strField As String In {"Employee Name", "Employee Code", "Card No.", "Branch", "Department", "Designation", "Punch Time"}
+                listQuery.Add(strTemplateField & "('" & strField & "','ALL')")
+            Next
             listQuery.Add("insert into EmailSetup (id,sender,mformat,host,username,password,fromAdress,smtp_server,smtp_port,is_default) values (1,'SMTP','H','','example@example.com','example','','example.com',25,'Yes')")
             listQuery.Add("insert into Calc_Month (id,att_month,IsCalcMonth,cdate,cuser,IsCalcSalary) values (1,DateSerial(Year(Date()),Month(Date()),1),True,Now(),1,True)")
 

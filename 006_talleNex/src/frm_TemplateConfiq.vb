@@ -39,9 +39,10 @@ Public Class frm_TemplateConfiq
     Private Sub frm_TemplateConfiq_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Stays True until the mode branch ends. While it is set, the combo
-            ' SelectedIndexChanged handlers do nothing, and FieldSelection keeps the template
-            ' text. This lets Fill_Data set the stored text first and then call FieldSelection
-            ' without losing it.
+            ' SelectedIndexChanged handlers do nothing (but for the process's, which lists the
+            ' types of a stored template's process, so that Fill_Data can choose its type), and
+            ' FieldSelection keeps the template text. This lets Fill_Data set the stored text
+            ' first and then call FieldSelection without losing it.
             blnLoad = True
             Apply_theme(Me, gHeadColor, gBodyColor, gGridColor, Nothing, gGridRowColor, gGridRowAltColor)
             FillCombo()
@@ -481,7 +482,7 @@ Public Class frm_TemplateConfiq
     ''' </summary>
     Private Sub cbo_ProcessName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbo_ProcessName.SelectedIndexChanged
         Try
-            If Not blnLoad Then
+            If Not blnLoad OrElse blnEdit Then
                 Dt_TempType = New DataTable
                 Dt_TempType.Columns.Add("Template")
                 If cbo_ProcessName.Text.ToUpper = "PUNCH" Then
