@@ -160,6 +160,10 @@ Partial Public Class frm_EmployeeMaster
 #Region "All Tabs Checked"
     Private Sub chk_AllTabs_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chk_AllTabs.CheckedChanged
         Try
+            ' No page is selected while the pages go, as after a Clear: Mono's tab control moves
+            ' the focus off a removed page before it drops the selected page, and then reads the
+            ' page that is gone.
+            tc_EmpDetails.SelectedIndex = -1
             If chk_AllTabs.Checked = True Then
                 ' The tab pages are held in fields, so they can be cleared and added back in this
                 ' fixed order.
