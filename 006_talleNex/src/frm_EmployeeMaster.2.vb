@@ -45,11 +45,14 @@ Partial Public Class frm_EmployeeMaster
                 Fill_ShiftCalender()
                 Fill_AllowGrid()
                 Fill_DedGrid()
-                Fill_Pf()
-                Fill_Esic()
-                Fill_Bonus()
-                Fill_Ot()
-                Fill_KYC()
+                ' The payroll tabs are filled only when payroll is enabled, as in modify.
+                If m_Variable.blnIsPayroll = True Then
+                    Fill_Pf()
+                    Fill_Esic()
+                    Fill_Bonus()
+                    Fill_Ot()
+                    Fill_KYC()
+                End If
                 Enable_False(Me)
                 btn_Save.Enabled = False
                 LinkLbl_EMPImage.Enabled = False
