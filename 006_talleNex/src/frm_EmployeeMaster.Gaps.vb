@@ -55,8 +55,10 @@ Partial Public Class frm_EmployeeMaster
             ddl_Department.Text = Txt("Department")
             ddl_Designation.Text = Txt("Designation")
             ddl_Grade.Text = Txt("Grade")
-            ddl_EmpGroup.Text = Txt("Category")
+            ' The shift group goes first: the employee group's change handler fills the shift list
+            ' of the shift group shown.
             ddl_ShiftGroup.Text = Txt("Shift Group")
+            ddl_EmpGroup.Text = Txt("Category")
             ddl_HolidayGroup.Text = Txt("Holiday Group")
             ddl_LeaveGroup.Text = Txt("Leave Group")
             ddl_ShiftRoster.Text = Txt("Roster Name")
