@@ -40,7 +40,7 @@ Partial Class frm_ReimburseMaster
         Me.txt_printname = New CustomTextBox.CustomTextBox(Me.components)
         Me.Label2 = New System.Windows.Forms.Label()
         Me.lbl_ApplDate = New System.Windows.Forms.Label()
-        Me.dpl_ApplDate = New System.Windows.Forms.DateTimePicker()
+        Me.dpl_ApplDate = New CustomDateTimePicker()
         Me.chk_isactive = New System.Windows.Forms.CheckBox()
         Me.pnl_Header.SuspendLayout()
         CType(Me.ep, System.ComponentModel.ISupportInitialize).BeginInit()

@@ -54,10 +54,10 @@ Partial Class frmLevEntry
         Me.ddl_Duration = New CustomComboBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label8 = New System.Windows.Forms.Label
-        Me.dtp_StartTime = New System.Windows.Forms.DateTimePicker
+        Me.dtp_StartTime = New CustomDateTimePicker
         Me.LblTimeStart = New System.Windows.Forms.Label
         Me.LblTimeEnd = New System.Windows.Forms.Label
-        Me.dtp_EndTime = New System.Windows.Forms.DateTimePicker
+        Me.dtp_EndTime = New CustomDateTimePicker
         Me.Lbl_forPeriod = New System.Windows.Forms.Label
         Me.ddl_backupemp = New CustomComboBox
         Me.lb_backupemp = New System.Windows.Forms.Label

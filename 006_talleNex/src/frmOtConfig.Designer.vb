@@ -48,7 +48,7 @@ Partial Class frmOtConfig
         Me.txt_remarks = New CustomTextBox.CustomTextBox(Me.components)
         Me.lbl_remarks = New System.Windows.Forms.Label()
         Me.lbl_ApplDate = New System.Windows.Forms.Label()
-        Me.dpl_ApplDate = New System.Windows.Forms.DateTimePicker()
+        Me.dpl_ApplDate = New CustomDateTimePicker()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.txt_otname = New CustomTextBox.CustomTextBox(Me.components)
         Me.lbl_otname = New System.Windows.Forms.Label()

@@ -37,7 +37,7 @@ Partial Class frmPFSetting
 		Me.Label10 = New System.Windows.Forms.Label()
 		Me.Label8 = New System.Windows.Forms.Label()
 		Me.Label7 = New System.Windows.Forms.Label()
-		Me.dpl_ApplDate = New System.Windows.Forms.DateTimePicker()
+		Me.dpl_ApplDate = New CustomDateTimePicker()
 		Me.Label6 = New System.Windows.Forms.Label()
 		Me.ddl_ac22wages = New CustomComboBox()
 		Me.ddl_ac2wages = New CustomComboBox()

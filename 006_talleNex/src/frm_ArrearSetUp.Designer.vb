@@ -34,7 +34,7 @@ Partial Class frm_ArrearSetUp
         Me.btn_ok = New System.Windows.Forms.Button()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.btn_SelectAllowance = New System.Windows.Forms.Button()
-        Me.dpl_ApplDate = New System.Windows.Forms.DateTimePicker()
+        Me.dpl_ApplDate = New CustomDateTimePicker()
         Me.Label4 = New System.Windows.Forms.Label()
         Me.txt_allow_arrears = New CustomTextBox.CustomTextBox(Me.components)
         Me.ddl_Round_Off = New CustomComboBox()

@@ -129,7 +129,7 @@ Partial Class frm_EmployeeMaster
         Me.Label15 = New System.Windows.Forms.Label
         Me.Label14 = New System.Windows.Forms.Label
         Me.Label13 = New System.Windows.Forms.Label
-        Me.dtp_DOC = New System.Windows.Forms.DateTimePicker
+        Me.dtp_DOC = New CustomDateTimePicker
         Me.Label12 = New System.Windows.Forms.Label
         Me.dtp_DOJ = New System.Windows.Forms.DateTimePicker
         Me.Label11 = New System.Windows.Forms.Label
@@ -255,7 +255,7 @@ Partial Class frm_EmployeeMaster
         Me.ddl_Calc_Mode = New CustomComboBox
         Me.lbl_Calc_Mode = New System.Windows.Forms.Label
         Me.lbl_ApplDate = New System.Windows.Forms.Label
-        Me.dpl_ApplDate = New System.Windows.Forms.DateTimePicker
+        Me.dpl_ApplDate = New CustomDateTimePicker
         Me.Label81 = New System.Windows.Forms.Label
         Me.ddl_otname = New CustomComboBox
         Me.Grp_daysForOt = New System.Windows.Forms.GroupBox
@@ -281,7 +281,7 @@ Partial Class frm_EmployeeMaster
         Me.chk_arrear = New System.Windows.Forms.CheckBox
         Me.ddl_bonusApplicable = New CustomComboBox
         Me.lbi_bonusStatus = New System.Windows.Forms.Label
-        Me.dpl_BonusDate = New System.Windows.Forms.DateTimePicker
+        Me.dpl_BonusDate = New CustomDateTimePicker
         Me.lbl_appdatebon = New System.Windows.Forms.Label
         Me.lbl_percentage = New System.Windows.Forms.Label
         Me.Label82 = New System.Windows.Forms.Label
@@ -301,7 +301,7 @@ Partial Class frm_EmployeeMaster
         Me.btn_saveBonus = New System.Windows.Forms.Button
         Me.Grp_Esic = New System.Windows.Forms.GroupBox
         Me.Label102 = New System.Windows.Forms.Label
-        Me.dtpEsicValidity = New System.Windows.Forms.DateTimePicker
+        Me.dtpEsicValidity = New CustomDateTimePicker
         Me.lbl_esi = New System.Windows.Forms.Label
         Me.txt_esicDispencary = New CustomTextBox.CustomTextBox(Me.components)
         Me.Label71 = New System.Windows.Forms.Label
@@ -313,7 +313,7 @@ Partial Class frm_EmployeeMaster
         Me.txt_esicEewages = New CustomTextBox.CustomTextBox(Me.components)
         Me.lbl_esicEr = New System.Windows.Forms.Label
         Me.lbl_esicEe = New System.Windows.Forms.Label
-        Me.dtpEsicApp = New System.Windows.Forms.DateTimePicker
+        Me.dtpEsicApp = New CustomDateTimePicker
         Me.txt_emplrcontr = New CustomTextBox.CustomTextBox(Me.components)
         Me.txt_empcontr = New CustomTextBox.CustomTextBox(Me.components)
         Me.lbl_emprcontr = New System.Windows.Forms.Label
@@ -323,13 +323,13 @@ Partial Class frm_EmployeeMaster
         Me.btn_saveEsic = New System.Windows.Forms.Button
         Me.Grp_pfconfig = New System.Windows.Forms.GroupBox
         Me.Label101 = New System.Windows.Forms.Label
-        Me.dtpPFValidity = New System.Windows.Forms.DateTimePicker
+        Me.dtpPFValidity = New CustomDateTimePicker
         Me.lbl_epfno = New System.Windows.Forms.Label
         Me.Label94 = New System.Windows.Forms.Label
         Me.txt_UanNo = New CustomTextBox.CustomTextBox(Me.components)
         Me.txt_vpf = New CustomTextBox.CustomTextBox(Me.components)
         Me.lbl_vpf = New System.Windows.Forms.Label
-        Me.dtp_PensionAppl = New System.Windows.Forms.DateTimePicker
+        Me.dtp_PensionAppl = New CustomDateTimePicker
         Me.btn_modifyPf = New System.Windows.Forms.Button
         Me.ddl_pensionApplicable = New CustomComboBox
         Me.btn_savePf = New System.Windows.Forms.Button
@@ -338,7 +338,7 @@ Partial Class frm_EmployeeMaster
         Me.lbl_pf_status = New System.Windows.Forms.Label
         Me.txt_pfno = New CustomTextBox.CustomTextBox(Me.components)
         Me.lbl_pfno = New System.Windows.Forms.Label
-        Me.dtp_PfDate = New System.Windows.Forms.DateTimePicker
+        Me.dtp_PfDate = New CustomDateTimePicker
         Me.txt_pensac10 = New CustomTextBox.CustomTextBox(Me.components)
         Me.lbl_pension = New System.Windows.Forms.Label
         Me.txt_emplrac1 = New CustomTextBox.CustomTextBox(Me.components)
@@ -355,7 +355,7 @@ Partial Class frm_EmployeeMaster
         Me.btn_LoadDoc = New System.Windows.Forms.Button
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.pic_LoadDoc = New System.Windows.Forms.PictureBox
-        Me.dtp_DocExpire = New System.Windows.Forms.DateTimePicker
+        Me.dtp_DocExpire = New CustomDateTimePicker
         Me.Label93 = New System.Windows.Forms.Label
         Me.Label92 = New System.Windows.Forms.Label
         Me.Label87 = New System.Windows.Forms.Label

@@ -31,7 +31,7 @@ Partial Class frm_EsicSetting
         Me.lbl_remarks = New System.Windows.Forms.Label()
         Me.ddl_roffempr = New CustomComboBox()
         Me.ddl_roffemp = New CustomComboBox()
-        Me.dpl_ApplDate = New System.Windows.Forms.DateTimePicker()
+        Me.dpl_ApplDate = New CustomDateTimePicker()
         Me.txt_emplrcontr = New CustomTextBox.CustomTextBox(Me.components)
         Me.txt_empcontr = New CustomTextBox.CustomTextBox(Me.components)
         Me.txt_esicwages = New CustomTextBox.CustomTextBox(Me.components)

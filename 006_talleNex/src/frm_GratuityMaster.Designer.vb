@@ -34,7 +34,7 @@ Partial Class frm_GratuityMaster
         Me.lbl_saldays = New System.Windows.Forms.Label
         Me.lbl_maxyrs = New System.Windows.Forms.Label
         Me.lbl_minyrs = New System.Windows.Forms.Label
-        Me.dpl_ApplDate = New System.Windows.Forms.DateTimePicker
+        Me.dpl_ApplDate = New CustomDateTimePicker
         Me.Label4 = New System.Windows.Forms.Label
         Me.Label9 = New System.Windows.Forms.Label
         Me.txt_gratname = New CustomTextBox.CustomTextBox(Me.components)

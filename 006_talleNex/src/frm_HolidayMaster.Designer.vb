@@ -20,7 +20,7 @@ Partial Class frm_HolidayMaster
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.dtp_HolidayDate = New System.Windows.Forms.DateTimePicker()
+        Me.dtp_HolidayDate = New CustomDateTimePicker()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txt_HolidayName = New CustomTextBox.CustomTextBox(Me.components)
         Me.ddl_HolidayCategory = New System.Windows.Forms.ComboBox()
