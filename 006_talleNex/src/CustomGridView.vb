@@ -159,6 +159,32 @@ Namespace CustomGridView.CustomGridView
             Return Not IsCurrentCellDirty OrElse MyBase.CommitEdit(context)
         End Function
 
+        ''' <summary>
+        ''' Rows.Remove and Rows.RemoveAt of a bound grid remove the row's item from its list, and the
+        ''' grid follows the list, as in .NET (frmShift_Master's break Delete); Mono's took the row
+        ''' off the grid only and left the item.
+        ''' </summary>
+        Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
+            Return New BoundRowCollection(Me)
+        End Function
+
+        Private Class BoundRowCollection
+            Inherits DataGridViewRowCollection
+
+            Public Sub New(ByVal grid As DataGridView)
+                MyBase.New(grid)
+            End Sub
+
+            Public Overrides Sub Remove(ByVal dataGridViewRow As DataGridViewRow)
+                Dim grid As DataGridView = DataGridView
+                If grid.DataSource Is Nothing OrElse grid.BindingContext Is Nothing OrElse dataGridViewRow.IsNewRow Then
+                    MyBase.Remove(dataGridViewRow)
+                Else
+                    grid.BindingContext(grid.DataSource, grid.DataMember).RemoveAt(dataGridViewRow.Index)
+                End If
+            End Sub
+        End Class
+
         Private boundList As IBindingList
 
         ''' <summary>
