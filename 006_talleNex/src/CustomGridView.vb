@@ -383,6 +383,10 @@ Namespace CustomGridView.CustomGridView
             If Not String.IsNullOrEmpty(cellStyle.Format) AndAlso Date.TryParseExact(CStr(formattedValue), cellStyle.Format,
                                                        CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then
                 If ValueType Is GetType(String) Then Return formattedValue
+                ' A time alone (frmShift_Master's breaks, times of 1 Jan 1900) keeps the date of the
+                ' value being edited.
+                Dim picker As CalendarEditingControl = TryCast(DataGridView?.EditingControl, CalendarEditingControl)
+                If picker IsNot Nothing AndAlso cellStyle.Format.IndexOfAny("dMy".ToCharArray()) < 0 Then Return picker.Value.Date.Add(d.TimeOfDay)
                 Return d
             End If
             Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
@@ -403,7 +407,10 @@ Namespace CustomGridView.CustomGridView
             End Get
             Set(ByVal value As Object)
                 Dim d As Date
-                If Date.TryParseExact(CStr(value), CustomFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Me.Value = d
+                ' Mono's grid gives the picker its cell's text again after InitializeEditingControl:
+                ' the text it shows already changes nothing (read again, a time alone lost its date).
+                If CStr(value) <> CStr(EditingControlFormattedValue) AndAlso
+                   Date.TryParseExact(CStr(value), CustomFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Me.Value = d
             End Set
         End Property
 
