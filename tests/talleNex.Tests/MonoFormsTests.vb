@@ -1,0 +1,129 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports BCLWorkforce
+Imports talleNex
+
+''' <summary>
+''' Masters that Mono's WinForms broke, opened as the lists open them on a new Access database:
+''' Employee Master's tab pages, the date pickers given a date as text (Employee Group, Leave Group)
+''' and Shift Master's break grid.
+''' </summary>
+Public Class MonoFormsTests
+    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>A new database and the session that TimeMain1 sets up for it.</summary>
+    Private Shared Function NewSession() As String
+        Dim cs As String = NewDatabase()
+        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1 : m_Variable.blnIsPayroll = False
+        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Return cs
+    End Function
+
+    ''' <summary>The rows of a list's master table that the list hands to the form it opens (Filter_Record).</summary>
+    Private Shared Function Selected(ByVal cs As String, ByVal tag As String, ByVal filter As String) As DataTable
+        Using m As New BCLCommonMaster(cs, tag, "ACCESS", 1)
+            Dim view As DataView = m.GetMaster(0, "ACCESS").Tables("Master_info").DefaultView
+            view.RowFilter = filter
+            Return view.ToTable()
+        End Using
+    End Function
+
+    ' Employee Master's Modify and View of an employee: the tab pages are cleared while a control on
+    ' them holds the focus, View fills no payroll tab without payroll, and both show the employee's
+    ' default shift of the shift list of the employee's shift group.
+    <Fact>
+    Public Sub EmployeeMaster_ModifyAndView_ShowEveryTabAndTheDefaultShift()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date,birth_date) values (1,'E1','Asha','K',1,1,1,2,1,'101',1,25,#2024-01-01#,#1900-01-01#,#1990-01-01#)")
+        ' Mono hands an exception in a window's message to the application's handler.
+        Dim errors As New List(Of String)
+        Dim onError As ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception.Message)
+        AddHandler Application.ThreadException, onError
+        Try
+            Using m As New BCLCommonMaster(cs, "EMPMST_SELECTED", "ACCESS", 1)
+                Dim employee As DataTable = m.GetMaster(1, "ACCESS").Tables(0)
+                For Each mode As String In {"MODIFY", "VIEW"}
+                    Using form As New frm_EmployeeMaster(mode, employee, 0, "Asha K", "ACCESS")
+                        form.Show()
+                        Dim tabs As TabControl = Find(Of TabControl)(form, "tc_EmpDetails")
+                        Assert.Equal(1, tabs.TabPages.Count)
+                        Assert.Equal("General", Find(Of ComboBox)(form, "ddl_ShiftEmp").Text)
+                        Find(Of CheckBox)(form, "chk_AllTabs").Checked = True
+                        Assert.Equal(7, tabs.TabPages.Count)
+                        form.Close()
+                    End Using
+                Next
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, onError
+        End Try
+        Assert.Empty(errors)
+    End Sub
+
+    ' Master > Employee Group and Leave and Holiday > Leave Group, Modify: the forms give their
+    ' pickers the saved dates as text.
+    <Fact>
+    Public Sub DatePickers_TakeTheSavedDatesTheFormsGiveAsText()
+        Dim cs As String = NewSession()
+        Execute(cs, "update category_master_tra set att_start_date=#1900-01-21#, remarks='Staff', probation_month=6 where id=1")
+        Using form As New frm_CategoryMaster("MODIFY", "Employee Category Modification", 1, Selected(cs, "CATEGORY", "id=1"), "", "ACCESS")
+            form.Show()
+            Assert.Equal(21, Find(Of DateTimePicker)(form, "dtp_DayFrom").Value.Day)
+            Assert.Equal(20, Find(Of DateTimePicker)(form, "dtp_DayTill").Value.Day)
+            Assert.Equal("Staff", Find(Of TextBox)(form, "txt_Remarks").Text)
+            Assert.Equal("6", Find(Of TextBox)(form, "txt_ProbationPeriod").Text)
+            form.Close()
+        End Using
+        Dim group As DataTable = Selected(cs, "LEAVEGROUP", "id=1")
+        Using form As New frm_LeaveGroup("MODIFY", "Leave Group Modification", 1, group, "", "ACCESS")
+            form.Show()
+            Assert.Equal(CDate(group.Rows(0)("start_month")), Find(Of DateTimePicker)(form, "dtp_Applicable").Value.Date)
+            Assert.Equal(CDate(group.Rows(0)("year_start_month")).Month, Find(Of DateTimePicker)(form, "dtp_YearFrom").Value.Month)
+            Assert.Equal(CDate(group.Rows(0)("year_start_month")).AddMonths(-1).Month, Find(Of DateTimePicker)(form, "dtp_YearTill").Value.Month)
+            form.Close()
+        End Using
+    End Sub
+
+    ' Shift Setting > Shift Master, Modify: a break added and timed in the grid's pickers keeps the
+    ' day of the shift's times, and Delete takes a break off the shift's breaks.
+    <Fact>
+    Public Sub ShiftMasterBreaks_AreTimedOnTheShiftsDay_AndDeleted()
+        Dim cs As String = NewSession()
+        Using form As New frmShift_Master("MODIFY", Selected(cs, "SHIFTMASTER", "id=1"), 1, "ACCESS")
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgvBreak")
+            Find(Of Button)(form, "btnAdd").PerformClick()
+            For Each time As Object() In {New Object() {"start_time", 16, 0}, New Object() {"end_time", 16, 15}}
+                grid.CurrentCell = grid.Rows(1).Cells(CStr(time(0)))
+                grid.BeginEdit(True)
+                Dim picker As DateTimePicker = CType(grid.EditingControl, DateTimePicker)
+                picker.Value = picker.Value.Date.AddHours(CInt(time(1))).AddMinutes(CInt(time(2)))
+                grid.EndEdit()
+            Next
+            Assert.Equal(#1/1/1900 4:15:00 PM#, grid.Rows(1).Cells("end_time").Value)
+            Assert.Equal(15, CInt(grid.Rows(1).Cells("total_minute").Value))
+            Assert.True(form.CheckControl())
+
+            ' Delete asks first; Yes is the answer.
+            Dim answer As New System.Windows.Forms.Timer With {.Interval = 200}
+            AddHandler answer.Tick, Sub()
+                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                            box.DialogResult = DialogResult.Yes
+                                        Next
+                                    End Sub
+            grid.CurrentCell = grid.Rows(0).Cells("name")
+            answer.Start()
+            Find(Of Button)(form, "btnDelete").PerformClick()
+            answer.Dispose()
+            Dim breaks As DataTable = CType(GetType(frmShift_Master).GetField("Dt_Break", Hidden).GetValue(form), DataTable)
+            Assert.Equal({"BRK-2"}, breaks.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).ToArray())
+            form.Close()
+        End Using
+    End Sub
+End Class
