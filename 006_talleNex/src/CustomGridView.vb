@@ -159,6 +159,32 @@ Namespace CustomGridView.CustomGridView
             Return Not IsCurrentCellDirty OrElse MyBase.CommitEdit(context)
         End Function
 
+        ''' <summary>
+        ''' Rows.Remove and Rows.RemoveAt of a bound grid remove the row's item from its list, and the
+        ''' grid follows the list, as in .NET (frmShift_Master's break Delete); Mono's took the row
+        ''' off the grid only and left the item.
+        ''' </summary>
+        Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
+            Return New BoundRowCollection(Me)
+        End Function
+
+        Private Class BoundRowCollection
+            Inherits DataGridViewRowCollection
+
+            Public Sub New(ByVal grid As DataGridView)
+                MyBase.New(grid)
+            End Sub
+
+            Public Overrides Sub Remove(ByVal dataGridViewRow As DataGridViewRow)
+                Dim grid As DataGridView = DataGridView
+                If grid.DataSource Is Nothing OrElse grid.BindingContext Is Nothing OrElse dataGridViewRow.IsNewRow Then
+                    MyBase.Remove(dataGridViewRow)
+                Else
+                    grid.BindingContext(grid.DataSource, grid.DataMember).RemoveAt(dataGridViewRow.Index)
+                End If
+            End Sub
+        End Class
+
         Private boundList As IBindingList
 
         ''' <summary>
@@ -413,6 +439,10 @@ Namespace CustomGridView.CustomGridView
             If Not String.IsNullOrEmpty(cellStyle.Format) AndAlso Date.TryParseExact(CStr(formattedValue), cellStyle.Format,
                                                        CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then
                 If ValueType Is GetType(String) Then Return formattedValue
+                ' A time alone (frmShift_Master's breaks, times of 1 Jan 1900) keeps the date of the
+                ' value being edited.
+                Dim picker As CalendarEditingControl = TryCast(DataGridView?.EditingControl, CalendarEditingControl)
+                If picker IsNot Nothing AndAlso cellStyle.Format.IndexOfAny("dMy".ToCharArray()) < 0 Then Return picker.Value.Date.Add(d.TimeOfDay)
                 Return d
             End If
             Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
@@ -433,7 +463,10 @@ Namespace CustomGridView.CustomGridView
             End Get
             Set(ByVal value As Object)
                 Dim d As Date
-                If Date.TryParseExact(CStr(value), CustomFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Me.Value = d
+                ' Mono's grid gives the picker its cell's text again after InitializeEditingControl:
+                ' the text it shows already changes nothing (read again, a time alone lost its date).
+                If CStr(value) <> CStr(EditingControlFormattedValue) AndAlso
+                   Date.TryParseExact(CStr(value), CustomFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Me.Value = d
             End Set
         End Property
 
