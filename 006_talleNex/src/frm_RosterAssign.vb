@@ -124,7 +124,8 @@ Public Class frm_RosterAssign
             dgv_EmployeeDetails.Size = New Size(766, 310)
             dgv_EmployeeDetails.Location = New Point(1, 183)
             chkEmployees.Location = New Point(12, 186)
-            btn_Save.Location = New Point(585, 1)
+            ' Beside Cancel, whose designer place scales with the form's font (wider under Mono): 585 on .NET.
+            btn_Save.Location = New Point(btnCancel.Right + 2, 1)
             ddl_Shift.Size = New Size(264, 23)
             ' Locking both combos in New mode keeps the roster being saved to the same one whose
             ' unassigned employees are listed.
