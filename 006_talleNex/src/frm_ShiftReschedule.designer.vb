@@ -526,7 +526,7 @@ Partial Class frm_ShiftReschedule
         Me.ddl_I_Weekly.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ddl_I_Weekly.ForeColor = System.Drawing.Color.Black
         Me.ddl_I_Weekly.FormattingEnabled = True
-        Me.ddl_I_Weekly.Items.AddRange(New Object() {"None", "Sunday", "Monday", "Tuesday", "Wednesday", "Thrusday", "Friday", "Saturday"})
+        Me.ddl_I_Weekly.Items.AddRange(New Object() {"None", "Sunday", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday"})
         Me.ddl_I_Weekly.Location = New System.Drawing.Point(92, 74)
         Me.ddl_I_Weekly.Name = "ddl_I_Weekly"
         Me.ddl_I_Weekly.Size = New System.Drawing.Size(100, 22)
@@ -547,7 +547,7 @@ Partial Class frm_ShiftReschedule
         Me.ddl_II_Weekly.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ddl_II_Weekly.ForeColor = System.Drawing.Color.Black
         Me.ddl_II_Weekly.FormattingEnabled = True
-        Me.ddl_II_Weekly.Items.AddRange(New Object() {"None", "Sunday", "Monday", "Tuesday", "Wednesday", "Thrusday", "Friday", "Saturday"})
+        Me.ddl_II_Weekly.Items.AddRange(New Object() {"None", "Sunday", "Monday", "Tuesday", "Wednesday", "Thursday", "Friday", "Saturday"})
         Me.ddl_II_Weekly.Location = New System.Drawing.Point(399, 74)
         Me.ddl_II_Weekly.Name = "ddl_II_Weekly"
         Me.ddl_II_Weekly.Size = New System.Drawing.Size(93, 22)

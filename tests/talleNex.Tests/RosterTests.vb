@@ -3,13 +3,13 @@ Imports System.Windows.Forms
 Imports talleNex
 
 ''' <summary>
-''' Shift Setting > Roster Scheduler (Roster Assignment) on a new Access database with a roster
-''' made in Shift Roster.
+''' Shift Setting's Shift Roster, Roster Scheduler (Roster Assignment) and Shift Reschedule on a
+''' new Access database.
 ''' </summary>
 Public Class RosterTests
 
     ' New shows Save beside Cancel, where a click reaches it: Mono's font scaling moved Cancel, set by
-    ' the designer, over the place New gave Save.
+    ' the designer, over the fixed place that NewClick gave Save.
     <Fact>
     Public Sub RosterAssignment_New_ShowsSaveWhereAClickReachesIt()
         Dim cs As String = NewDatabase()
@@ -26,5 +26,31 @@ Public Class RosterTests
             Assert.Same(save, header.GetChildAtPoint(middle))
             form.Close()
         End Using
+    End Sub
+
+    ' A Thursday weekly off: Shift Roster takes the employee group's, and Shift Reschedule gives
+    ' Thursdays the weekly off (1001). Both forms listed the day as Thrusday.
+    <Fact>
+    Public Sub ThursdayWeeklyOff_IsTakenByShiftRosterAndShiftReschedule()
+        Dim cs As String = NewDatabase()
+        strDbtype = "ACCESS" : intGlobalUserID = 1
+        Execute(cs, "update category_master_tra set first_weekly_off='Thursday' where id=1",
+                "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (1,'E1','Asha',1,1,1,2,3,1,'101',1,25,#2024-01-01#,#1900-01-01#)")
+        Using form As New frmRoster_Master("NEW", New DataTable(), 0, "ACCESS")
+            form.Show()
+            Assert.Equal("Thursday", form.Controls.Find("ddl_I_Weekly", True)(0).Text)
+            form.Close()
+        End Using
+        Using form As New frm_ShiftReschedule("SHIFT_RESCHEDULE", 0, "ACCESS")
+            form.Show()
+            CType(form.Controls.Find("ddl_I_Weekly", True)(0), ComboBox).SelectedIndex = 5
+            CType(form.Controls.Find("dtp_Start", True)(0), DateTimePicker).Value = #3/4/2024#
+            CType(form.Controls.Find("dtp_End", True)(0), DateTimePicker).Value = #3/10/2024#
+            CType(form.Controls.Find("dgv_EmpList", True)(0), DataGridView).Rows(0).Cells("chk").Value = 1
+            Assert.True(form.AddShiftReschedule())
+            form.Close()
+        End Using
+        Dim week As DataTable = Query(cs, "select month_date, shift_id from emp_shift_schedule where employee_id=1 order by month_date")
+        Assert.Equal({1, 1, 1, 1001, 1, 1, 1}, week.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("shift_id"))).ToArray())
     End Sub
 End Class
