@@ -1,0 +1,28 @@
+Imports System.Drawing
+Imports System.Windows.Forms
+Imports BCLWorkforce
+Imports talleNex
+
+''' <summary>Employee Master > Modify of an employee saved as the program saves one, on a new Access database.</summary>
+Public Class EmployeeModifyTests
+
+    ' Save of an employee without an address place (country, state and city -1, as Add and the
+    ' import store them): the unresolved ids went as 0, which no country_state_city row holds.
+    <Fact>
+    Public Sub EmployeeMaster_Modify_SavesAnEmployeeWithoutAddressPlace()
+        Dim cs As String = NewDatabase()
+        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1 : m_Variable.blnIsPayroll = False
+        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,employee_lname,gender,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,employment_type,shift_id,shift_groupid,bloodgroup,nationality,religion,Social_Status,res_country_id,res_state_id,res_city_id,per_country_id,per_state_id,per_city_id,join_date,left_date,birth_date,is_active) " &
+                    "values (1,'E1','Asha','K','Female',1,1,1,2,3,1,'101','Permanent',1,25,15,8,4,11,-1,-1,-1,-1,-1,-1,#2024-01-01#,#1900-01-01#,#1900-01-01#,1)")
+        Using m As New BCLCommonMaster(cs, "EMPMST_SELECTED", "ACCESS", 1)
+            Using form As New frm_EmployeeMaster("MODIFY", m.GetMaster(1, "ACCESS").Tables(0), 0, "Asha K", "ACCESS")
+                form.Show()
+                form.Controls.Find("txt_EmpLName_2", True)(0).Text = "Kumar"
+                Assert.True(form.CheckControl() AndAlso form.UpdateEmployee())
+                form.Close()
+            End Using
+            Assert.Equal("Kumar", m.GetMaster(1, "ACCESS").Tables(0).Rows(0)("employee_lname"))
+        End Using
+    End Sub
+End Class
