@@ -844,6 +844,8 @@ Namespace Global.System.Data.OleDb
                           " FOR EACH ROW WHEN NEW." & def(0) & " IS NULL BEGIN UPDATE " & table & " SET " & def(0) &
                           " = (SELECT IFNULL(MAX(" & def(0) & "), 0) + 1 FROM " & table & ") WHERE rowid = NEW.rowid; END")
             ElseIf TextTypes.Contains(typ) Then
+                ' Jet keeps a Memo as text; SQLite takes a type named neither CHAR nor TEXT as numeric (0201234567 was kept as 201234567).
+                If Not typ.Contains("CHAR") AndAlso Not typ.Contains("TEXT") Then def(1) = "text"
                 def.InsertRange(If(Up(def, 2) = "(", Match(def, 2) + 1, 2), {"COLLATE", "NOCASE"})
             ElseIf typ = "YESNO" Then
                 ' Jet keeps any value but 0 given to a Yes/No field as True, -1.

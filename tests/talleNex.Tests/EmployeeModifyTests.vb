@@ -7,9 +7,10 @@ Imports talleNex
 Public Class EmployeeModifyTests
 
     ' Save of an employee without an address place (country, state and city -1, as Add and the
-    ' import store them): the unresolved ids went as 0, which no country_state_city row holds.
+    ' import store them): the unresolved ids went as 0, which no country_state_city row holds. The
+    ' reopened employee shows the fields as typed: a phone number (a memo field) keeps its 0.
     <Fact>
-    Public Sub EmployeeMaster_Modify_SavesAnEmployeeWithoutAddressPlace()
+    Public Sub EmployeeMaster_Modify_SavesTheChangedFields()
         Dim cs As String = NewDatabase()
         strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1 : m_Variable.blnIsPayroll = False
         gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
@@ -18,11 +19,14 @@ Public Class EmployeeModifyTests
         Using m As New BCLCommonMaster(cs, "EMPMST_SELECTED", "ACCESS", 1)
             Using form As New frm_EmployeeMaster("MODIFY", m.GetMaster(1, "ACCESS").Tables(0), 0, "Asha K", "ACCESS")
                 form.Show()
+                CType(form.Controls.Find("chk_AllTabs", True)(0), CheckBox).Checked = True
                 form.Controls.Find("txt_EmpLName_2", True)(0).Text = "Kumar"
+                form.Controls.Find("txt_Phone", True)(0).Text = "0201234567"
                 Assert.True(form.CheckControl() AndAlso form.UpdateEmployee())
                 form.Close()
             End Using
-            Assert.Equal("Kumar", m.GetMaster(1, "ACCESS").Tables(0).Rows(0)("employee_lname"))
+            Dim saved As DataRow = m.GetMaster(1, "ACCESS").Tables(0).Rows(0)
+            Assert.Equal({"Kumar", "0201234567"}, {saved("employee_lname"), saved("res_phone_no")})
         End Using
     End Sub
 End Class
