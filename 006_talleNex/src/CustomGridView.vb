@@ -160,6 +160,16 @@ Namespace CustomGridView.CustomGridView
         End Function
 
         ''' <summary>
+        ''' The edit of the current row goes to its bound item when the grid loses the focus, as in
+        ''' .NET; Mono's kept the item in edit, and a copy of the list missed it (Employee Master's
+        ''' deduction Save wrote an amount typed in the one row as 0).
+        ''' </summary>
+        Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
+            MyBase.OnValidating(e)
+            If Not e.Cancel Then TryCast(CurrentRow?.DataBoundItem, IEditableObject)?.EndEdit()
+        End Sub
+
+        ''' <summary>
         ''' Rows.Remove and Rows.RemoveAt of a bound grid remove the row's item from its list, and the
         ''' grid follows the list, as in .NET (frmShift_Master's break Delete); Mono's took the row
         ''' off the grid only and left the item.

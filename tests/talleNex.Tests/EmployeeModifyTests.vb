@@ -6,27 +6,64 @@ Imports talleNex
 ''' <summary>Employee Master > Modify of an employee saved as the program saves one, on a new Access database.</summary>
 Public Class EmployeeModifyTests
 
-    ' Save of an employee without an address place (country, state and city -1, as Add and the
-    ' import store them): the unresolved ids went as 0, which no country_state_city row holds. The
-    ' reopened employee shows the fields as typed: a phone number (a memo field) keeps its 0.
-    <Fact>
-    Public Sub EmployeeMaster_Modify_SavesTheChangedFields()
-        Dim cs As String = NewDatabase()
+    ''' <summary>The Modify form of employee 1 (no address place: country, state and city -1, as Add
+    ''' and the import store them), as the list opens it, with all its tabs.</summary>
+    Private Shared Function ModifyForm(ByVal cs As String) As frm_EmployeeMaster
         strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1 : m_Variable.blnIsPayroll = False
         gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
         Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,employee_lname,gender,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,employment_type,shift_id,shift_groupid,bloodgroup,nationality,religion,Social_Status,res_country_id,res_state_id,res_city_id,per_country_id,per_state_id,per_city_id,join_date,left_date,birth_date,is_active) " &
                     "values (1,'E1','Asha','K','Female',1,1,1,2,3,1,'101','Permanent',1,25,15,8,4,11,-1,-1,-1,-1,-1,-1,#2024-01-01#,#1900-01-01#,#1900-01-01#,1)")
         Using m As New BCLCommonMaster(cs, "EMPMST_SELECTED", "ACCESS", 1)
-            Using form As New frm_EmployeeMaster("MODIFY", m.GetMaster(1, "ACCESS").Tables(0), 0, "Asha K", "ACCESS")
-                form.Show()
-                CType(form.Controls.Find("chk_AllTabs", True)(0), CheckBox).Checked = True
-                form.Controls.Find("txt_EmpLName_2", True)(0).Text = "Kumar"
-                form.Controls.Find("txt_Phone", True)(0).Text = "0201234567"
-                Assert.True(form.CheckControl() AndAlso form.UpdateEmployee())
-                form.Close()
-            End Using
+            Dim form As New frm_EmployeeMaster("MODIFY", m.GetMaster(1, "ACCESS").Tables(0), 0, "Asha K", "ACCESS")
+            form.Show()
+            CType(form.Controls.Find("chk_AllTabs", True)(0), CheckBox).Checked = True
+            Return form
+        End Using
+    End Function
+
+    ' Save: the unresolved place ids went as 0, which no country_state_city row holds. The reopened
+    ' employee shows the fields as typed: a phone number (a memo field) keeps its 0.
+    <Fact>
+    Public Sub EmployeeMaster_Modify_SavesTheChangedFields()
+        Dim cs As String = NewDatabase()
+        Using form As frm_EmployeeMaster = ModifyForm(cs)
+            form.Controls.Find("txt_EmpLName_2", True)(0).Text = "Kumar"
+            form.Controls.Find("txt_Phone", True)(0).Text = "0201234567"
+            Assert.True(form.CheckControl() AndAlso form.UpdateEmployee())
+        End Using
+        Using m As New BCLCommonMaster(cs, "EMPMST_SELECTED", "ACCESS", 1)
             Dim saved As DataRow = m.GetMaster(1, "ACCESS").Tables(0).Rows(0)
             Assert.Equal({"Kumar", "0201234567"}, {saved("employee_lname"), saved("res_phone_no")})
         End Using
+    End Sub
+
+    ' Earning_Deduction, deductions Modify and Save: the amount typed in the grid's one row stayed
+    ' in edit when the Save button took the focus, and the saved copy of the list missed it.
+    <Fact>
+    Public Sub EmployeeMaster_ModifyDeductions_SavesTheAmountTyped()
+        Dim cs As String = NewDatabase()
+        Using form As frm_EmployeeMaster = ModifyForm(cs)
+            CType(form.Controls.Find("tc_EmpDetails", True)(0), TabControl).SelectedTab = CType(form.Controls.Find("tb_AlwDed", True)(0), TabPage)
+            CType(form.Controls.Find("btn_DedModify", True)(0), Button).PerformClick()
+            Dim grid As DataGridView = CType(form.Controls.Find("dgv_Deduction", True)(0), DataGridView)
+            grid.Focus()
+            grid.CurrentCell = grid.Rows(0).Cells("alw_amount")
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "200"
+            grid.EndEdit()
+            Dim save As Button = CType(form.Controls.Find("btnDedSave", True)(0), Button)
+            save.Focus()
+            ' The save asks first and then tells: Yes and OK.
+            Using answer As New System.Windows.Forms.Timer With {.Interval = 200}
+                AddHandler answer.Tick, Sub()
+                                            For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                                box.DialogResult = DialogResult.Yes
+                                            Next
+                                        End Sub
+                answer.Start()
+                save.PerformClick()
+            End Using
+        End Using
+        Assert.Equal(200.0, Query(cs, "select alw_amount from emp_allowance_tra where employee_id=1 and alw_nature='D'").Rows(0)(0))
     End Sub
 End Class
