@@ -776,12 +776,12 @@ Namespace Global.System.Data.OleDb
                 For i As Integer = 0 To agg.Count - 1
                     If Aggregates.Contains(agg(i)) AndAlso Up(agg, i + 1) = "(" Then
                         Dim m As Integer = Match(agg, i + 1)
-                        Dim arg = Slice(agg, i + 2, m - 1)
-                        cols.AddRange({agg(i), "(", "CASE", "WHEN"})
+                        ' The rows of the column's value only, as Jet: First of a CASE took the group's first row,
+                        ' Null for the other columns (the shift and leave calendars showed one day a week).
+                        cols.AddRange(Slice(agg, i, m))
+                        cols.AddRange({"FILTER", "(", "WHERE"})
                         cols.AddRange(piv)
-                        cols.AddRange({"=", lit, "THEN"})
-                        If arg.Count = 1 AndAlso arg(0) = "*" Then cols.Add("1") Else cols.AddRange(arg)
-                        cols.AddRange({"END", ")"})
+                        cols.AddRange({"=", lit, ")"})
                         i = m
                     Else
                         cols.Add(agg(i))

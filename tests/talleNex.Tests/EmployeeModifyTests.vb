@@ -66,4 +66,16 @@ Public Class EmployeeModifyTests
         End Using
         Assert.Equal(200.0, Query(cs, "select alw_amount from emp_allowance_tra where employee_id=1 and alw_nature='D'").Rows(0)(0))
     End Sub
+
+    ' Shift Detail's calendar (the month as a crosstab of weeks and weekdays) showed one day a week
+    ' and no shift of the schedule; the leave calendar is the same crosstab.
+    <Fact>
+    Public Sub EmployeeMaster_ShiftCalendar_ShowsEveryDayAndItsShift()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "insert into emp_shift_schedule (month_date,employee_id,roster_id,shift_id,curr_shift_id,pre_shift_id) values (#2026-12-15#,1,1,1,1,1)")
+        Using m As New BCLCommonMaster(cs, "SHIFT_CALENDER", "ACCESS", 1)
+            Dim week As DataRow = m.GetGridCalender(#12/1/2026#, #12/31/2026#, 1, "ACCESS").Tables("GridCalender").Rows(2)
+            Assert.Equal({"14", "15-General", "16"}, {week("Mon"), week("Tue"), week("Wed")})
+        End Using
+    End Sub
 End Class
