@@ -776,12 +776,12 @@ Namespace Global.System.Data.OleDb
                 For i As Integer = 0 To agg.Count - 1
                     If Aggregates.Contains(agg(i)) AndAlso Up(agg, i + 1) = "(" Then
                         Dim m As Integer = Match(agg, i + 1)
-                        Dim arg = Slice(agg, i + 2, m - 1)
-                        cols.AddRange({agg(i), "(", "CASE", "WHEN"})
+                        ' The rows of the column's value only, as Jet: First of a CASE took the group's first row,
+                        ' Null for the other columns (the shift and leave calendars showed one day a week).
+                        cols.AddRange(Slice(agg, i, m))
+                        cols.AddRange({"FILTER", "(", "WHERE"})
                         cols.AddRange(piv)
-                        cols.AddRange({"=", lit, "THEN"})
-                        If arg.Count = 1 AndAlso arg(0) = "*" Then cols.Add("1") Else cols.AddRange(arg)
-                        cols.AddRange({"END", ")"})
+                        cols.AddRange({"=", lit, ")"})
                         i = m
                     Else
                         cols.Add(agg(i))
@@ -844,6 +844,8 @@ Namespace Global.System.Data.OleDb
                           " FOR EACH ROW WHEN NEW." & def(0) & " IS NULL BEGIN UPDATE " & table & " SET " & def(0) &
                           " = (SELECT IFNULL(MAX(" & def(0) & "), 0) + 1 FROM " & table & ") WHERE rowid = NEW.rowid; END")
             ElseIf TextTypes.Contains(typ) Then
+                ' Jet keeps a Memo as text; SQLite takes a type named neither CHAR nor TEXT as numeric (0201234567 was kept as 201234567).
+                If Not typ.Contains("CHAR") AndAlso Not typ.Contains("TEXT") Then def(1) = "text"
                 def.InsertRange(If(Up(def, 2) = "(", Match(def, 2) + 1, 2), {"COLLATE", "NOCASE"})
             ElseIf typ = "YESNO" Then
                 ' Jet keeps any value but 0 given to a Yes/No field as True, -1.
