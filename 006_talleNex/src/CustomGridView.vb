@@ -149,14 +149,42 @@ Namespace CustomGridView.CustomGridView
             MyBase.OnCellFormatting(e)
         End Sub
 
+        Private cellDirty As Boolean
+
         ''' <summary>
-        ''' Commits the edit of the current cell when it holds one, as .NET does. Mono's CommitEdit
-        ''' writes a clean cell back too, raising CellValueChanged again: the forms that commit in
-        ''' their CellValueChanged handlers then looped until the stack overflowed. (Mono never marks
-        ''' a cell dirty; its grid commits an edit when the cell or the grid is left.)
+        ''' Whether the current cell holds an edit not yet committed. Mono's grid never marks a cell
+        ''' dirty: NotifyCurrentCellDirty marks it and raises CurrentCellDirtyStateChanged, as in
+        ''' .NET (a tick clicked calls it; frmUserAccess spreads a Full tick in that handler).
+        ''' </summary>
+        Public Shadows ReadOnly Property IsCurrentCellDirty As Boolean
+            Get
+                Return cellDirty
+            End Get
+        End Property
+
+        Public Overrides Sub NotifyCurrentCellDirty(ByVal dirty As Boolean)
+            MyBase.NotifyCurrentCellDirty(dirty)
+            If dirty = cellDirty Then Return
+            cellDirty = dirty
+            OnCurrentCellDirtyStateChanged(EventArgs.Empty)
+        End Sub
+
+        ''' <summary>
+        ''' Commits the edit of the current cell when it holds one, then raises
+        ''' CurrentCellDirtyStateChanged, as .NET does. Mono's CommitEdit writes a clean cell back
+        ''' too, raising CellValueChanged again: the forms that commit in their CellValueChanged or
+        ''' CurrentCellDirtyStateChanged handlers then looped until the stack overflowed, so the
+        ''' cell is clean before it is written.
         ''' </summary>
         Public Shadows Function CommitEdit(ByVal context As DataGridViewDataErrorContexts) As Boolean
-            Return Not IsCurrentCellDirty OrElse MyBase.CommitEdit(context)
+            If Not cellDirty Then Return True
+            cellDirty = False
+            If Not MyBase.CommitEdit(context) Then
+                cellDirty = True
+                Return False
+            End If
+            OnCurrentCellDirtyStateChanged(EventArgs.Empty)
+            Return True
         End Function
 
         ''' <summary>
@@ -264,7 +292,9 @@ Namespace CustomGridView.CustomGridView
             MyBase.OnCellBeginEdit(e)
         End Sub
 
+        ' The edit ended is committed (Mono's grid commits it when the cell or the grid is left).
         Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
+            NotifyCurrentCellDirty(False)
             If Not CellEditColorAfter.IsEmpty Then Rows(e.RowIndex).Cells(e.ColumnIndex).Style.BackColor = CellEditColorAfter
             MyBase.OnCellEndEdit(e)
         End Sub
@@ -309,17 +339,23 @@ Namespace CustomGridView.CustomGridView
 
         ''' <summary>
         ''' A value written while the cell is edited shows in the edit, as in .NET; Mono's edit kept
-        ''' its old tick and wrote it back when the edit ended.
+        ''' its old tick and wrote it back when the edit ended. The tick that the cell holds already is
+        ''' not written again (Mono's grid writes the edit back when the cell is left, after the forms
+        ''' committed it on the click), so CellValueChanged comes once for a click, as in .NET.
         ''' </summary>
         Protected Overrides Function SetValue(ByVal rowIndex As Integer, ByVal value As Object) As Boolean
             Written = True
             If IsInEditMode AndAlso Not ThreeState AndAlso IsNumeric(value) Then EditingCellFormattedValue = CDbl(value) <> 0
+            Dim held As Object = MyBase.GetValue(rowIndex)
+            If TypeOf value Is Boolean AndAlso IsNumeric(held) AndAlso CBool(value) = (CDbl(held) <> 0) Then Return True
             Return MyBase.SetValue(rowIndex, value)
         End Function
 
+        ''' <summary>A click or the space key toggles the box and marks the cell dirty, as in .NET.</summary>
         Protected Overrides Sub OnContentClick(ByVal e As DataGridViewCellEventArgs)
             If Written Then Return
             ForTheBox(Sub() MyBase.OnContentClick(e))
+            If IsInEditMode Then DataGridView.NotifyCurrentCellDirty(True)
         End Sub
 
         Protected Overrides Sub OnKeyUp(ByVal e As KeyEventArgs, ByVal rowIndex As Integer)
