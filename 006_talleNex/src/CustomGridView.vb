@@ -188,6 +188,19 @@ Namespace CustomGridView.CustomGridView
         End Function
 
         ''' <summary>
+        ''' Shows the current cell's value again in its edit, as .NET does. Mono's RefreshEdit gives it
+        ''' to an editing control, which a tick has none of: "No editing control defined" stopped the
+        ''' report callers' select-all box (HeaderCheckBoxClick) once a row had been ticked.
+        ''' </summary>
+        Public Shadows Function RefreshEdit() As Boolean
+            Dim box As IDataGridViewEditingCell = TryCast(CurrentCell, IDataGridViewEditingCell)
+            If box Is Nothing OrElse Not IsCurrentCellInEditMode Then Return MyBase.RefreshEdit()
+            box.EditingCellValueChanged = False
+            box.PrepareEditingCellForEdit(True)
+            Return True
+        End Function
+
+        ''' <summary>
         ''' Rows.Remove and Rows.RemoveAt of a bound grid remove the row's item from its list, and the
         ''' grid follows the list, as in .NET (frmShift_Master's break Delete); Mono's took the row
         ''' off the grid only and left the item.

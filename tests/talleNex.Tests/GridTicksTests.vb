@@ -3,17 +3,25 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports talleNex
 
-''' <summary>A tick clicked in the program's grid reaches the form's CurrentCellDirtyStateChanged handler.</summary>
+''' <summary>A tick clicked in the program's grid reaches the form's handlers, as in .NET.</summary>
 Public Class GridTicksTests
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ''' <summary>A new database, with the session and colours that TimeMain1 sets for an Access install.</summary>
+    Private Shared Function NewSession() As String
+        Dim cs As String = NewDatabase()
+        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
+        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        gHeadColorRepCaller = Color.Green : gBodyColorRepCaller = Color.LightGreen : gTimeMainText = Color.Black
+        strProdSerial = "Trial" ' as LicRegConfig leaves it on a machine with the trial licence
+        Return cs
+    End Function
 
     ' The Role list's Assign Rights (frmUserAccess): Full clicked on a form's row gives that form
     ' every right, and Full on a section's row, ticked with the space key, every form of the section.
     <Fact>
     Public Sub FullTickedOnAFormOrASectionGivesEveryRight()
-        Dim cs As String = NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Dim cs As String = NewSession()
         Execute(cs, "insert into emp_common_master (id,name,tag_type,disp_name,remarks) values (40,'Clerk','ROLE','','')")
         Dim role As New DataTable()
         role.Columns.Add("id", GetType(Integer))
@@ -38,6 +46,27 @@ Public Class GridTicksTests
             grid.CurrentCell = master.Cells("full")
             GetType(DataGridView).GetMethod("ProcessSpaceKey", Hidden).Invoke(grid, {Keys.Space})
             Assert.Equal("111111", rights("menuGrade"))
+        End Using
+    End Sub
+
+    ' Attendance Report > Monthly Report's Employee tab (frm_ReportCallerMonthly): a row unticked
+    ' with the space key clears the select-all box above the list, and the box then ticks every row.
+    <Fact>
+    Public Sub SelectAllBoxFollowsARowAndTicksEveryRow()
+        Dim cs As String = NewSession()
+        For i As Integer = 1 To 3
+            Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (" & i & ",'E" & i & "','Emp" & i & "',1,1,1,2,3,1,'10" & i & "',1,25,#2020-01-01#,#1900-01-01#)")
+        Next
+        Using report As New frm_ReportCallerMonthly("MONTHLY", "Monthly Attendance Report", 6, "ACCESS")
+            report.Show()
+            Dim grid As DataGridView = CType(report.Controls.Find("dgv_EmpList", True)(0), DataGridView)
+            Dim all As CheckBox = grid.Controls.OfType(Of CheckBox)().Single()
+            grid.CurrentCell = grid.Rows(1).Cells("chk")
+            GetType(DataGridView).GetMethod("ProcessSpaceKey", Hidden).Invoke(grid, {Keys.Space})
+            Assert.False(all.Checked)
+            all.Checked = True
+            GetType(Control).GetMethod("OnMouseClick", Hidden).Invoke(all, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+            Assert.Equal({1, 1, 1}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("chk").Value)))
         End Using
     End Sub
 End Class
