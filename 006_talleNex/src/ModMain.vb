@@ -30,6 +30,7 @@ Partial Module ModMain
         ' This catches exceptions from non-UI threads. The dialog then opens on that thread, and
         ' the runtime still ends the process afterwards.
         AddHandler currentDomain.UnhandledException, AddressOf AppDomain_UnhandledException
+        AddHandler Application.Idle, AddressOf WatchFormClosed
         Try
             myStartupForm = New TimeMain1()
             ' Blocks until the main form closes. Errors thrown while constructing TimeMain1 are
@@ -38,6 +39,25 @@ Partial Module ModMain
         Catch ex As Exception
             ShowDebugOutput(ex)
         End Try
+    End Sub
+
+    ' Under Mono a message box shown over a dialog becomes one of the dialog's owned forms and stays
+    ' one once closed (Windows never links them). The callers leave their dialogs undisposed, so the
+    ' finalizer (at a GC, at the latest at exit) took the boxes off, laying the dialog out after it
+    ' had released its fonts: GDI+ InvalidParameter on the finalizer thread ended the program. So
+    ' each open form's owned forms are taken off it when it closes, while all is alive (idle comes
+    ' whenever a form waits, so every form that shows a box is watched before it closes).
+    Friend Sub WatchFormClosed(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frm As Form In Application.OpenForms
+            RemoveHandler frm.FormClosed, AddressOf ReleaseOwnedForms
+            AddHandler frm.FormClosed, AddressOf ReleaseOwnedForms
+        Next
+    End Sub
+
+    Private Sub ReleaseOwnedForms(ByVal sender As Object, ByVal e As FormClosedEventArgs)
+        For Each owned As Form In CType(sender, Form).OwnedForms
+            owned.Owner = Nothing
+        Next
     End Sub
 #End Region
 
