@@ -342,10 +342,6 @@ Partial Public Class TimeMain1
             Else
                 Dim frmID As New frmLogin
                 frmID.ShowDialog()
-                ' Disposed once closed: under Mono the finalizer of a form left undisposed takes the
-                ' message boxes shown over it (a wrong password's) off it, laying it out after its
-                ' font is released, which ends the program.
-                frmID.Dispose()
             End If
             ' Closing or cancelling login leaves the user id at 0 or below, which ends the app.
             If intGlobalUserID <= 0 Then

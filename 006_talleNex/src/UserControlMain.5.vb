@@ -167,10 +167,6 @@ Partial Public Class UserControlMain
                 Dim frmShift As New frmShift_Master("NEW", Dt_Filter_Record, 0, strDbtype)
                 frmShift.ShowInTaskbar = False
                 frmShift.ShowDialog()
-                ' Disposed once closed (Modify and View too): under Mono the finalizer of a form left
-                ' undisposed takes the message boxes shown over it off it, laying it out after its
-                ' font is released, which ends the program.
-                frmShift.Dispose()
 
             ElseIf strFrmTag.ToUpper = "SHIFTGROUP" Then
 

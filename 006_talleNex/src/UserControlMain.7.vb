@@ -162,7 +162,6 @@ Partial Public Class UserControlMain
                 Dim frmShiftMst As New frmShift_Master("MODIFY", Dt_Filter_Record, 0, strDbtype)
                 frmShiftMst.ShowInTaskbar = False
                 frmShiftMst.ShowDialog()
-                frmShiftMst.Dispose()
             ElseIf strFrmTag.ToUpper = "SHIFTGROUP" Then
                 Dim frmGroupAssignment As New frmGroup_Assignment("MODIFY", Dt_Filter_Record, 0, "Group Details", strDbtype)
                 frmGroupAssignment.ShowInTaskbar = False

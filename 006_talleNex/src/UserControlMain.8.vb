@@ -134,7 +134,6 @@ Partial Public Class UserControlMain
                 Dim frm As New frmShift_Master("VIEW", Dt_Filter_Record, 0, strDbtype)
                 frm.ShowInTaskbar = False
                 frm.ShowDialog()
-                frm.Dispose()
             ElseIf strFrmTag.ToUpper = "SHIFTGROUP" Then
                 Dim frm As New frmGroup_Assignment("VIEW", Dt_Filter_Record, 0, "Group Details", strDbtype)
                 frm.ShowInTaskbar = False

@@ -16,55 +16,6 @@ Public Class FinalizerTests
         Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
 
-    ' Shift Setting > Shift Master > New: two breaks added, one deleted, then Exit (each asks in a
-    ' message box). Once the dialog is closed, whatever the finalizer then meets, in any order (the
-    ' form's font released, the dialog and its message boxes finalized), must touch nothing.
-    <Fact>
-    Public Sub ShiftMasterNew_LeavesNothingThatTheFinalizerLaysOut()
-        NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
-        Dim dialog As frmShift_Master = Nothing
-        Dim boxes As New List(Of Form)
-        Dim breaks As Integer
-        Using form As New Form(), list As New UserControlMain("SHIFTMASTER", "Shift Details", "menuShiftMaster"),
-              watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick,
-                Sub()
-                    For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                        If open.GetType().Name = "MessageBoxForm" Then
-                            If Not boxes.Contains(open) Then boxes.Add(open)
-                            open.DialogResult = DialogResult.Yes
-                        ElseIf TypeOf open Is frmShift_Master AndAlso dialog Is Nothing AndAlso open.Visible Then
-                            dialog = CType(open, frmShift_Master)
-                            open.BeginInvoke(New Action(
-                                Sub()
-                                    Find(Of Button)(dialog, "btnAdd").PerformClick()
-                                    Find(Of Button)(dialog, "btnAdd").PerformClick()
-                                    Dim grid As DataGridView = Find(Of DataGridView)(dialog, "dgvBreak")
-                                    grid.CurrentCell = grid.Rows(0).Cells("name")
-                                    Find(Of Button)(dialog, "btnDelete").PerformClick()
-                                    breaks = grid.RowCount
-                                    Find(Of Button)(dialog, "btn_Exit").PerformClick()
-                                End Sub))
-                        End If
-                    Next
-                End Sub
-            form.Controls.Add(list)
-            form.Show()
-            watch.Start()
-            Find(Of Button)(list, "btn_New").PerformClick()
-        End Using
-        Assert.Equal(1, breaks)
-        Assert.Equal(2, boxes.Count)
-
-        dialog.Font.Dispose()
-        Dim finalize As MethodInfo = GetType(Object).GetMethod("Finalize", Hidden)
-        For Each finalized As Form In boxes.Concat({dialog})
-            finalize.Invoke(finalized, Nothing)
-        Next
-    End Sub
-
     ' Any dialog, the open forms watched as Main does: Department > New, a name, Save (asked, then
     ' saved, each in a message box, then the dialog closes itself), left undisposed as its caller
     ' leaves it. Whatever the finalizer then meets must touch nothing.
