@@ -211,6 +211,20 @@ Namespace CustomGridView.CustomGridView
         End Sub
 
         ''' <summary>
+        ''' A move to another cell ends the edit first and then takes the cell asked for, as .NET
+        ''' does: Mono's grid took the cell before ending the edit, and an edit whose end resets the
+        ''' list (frmShift_Master's CellEndEdit accepts the breaks' changes) left it the cell of a
+        ''' row taken away (Tab out of a break's time stopped on 'Index was out of range').
+        ''' </summary>
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean,
+                                                               ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            If IsCurrentCellInEditMode AndAlso CurrentCellAddress <> New Point(columnIndex, rowIndex) Then
+                If Not EndEdit() OrElse rowIndex >= RowCount OrElse columnIndex >= ColumnCount Then Return False
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
+
+        ''' <summary>
         ''' Rows.Remove and Rows.RemoveAt of a bound grid remove the row's item from its list, and the
         ''' grid follows the list, as in .NET (frmShift_Master's break Delete); Mono's took the row
         ''' off the grid only and left the item.
