@@ -417,7 +417,9 @@ Partial Public Class frmReportScheduler
                 txtName.Text = DtSelectedRecord.Rows(0).Item("name").ToString
                 txtShortName.Text = DtSelectedRecord.Rows(0).Item("shortname").ToString
 
-                ddlWeekDay.SelectedValue = DtSelectedRecord.Rows(0).Item("weekdayno")
+                ' The week days' values are text ("2" for Monday): Mono's combo box finds the saved
+                ' number only as text (.NET's converts it to the list's type).
+                ddlWeekDay.SelectedValue = DtSelectedRecord.Rows(0).Item("weekdayno").ToString
                 strTagType = DtSelectedRecord.Rows(0).Item("tag_type")
 
                 ddl_FilterBy.Text = DtSelectedRecord.Rows(0).Item("filterby").ToString

@@ -3,8 +3,8 @@ Imports System.Threading
 Imports System.Windows.Forms
 Imports talleNex
 
-''' <summary>Jobs run from the program's start after the merges, that stopped in the running program.</summary>
-Public Class MergeChecksTests
+''' <summary>Shift Setting > Shift Master, on the Access database.</summary>
+Public Class ShiftMasterTests
 
     ' Shift Setting > Shift Master > New: a break's start time typed in the grid, then Tab to its
     ' end time. The end of the edit accepts the breaks' changes, which resets the grid's rows.
