@@ -792,7 +792,7 @@ Public Class frmPunch_Correction
                     dgv_Attendance.Rows(dgv_Attendance.CurrentRow.Index).DefaultCellStyle.BackColor = Color.LightBlue
                 ElseIf e.KeyCode = Keys.F10 And dgv_Attendance.Rows.Count > 0 Then
                     If (MessageBox.Show("Do You Want to Remove Selected Punch", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
-                        CType(dgv_Attendance.Rows(dgv_Attendance.CurrentCell.RowIndex).DataBoundItem, DataRowView).Delete()
+                        dgv_Attendance.Rows.RemoveAt((dgv_Attendance.CurrentCell.RowIndex))
                         dgv_Attendance.Refresh()
                         blnValChange = True
                     End If
@@ -872,7 +872,7 @@ Public Class frmPunch_Correction
                     dgv_Attendance.Rows(dgv_Attendance.CurrentRow.Index).DefaultCellStyle.BackColor = Color.LightBlue
                 ElseIf e.KeyCode = Keys.F10 And dgv_Attendance.Rows.Count > 0 Then
                     If (MessageBox.Show("Do You Want to Remove Selected Punch", "", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes) Then
-                        CType(dgv_Attendance.Rows(dgv_Attendance.CurrentCell.RowIndex).DataBoundItem, DataRowView).Delete()
+                        dgv_Attendance.Rows.RemoveAt((dgv_Attendance.CurrentCell.RowIndex))
                         dgv_Attendance.Refresh()
                     End If
                 End If
