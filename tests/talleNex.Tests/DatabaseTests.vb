@@ -52,6 +52,15 @@ Friend Module ProgramDatabase
         Return cs
     End Function
 
+    ''' <summary>A new database, as the program's session holds it for an Access install: the
+    ''' provider, the Admin's id and the colours that TimeMain1 sets at the start.</summary>
+    Function NewSession() As String
+        Dim cs As String = NewDatabase()
+        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
+        gBodyColor = Drawing.Color.FromName("Control") : gHeadColor = Drawing.Color.Green : gGridColor = Drawing.Color.FromArgb(240, 240, 128)
+        Return cs
+    End Function
+
     Function Query(ByVal cs As String, ByVal sql As String) As DataTable
         Dim ds As New DataSet()
         Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")

@@ -10,8 +10,6 @@ Imports BCLWorkforce
 Imports talleNex
 
 Public Class DeviceAdminTests
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
     ''' <summary>
     ''' A device file of these lines, and a new database with employee 1 (Asha K, card 101) and two
     ''' terminals: device 2 a ZKTeco at 127.0.0.1:4370, device 3 an SBXPC at 127.0.0.1:5005.
@@ -39,27 +37,12 @@ Public Class DeviceAdminTests
         Dim seen As New List(Of String)
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) seen.Add(e.Exception.Message)
         AddHandler Application.ThreadException, onError
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick,
-            Sub()
-                For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                    seen.Add(CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box)))
-                    Dim buttons As MessageBoxButtons = CType(box.GetType().GetField("msgbox_buttons", Hidden).GetValue(box), MessageBoxButtons)
-                    box.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
-                Next
-            End Sub
-        answer.Start()
         Try
-            action()
+            ProgramForms.Answering("MessageBoxForm", Sub(box) seen.Add(AnswerMessage(box)), action)
         Finally
-            answer.Stop()
             RemoveHandler Application.ThreadException, onError
         End Try
         Return seen
-    End Function
-
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
 
     ''' <summary>The device file's template line of this terminal's user, or Nothing.</summary>

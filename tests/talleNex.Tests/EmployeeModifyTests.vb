@@ -54,15 +54,7 @@ Public Class EmployeeModifyTests
             Dim save As Button = CType(form.Controls.Find("btnDedSave", True)(0), Button)
             save.Focus()
             ' The save asks first and then tells: Yes and OK.
-            Using answer As New System.Windows.Forms.Timer With {.Interval = 200}
-                AddHandler answer.Tick, Sub()
-                                            For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                                box.DialogResult = DialogResult.Yes
-                                            Next
-                                        End Sub
-                answer.Start()
-                save.PerformClick()
-            End Using
+            Answering("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.Yes, AddressOf save.PerformClick)
         End Using
         Assert.Equal(200.0, Query(cs, "select alw_amount from emp_allowance_tra where employee_id=1 and alw_nature='D'").Rows(0)(0))
     End Sub

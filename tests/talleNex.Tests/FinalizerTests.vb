@@ -10,42 +10,29 @@ Imports talleNex
 ''' program).
 ''' </summary>
 Public Class FinalizerTests
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     ' Any dialog, the open forms watched as Main does: Department > New, a name, Save (asked, then
     ' saved, each in a message box, then the dialog closes itself), left undisposed as its caller
     ' leaves it. Whatever the finalizer then meets must touch nothing.
     <Fact>
     Public Sub AnyDialogClosed_LeavesNothingThatTheFinalizerLaysOut()
-        NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        NewSession()
         Dim dialog As frm_CommonMaster = Nothing
         Dim boxes As New List(Of Form)
         AddHandler Application.Idle, AddressOf WatchFormClosed
-        Using form As New Form(), list As New UserControlMain("DEPARTMENT", "Department Information", "menuDepartment"),
-              watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick,
-                Sub()
-                    For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                        If open.GetType().Name = "MessageBoxForm" Then
-                            If Not boxes.Contains(open) Then boxes.Add(open)
-                            open.DialogResult = DialogResult.Yes
-                        ElseIf TypeOf open Is frm_CommonMaster AndAlso dialog Is Nothing AndAlso open.Visible Then
-                            dialog = CType(open, frm_CommonMaster)
-                            dialog.txt_Name.Text = "Stores"
-                            open.BeginInvoke(New Action(AddressOf dialog.btn_Save.PerformClick))
-                        End If
-                    Next
-                End Sub
+        Using form As New Form(), list As New UserControlMain("DEPARTMENT", "Department Information", "menuDepartment")
             form.Controls.Add(list)
             form.Show()
-            watch.Start()
-            Find(Of Button)(list, "btn_New").PerformClick()
+            Watching(Sub(open)
+                         If open.GetType().Name = "MessageBoxForm" Then
+                             If Not boxes.Contains(open) Then boxes.Add(open)
+                             open.DialogResult = DialogResult.Yes
+                         ElseIf TypeOf open Is frm_CommonMaster AndAlso dialog Is Nothing AndAlso open.Visible Then
+                             dialog = CType(open, frm_CommonMaster)
+                             dialog.txt_Name.Text = "Stores"
+                             open.BeginInvoke(New Action(AddressOf dialog.btn_Save.PerformClick))
+                         End If
+                     End Sub,
+                     AddressOf Find(Of Button)(list, "btn_New").PerformClick)
         End Using
         RemoveHandler Application.Idle, AddressOf WatchFormClosed
         Assert.Equal(2, boxes.Count)

@@ -5,13 +5,9 @@ Imports talleNex
 
 ''' <summary>A tick clicked in the program's grid reaches the form's handlers, as in .NET.</summary>
 Public Class GridTicksTests
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
     ''' <summary>A new database, with the session and colours that TimeMain1 sets for an Access install.</summary>
     Private Shared Function NewSession() As String
-        Dim cs As String = NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Dim cs As String = ProgramDatabase.NewSession()
         gHeadColorRepCaller = Color.Green : gBodyColorRepCaller = Color.LightGreen : gTimeMainText = Color.Black
         strProdSerial = "Trial" ' as LicRegConfig leaves it on a machine with the trial licence
         Return cs

@@ -11,8 +11,6 @@ Imports talleNex
 ''' are noted and answered.
 ''' </summary>
 Public Class HandlersTests
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
     ''' <summary>A branch, department, designation and employee group, and employees 1 to 3.</summary>
     Private Shared Sub NewDatabase()
         Dim dir As String = Path.Combine(Path.GetTempPath(), "tn_handlers_" & Guid.NewGuid().ToString("N"))
@@ -50,10 +48,6 @@ Public Class HandlersTests
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>What a click left open: the report viewer and the message boxes.</summary>
     Private Class Dialogs
         Public ReadOnly Messages As New List(Of String)
@@ -71,29 +65,18 @@ Public Class HandlersTests
     ''' </summary>
     Private Shared Function Answering(ByVal action As Action) As Dialogs
         Dim seen As New Dialogs
-        Dim answer As New Timer With {.Interval = 200}
-        AddHandler answer.Tick,
-            Sub()
-                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If open.GetType().Name = "MessageBoxForm" Then
-                        seen.Messages.Add(CStr(open.GetType().GetField("msgbox_text", Hidden).GetValue(open)))
-                        Dim buttons As MessageBoxButtons = CType(open.GetType().GetField("msgbox_buttons", Hidden).GetValue(open), MessageBoxButtons)
-                        open.DialogResult = If(buttons = MessageBoxButtons.YesNo Or buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK)
-                    ElseIf TypeOf open Is frmReportsViewer AndAlso seen.Viewer Is Nothing AndAlso CType(GetType(frmReportsViewer).GetField("df", Hidden).GetValue(open), Form).IsDisposed Then
-                        ' Its Load has ended: the progress box it shows meanwhile is gone.
-                        seen.Viewer = CType(open, frmReportsViewer)
-                        Dim grid As DataGridView = AllControls(open).OfType(Of DataGridView)().FirstOrDefault()
-                        If grid IsNot Nothing Then seen.Rows = TryCast(grid.DataSource, DataTable)
-                        open.Close()
-                    End If
-                Next
-            End Sub
-        answer.Start()
-        Try
-            action()
-        Finally
-            answer.Stop()
-        End Try
+        Watching(Sub(open)
+                     If open.GetType().Name = "MessageBoxForm" Then
+                         seen.Messages.Add(AnswerMessage(open))
+                     ElseIf TypeOf open Is frmReportsViewer AndAlso seen.Viewer Is Nothing AndAlso CType(GetType(frmReportsViewer).GetField("df", Hidden).GetValue(open), Form).IsDisposed Then
+                         ' Its Load has ended: the progress box it shows meanwhile is gone.
+                         seen.Viewer = CType(open, frmReportsViewer)
+                         Dim grid As DataGridView = AllControls(open).OfType(Of DataGridView)().FirstOrDefault()
+                         If grid IsNot Nothing Then seen.Rows = TryCast(grid.DataSource, DataTable)
+                         open.Close()
+                     End If
+                 End Sub,
+                 action)
         Return seen
     End Function
 

@@ -11,17 +11,10 @@ Imports talleNex
 ''' and Shift Master's break grid.
 ''' </summary>
 Public Class MonoFormsTests
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>A new database and the session that TimeMain1 sets up for it.</summary>
     Private Shared Function NewSession() As String
-        Dim cs As String = NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1 : m_Variable.blnIsPayroll = False
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Dim cs As String = ProgramDatabase.NewSession()
+        m_Variable.blnIsPayroll = False
         Return cs
     End Function
 
@@ -111,16 +104,8 @@ Public Class MonoFormsTests
             Assert.True(form.CheckControl())
 
             ' Delete asks first; Yes is the answer.
-            Dim answer As New System.Windows.Forms.Timer With {.Interval = 200}
-            AddHandler answer.Tick, Sub()
-                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                                            box.DialogResult = DialogResult.Yes
-                                        Next
-                                    End Sub
             grid.CurrentCell = grid.Rows(0).Cells("name")
-            answer.Start()
-            Find(Of Button)(form, "btnDelete").PerformClick()
-            answer.Dispose()
+            Answering("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.Yes, AddressOf Find(Of Button)(form, "btnDelete").PerformClick)
             Dim breaks As DataTable = CType(GetType(frmShift_Master).GetField("Dt_Break", Hidden).GetValue(form), DataTable)
             Assert.Equal({"BRK-2"}, breaks.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).ToArray())
             form.Close()

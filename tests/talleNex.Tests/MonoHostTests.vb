@@ -9,26 +9,10 @@ Imports talleNex
 ''' path needs.
 ''' </summary>
 Public Class MonoHostTests
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
     ''' <summary>The colours that TimeMain1 sets at the start, which the forms' themes read.</summary>
     Private Shared Sub Theme()
         gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
         gTimeMainText = Color.Black
-    End Sub
-
-    ''' <summary>Runs the action while a timer hands each open form of the given type to answer.</summary>
-    Private Shared Sub Answering(ByVal typeName As String, ByVal answer As Action(Of Form), ByVal action As Action)
-        Using watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick,
-                Sub()
-                    For Each open As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = typeName).ToList()
-                        answer(open)
-                    Next
-                End Sub
-            watch.Start()
-            action()
-        End Using
     End Sub
 
     ' ModMain's handler of unhandled errors shows frmDebug; under Mono a failed native call gives an

@@ -5,36 +5,25 @@ Imports talleNex
 ''' <summary>Report Scheduler > Report Scheduler settings, on the Access database.</summary>
 Public Class ReportSchedulerTests
 
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
-    End Function
-
     ' Modify, pressed as the list opens, shows the saved setting with its week start day (Mono's
     ' combo box matched the saved number against the list's text values and showed none, so Save
     ' failed on a null weekdayno).
     <Fact>
     Public Sub Modify_ShowsTheSavedSettingAndItsWeekStartDay()
-        Dim cs As String = NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Dim cs As String = NewSession()
         Execute(cs, "insert into Report_Group_Tra (report_groupid,name,shortname,report_id,daily,weekly,monthly,yearly,selectedemp,weekdayno,dtfilter,caller,tag_type) " &
                     "values (1,'Weekly Set','WS',2,1,1,1,1,'ALL',4,'',6,'N')")
         Dim shown As String() = Nothing
-        Using form As New Form(), list As New UserControlMain("REPORTCONFIGTRA", "Report Configuration Transaction", "menuRptSchSett"),
-              watch As New Timer With {.Interval = 200}
-            AddHandler watch.Tick,
-                Sub()
-                    For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                        If TypeOf open Is frmReportScheduler AndAlso open.Visible AndAlso shown Is Nothing Then
-                            shown = {"txtName", "ddlWeekDay"}.Select(Function(n) Find(Of Control)(open, n).Text).ToArray()
-                            open.Close()
-                        End If
-                    Next
-                End Sub
+        Using form As New Form(), list As New UserControlMain("REPORTCONFIGTRA", "Report Configuration Transaction", "menuRptSchSett")
             form.Controls.Add(list)
             form.Show()
-            watch.Start()
-            Find(Of Button)(list, "btn_Modify").PerformClick()
+            Watching(Sub(open)
+                         If TypeOf open Is frmReportScheduler AndAlso open.Visible AndAlso shown Is Nothing Then
+                             shown = {"txtName", "ddlWeekDay"}.Select(Function(n) Find(Of Control)(open, n).Text).ToArray()
+                             open.Close()
+                         End If
+                     End Sub,
+                     AddressOf Find(Of Button)(list, "btn_Modify").PerformClick)
         End Using
         ' The scheduler form, left undisposed as its caller leaves it, is finalized now: libgdiplus's
         ' fonts freed on the finalizer thread while a later test made fonts ended the runner at times.

@@ -12,9 +12,7 @@ Public Class RosterTests
     ' the designer, over the fixed place that NewClick gave Save.
     <Fact>
     Public Sub RosterAssignment_New_ShowsSaveWhereAClickReachesIt()
-        Dim cs As String = NewDatabase()
-        strDbtype = "ACCESS" : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Dim cs As String = NewSession()
         Execute(cs, "insert into roster_master (id,name,category_id,shift_grp_id,pattern_type,start_date,end_date,first_weekly_off,second_weekly_off) values (1,'Dec Roster',1,25,'DAILY',#2024-01-01#,#2099-12-31#,'Sunday','None')")
         Using form As New frm_RosterAssign("ACCESS")
             form.Show()

@@ -10,9 +10,7 @@ Public Class ShiftMasterTests
     ' end time. The end of the edit accepts the breaks' changes, which resets the grid's rows.
     <Fact>
     Public Sub ShiftMasterNew_ABreakTimeTypedMovesOnToTheNextCell()
-        NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        NewSession()
         Dim errors As New List(Of String)
         Dim onError As ThreadExceptionEventHandler = Sub(sender, e) errors.Add(e.Exception.Message)
         AddHandler Application.ThreadException, onError

@@ -9,19 +9,11 @@ Imports talleNex
 ''' and shown through the Role list's links, and the menus that a user of that role then gets.
 ''' </summary>
 Public Class UsersMastersTests
-    Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-
     ''' <summary>A new database, as the program's session holds it for an Access install.</summary>
     Private Shared Function NewSession() As String
-        Dim cs As String = NewDatabase()
-        strDbtype = "ACCESS" : blnAccess = True : intGlobalUserID = 1
-        gBodyColor = Color.FromName("Control") : gHeadColor = Color.Green : gGridColor = Color.FromArgb(240, 240, 128)
+        Dim cs As String = ProgramDatabase.NewSession()
         Execute(cs, "insert into emp_common_master (id,name,tag_type,disp_name,remarks) values (40,'Clerk','ROLE','','')")
         Return cs
-    End Function
-
-    Private Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
-        Return CType(parent.Controls.Find(name, True)(0), T)
     End Function
 
     Private Shared Function FormId(ByVal cs As String, ByVal node As String) As Integer
@@ -43,27 +35,20 @@ Public Class UsersMastersTests
         Dim grid As DataGridView = Find(Of DataGridView)(list, "DgvMain")
         Dim messages As New List(Of String)
         Dim handled As Boolean
-        Dim watch As New Timer With {.Interval = 200}
-        AddHandler watch.Tick,
-            Sub()
-                For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                    If open.GetType().Name = "MessageBoxForm" Then
-                        messages.Add(CStr(open.GetType().GetField("msgbox_text", Hidden).GetValue(open)))
-                        open.DialogResult = DialogResult.OK
-                    ElseIf TypeOf open Is frmUserAccess AndAlso open.Visible AndAlso Not handled Then
-                        handled = True
-                        action(CType(open, frmUserAccess))
-                        open.BeginInvoke(New Action(AddressOf Find(Of Button)(open, button).PerformClick))
-                    End If
-                Next
-            End Sub
-        watch.Start()
-        Try
-            grid.CurrentCell = grid(column, 0)
-            GetType(DataGridView).GetMethod("OnCellContentClick", Hidden).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, 0)})
-        Finally
-            watch.Stop()
-        End Try
+        Watching(Sub(open)
+                     If open.GetType().Name = "MessageBoxForm" Then
+                         messages.Add(CStr(open.GetType().GetField("msgbox_text", Hidden).GetValue(open)))
+                         open.DialogResult = DialogResult.OK
+                     ElseIf TypeOf open Is frmUserAccess AndAlso open.Visible AndAlso Not handled Then
+                         handled = True
+                         action(CType(open, frmUserAccess))
+                         open.BeginInvoke(New Action(AddressOf Find(Of Button)(open, button).PerformClick))
+                     End If
+                 End Sub,
+                 Sub()
+                     grid.CurrentCell = grid(column, 0)
+                     GetType(DataGridView).GetMethod("OnCellContentClick", Hidden).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(column).Index, 0)})
+                 End Sub)
         Assert.True(handled, "frmUserAccess did not open")
         Return messages
     End Function
