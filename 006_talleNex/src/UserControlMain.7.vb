@@ -239,14 +239,7 @@ Partial Public Class UserControlMain
             ElseIf strFrmTag.ToUpper = "USERACCESS" Then
                 If DgvMain.RowCount = 0 Then Exit Sub
 
-                Filter_Record()
-                Dim frmUseraccess As New frmUserAccess("MODIFY", strFormName, intMaster_Id, Dt_Filter_Record, strDbtype)
-                ' Set after construction but before ShowDialog, so the values are in place when
-                ' the form's Load event runs.
-                frmUseraccess.intUserid = Dt_Filter_Record.Rows(0).Item("id")
-                frmUseraccess.strLoginName = Dt_Filter_Record.Rows(0).Item("name")
-                frmUseraccess.ShowInTaskbar = False
-                frmUseraccess.ShowDialog()
+                ShowUserAccess("MODIFY")
             ElseIf strFrmTag.ToUpper = "EMAILCONFIQ" Then
                 strFormName = "Email Configuration Setting"
                 Dim frmEmailSetup As New frm_EmailSetup("MODIFY", strFormName, "Email Configuration Setting", intMaster_Id, Dt_Filter_Record, "", strDbtype)

@@ -206,15 +206,7 @@ Partial Public Class UserControlMain
                 frm.ShowDialog()
             ElseIf strFrmTag.ToUpper = "USERACCESS" Then
                 If DgvMain.RowCount = 0 Then Exit Sub
-                Filter_Record()
-                Dim frm As New frmUserAccess("VIEW", strFormName, intMaster_Id, Dt_Filter_Record, strDbtype)
-                ' Set after construction but before ShowDialog, so the form's Load code, which
-                ' runs inside ShowDialog, already sees the id and login name. Both are read from
-                ' the first filtered row.
-                frm.intUserid = Dt_Filter_Record.Rows(0).Item("id")
-                frm.strLoginName = Dt_Filter_Record.Rows(0).Item("name")
-                frm.ShowInTaskbar = False
-                frm.ShowDialog()
+                ShowUserAccess("VIEW")
             ElseIf strFrmTag.ToUpper = "USERPERMISSION" Then
                 ' The literal first argument picks the permission mode. "VIEW" comes second here,
                 ' unlike every other constructor in this handler.

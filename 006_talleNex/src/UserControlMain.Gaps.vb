@@ -101,15 +101,24 @@ Partial Public Class UserControlMain
     Private Sub DgvMain_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvMain.CellContentClick
         Try
             If strFrmTag.ToUpper <> "ROLE" OrElse e.RowIndex < 0 OrElse Not TypeOf DgvMain.Columns(e.ColumnIndex) Is DataGridViewLinkColumn Then Exit Sub
-            Filter_Record()
-            Dim frmUseraccess As New frmUserAccess(If(DgvMain.Columns(e.ColumnIndex).Name = "assign", "MODIFY", "VIEW"), strFormName, intMaster_Id, Dt_Filter_Record, strDbtype)
-            frmUseraccess.intUserid = Dt_Filter_Record.Rows(0).Item("id")
-            frmUseraccess.strLoginName = Dt_Filter_Record.Rows(0).Item("name")
-            frmUseraccess.ShowInTaskbar = False
-            frmUseraccess.ShowDialog()
+            ShowUserAccess(If(DgvMain.Columns(e.ColumnIndex).Name = "assign", "MODIFY", "VIEW"))
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens frmUserAccess in the mode given for the record selected. The id and login name are set
+    ''' after construction but before ShowDialog, so the form's Load code, which runs inside
+    ''' ShowDialog, already sees them. Both are read from the first filtered row.
+    ''' </summary>
+    Private Sub ShowUserAccess(ByVal strMode As String)
+        Filter_Record()
+        Dim frmUseraccess As New frmUserAccess(strMode, strFormName, intMaster_Id, Dt_Filter_Record, strDbtype)
+        frmUseraccess.intUserid = Dt_Filter_Record.Rows(0).Item("id")
+        frmUseraccess.strLoginName = Dt_Filter_Record.Rows(0).Item("name")
+        frmUseraccess.ShowInTaskbar = False
+        frmUseraccess.ShowDialog()
     End Sub
 
     ''' <summary>
