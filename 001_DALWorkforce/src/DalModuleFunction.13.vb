@@ -115,9 +115,9 @@ Partial Module DalModuleFunction
                 ' same transaction.
                 tblName = Create_RandomTableName() & "_Del"
                 If count > 0 Then
-                    ' A row's key is Device_Id, Enroll_No and Finger_No converted to text and
-                    ' joined.
-                    cmd.CommandText = "select cstr([Device_Id])+cstr([Enroll_No])+cstr([Finger_No]) as DeleteId into " & tblName & " from Mst_DevBackup"
+                    ' A row's key is Device_Id, Enroll_No and Finger_No as text, joined. The staged
+                    ' rows' keys are deleted, so a device's backup replaces its own rows only.
+                    cmd.CommandText = "select cstr([Device_Id])+cstr([Enroll_No])+cstr([Finger_No]) as DeleteId into " & tblName & " from Temp_Mst_DevBackup"
                     cmd.ExecuteNonQuery()
                     cmd.CommandText = "delete from Mst_DevBackup  where cstr([Device_Id])+cstr([Enroll_No])+cstr([Finger_No]) in (select DeleteId from " & tblName & " )"
                     cmd.ExecuteNonQuery()
@@ -132,7 +132,7 @@ Partial Module DalModuleFunction
                 If count1 > 0 Then
                     Dim tblName1 As String
                     tblName1 = Create_RandomTableName() & "_Del1"
-                    cmd.CommandText = "select cstr(Dev_Code)+cstr(Card_No) as DeleteId into " & tblName1 & " from tbl_FaceBackup"
+                    cmd.CommandText = "select cstr(Dev_Code)+cstr(Card_No) as DeleteId into " & tblName1 & " from Temp_tbl_FaceBackup"
                     cmd.ExecuteNonQuery()
                     cmd.CommandText = "delete from tbl_FaceBackup  where cstr(Dev_Code)+cstr(Card_No) in (select DeleteId from " & tblName1 & " )"
                     cmd.ExecuteNonQuery()

@@ -125,6 +125,24 @@ Public Class DeviceAdminTests
         Assert.Equal({"device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha K||0|1|5501", "template|101|0|1|TPL101"}, File.ReadAllLines(deviceFile))
     End Sub
 
+    ' The backup merge (BCLDevice.InsertDeviceBackUP, as frmEmpUpDown's Backup calls it after staging
+    ' the rows): a device's staged finger and face rows replace that device's rows only, so the
+    ' backups of devices 2 and 3 both stay, and a second backup of device 2 replaces its own.
+    <Fact>
+    Public Sub BackupOfOneDeviceKeepsTheOtherDevicesRows()
+        Dim cs As String = NewDatabase()
+        Using d As New BCLDevice(cs, 0, "ACCESS")
+            For Each dev As String In {"2", "3", "2"}
+                Execute(cs, "insert into Temp_Mst_DevBackup (Device_Id,Enroll_No,EnrollName,Finger_No,Privilige_,Password_,CardData,FP_Data_String,Backup_Date) values ('" & dev & "','101','Asha K',0,0,0,'','TPL',#2024-03-04#)",
+                    "insert into Temp_tbl_FaceBackup (Dev_Code,Card_No,Face_Data,Backup_Date) values ('" & dev & "','101','FACE',#2024-03-04#)")
+                d.InsertDeviceBackUP("InsertDeviceBackUP", "ACCESS")
+            Next
+        End Using
+        Dim Rows = Function(sql As String) Query(cs, sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
+        Assert.Equal({"2|101|0", "3|101|0"}, Rows("select Device_Id, Enroll_No, Finger_No from Mst_DevBackup order by Device_Id"))
+        Assert.Equal({"2|101", "3|101"}, Rows("select Dev_Code, Card_No from tbl_FaceBackup order by Dev_Code"))
+    End Sub
+
     ' Employee Wise Punch (frmPunch_Correction, raw punches): F10 takes a punch off the grid, F9 on the
     ' grid left empty adds one, and Save leaves in Tran_DeviceAttRec the punches that the grid shows.
     <Fact>
