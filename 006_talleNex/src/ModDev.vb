@@ -1486,8 +1486,8 @@ Finish:
                                 ' even when dtTo is at midnight.
                                 strPunch_Verify = intYear.ToString() + "/" + String.Format(intMonth, "0#") + "/" + String.Format(intDay, "0#")
 
-                                'Allow the records within the scheduled dates.
-                                If dtFrom <= strPunch_Verify And strPunch_Verify <= dtTo Then
+                                'Allow the records within the scheduled dates; a new-only download takes every new record.
+                                If blnNewRec Or (dtFrom <= strPunch_Verify And strPunch_Verify <= dtTo) Then
                                     rowEmpPunch = Ds_GridRec.Tables("Emp_Punch").NewRow
                                     rowTblEmpPunch = Ds_GridRec.Tables("Tbl_Punch").NewRow
                                     Dim intVerifyMode1, antispass As Integer

@@ -1043,7 +1043,7 @@ GoExit:
     Public Function PunchDownload_RealTime(ByVal strDevCode As String, ByVal strDevDirection As String, ByVal strDevSrGot As String, ByVal blnNewRec As Boolean, ByVal dtFrom As Date, ByVal dtTo As Date, ByRef Ds_GridRec As DataSet, ByVal Ds_Emp As DataSet, ByVal strCategoryNm As String, ByRef intLogCount As Integer, ByRef LabelTotal As Label) As Integer
 
         ' Reads punch logs and adds one Emp_Punch row and one Tbl_Punch row for each punch dated
-        ' within dtFrom..dtTo. blnNewRec chooses new records only or the whole log. Returns the
+        ' within dtFrom..dtTo. blnNewRec chooses new records only (all of them) or the whole log. Returns the
         ' count added by this call, while intLogCount keeps adding up across calls and is shown in
         ' LabelTotal.
         Dim i As Integer, ACUint As Integer '// For looping
@@ -1155,8 +1155,8 @@ GoExit:
                     StrDTakenTime = Year & "/" & String.Format(Month, "0#") & "/" & String.Format(Day, "0#") & " " & String.Format(Hour, "0#") & ":" & String.Format(Minute, "0#")
                     strAttMonth = Year & "/" & String.Format(Month, "0#") & "/" & String.Format(1, "0#")
                     Dim strTempAttDate As String = Year & "/" & String.Format(Month, "0#") & "/" & String.Format(Day, "0#")
-                    '------If count the date range
-                    If dtFrom <= CDate(strTempAttDate) And CDate(strTempAttDate) <= dtTo Then
+                    '------If count the date range (not for a new-only download, which takes every new record)
+                    If blnNewRec Or (dtFrom <= CDate(strTempAttDate) And CDate(strTempAttDate) <= dtTo) Then
                         drEmpRec = Ds_GridRec.Tables("Emp_Punch").NewRow()
                         drPunchRec = Ds_GridRec.Tables("Tbl_Punch").NewRow()
 
