@@ -345,7 +345,8 @@ Partial Module DalModuleFunction
 
                     Case "DEVICE"
                         ' Both sides are converted to text, so the device is matched by group_id
-                        ' as a string. master_id plays no part in this check.
+                        ' (the device code) as a string. master_id is taken off, so @group_id binds first.
+                        cmdToCheckExperience.Parameters.RemoveAt("@master_id")
                         cmdToCheckExperience.CommandText = "select count(dev_id) as rowcount from tran_deviceattrec where cstr(dev_id)=cstr(@group_id) "
                         InitializeDataAdapter(cmdToCheckExperience, "ACCESS")
                         AccessDataAdapter.Fill(Ds_master, "Tot_Count1")
