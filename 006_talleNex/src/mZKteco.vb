@@ -212,17 +212,17 @@ Module mZKteco
             Loop
 
             ' A user with no face and no finger template still gets one row with Finger_No 0, so
-            ' the enroll number and card survive a restore. It carries no template, so
+            ' the user (name, card, privilege, enabled) survives a restore. It has no template, so
             ' Restore_ZKteco only creates the user from it.
             If blnRecFound = False Then
                 drtnew = dbEnrollTble.NewRow()
                 drtnew.Item("Device_Id") = intDeviceCode
                 drtnew.Item("Enroll_No") = strEnrollNo
-                drtnew.Item("EnrollName") = ""
+                drtnew.Item("EnrollName") = dbEmpName
                 drtnew.Item("Finger_No") = 0
-                drtnew.Item("Privilige") = 0
+                drtnew.Item("Privilige") = intPrivilige
                 drtnew.Item("Password") = Convert.ToInt32(strPassword)
-                drtnew.Item("User_EnbStat") = 0
+                drtnew.Item("User_EnbStat") = blnEnabled
                 drtnew.Item("CardData") = strCardData
                 drtnew.Item("Face_Data") = ""
 
