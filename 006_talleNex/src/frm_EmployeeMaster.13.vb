@@ -109,7 +109,7 @@ Partial Public Class frm_EmployeeMaster
                 ddl_paygroup.Enabled = False
             Else
                 btnDedSave.Enabled = False : dgv_Deduction.Enabled = False
-                btn_DedModify.Enabled = True : btn_DedModify.Text = "&Modify"
+                btn_DedModify.Enabled = True : btn_DedModify.Text = "M&odify"
                 ddl_paygroup.Enabled = False
             End If
         Catch ex As Exception

@@ -55,6 +55,10 @@ Public Class EmployeeModifyTests
             save.Focus()
             ' The save asks first and then tells: Yes and OK.
             Answering("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.Yes, AddressOf save.PerformClick)
+            ' Modify again takes one click: the save gave the button a caption that its click
+            ' handler took for Cancel.
+            CType(form.Controls.Find("btn_DedModify", True)(0), Button).PerformClick()
+            Assert.True(save.Enabled)
         End Using
         Assert.Equal(200.0, Query(cs, "select alw_amount from emp_allowance_tra where employee_id=1 and alw_nature='D'").Rows(0)(0))
     End Sub
