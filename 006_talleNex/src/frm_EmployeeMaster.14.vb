@@ -245,10 +245,11 @@ Partial Public Class frm_EmployeeMaster
             ' A roster is applied only for a positive id and after the user confirms.
             If intRosterID > 0 Then
                 If MessageBox.Show("Are you sure to apply roster..", "Save Roster", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    ' The schedule is saved before the calendar is refilled, so the calendar shows
-                    ' the new roster.
+                    ' The schedule is saved before the calendar and the roster list (which Change
+                    ' Shift reads) are refilled, so both show the new roster.
                     AddShift_Schedule()
                     Fill_ShiftCalender()
+                    Fill_Combo_ShiftSchedule()
                 End If
             End If
 

@@ -63,6 +63,22 @@ Public Class EmployeeModifyTests
         Assert.Equal(200.0, Query(cs, "select alw_amount from emp_allowance_tra where employee_id=1 and alw_nature='D'").Rows(0)(0))
     End Sub
 
+    ' Shift Detail's Apply Roster, then Change Shift on the calendar: Change Shift reads the month's
+    ' roster list, which Apply Roster left empty, so it said "Shift Roster Pattern Not Found".
+    <Fact>
+    Public Sub EmployeeMaster_ApplyRoster_GivesChangeShiftTheRoster()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "insert into roster_master (id,name,category_id,shift_grp_id,pattern_type,start_date,end_date,first_weekly_off,second_weekly_off) values (1,'R1',1,25,'WEEKLY',#2026-12-14#,#2026-12-31#,'Sunday','None')",
+                "insert into roster_tra (shift_id,roster_id,month_date,day_status) values (1,1,#2026-12-15#,1)")
+        Using form As frm_EmployeeMaster = ModifyForm(cs)
+            Find(Of TabControl)(form, "tc_EmpDetails").SelectedTab = Find(Of TabPage)(form, "tb_Shift")
+            Find(Of DateTimePicker)(form, "dtp_ShiftMonth").Value = #12/15/2026#
+            Find(Of CustomComboBox)(form, "ddl_ShiftRoster").SelectedIndex = 1
+            Answering("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.Yes, AddressOf Find(Of Button)(form, "btn_Roster").PerformClick)
+            Assert.Equal("1", CType(Find(Of CustomComboBox)(form, "ddl_ShiftScheduler").SelectedItem, MTGCComboBoxItem)?.Col2)
+        End Using
+    End Sub
+
     ' Shift Detail's calendar (the month as a crosstab of weeks and weekdays) showed one day a week
     ' and no shift of the schedule; the leave calendar is the same crosstab.
     <Fact>
