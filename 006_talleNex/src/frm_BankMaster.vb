@@ -65,6 +65,8 @@ Public Class frm_BankMaster
                 blnNew = False : blnEdit = True
                 txt_BankName.Focus()
             ElseIf strCallType.ToUpper = "VIEW" Then
+                Call Fill_StateComboBox_DataTable()
+                Call Fill_CityComboBox_DataTable()
                 Call Fill_Data()
                 Call ModGeneral.Enable_False(Me)
                 btn_Save.Enabled = False
