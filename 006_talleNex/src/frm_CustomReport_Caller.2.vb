@@ -201,8 +201,7 @@ Partial Public Class frm_CustomReport_Caller
             TotalCheckedCheckBoxes = 0
             chk_AllEmp.Checked = True
             chk_AllEmp.Visible = False
-            ' Subtraction binds tighter than &, so the count minus one is shown.
-            lblNoOfEmp.Text = "No of Employees :  " & dgv_EmpList.Rows.Count - 1
+            lblNoOfEmp.Text = "No of Employees :  " & dgv_EmpList.Rows.Count
 
 
         Catch ex As Exception

@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Windows.Forms
 Imports BCLWorkforce
 Imports talleNex
@@ -14,6 +15,22 @@ Public Class BankCustomReportTests
         Using m As New BCLCommonMaster(cs, "BANKMST", "ACCESS", 1), form As New frm_BankMaster("VIEW", "Bank Master", 1, m.GetMaster(0, "ACCESS").Tables(0), "", "ACCESS")
             form.Show()
             Assert.Equal({"INDIA", "DELHI", "Okhla"}, {"ddl_Country", "ddl_State", "ddl_City"}.Select(Function(name) Find(Of Control)(form, name).Text))
+        End Using
+    End Sub
+
+    ' The Employee tab counts the employees listed: it took one off for a new-row line that the
+    ' grid doesn't have.
+    <Fact>
+    Public Sub CustomReport_EmployeeTab_CountsEveryEmployee()
+        Dim cs As String = NewSession()
+        gHeadColorRepCaller = Color.Green : gBodyColorRepCaller = Color.LightGreen : gTimeMainText = Color.Black
+        Execute(cs, "insert into tbl_ReportTemplate (template_id,Name,SortName,Report_type,Header) values (1,'EmpList','EL','Employee Master','Employees')")
+        For i As Integer = 1 To 3
+            Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (" & i & ",'E" & i & "','Emp" & i & "',1,1,1,2,3,1,'10" & i & "',1,25,#2020-01-01#,#1900-01-01#)")
+        Next
+        Using report As New frm_CustomReport_Caller("ACCESS")
+            report.Show()
+            Assert.Equal("No of Employees :  3", Find(Of Label)(report, "lblNoOfEmp").Text)
         End Using
     End Sub
 End Class
