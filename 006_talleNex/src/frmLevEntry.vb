@@ -337,6 +337,13 @@ Public Class frmLevEntry
             ' The approver defaults to the first entry only for a new record. In Modify, CellEnter
             ' sets the row's approver.
             If blnNew = True And ddl_ApprovedBy.Items.Count > 0 Then ddl_ApprovedBy.SelectedIndex = 0
+            ' In New the priority buttons fill the leave types. Modify, Delete and View list them
+            ' all, so CellEnter sets the row's type and Get_Master_Id finds its leave id.
+            If blnNew = False Then
+                ddl_LeaveType.LoadingType = CustomComboBox.CaricamentoCombo.IDDescrizioneCombo
+                ddl_LeaveType.SourceDataString = New String() {"leave_type", "leave_id"}
+                ddl_LeaveType.SourceDataTable = Dt_EmpLeave_Dtl
+            End If
 
             'Fill combo for backup employee
 

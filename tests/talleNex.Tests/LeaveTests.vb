@@ -1,0 +1,36 @@
+Imports System.Windows.Forms
+Imports talleNex
+
+''' <summary>Leave and Holiday: Leave Entry's Delete and the year-end Leave Process, on the Access database.</summary>
+Public Class LeaveTests
+
+    ''' <summary>Employee 1 in the default leave group (1), whose CL (20) carries up to 10 days, with a
+    ''' CL row of last year (balance 5) or of this year (balance 10, one 1-day CL taken today).</summary>
+    Private Shared Function LeaveSession(ByVal forYear As Date, ByVal balance As Integer) As String
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,gender,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,leave_group,join_date,left_date) values (1,'E1','Asha','Male',1,1,1,2,3,1,'101',1,25,1,#2024-01-01#,#1900-01-01#)",
+                "update leavegroup_master set carry_forward_alwd='Yes',max_carry_forward=10 where id=1 and leave_id=20",
+                "insert into emp_leave (employee_id,leave_group,leave_id,opening,balance,carry_forward,for_year,Previous_Balance,Already_Availed) values (1,1,20,12," & balance & ",0,#" & forYear.ToString("yyyy-MM-dd") & "#,0,0)")
+        Return cs
+    End Function
+
+    ' Leave Entry > Modify (and Employee Master's leave calendar > Delete Leave) > Delete of a CL:
+    ' the leave-type list was filled in New only, so the entry's leave id stayed 0, no emp_leave row
+    ' took the day back and "Update Emp Leave Failed" was shown.
+    <Fact>
+    Public Sub LeaveEntry_Delete_GivesTheDayBackToTheBalance()
+        Dim cs As String = LeaveSession(New Date(Today.Year, 1, 1), 10)
+        Execute(cs, "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group) values (1,1,20,#" & Today.ToString("yyyy-MM-dd") & "#,#" & Today.ToString("yyyy-MM-dd") & "#,'Full Day',1,'A',1)")
+        Dim shown As New List(Of String)
+        Using form As New frmLevEntry("MODIFY", "Employee On Duty Entry", 1, Nothing, "LEAVE_DELETE", Nothing, Nothing, "Asha", 1, "ACCESS")
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_LeaveTaken")
+            grid.CurrentCell = grid.Rows(0).Cells("leave_type")
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf form.DeleteToolStripMenuItem.PerformClick)
+            form.Close()
+        End Using
+        Assert.Equal({"Are you sure to delete selected record"}, shown)
+        Assert.Empty(Query(cs, "select id from emp_leave_entry").Rows)
+        Assert.Equal(11.0, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20").Rows(0)(0))
+    End Sub
+End Class
