@@ -607,6 +607,11 @@ Partial Public Class DalCommonMaster
                     ' sends strEmpId as text.
                     AddParameter("@intEmpId", OleDb.OleDbType.Integer, 32, Val(strEmpId))
                     AddParameter("@intTlId", OleDb.OleDbType.Integer, 32, intRepType)
+                ElseIf strMasterTag.ToUpper = "LEAVE_ENTRY" Then
+                    ' The staged employees (strEmpId is their table) that have leave of dt_Start's year.
+                    SQL = "select a.employee_id from emp_leave a inner join " & QuoteAccessTableName(strEmpId) & " b on (a.employee_id=b.emp_id) where year(a.for_year)=year(@dt_Start)"
+                    InitializeCommand(strDbType)
+                    AddParameter("@dt_Start", OleDb.OleDbType.Date, 16, dt_Start)
                 ElseIf strMasterTag.ToUpper() = "MAX_LEAVEALLOWED" Then
                     ' Access answers these checks with one fixed row of zeros, so every column
                     ' reads 0 whatever the employee or dates.

@@ -185,6 +185,8 @@ Partial Public Class DalCommonMaster
             ElseIf strMasterTag.ToUpper = "DUP_CALC_MONTH" Then
                 ' Another calc_month row for the same month counts as a duplicate.
                 SQL = "Select * from calc_month where id<>@Master_Id and att_month=@Date_App"
+            ElseIf strMasterTag.ToUpper = "LEAVE_ENTRY" Then
+                SQL = "Select * from leavegroup_master where id=@Master_Id and year(start_month)=year(@Date_App)"
             ElseIf strMasterTag.ToUpper = "EXIST_ATTENDANCE" Then
                 ' The date is written as yyyy-MM-dd and both sides go through cdate, so it
                 ' compares as a date, not as text.
@@ -199,8 +201,9 @@ Partial Public Class DalCommonMaster
             InitializeCommand(strDbtype)
             ' Parameters are added in this order: MasterName, Master_Id, PARENT_ID, then Date_App.
             ' OLE DB binds them by position, not by name, so the placeholders in a query must
-            ' appear in that same order. DUP_CALC_MONTH names no MasterName and gets none.
-            If strMasterTag.ToUpper <> "DUP_CALC_MONTH" Then
+            ' appear in that same order. DUP_CALC_MONTH and LEAVE_ENTRY name no MasterName and get
+            ' none.
+            If strMasterTag.ToUpper <> "DUP_CALC_MONTH" And strMasterTag.ToUpper <> "LEAVE_ENTRY" Then
                 AddParameter("@MasterName", System.Data.OleDb.OleDbType.Char, 100, MasterName)
             End If
             AddParameter("@Master_Id", System.Data.OleDb.OleDbType.Integer, 32, Master_Id)

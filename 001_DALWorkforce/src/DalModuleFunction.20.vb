@@ -3,9 +3,9 @@ Partial Module DalModuleFunction
 
     ''' <summary>
     ''' Builds the next year's leave rows for every employee id in strTableName. Each row's opening
-    ''' and balance is the group's current allowance plus the carried amount. Scratch tables and
-    ''' strTableName are dropped before the commit, and True is returned only after the commit
-    ''' succeeds.
+    ''' and balance is the group's current allowance plus the carried amount. Scratch tables are
+    ''' dropped before the commit and strTableName at the end, and True is returned only after the
+    ''' commit succeeds.
     ''' </summary>
     Public Function SP_LeaveCarryForward(ByVal connectionString As String, ByVal strTableName As String, ByVal dt_process As Date, Optional ByVal strDbType As String = "ACCESS") As Boolean
         SP_LeaveCarryForward = False
@@ -53,11 +53,6 @@ Partial Module DalModuleFunction
                 mySQLCommand.CommandText = "DROP TABLE " & Group_Start_Month & ""
                 mySQLCommand.ExecuteNonQuery()
 
-
-                ' The Finally block also passes this table to Drop_Table, using the module-level
-                ' strConstring rather than the connectionString argument.
-                mySQLCommand.CommandText = "DROP TABLE " & strTableName & ""
-                mySQLCommand.ExecuteNonQuery()
 
                 mySQLTrans.Commit()
 

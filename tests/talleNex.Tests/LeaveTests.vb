@@ -33,4 +33,21 @@ Public Class LeaveTests
         Assert.Empty(Query(cs, "select id from emp_leave_entry").Rows)
         Assert.Equal(11.0, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20").Rows(0)(0))
     End Sub
+
+    ' Leave Entry > Leave Process > Save for January of this year: the Access branch had no
+    ' LEAVE_ENTRY query for the leave group of the year nor for the leave already given, so Save
+    ' stopped on "Object reference not set"; the carry-forward then dropped the staged employees'
+    ' table twice ("no such table").
+    <Fact>
+    Public Sub LeaveProcess_Save_CarriesLastYearsBalanceIntoTheNewYear()
+        Dim cs As String = LeaveSession(New Date(Today.Year - 1, 1, 1), 5)
+        Dim shown As New List(Of String)
+        Using form As New frmLeaveProcess("LEAVE_ENTRY", "All", "All", "All", "All", "Leave Grp", New Date(Today.Year, 1, 1), New Date(Today.Year, 1, 1), "ACCESS")
+            form.Show()
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
+        End Using
+        Assert.Equal({"Are you sure to Leave Process for year - " & Today.Year & " ", "Leave processed successfully"}, shown)
+        Dim carried As DataRow = Query(cs, "select opening,balance,carry_forward from emp_leave where employee_id=1 and leave_id=20 and year(for_year)=" & Today.Year).Rows(0)
+        Assert.Equal({17.0, 17.0, 5.0}, {carried("opening"), carried("balance"), carried("carry_forward")})
+    End Sub
 End Class
