@@ -324,7 +324,10 @@ Partial Module DalModuleFunction
                         End If
                     Case "SHIFT_REMOVE_FROMGROUP"
                         ' Here group_id is the shift group and master_id is the shift. Only
-                        ' employees on that shift within that group are counted.
+                        ' employees on that shift within that group are counted. Both queries name
+                        ' @group_id first, so @master_id is moved after it.
+                        cmdToCheckExperience.Parameters.RemoveAt("@master_id")
+                        cmdToCheckExperience.Parameters.Insert(1, New OleDbParameter("@master_id", OleDbType.Integer) With {.Value = master_id})
                         cmdToCheckExperience.CommandText = "select count(shift_id) as rowcount from employees where shift_groupid=@group_id and shift_id=@master_id"
                         InitializeDataAdapter(cmdToCheckExperience, "ACCESS")
                         AccessDataAdapter.Fill(Ds_master, "Tot_Count1")

@@ -69,6 +69,20 @@ Public Class UsersMastersTests
         Assert.Equal({"1|2"}, Query(cs, "select id,employee_id from emp_leave_entry").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
 
+    ' Shift Group Modify, a shift unticked (BCLCommonMaster SHIFT_REMOVE_FROMGROUP on Access):
+    ' refused while employees of the group are on the shift, or the group's roster uses it.
+    <Fact>
+    Public Sub AShiftInUseInTheGroupIsRefusedRemovalFromIt()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,shift_groupid,shift_id) values (1,'E1','Asha',25,1)",
+                "insert into roster_master (id,name,shift_grp_id,start_date,end_date) values (1,'R1',25,#2024-03-01#,#2024-03-31#)",
+                "insert into roster_tra (shift_id,roster_id,month_date) values (2,1,#2024-03-04#)")
+        Using m As New BCLCommonMaster(cs, "SHIFT_REMOVE_FROMGROUP", "ACCESS", 1)
+            Assert.Equal("Shift is used in Employee Master....", m.Validate_Deletion(1, "ACCESS", 25, Date.MinValue))
+            Assert.Equal("Shift is used in Roster Master....", m.Validate_Deletion(2, "ACCESS", 25, Date.MinValue))
+        End Using
+    End Sub
+
     ' The Role list's Assign Rights opens frmUserAccess for the role clicked, listing the forms of
     ' the set-up and none of another role's rights; Save keeps the rights ticked, and View Rights
     ' shows them, read-only.
