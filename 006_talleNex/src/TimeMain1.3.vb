@@ -266,7 +266,7 @@ Partial Public Class TimeMain1
                 Try
                     Dim strSourceFileName, strDestinationFileName, strConnstr As String
                     strSourceFileName = G_strDbPath
-                    strSourceFileName = strSourceFileName & "\" & strGlobalDbName & ".mdb"
+                    strSourceFileName = Path.Combine(strSourceFileName, strGlobalDbName & ".mdb")
                     strDestinationFileName = strFolderName & "\" & strGlobalDbName & ".mdb"
 
                     '********************** COMMAND FOR CREATE FOLDER IF NOT EXISTS *************************
@@ -338,7 +338,7 @@ Partial Public Class TimeMain1
                     msg = MessageBox.Show("Do you want to Restore the Database ?", "Do you?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     Dim strSourceFile As String = strBackupPath & "\" & strGlobalDbName & ".mdb"
                     Dim strDestinationfile As String = G_strDbPath
-                    strDestinationfile = strDestinationfile & "\" & strGlobalDbName & ".mdb"
+                    strDestinationfile = Path.Combine(strDestinationfile, strGlobalDbName & ".mdb")
                     Dim objRes As DialogResult
 
                     If msg = DialogResult.Yes Then
