@@ -188,6 +188,22 @@ Namespace CustomGridView.CustomGridView
         End Function
 
         ''' <summary>
+        ''' A cell whose own ReadOnly is False is edited in a read-only column, as in .NET
+        ''' (frm_LeaveGroup unlocks a ticked comp-off rule's Value): Mono's grid refused the edit by
+        ''' the column's ReadOnly.
+        ''' </summary>
+        Public Overrides Function BeginEdit(ByVal selectAll As Boolean) As Boolean
+            Dim column As DataGridViewColumn = CurrentCell?.OwningColumn
+            If column Is Nothing OrElse Not column.ReadOnly OrElse CurrentCell.ReadOnly Then Return MyBase.BeginEdit(selectAll)
+            column.ReadOnly = False
+            Try
+                Return MyBase.BeginEdit(selectAll)
+            Finally
+                column.ReadOnly = True
+            End Try
+        End Function
+
+        ''' <summary>
         ''' Shows the current cell's value again in its edit, as .NET does. Mono's RefreshEdit gives it
         ''' to an editing control, which a tick has none of: "No editing control defined" stopped the
         ''' report callers' select-all box (HeaderCheckBoxClick) once a row had been ticked.

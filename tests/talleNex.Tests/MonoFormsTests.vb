@@ -7,8 +7,8 @@ Imports talleNex
 
 ''' <summary>
 ''' Masters that Mono's WinForms broke, opened as the lists open them on a new Access database:
-''' Employee Master's tab pages, the date pickers given a date as text (Employee Group, Leave Group)
-''' and Shift Master's break grid.
+''' Employee Master's tab pages, the date pickers given a date as text (Employee Group, Leave Group),
+''' Shift Master's break grid and Leave Group's comp-off rules.
 ''' </summary>
 Public Class MonoFormsTests
     ''' <summary>A new database and the session that TimeMain1 sets up for it.</summary>
@@ -109,6 +109,30 @@ Public Class MonoFormsTests
             Dim breaks As DataTable = CType(GetType(frmShift_Master).GetField("Dt_Break", Hidden).GetValue(form), DataTable)
             Assert.Equal({"BRK-2"}, breaks.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("name"))).ToArray())
             form.Close()
+        End Using
+    End Sub
+
+    ' Leave and Holiday > Leave Group, Modify of a group with Comp-off: the rule ticked on the
+    ' Comp-Off tab unlocks its Value in the read-only column, the minutes typed there are taken,
+    ' and Save keeps the rule.
+    <Fact>
+    Public Sub LeaveGroupCompOffRule_TakesTheValueTypedOnceTicked()
+        Dim cs As String = NewSession()
+        Execute(cs, "update leavegroup_master set leave_id=1010 where id=1 and leave_id=21")
+        Using form As New frm_LeaveGroup("MODIFY", "Leave Group Modification", 1, Selected(cs, "LEAVEGROUP", "id=1"), "", "ACCESS")
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_CompOff")
+            grid.CurrentCell = grid.Rows(0).Cells("chk")
+            GetType(DataGridView).GetMethod("ProcessSpaceKey", Hidden).Invoke(grid, {Keys.Space})
+            grid.CurrentCell = grid.Rows(0).Cells("rule_Value")
+            Assert.True(grid.BeginEdit(True))
+            grid.EditingControl.Text = "240"
+            grid.EndEdit()
+            Answering("MessageBoxForm", Sub(box) If AnswerMessage(box).StartsWith("Do you wish to calculate") Then box.DialogResult = DialogResult.No,
+                      AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
+            Dim rule As DataRow = Query(cs, "select rule_Value, applied from compoff_rules_tra where leavegroup_id=1 and rule_id=1").Rows(0)
+            Assert.Equal(240, CInt(rule("rule_Value")))
+            Assert.True(CBool(rule("applied")))
         End Using
     End Sub
 End Class
