@@ -231,13 +231,27 @@ Namespace CustomGridView.CustomGridView
         ''' does: Mono's grid took the cell before ending the edit, and an edit whose end resets the
         ''' list (frmShift_Master's CellEndEdit accepts the breaks' changes) left it the cell of a
         ''' row taken away (Tab out of a break's time stopped on 'Index was out of range').
+        ''' A cell wholly in view is taken where it stands, as in .NET: Mono's grid counts hidden
+        ''' columns and rows as shown, so a move to another row scrolled a grid that hides some, and
+        ''' the click then fell beside the tick clicked (frmUserAccess hides four columns and the
+        ''' forms of the sections folded: a click on Modify, View, Delete or Export of another row,
+        ''' or on a row low in the list, moved the boxes under the mouse).
         ''' </summary>
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean,
                                                                ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             If IsCurrentCellInEditMode AndAlso CurrentCellAddress <> New Point(columnIndex, rowIndex) Then
                 If Not EndEdit() OrElse rowIndex >= RowCount OrElse columnIndex >= ColumnCount Then Return False
             End If
-            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            Dim room As New Rectangle(0, 0, ClientSize.Width - If(VerticalScrollBar.Visible, VerticalScrollBar.Width, 0), ClientSize.Height - If(HorizontalScrollBar.Visible, HorizontalScrollBar.Height, 0))
+            Dim shown As Rectangle = If(columnIndex >= 0 AndAlso rowIndex >= 0 AndAlso columnIndex < ColumnCount AndAlso rowIndex < RowCount, GetCellDisplayRectangle(columnIndex, rowIndex, False), Rectangle.Empty)
+            Dim scrolled As New Point(HorizontalScrollBar.Value, VerticalScrollBar.Value)
+            Dim moved As Boolean = MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+            If shown.Width > 0 AndAlso shown.Height > 0 AndAlso room.Contains(shown) AndAlso scrolled <> New Point(HorizontalScrollBar.Value, VerticalScrollBar.Value) Then
+                HorizontalScrollBar.Value = scrolled.X
+                VerticalScrollBar.Value = scrolled.Y
+                MyBase.OnResize(EventArgs.Empty) ' lays the grid out again from its scroll bars
+            End If
+            Return moved
         End Function
 
         ''' <summary>
