@@ -8,8 +8,13 @@ Namespace CustomGridView.CustomGridView
     ''' names the column and the data column it shows, then come its header, its width (0 hides it),
     ''' whether it is read-only and whether it is visible. Creating a column again replaces the one
     ''' of that name, the one the data source made included. GridDateFormat writes the dates of the
-    ''' columns with no format of their own; CellBackgroundColor and CellForeColor colour the cells,
-    ''' CellEditColorBegin a cell while it is edited and CellEditColorAfter a cell once edited.
+    ''' columns with no format of their own; CellEditColorBegin colours a cell while it is edited and
+    ''' CellEditColorAfter a cell once edited. CellBackgroundColor and CellForeColor stay apart from
+    ''' the cells' styles, as the designers show (Comp-Off Encash's DefaultCellStyle keeps Window and
+    ''' ControlText beside RoyalBlue and White, Employee Master's deductions Bisque beside SeaShell):
+    ''' the cells take the colours of their rows, which the theme sets, and the grid's text and
+    ''' selection colours, so Leave Entry's RoyalBlue and White grids show dark text on the theme's
+    ''' white rows.
     ''' </summary>
     Public Class CustomGridView
         Inherits DataGridView
@@ -17,6 +22,8 @@ Namespace CustomGridView.CustomGridView
         Public Property GridDateFormat As String
         Public Property CellEditColorBegin As Color
         Public Property CellEditColorAfter As Color
+        Public Property CellBackgroundColor As Color
+        Public Property CellForeColor As Color
 
         Public Sub New()
             MyBase.New()
@@ -26,24 +33,6 @@ Namespace CustomGridView.CustomGridView
             MyBase.New()
             If container IsNot Nothing Then container.Add(Me)
         End Sub
-
-        Public Property CellBackgroundColor As Color
-            Get
-                Return DefaultCellStyle.BackColor
-            End Get
-            Set(ByVal value As Color)
-                DefaultCellStyle.BackColor = value
-            End Set
-        End Property
-
-        Public Property CellForeColor As Color
-            Get
-                Return DefaultCellStyle.ForeColor
-            End Get
-            Set(ByVal value As Color)
-                DefaultCellStyle.ForeColor = value
-            End Set
-        End Property
 
         Private Function AddColumn(ByVal column As DataGridViewColumn, ByVal name As String, ByVal header As String,
                                    ByVal width As Integer, ByVal isReadOnly As Boolean, ByVal visible As Boolean) As DataGridViewColumn

@@ -149,6 +149,22 @@ Public Class ControlsTests
         End Using
     End Sub
 
+    ' Leave Entry from Employee Master: the balance grid, RoyalBlue and White in its designer, on
+    ' the theme's white rows, wrote its numbers white on white.
+    <Fact>
+    Public Sub LeaveBalanceIsNotWrittenWhiteOnTheThemesWhiteRows()
+        LeaveTests.LeaveSession(New Date(Today.Year, 1, 1), 10)
+        talleNex.ModTheme.gGridRowColor = Drawing.Color.White ' as TimeMain1 sets them
+        talleNex.ModTheme.gGridRowAltColor = Drawing.Color.FromArgb(255, 255, 128)
+        Using form As New talleNex.frmLevEntry("NEW", "Employee Leave Entry", 1, Nothing, "LEAVEFROM_EMP", Today, Today, "Asha", 1, "ACCESS")
+            form.Show()
+            Dim balance As DataGridViewCell = Find(Of DataGridView)(form, "dgv_LeaveBalance").Rows(0).Cells("balance")
+            Assert.Equal("12.00", balance.FormattedValue)
+            Assert.Equal(Drawing.Color.White, balance.InheritedStyle.BackColor)
+            Assert.NotEqual(Drawing.Color.White.ToArgb(), balance.InheritedStyle.ForeColor.ToArgb())
+        End Using
+    End Sub
+
     ' frmAddManual_Punch's device list names company_nm, which GetDevice doesn't select.
     <Fact>
     Public Sub ComboLeavesAColumnTheTableLacksEmpty()

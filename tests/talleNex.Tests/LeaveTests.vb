@@ -6,7 +6,7 @@ Public Class LeaveTests
 
     ''' <summary>Employee 1 in the default leave group (1), whose CL (20) carries up to 10 days, with a
     ''' CL row of last year (balance 5) or of this year (balance 10, one 1-day CL taken today).</summary>
-    Private Shared Function LeaveSession(ByVal forYear As Date, ByVal balance As Integer) As String
+    Friend Shared Function LeaveSession(ByVal forYear As Date, ByVal balance As Integer) As String
         Dim cs As String = NewSession()
         Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,gender,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,leave_group,join_date,left_date) values (1,'E1','Asha','Male',1,1,1,2,3,1,'101',1,25,1,#2024-01-01#,#1900-01-01#)",
                 "update leavegroup_master set carry_forward_alwd='Yes',max_carry_forward=10 where id=1 and leave_id=20",
