@@ -8,7 +8,7 @@ Imports talleNex
 ''' <summary>
 ''' Masters that Mono's WinForms broke, opened as the lists open them on a new Access database:
 ''' Employee Master's tab pages, the date pickers given a date as text (Employee Group, Leave Group),
-''' Shift Master's break grid and Leave Group's comp-off rules.
+''' Shift Master's break grid and Leave Group's comp-off rules; and Employee Wise Punch's pickers.
 ''' </summary>
 Public Class MonoFormsTests
     ''' <summary>A new database and the session that TimeMain1 sets up for it.</summary>
@@ -133,6 +133,30 @@ Public Class MonoFormsTests
             Dim rule As DataRow = Query(cs, "select rule_Value, applied from compoff_rules_tra where leavegroup_id=1 and rule_id=1").Rows(0)
             Assert.Equal(240, CInt(rule("rule_Value")))
             Assert.True(CBool(rule("applied")))
+        End Using
+    End Sub
+
+    ' Manual Punch > Employee Wise Punch, shown in the main window's panel: the screen's loading
+    ' window and the punch form that View opens take the focus, and once they are gone a click on
+    ' a date picker focuses it again, so the picker takes typed dates and arrow keys.
+    <Fact>
+    Public Sub EmployeeWisePunchPickers_TakeTheFocusAfterTheLoadingWindowAndThePunchForm()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (1,'E1','Asha','K',1,1,1,2,1,'101',1,25,#2024-01-01#,#1900-01-01#)")
+        Using main As New Form()
+            main.Show()
+            Dim screen As New UserControl_Attendance("PUNCH", "Employee Wise Punch Details", "menuEmpWisePunch")
+            main.Controls.Add(screen)
+            ' A click on a control selects it.
+            Dim picker As DateTimePicker = Find(Of DateTimePicker)(screen, "dtp_From")
+            picker.Select()
+            Assert.True(picker.Focused)
+            Dim grid As DataGridView = Find(Of DataGridView)(screen, "dgvMain")
+            grid.CurrentCell = grid.Rows(0).Cells("Employee Name")
+            Answering("frmPunch_Correction", Sub(punches) punches.Close(), AddressOf Find(Of Button)(screen, "btn_View").PerformClick)
+            picker = Find(Of DateTimePicker)(screen, "dtp_To")
+            picker.Select()
+            Assert.True(picker.Focused)
         End Using
     End Sub
 End Class
