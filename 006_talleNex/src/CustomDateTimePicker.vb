@@ -19,4 +19,41 @@ Public Class CustomDateTimePicker
             End If
         End Set
     End Property
+
+    ' Mono's picker sets the date that a key or its calendar makes even outside MinDate..MaxDate,
+    ' and throws there (the error window opened and the program ended); Windows' picker keeps its
+    ' date within them. So Mono's own range stays whole, and a date outside these gives way to the
+    ' last date within.
+    Private first As Date = MinimumDateTime, last As Date = MaximumDateTime, kept As Date = Value
+
+    Public Shadows Property MinDate As Date
+        Get
+            Return first
+        End Get
+        Set(ByVal value As Date)
+            first = value
+            If Me.Value < value Then Me.Value = value
+            kept = Me.Value
+        End Set
+    End Property
+
+    Public Shadows Property MaxDate As Date
+        Get
+            Return last
+        End Get
+        Set(ByVal value As Date)
+            last = value
+            If Me.Value > value Then Me.Value = value
+            kept = Me.Value
+        End Set
+    End Property
+
+    Protected Overrides Sub OnValueChanged(ByVal e As EventArgs)
+        If Value < first OrElse Value > last Then
+            Value = kept
+        Else
+            kept = Value
+            MyBase.OnValueChanged(e)
+        End If
+    End Sub
 End Class

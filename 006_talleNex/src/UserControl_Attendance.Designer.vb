@@ -9,12 +9,12 @@ Partial Class UserControl_Attendance
         Me.components = New System.ComponentModel.Container
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.ddl_punchType = New CustomComboBox
-        Me.dtp_From = New System.Windows.Forms.DateTimePicker
+        Me.dtp_From = New CustomDateTimePicker
         Me.lbl_Month = New System.Windows.Forms.Label
         Me.dtp_Month = New System.Windows.Forms.DateTimePicker
         Me.btn_MonthPre = New System.Windows.Forms.Button
         Me.btn_MonthNext = New System.Windows.Forms.Button
-        Me.dtp_To = New System.Windows.Forms.DateTimePicker
+        Me.dtp_To = New CustomDateTimePicker
         Me.lbl_From = New System.Windows.Forms.Label
         Me.lblTo = New System.Windows.Forms.Label
         Me.lbl_FilterPunch = New System.Windows.Forms.Label

@@ -46,9 +46,9 @@ Partial Public Class UserControl_Attendance
     Friend WithEvents ddl_Branch As CustomComboBox
     Friend WithEvents ddl_Master_1 As CustomComboBox
     Friend WithEvents lbl_FilterPunch As System.Windows.Forms.Label
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     Friend WithEvents lbl_From As System.Windows.Forms.Label
-    Friend WithEvents dtp_To As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_To As CustomDateTimePicker
     Friend WithEvents lblTo As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents ddl_EmpGroup As CustomComboBox

@@ -138,7 +138,8 @@ Public Class MonoFormsTests
 
     ' Manual Punch > Employee Wise Punch, shown in the main window's panel: the screen's loading
     ' window and the punch form that View opens take the focus, and once they are gone a click on
-    ' a date picker focuses it again, so the picker takes typed dates and arrow keys.
+    ' a date picker focuses it again, so the picker takes typed dates and arrow keys; a key that
+    ' makes a date outside the attendance month leaves the date as it was.
     <Fact>
     Public Sub EmployeeWisePunchPickers_TakeTheFocusAfterTheLoadingWindowAndThePunchForm()
         Dim cs As String = NewSession()
@@ -151,6 +152,12 @@ Public Class MonoFormsTests
             Dim picker As DateTimePicker = Find(Of DateTimePicker)(screen, "dtp_From")
             picker.Select()
             Assert.True(picker.Focused)
+            ' A month on, past the attendance month that bounds the pickers: the date stays.
+            Dim day As Date = picker.Value
+            For Each key As Keys In {Keys.Right, Keys.Right, Keys.Up}
+                GetType(Control).GetMethod("OnKeyDown", Hidden).Invoke(picker, {New KeyEventArgs(key)})
+            Next
+            Assert.Equal(day, picker.Value)
             Dim grid As DataGridView = Find(Of DataGridView)(screen, "dgvMain")
             grid.CurrentCell = grid.Rows(0).Cells("Employee Name")
             Answering("frmPunch_Correction", Sub(punches) punches.Close(), AddressOf Find(Of Button)(screen, "btn_View").PerformClick)
