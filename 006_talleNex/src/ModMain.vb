@@ -51,7 +51,25 @@ Partial Module ModMain
         For Each frm As Form In Application.OpenForms
             RemoveHandler frm.FormClosed, AddressOf ReleaseOwnedForms
             AddHandler frm.FormClosed, AddressOf ReleaseOwnedForms
+            RemoveHandler frm.HandleDestroyed, AddressOf FocusOwner
+            AddHandler frm.HandleDestroyed, AddressOf FocusOwner
         Next
+    End Sub
+
+    ' When the focused window goes, Windows activates its owner, or else the window beneath; Mono
+    ' focuses no other window, and a click then selects a control without focusing it, so every
+    ' key went nowhere. The handle goes when a form is disposed (FormClosed comes only from Close)
+    ' and when ShowDialog returns, once the forms that the dialog disabled are enabled again.
+    ' Without a window manager Mono knows no active window: a dialog gets no owner (a message box
+    ' gets the dialog under it, or the main window), and the window beneath is the last open form
+    ' that can take the focus. A window that holds the focus keeps it, and Mono's Focus leaves the
+    ' windows of other applications alone.
+    Private Sub FocusOwner(ByVal sender As Object, ByVal e As EventArgs)
+        Dim frm As Form = CType(sender, Form)
+        Dim others As IEnumerable(Of Form) = Application.OpenForms.Cast(Of Form)().Where(Function(open) open IsNot frm)
+        If others.Any(Function(open) open.ContainsFocus) Then Return
+        Dim owner As Form = If(frm.Owner, others.LastOrDefault(Function(open) open.CanFocus))
+        If owner IsNot Nothing Then owner.Focus()
     End Sub
 
     Private Sub ReleaseOwnedForms(ByVal sender As Object, ByVal e As FormClosedEventArgs)

@@ -59,6 +59,8 @@ Public Class MyProgress
 
         Label1.Text = val
         Me.Show()
+        ' Shown and gone with no idle between, so it is watched here as Main watches the open forms.
+        WatchFormClosed(Me, EventArgs.Empty)
         Application.DoEvents()
     End Sub
 

@@ -240,9 +240,6 @@ Partial Public Class UserControl_Attendance
                 Call HeaderCheckBoxClick(HeaderCheckBox)
             End If
             df.Dispose()
-            ' The progress window took the focus. When it goes, Windows activates the main window
-            ' again; Mono focuses no window, and a click then focuses no picker or box of it.
-            ParentForm.Focus()
             ' The row count is read after the grid has been filled and filtered.
             lbl_TotalRecord.Text = dgvMain.RowCount
             lbl_TotalRecord.Refresh()

@@ -294,8 +294,6 @@ Partial Public Class UserControl_Attendance
                 frm_ExGratia.ShowInTaskbar = False
                 frm_ExGratia.ShowDialog()
             End If
-            ' The form shown has gone and, under Mono, taken the focus with it (see Main_Load).
-            ParentForm.Focus()
 
             ' This is the only place shown that clears blnLoad. Until a view has been opened,
             ' CellEnter does not update the selected employee.

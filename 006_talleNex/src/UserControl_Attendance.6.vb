@@ -158,8 +158,6 @@ Partial Public Class UserControl_Attendance
                 frm.ShowDialog()
 
             End If
-            ' The form shown has gone and, under Mono, taken the focus with it (see Main_Load).
-            ParentForm.Focus()
             ' Cleared after the dialog closes so the date and type handlers respond again.
             blnLoad = False
         Catch ex As Exception

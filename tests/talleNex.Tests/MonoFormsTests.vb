@@ -136,14 +136,16 @@ Public Class MonoFormsTests
         End Using
     End Sub
 
-    ' Manual Punch > Employee Wise Punch, shown in the main window's panel: the screen's loading
-    ' window and the punch form that View opens take the focus, and once they are gone a click on
-    ' a date picker focuses it again, so the picker takes typed dates and arrow keys; a key that
-    ' makes a date outside the attendance month leaves the date as it was.
+    ' Manual Punch > Employee Wise Punch, shown in the main window's panel, the open forms watched
+    ' as Main does: the screen's loading window and the punch form that View opens take the focus,
+    ' and once they are gone a click on a date picker focuses it again, so the picker takes typed
+    ' dates and arrow keys; a key that makes a date outside the attendance month leaves the date as
+    ' it was.
     <Fact>
     Public Sub EmployeeWisePunchPickers_TakeTheFocusAfterTheLoadingWindowAndThePunchForm()
         Dim cs As String = NewSession()
         Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (1,'E1','Asha','K',1,1,1,2,1,'101',1,25,#2024-01-01#,#1900-01-01#)")
+        AddHandler Application.Idle, AddressOf WatchFormClosed
         Using main As New Form()
             main.Show()
             Dim screen As New UserControl_Attendance("PUNCH", "Employee Wise Punch Details", "menuEmpWisePunch")
@@ -165,5 +167,6 @@ Public Class MonoFormsTests
             picker.Select()
             Assert.True(picker.Focused)
         End Using
+        RemoveHandler Application.Idle, AddressOf WatchFormClosed
     End Sub
 End Class
