@@ -298,7 +298,7 @@ Partial Module ModGeneral
                 ElseIf (fld.FieldType.Name.ToLower = "radiobutton") Then
                     Dim rad As System.Windows.Forms.RadioButton = CType(fld.GetValue(frm), System.Windows.Forms.RadioButton)
                     rad.Enabled = False
-                ElseIf (fld.FieldType.Name.ToLower = "datetimepicker") Then
+                ElseIf (fld.FieldType.Name.ToLower = "datetimepicker" Or fld.FieldType.Name.ToLower = "customdatetimepicker") Then
                     Dim dt As System.Windows.Forms.DateTimePicker = CType(fld.GetValue(frm), System.Windows.Forms.DateTimePicker)
                     dt.Enabled = False
                 ElseIf (fld.FieldType.Name.ToLower = "richtextbox") Then

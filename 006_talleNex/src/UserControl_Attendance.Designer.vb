@@ -11,7 +11,7 @@ Partial Class UserControl_Attendance
         Me.ddl_punchType = New CustomComboBox
         Me.dtp_From = New CustomDateTimePicker
         Me.lbl_Month = New System.Windows.Forms.Label
-        Me.dtp_Month = New System.Windows.Forms.DateTimePicker
+        Me.dtp_Month = New CustomDateTimePicker
         Me.btn_MonthPre = New System.Windows.Forms.Button
         Me.btn_MonthNext = New System.Windows.Forms.Button
         Me.dtp_To = New CustomDateTimePicker

@@ -59,7 +59,7 @@ Partial Public Class UserControl_Attendance
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents btn_Delete As System.Windows.Forms.Button
     Friend WithEvents lbl_Month As System.Windows.Forms.Label
-    Friend WithEvents dtp_Month As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Month As CustomDateTimePicker
     Friend WithEvents ddl_punchType As CustomComboBox
 
     ''' <summary>

@@ -32,7 +32,7 @@ Partial Class frmGroup_Assignment
         Me.lbl_Header = New System.Windows.Forms.Label()
         Me.btn_Exit = New System.Windows.Forms.Button()
         Me.btn_Save = New System.Windows.Forms.Button()
-        Me.dtp_Applicable = New System.Windows.Forms.DateTimePicker()
+        Me.dtp_Applicable = New CustomDateTimePicker()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.ep = New System.Windows.Forms.ErrorProvider(Me.components)
         Me.Label9 = New System.Windows.Forms.Label()
@@ -279,7 +279,7 @@ Partial Class frmGroup_Assignment
     Friend WithEvents pnl_Header As System.Windows.Forms.Panel
     Friend WithEvents btn_Exit As System.Windows.Forms.Button
     Friend WithEvents btn_Save As System.Windows.Forms.Button
-    Friend WithEvents dtp_Applicable As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Applicable As CustomDateTimePicker
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents ep As System.Windows.Forms.ErrorProvider
     Friend WithEvents Label4 As System.Windows.Forms.Label

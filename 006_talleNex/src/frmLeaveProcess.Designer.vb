@@ -40,7 +40,7 @@ Partial Class frmLeaveProcess
         Me.ddl_Department = New CustomComboBox
         Me.ddl_Location = New CustomComboBox
         Me.Panel1 = New System.Windows.Forms.Panel
-        Me.dtp_ApplicableDate = New System.Windows.Forms.DateTimePicker
+        Me.dtp_ApplicableDate = New CustomDateTimePicker
         Me.Label5 = New System.Windows.Forms.Label
         Me.btn_Clear = New System.Windows.Forms.Button
         Me.lbl_Search = New System.Windows.Forms.Label
@@ -541,5 +541,5 @@ Partial Class frmLeaveProcess
     Friend WithEvents lbl_LeaveGroup As System.Windows.Forms.Label
     Friend WithEvents ddl_LeaveGroup As CustomComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents dtp_ApplicableDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_ApplicableDate As CustomDateTimePicker
 End Class

@@ -45,7 +45,7 @@ Partial Class frmLevEncashEntry
         Me.ddl_LeaveType = New CustomComboBox()
         Me.Label5 = New System.Windows.Forms.Label
         Me.lblLevType = New System.Windows.Forms.Label
-        Me.dtpFrom = New System.Windows.Forms.DateTimePicker
+        Me.dtpFrom = New CustomDateTimePicker
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label8 = New System.Windows.Forms.Label
         Me.Lbl_forPeriod = New System.Windows.Forms.Label
@@ -577,7 +577,7 @@ Partial Class frmLevEncashEntry
     Friend WithEvents ddl_LeaveType As CustomComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lblLevType As System.Windows.Forms.Label
-    Friend WithEvents dtpFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpFrom As CustomDateTimePicker
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents lbl_Header As System.Windows.Forms.Label
     Friend WithEvents Lbl_forPeriod As System.Windows.Forms.Label

@@ -47,8 +47,8 @@ Partial Class frmLevEntry
         Me.ddl_LeaveType = New CustomComboBox
         Me.Label5 = New System.Windows.Forms.Label
         Me.lblLevType = New System.Windows.Forms.Label
-        Me.dtpTo = New System.Windows.Forms.DateTimePicker
-        Me.dtpFrom = New System.Windows.Forms.DateTimePicker
+        Me.dtpTo = New CustomDateTimePicker
+        Me.dtpFrom = New CustomDateTimePicker
         Me.Label3 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.ddl_Duration = New CustomComboBox
@@ -787,8 +787,8 @@ Partial Class frmLevEntry
     Friend WithEvents ddl_LeaveType As CustomComboBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents lblLevType As System.Windows.Forms.Label
-    Friend WithEvents dtpTo As System.Windows.Forms.DateTimePicker
-    Friend WithEvents dtpFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpTo As CustomDateTimePicker
+    Friend WithEvents dtpFrom As CustomDateTimePicker
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents ddl_Duration As CustomComboBox

@@ -59,7 +59,7 @@ Partial Class frmRoster_Master
         Me.chk_All = New System.Windows.Forms.CheckBox()
         Me.btn_ShiftMonthPre = New System.Windows.Forms.Button()
         Me.btn_ShiftMonthNext = New System.Windows.Forms.Button()
-        Me.dtp_ShiftMonth = New System.Windows.Forms.DateTimePicker()
+        Me.dtp_ShiftMonth = New CustomDateTimePicker()
         Me.Label76 = New System.Windows.Forms.Label()
         Me.GroupBox1.SuspendLayout()
         CType(Me.dgv_WeeklyII_Status, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -667,6 +667,6 @@ Partial Class frmRoster_Master
     Friend WithEvents chk_All As System.Windows.Forms.CheckBox
     Friend WithEvents btn_ShiftMonthPre As System.Windows.Forms.Button
     Friend WithEvents btn_ShiftMonthNext As System.Windows.Forms.Button
-    Friend WithEvents dtp_ShiftMonth As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_ShiftMonth As CustomDateTimePicker
     Friend WithEvents Label76 As System.Windows.Forms.Label
 End Class

@@ -40,8 +40,8 @@ Partial Public Class frm_CustomReport_Caller
     Friend WithEvents dgv_Report As CustomGridView.CustomGridView.CustomGridView
     Friend WithEvents pnl_Date As System.Windows.Forms.Panel
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
     Friend WithEvents btn_View As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox

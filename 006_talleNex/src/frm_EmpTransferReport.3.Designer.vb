@@ -44,8 +44,8 @@ Partial Class frm_EmpTransferReport
     Friend WithEvents rbtn_EmpDept As System.Windows.Forms.RadioButton
     Friend WithEvents rbtn_EmpLeavegrp As System.Windows.Forms.RadioButton
     Friend WithEvents ddl_Status As CustomComboBox
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
     Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
 End Class

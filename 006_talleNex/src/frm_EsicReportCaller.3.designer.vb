@@ -12,9 +12,9 @@ Partial Class frm_EsicReportCaller
     Friend WithEvents rbtn_DeptWise As System.Windows.Forms.RadioButton
     Friend WithEvents rbtn_EmpWise As System.Windows.Forms.RadioButton
     Friend WithEvents Lbl_FilterBy As System.Windows.Forms.Label
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
     Friend WithEvents TC_Filteration As System.Windows.Forms.TabControl
     Friend WithEvents tp_Shift As System.Windows.Forms.TabPage

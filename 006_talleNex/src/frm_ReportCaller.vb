@@ -16,9 +16,9 @@ Partial Public Class frm_ReportCaller
     Friend WithEvents txt_SearchShift As CustomTextBox.CustomTextBox
     Friend WithEvents ddl_FilterBy As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_FilterBy As System.Windows.Forms.Label
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
     ''' <summary>
     ''' Power Packs shapes are drawn only through a ShapeContainer. LineShape1, Rectangle_1 and

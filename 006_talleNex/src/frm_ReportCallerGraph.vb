@@ -43,9 +43,9 @@ Partial Public Class frm_ReportCallerGraph
     Friend WithEvents Lbl_GroupBy As Label
     Friend WithEvents ddl_FilterBy As ComboBox
     Friend WithEvents Lbl_FilterBy As Label
-    Friend WithEvents dtp_From As DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     Friend WithEvents Lbl_DateTill As Label
-    Friend WithEvents dtp_Till As DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_FromDate As Label
     Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape

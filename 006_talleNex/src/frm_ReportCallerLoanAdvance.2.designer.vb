@@ -14,7 +14,7 @@ Partial Class frm_ReportCallerLoanAdvance
     Friend WithEvents ddl_FilterBy As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_FilterBy As System.Windows.Forms.Label
     Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
     Friend WithEvents tp_Company As System.Windows.Forms.TabPage
     Friend WithEvents Lbl_SearchComp As System.Windows.Forms.Label

@@ -68,7 +68,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
     Friend WithEvents LineShape4 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents chk_AllTabs As System.Windows.Forms.CheckBox
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
 
 #Region " Variable Declaration "
     ''' <summary>

@@ -10,7 +10,7 @@ Partial Class frm_ReportCallerPT
     Friend WithEvents chk_AllTabs As System.Windows.Forms.CheckBox
     Friend WithEvents TC_Filteration As System.Windows.Forms.TabControl
     Friend WithEvents tp_Main As System.Windows.Forms.TabPage
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents LblFeb As System.Windows.Forms.Label
     Friend WithEvents LineShape1 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape

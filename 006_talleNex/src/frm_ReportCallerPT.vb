@@ -47,7 +47,7 @@ Partial Public Class frm_ReportCallerPT
     Friend WithEvents btn_Clear As System.Windows.Forms.Button
     Friend WithEvents txt_Search As CustomTextBox.CustomTextBox
     Friend WithEvents dgv_EmpList As CustomGridView.CustomGridView.CustomGridView
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     ''' <summary>
     ''' PowerPacks line and rectangle shapes are not controls, so they only draw while they are
     ''' inside this container.

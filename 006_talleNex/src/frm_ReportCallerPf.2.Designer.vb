@@ -9,7 +9,7 @@ Partial Class frm_ReportCallerPf
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TC_Filteration As System.Windows.Forms.TabControl
     Friend WithEvents tp_Main As System.Windows.Forms.TabPage
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     Friend WithEvents tc_rptType As System.Windows.Forms.TabControl
     Friend WithEvents tp_monthly As System.Windows.Forms.TabPage
     Friend WithEvents Label2 As System.Windows.Forms.Label

@@ -47,6 +47,6 @@ Partial Class frm_ReportCallerPf
     Friend WithEvents rbtnForm10 As System.Windows.Forms.RadioButton
     Friend WithEvents rbtnform12A As System.Windows.Forms.RadioButton
     Friend WithEvents rbtnform6A As System.Windows.Forms.RadioButton
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents rbtnform2 As System.Windows.Forms.RadioButton
 End Class

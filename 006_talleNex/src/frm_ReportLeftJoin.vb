@@ -39,9 +39,9 @@ Partial Public Class frm_ReportLeftJoin
     Friend WithEvents txt_SearchShift As CustomTextBox.CustomTextBox
     Friend WithEvents ddl_FilterBy As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_FilterBy As System.Windows.Forms.Label
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
     ''' <summary>
     ''' Power Packs line and rectangle shapes draw only inside a ShapeContainer, so the shapes below

@@ -20,9 +20,9 @@ Partial Class frm_SalaryReportCaller
     Friend WithEvents rbtn_PaySlip As System.Windows.Forms.RadioButton
     Friend WithEvents ddl_FilterBy As System.Windows.Forms.ComboBox
     Friend WithEvents Lbl_FilterBy As System.Windows.Forms.Label
-    Friend WithEvents dtp_From As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_From As CustomDateTimePicker
     Friend WithEvents Lbl_DateTill As System.Windows.Forms.Label
-    Friend WithEvents dtp_Till As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_Till As CustomDateTimePicker
     Friend WithEvents Lbl_FromDate As System.Windows.Forms.Label
     Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents Line_Rect1 As Microsoft.VisualBasic.PowerPacks.LineShape

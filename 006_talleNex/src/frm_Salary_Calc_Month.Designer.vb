@@ -26,7 +26,7 @@ Partial Class frm_Salary_Calc_Month
         Me.btn_Save = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.chk_Calc_Salary = New System.Windows.Forms.CheckBox
-        Me.dtpAttMonth = New System.Windows.Forms.DateTimePicker
+        Me.dtpAttMonth = New CustomDateTimePicker
         Me.chk_Calc_Month = New System.Windows.Forms.CheckBox
         Me.lbl_ApplDate = New System.Windows.Forms.Label
         Me.pnl_Header.SuspendLayout()
@@ -174,6 +174,6 @@ Partial Class frm_Salary_Calc_Month
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents lbl_ApplDate As System.Windows.Forms.Label
     Friend WithEvents chk_Calc_Month As System.Windows.Forms.CheckBox
-    Friend WithEvents dtpAttMonth As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpAttMonth As CustomDateTimePicker
     Friend WithEvents chk_Calc_Salary As System.Windows.Forms.CheckBox
 End Class

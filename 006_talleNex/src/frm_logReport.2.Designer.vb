@@ -14,9 +14,9 @@ Partial Class frm_logReport
     Friend WithEvents ShapeContainer2 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape2 As Microsoft.VisualBasic.PowerPacks.LineShape
     Friend WithEvents lbl_FilterBy_UWL As System.Windows.Forms.Label
-    Friend WithEvents dtp_DateFrom_UWL As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_DateFrom_UWL As CustomDateTimePicker
     Friend WithEvents lbl_TillDate_UWL As System.Windows.Forms.Label
-    Friend WithEvents dtp_TillDate_UWL As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_TillDate_UWL As CustomDateTimePicker
     Friend WithEvents lbl_DateFrom_UWL As System.Windows.Forms.Label
     Friend WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents LineShape3 As Microsoft.VisualBasic.PowerPacks.LineShape
@@ -40,17 +40,17 @@ Partial Class frm_logReport
     Friend WithEvents lbl_Master_TL As System.Windows.Forms.Label
     Friend WithEvents ddl_Master_TL As CustomComboBox
     Friend WithEvents lbl_FilterBy_TL As System.Windows.Forms.Label
-    Friend WithEvents dtp_DateFrom_TL As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_DateFrom_TL As CustomDateTimePicker
     Friend WithEvents lbl_TillDate_TL As System.Windows.Forms.Label
-    Friend WithEvents dtp_TillDate_TL As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_TillDate_TL As CustomDateTimePicker
     Friend WithEvents lbl_DateFrom_TL As System.Windows.Forms.Label
     Friend WithEvents ddl_FilterBy_ML As CustomComboBox
     Friend WithEvents lbl_Master_ML As System.Windows.Forms.Label
     Friend WithEvents ddl_Master_ML As CustomComboBox
     Friend WithEvents lbl_FilterBy_ML As System.Windows.Forms.Label
-    Friend WithEvents dtp_DateFrom_ML As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_DateFrom_ML As CustomDateTimePicker
     Friend WithEvents lbl_TillDate_ML As System.Windows.Forms.Label
-    Friend WithEvents dtp_TillDate_ML As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtp_TillDate_ML As CustomDateTimePicker
     Friend WithEvents lbl_DateFrom_ML As System.Windows.Forms.Label
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents chk_Rpt_Delete_ML As System.Windows.Forms.CheckBox

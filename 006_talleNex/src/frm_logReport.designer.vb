@@ -22,9 +22,9 @@ Partial Class frm_logReport
         Me.lbl_Master_ML = New System.Windows.Forms.Label
         Me.ddl_Master_ML = New CustomComboBox
         Me.lbl_FilterBy_ML = New System.Windows.Forms.Label
-        Me.dtp_DateFrom_ML = New System.Windows.Forms.DateTimePicker
+        Me.dtp_DateFrom_ML = New CustomDateTimePicker
         Me.lbl_TillDate_ML = New System.Windows.Forms.Label
-        Me.dtp_TillDate_ML = New System.Windows.Forms.DateTimePicker
+        Me.dtp_TillDate_ML = New CustomDateTimePicker
         Me.lbl_DateFrom_ML = New System.Windows.Forms.Label
         Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer
         Me.LineShape1 = New Microsoft.VisualBasic.PowerPacks.LineShape
@@ -43,9 +43,9 @@ Partial Class frm_logReport
         Me.lbl_Master_TL = New System.Windows.Forms.Label
         Me.ddl_Master_TL = New CustomComboBox
         Me.lbl_FilterBy_TL = New System.Windows.Forms.Label
-        Me.dtp_DateFrom_TL = New System.Windows.Forms.DateTimePicker
+        Me.dtp_DateFrom_TL = New CustomDateTimePicker
         Me.lbl_TillDate_TL = New System.Windows.Forms.Label
-        Me.dtp_TillDate_TL = New System.Windows.Forms.DateTimePicker
+        Me.dtp_TillDate_TL = New CustomDateTimePicker
         Me.lbl_DateFrom_TL = New System.Windows.Forms.Label
         Me.ShapeContainer2 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer
         Me.LineShape2 = New Microsoft.VisualBasic.PowerPacks.LineShape
@@ -69,9 +69,9 @@ Partial Class frm_logReport
         Me.rdTransactionLog_UWL = New System.Windows.Forms.RadioButton
         Me.rdMasterLog_UWL = New System.Windows.Forms.RadioButton
         Me.lbl_FilterBy_UWL = New System.Windows.Forms.Label
-        Me.dtp_DateFrom_UWL = New System.Windows.Forms.DateTimePicker
+        Me.dtp_DateFrom_UWL = New CustomDateTimePicker
         Me.lbl_TillDate_UWL = New System.Windows.Forms.Label
-        Me.dtp_TillDate_UWL = New System.Windows.Forms.DateTimePicker
+        Me.dtp_TillDate_UWL = New CustomDateTimePicker
         Me.lbl_DateFrom_UWL = New System.Windows.Forms.Label
         Me.ShapeContainer3 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer
         Me.LineShape3 = New Microsoft.VisualBasic.PowerPacks.LineShape

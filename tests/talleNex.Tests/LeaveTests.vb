@@ -34,6 +34,18 @@ Public Class LeaveTests
         Assert.Equal(11.0, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20").Rows(0)(0))
     End Sub
 
+    ' Leave Entry > View: the entry's dates are locked like its other fields; Enable_False knew the
+    ' pickers by their declared type, which the range-keeping picker changed.
+    <Fact>
+    Public Sub LeaveEntry_View_LocksTheDates()
+        Dim cs As String = LeaveSession(New Date(Today.Year, 1, 1), 10)
+        Execute(cs, "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group) values (1,1,20,#" & Today.ToString("yyyy-MM-dd") & "#,#" & Today.ToString("yyyy-MM-dd") & "#,'Full Day',1,'A',1)")
+        Using form As New frmLevEntry("VIEW", "Employee Leave Entry", 1, Nothing, "LEAVEFROM_EMP", Today, Today, "Asha", 1, "ACCESS")
+            form.Show()
+            Assert.False(Find(Of DateTimePicker)(form, "dtpFrom").Enabled Or Find(Of DateTimePicker)(form, "dtpTo").Enabled)
+        End Using
+    End Sub
+
     ' Leave Entry > Leave Process > Save for January of this year: the Access branch had no
     ' LEAVE_ENTRY query for the leave group of the year nor for the leave already given, so Save
     ' stopped on "Object reference not set"; the carry-forward then dropped the staged employees'
