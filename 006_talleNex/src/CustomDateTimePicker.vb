@@ -23,14 +23,25 @@ Public Class CustomDateTimePicker
     ' Mono's picker sets the date that a key or its calendar makes even outside MinDate..MaxDate,
     ' and throws there (the error window opened and the program ended); Windows' picker keeps its
     ' date within them. So Mono's own range stays whole, and a date outside these gives way to the
-    ' last date within.
+    ' last date within. The code's own dates and ranges are refused outside them, as on Windows.
     Private first As Date = MinimumDateTime, last As Date = MaximumDateTime, kept As Date = Value
+
+    Public Shadows Property Value As Date
+        Get
+            Return MyBase.Value
+        End Get
+        Set(ByVal value As Date)
+            If value < first OrElse value > last Then Throw New ArgumentOutOfRangeException("Value")
+            MyBase.Value = value
+        End Set
+    End Property
 
     Public Shadows Property MinDate As Date
         Get
             Return first
         End Get
         Set(ByVal value As Date)
+            If value > last Then Throw New ArgumentOutOfRangeException("MinDate")
             first = value
             If Me.Value < value Then Me.Value = value
             kept = Me.Value
@@ -42,6 +53,7 @@ Public Class CustomDateTimePicker
             Return last
         End Get
         Set(ByVal value As Date)
+            If value < first Then Throw New ArgumentOutOfRangeException("MaxDate")
             last = value
             If Me.Value > value Then Me.Value = value
             kept = Me.Value
