@@ -608,6 +608,7 @@ Public Class DALBase
                 cmd.ExecuteNonQuery()
                 Dim DisTriggers As New OracleCommand("ALTER TABLE " + TableName + " DISABLE  ALL TRIGGERS ", OraConnection)
                 DisTriggers.ExecuteNonQuery()
+                Try
 
                 Dim myCount As OracleCommand = New OracleCommand("SELECT COUNT(*) FROM " & TableName & "", OraConnection)
                 Dim begincount As Long = Convert.ToInt32(myCount.ExecuteScalar())
@@ -630,9 +631,11 @@ Public Class DALBase
                         BulkInsert_tran = False
                     End Try
                 End Using
-                Dim EnableTriggers As New OracleCommand("ALTER TABLE " & TableName & " ENABLE  ALL TRIGGERS", OraConnection)
-                EnableTriggers.ExecuteNonQuery()
-                OraConnection.Close()
+                Finally
+                    Dim EnableTriggers As New OracleCommand("ALTER TABLE " & TableName & " ENABLE  ALL TRIGGERS", OraConnection)
+                    EnableTriggers.ExecuteNonQuery()
+                    OraConnection.Close()
+                End Try
             End If
 
         Catch ex As Exception
