@@ -88,6 +88,7 @@ Partial Public Class DalCommonMaster
             ElseIf strMasterTag.ToUpper() = "FIELDTYPE" Then
                 If MasterName.ToUpper() = "REAL_TIME" Then
                     SQL = "select distinct fieldname as ""Field Name"" from tbl_TemplateField_Master where fieldname in ('Employee Name','Employee Code','Card No.','Branch','Department','Designation','Punch Time')"
+                    booprefixcmpcode = False
                 Else
 
                     ' Here Master_Id is a lower bound on sno, not an excluded id.
@@ -154,7 +155,9 @@ Partial Public Class DalCommonMaster
             ' The parameters are added in the order their placeholders appear in the SQL text:
             ' name, date, id, then parent id. If the command binds by position (the ODP.NET
             ' default), keep this order in step with any new query.
-            AddParameter(":Master_Id", OracleDbType.Int32, 32, Master_Id, ParameterDirection.Input)
+            If Not (strMasterTag.ToUpper() = "FIELDTYPE" AndAlso MasterName.ToUpper() = "REAL_TIME") Then
+                AddParameter(":Master_Id", OracleDbType.Int32, 32, Master_Id, ParameterDirection.Input)
+            End If
             If strMasterTag.ToUpper() = "CITY" Then
                 AddParameter(":PARENT_ID", OracleDbType.Int32, 32, intParentId, ParameterDirection.Input)
             End If
@@ -176,8 +179,8 @@ Partial Public Class DalCommonMaster
     ''' excludes the entry being edited. VALIDATE_FROM and VALIDATE_TILL test whether dtFrom or dtTo
     ''' falls inside an existing leave. VALIDATE_WO_HO checks week-offs and holidays, and ATT_MONTH
     ''' checks monthly processed attendance. Any other ColumnNm is a column tested between the two
-    ''' dates. Access handles only LEAVE_ENTRY and IMPORT_EMP_LEAVE_ENTRY, and Oracle handles only
-    ''' LEAVE_ENTRY.
+    ''' dates. Access handles LEAVE_ENTRY, IMPORT_EMP_LEAVE_ENTRY and LEAVE_ENCASHMENT, and Oracle
+    ''' handles only LEAVE_ENTRY.
     ''' </summary>
     Public Function GetExistDt(ByVal id As Integer, ByVal Emp_id As Integer, ByVal ColumnNm As String, ByVal dtFrom As Date, ByVal dtTo As Date, Optional ByVal strDbType As String = "SQL", Optional ByVal leave_id As Integer = 0) As DataSet
 
@@ -224,7 +227,7 @@ Partial Public Class DalCommonMaster
             ElseIf strDbType.Trim.ToUpper = "ACCESS" Then
                 strFromAcc = dtFrom.Year.ToString & "-" & dtFrom.Month.ToString & "-" & dtFrom.Day.ToString
                 strToAcc = dtTo.Year.ToString & "-" & dtTo.Month.ToString & "-" & dtTo.Day.ToString
-                If strMasterTag.ToUpper = "LEAVE_ENTRY" Or strMasterTag.ToUpper = "IMPORT_EMP_LEAVE_ENTRY" Then
+                If strMasterTag.ToUpper = "LEAVE_ENTRY" Or strMasterTag.ToUpper = "IMPORT_EMP_LEAVE_ENTRY" Or strMasterTag.ToUpper = "LEAVE_ENCASHMENT" Then
                     If ColumnNm.ToUpper = "VALIDATE_FROM" Then
                         SQL = "select employee_id from emp_leave_entry where id <> @id " & _
                               "and Employee_id=@Emp_id and (@strFrom>=leave_from and @strFrom<=leave_till)"
@@ -246,10 +249,18 @@ Partial Public Class DalCommonMaster
                     End If
                     'Setting command and parameters for SQL
                     InitializeCommand(strDbType)
-                    AddParameter("@id", OleDb.OleDbType.Integer, 32, id)
+                    If ColumnNm.ToUpper <> "ATT_MONTH" Then
+                        AddParameter("@id", OleDb.OleDbType.Integer, 32, id)
+                    End If
                     AddParameter("@Emp_id", OleDb.OleDbType.Integer, 32, Emp_id)
-                    AddParameter("@strFrom", OleDb.OleDbType.Char, 10, strFromAcc)
-                    AddParameter("@strTo", OleDb.OleDbType.Char, 10, strToAcc)
+                    If ColumnNm.ToUpper <> "VALIDATE_TILL" Then
+                        AddParameter("@strFrom", OleDb.OleDbType.Char, 10, strFromAcc)
+                    End If
+                    If ColumnNm.ToUpper = "VALIDATE_ENCASH" Then
+                        AddParameter("@leave_id", OleDb.OleDbType.Integer, 32, leave_id)
+                    Else
+                        AddParameter("@strTo", OleDb.OleDbType.Char, 10, strToAcc)
+                    End If
                 End If
             Else
                 ' Oracle gets day-month-year order, unpadded.
@@ -258,10 +269,10 @@ Partial Public Class DalCommonMaster
                 If strMasterTag.ToUpper = "LEAVE_ENTRY" Then
                     If ColumnNm.ToUpper = "VALIDATE_FROM" Then
                         SQL = "select employee_id from emp_leave_entry where id <> :id " & _
-                              "and Employee_id=:Emp_id and (:strFrom>=leave_from and :strFrom<=leave_till)"
+                              "and Employee_id=:Emp_id and (:strFrom between leave_from and leave_till)"
                     ElseIf ColumnNm.ToUpper = "VALIDATE_TILL" Then
                         SQL = "select employee_id from emp_leave_entry where id <> :id " & _
-                              "and Employee_id=:Emp_id and (:strTo>=leave_from and :strTo<=leave_till)"
+                              "and Employee_id=:Emp_id and (:strTo between leave_from and leave_till)"
                     ElseIf ColumnNm.ToUpper = "VALIDATE_WO_HO" Then
                         SQL = "sp_Get_WO_Holiday"
                     Else
@@ -274,8 +285,12 @@ Partial Public Class DalCommonMaster
                         AddParameter(":Id", OracleDbType.Int32, 32, id, ParameterDirection.Input)
                     End If
                     AddParameter(":Emp_id", OracleDbType.Int32, 32, Emp_id, ParameterDirection.Input)
-                    AddParameter(":strFrom", OracleDbType.Date, 16, strFromOra, ParameterDirection.Input)
-                    AddParameter(":strTo", OracleDbType.Date, 16, strToOra, ParameterDirection.Input)
+                    If ColumnNm.ToUpper <> "VALIDATE_TILL" Then
+                        AddParameter(":strFrom", OracleDbType.Date, 16, strFromOra, ParameterDirection.Input)
+                    End If
+                    If ColumnNm.ToUpper <> "VALIDATE_FROM" Then
+                        AddParameter(":strTo", OracleDbType.Date, 16, strToOra, ParameterDirection.Input)
+                    End If
 
                     If ColumnNm.ToUpper = "VALIDATE_WO_HO" Then
                         ' The procedure returns its rows through this output cursor, so it must
