@@ -1041,9 +1041,9 @@ Partial Public Class DalCommonMaster
                     Call AddParameter("@is_handicap", SqlDbType.Bit, 1, Master.Tables("Master_info").Rows(0)("is_handicap"))
                     Call AddParameter("@handicap_type", SqlDbType.NVarChar, 50, Master.Tables("Master_info").Rows(0)("handicap_type"))
                     Call AddParameter("@is_intl_wrkr", SqlDbType.Bit, 1, Master.Tables("Master_info").Rows(0)("is_intl_wrkr"))
-                    ' The row value must be a byte array. The declared size of 8060 bytes is the
-                    ' limit this parameter is declared with.
-                    Call AddParameter("@doc_image", SqlDbType.VarBinary, 8060, Master.Tables("Master_info").Rows(0)("doc_image"))
+                    ' The row value must be a byte array. The declared size of -1 sends the
+                    ' whole array, whatever its length.
+                    Call AddParameter("@doc_image", SqlDbType.VarBinary, -1, Master.Tables("Master_info").Rows(0)("doc_image"))
                 ElseIf strMasterTag.ToUpper = "FIN_YEAR" Then
                     ' assessment_year is stored as text alongside the DateTime start and end
                     ' dates.
