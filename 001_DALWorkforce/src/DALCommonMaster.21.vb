@@ -87,9 +87,10 @@ Partial Public Class DalCommonMaster
                 Me.InitializeCommand(strDbType)
                 Me.AddParameter("@strTag_Type", SqlDbType.VarChar, 20, strTag_Type)
             Else
-                Me.SQL = "exec [sp_GetImageAll] :strTag_Type"
+                Me.SQL = "sp_GetImageAll"
                 Me.InitializeCommand(strDbType)
                 Me.AddParameter(":strTag_Type", OracleDbType.Varchar2, 20, strTag_Type, ParameterDirection.Input)
+                Me.AddParameter("strCur", OracleDbType.RefCursor, ParameterDirection.Output)
             End If
             Me.FillDataSet(_ds, "Image", strDbType)
             Return _ds
@@ -296,7 +297,18 @@ Partial Public Class DalCommonMaster
                     strMasterTag.ToUpper = "REPORTCONFIGTRA" Or _
                     strMasterTag.ToUpper = "REPORTGROUPEMP" Or _
                     strMasterTag.ToUpper = "EMPMST" Or _
-                    strMasterTag.ToUpper = "APPROVER" Then
+                    strMasterTag.ToUpper = "APPROVER" Or _
+                    strMasterTag.ToUpper = "BANKMST" Or _
+                    strMasterTag.ToUpper = "RELATIONSHIP" Or _
+                    strMasterTag.ToUpper = "LOANTYPE" Or _
+                    strMasterTag.ToUpper = "OTMST" Or _
+                    strMasterTag.ToUpper = "BONUS" Or _
+                    strMasterTag.ToUpper = "PAYGRPMST" Or _
+                    strMasterTag.ToUpper = "REIMBURSE" Or _
+                    strMasterTag.ToUpper = "SLABMST" Or _
+                    strMasterTag.ToUpper = "D" Or _
+                    strMasterTag.ToUpper = "E" Or _
+                    strMasterTag.ToUpper = "CALC_MONTH" Then
                     Me.SQL = "SP_Validate_AllMaster"
                     Me.InitializeCommand(strDbType)
                     Me.AddParameter(":strMasterTag", OracleDbType.Varchar2, 8000, strMasterTag, ParameterDirection.Input)
