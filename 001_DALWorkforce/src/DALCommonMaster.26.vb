@@ -140,11 +140,10 @@ Partial Public Class DalCommonMaster : Inherits DALBase
 
                 strEmployeeCode = dr(1).ToString
                 strLeaveType = dr(2).ToString
-                ' Only the first 10 characters are kept, which drops any time part that follows
-                ' the date. A cell shorter than 10 characters throws here, and the outer Catch
-                ' then ends the whole run with False.
-                strStartdate = dr(3).ToString.Substring(0, 10)
-                strEndDate = dr(4).ToString.Substring(0, 10)
+                ' Only the text before the first space is kept, which drops any time part that
+                ' follows the date.
+                strStartdate = dr(3).ToString.Trim.Split(" "c)(0)
+                strEndDate = dr(4).ToString.Trim.Split(" "c)(0)
                 strDurationType = dr(5).ToString
                 strApprovedBy = dr(6).ToString
                 strComments = dr(7).ToString
@@ -418,7 +417,7 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                     End If
 
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
                 'Validation.
@@ -458,9 +457,18 @@ Partial Public Class DalCommonMaster : Inherits DALBase
             ' br is False if any row failed any check.
             Return br
         Catch ex As Exception
-            ' Any exception here, including the Substring and lookup failures above, aborts the
+            ' Any exception here, including the lookup failures above, aborts the
             ' remaining rows and returns False with the message.
             pErrorMessage = ex.Message
+            If pstrDatabaseType IsNot Nothing Then
+                If pstrDatabaseType.Trim.ToUpper = "SQL" Then
+                    Connection.Close()
+                ElseIf pstrDatabaseType.Trim.ToUpper = "ACCESS" Then
+                    AccessConnection.Close()
+                Else
+                    OraConnection.Close()
+                End If
+            End If
             Return False
         End Try
     End Function
