@@ -47,6 +47,8 @@ Partial Public Class DalCommonMaster : Inherits DALBase
         Dim arrDateFormatsFrom() As String = {"dd/MM/yyyy", "d/M/yyyy", "dd-MM-yyyy"}
 
         Dim CheckDBType As String
+        Dim blnAllSaved As Boolean = True
+        Try
         If pstrDatabaseType.Trim.ToUpper = "SQL" Then
             sqlCmd = New SqlCommand
             Connection.Open()
@@ -100,7 +102,7 @@ Partial Public Class DalCommonMaster : Inherits DALBase
             str_Taken = Nothing
             dec_Taken = 0
             str_is_approved = Nothing
-            int_Approval_id = 0
+            int_Approval_id = -1
             str_reason = Nothing
             str_remarks = Nothing
             str_emp_code = Nothing
@@ -112,10 +114,9 @@ Partial Public Class DalCommonMaster : Inherits DALBase
             str_emp_code = objDbRow(1).ToString
             str_leaves_type = objDbRow(2).ToString
             ' Keeps only the first ten characters, the "dd/MM/yyyy" part, and drops any time part
-            ' in the cell's text. A cell shorter than ten characters throws here, outside any Try,
-            ' and that ends the whole import.
-            str_leave_date_from = objDbRow(3).ToString.Substring(0, 10)
-            str_leave_date_till = objDbRow(4).ToString.Substring(0, 10)
+            ' in the cell's text. A cell shorter than ten characters is kept whole.
+            str_leave_date_from = Microsoft.VisualBasic.Left(objDbRow(3).ToString, 10)
+            str_leave_date_till = Microsoft.VisualBasic.Left(objDbRow(4).ToString, 10)
             str_status = objDbRow(5).ToString
             str_approval = objDbRow(6).ToString
             str_reason = objDbRow(7).ToString
@@ -177,6 +178,7 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                     End If
 
 
+                    If Not String.IsNullOrEmpty(str_approval.Trim) Then
                     ' get approval id
                     str_is_approved = "A"
                     sqlCmd.CommandText = "SELECT ID FROM EMP_COMMON_MASTER WHERE TAG_TYPE = 'LEAVE_APPROVAL' AND NAME = @s_Name "
@@ -184,6 +186,7 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                     ' The insert stores NULL only for -1, so a failed lookup here is stored as 0.
                     int_Approval_id = sqlCmd.ExecuteScalar
                     sqlCmd.Parameters.Clear()
+                    End If
 
 
                 ElseIf pstrDatabaseType.Trim.ToUpper = "ACCESS" Then
@@ -230,6 +233,9 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                 End If
 
             Catch ex As Exception
+                Blnstatus = False
+                blnAllSaved = False
+                pErrorMessage = ex.Message
                 If sqlCmd IsNot Nothing Then sqlCmd.Parameters.Clear()
                 If AccessCmd IsNot Nothing Then AccessCmd.Parameters.Clear()
             End Try
@@ -264,9 +270,10 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                         sqlCmd.CommandText = strSql
                         sqlCmd.ExecuteNonQuery()
                         sqlCmd.Parameters.Clear()
+                        intEmp_Leave_Entry = intEmp_Leave_Entry + 1
 
                         ' deduct this leave number from balance
-                        strSql = "UPDATE EMP_LEAVE SET balance = balance - " & dec_Taken & _
+                        strSql = "UPDATE EMP_LEAVE SET balance = balance - " & dec_Taken.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                                                             "  WHERE EMPLOYEE_ID = " & intEmp_Id & _
                                                             "  AND  LEAVE_GROUP = " & intGroup_Id & _
                                                             " AND LEAVE_ID = " & int_Leave_type & " "
@@ -298,9 +305,10 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                         AccessCmd.CommandText = strSql
                         AccessCmd.ExecuteNonQuery()
                         AccessCmd.Parameters.Clear()
+                        intEmp_Leave_Entry = intEmp_Leave_Entry + 1
 
                         ' deduct this leave number from balance
-                        strSql = "UPDATE EMP_LEAVE SET balance = balance - " & dec_Taken & _
+                        strSql = "UPDATE EMP_LEAVE SET balance = balance - " & dec_Taken.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                                                             "  WHERE EMPLOYEE_ID = " & intEmp_Id & _
                                                             "  AND  LEAVE_GROUP = " & intGroup_Id & _
                                                             " AND LEAVE_ID = " & int_Leave_type & " "
@@ -312,18 +320,20 @@ Partial Public Class DalCommonMaster : Inherits DALBase
 
                         OraCmd.CommandText = strSql
                         OraCmd.ExecuteNonQuery()
+                        intEmp_Leave_Entry = intEmp_Leave_Entry + 1
 
                     End If
-                    ' The counter advances only when both the insert and the balance update
-                    ' succeed.
-                    intEmp_Leave_Entry = intEmp_Leave_Entry + 1
+                    ' The counter advances in each branch right after a successful insert.
 
                 Catch ex As Exception
                     Console.WriteLine(ex.Message)
+                    blnAllSaved = False
+                    pErrorMessage = ex.Message
                 End Try
             End If
         Next
 
+        Finally
         If pstrDatabaseType.Trim.ToUpper = "SQL" Then
             Connection.Close()
         ElseIf pstrDatabaseType.Trim.ToUpper = "ACCESS" Then
@@ -333,10 +343,11 @@ Partial Public Class DalCommonMaster : Inherits DALBase
 
             OraConnection.Close()
         End If
+        End Try
 
-        ' Always returns True. Row failures are only written to the console, and pErrorMessage and
-        ' dt_IncorrectRecords are not assigned here.
-        Return True
+        ' Returns False when any row is not saved; pErrorMessage then holds the last error.
+        ' dt_IncorrectRecords is not assigned here.
+        Return blnAllSaved
 
     End Function
 
@@ -566,13 +577,18 @@ Partial Public Class DalCommonMaster : Inherits DALBase
             Dim Reader As SqlDataReader = command.ExecuteReader
             dt.Load(Reader)
 
-            ' With no ColumnMappings, SqlBulkCopy matches columns by position, so the column order
-            ' of the select above must line up with the destination table's column order. The rows
-            ' go to the class Connection, not to sqlConn.
+            ' ColumnMappings below match each selected column to the destination column of the
+            ' same name, so column order does not matter. The rows go to the class Connection, not
+            ' to sqlConn.
             Connection.Close()
             Using bulkCopy As SqlBulkCopy = New SqlBulkCopy(Connection)
                 Connection.Open()
                 bulkCopy.DestinationTableName = strtablename
+                For Each col As DataColumn In dt.Columns
+                    For Each destRow As DataRow In DT6.Rows
+                        If destRow("name").ToString.ToUpper = col.ColumnName.ToUpper Then bulkCopy.ColumnMappings.Add(col.ColumnName, destRow("name").ToString)
+                    Next
+                Next
                 ' 3600 seconds, one hour.
                 bulkCopy.BulkCopyTimeout = 3600
                 Try
@@ -582,10 +598,14 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                     Connection.Close()
                     Return (True)
                 Catch ex As Exception
+                    Connection.Close()
+                    sourceConnection.Close()
                     Return (False)
                 End Try
             End Using
         Catch ex As Exception
+            Connection.Close()
+            sourceConnection.Close()
             Return (False)
         End Try
     End Function
