@@ -145,7 +145,6 @@ Partial Public Class DalCommonMaster
                 ' Compoff_alwd is always stored as "No" for a new employee. Any value in the row's
                 ' Compoff_alwd column is never read here.
                 AddParameter("@Compoff_alwd", OleDb.OleDbType.Char, 3, "No")
-                AddParameter("@deleted", OleDb.OleDbType.Integer, 1, Master.Tables("Master_info").Rows(0).Item("deleted"))
 
                 AddParameter("@probation_month", OleDb.OleDbType.Integer, 32, Master.Tables("Master_info").Rows(0).Item("probation_month"))
                 AddParameter("@aadhar_no", OleDb.OleDbType.Char, 100, Master.Tables("Master_info").Rows(0).Item("aadhar_no"))
