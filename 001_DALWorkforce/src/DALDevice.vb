@@ -128,6 +128,8 @@ Partial Public Class DALDevice : Inherits DALBase
 
                 Call AddParameter(":server_ip", OracleDbType.NVarchar2, 30, Device.Tables("Device").Rows(0)("server_ip"), ParameterDirection.Input)
                 Call AddParameter(":UniqueId", OracleDbType.NVarchar2, 50, Device.Tables("Device").Rows(0)("UniqueId"), ParameterDirection.Input)
+                Call AddParameter(":dev_sno", OracleDbType.NVarchar2, 50, Device.Tables("Device").Rows(0)("dev_sno"), ParameterDirection.Input)
+                Call AddParameter(":dev_for", OracleDbType.NVarchar2, 50, Device.Tables("Device").Rows(0)("dev_for"), ParameterDirection.Input)
                 Call AddParameter(":Brand", OracleDbType.NVarchar2, 100, Device.Tables("Device").Rows(0)("Brand"), ParameterDirection.Input)
                 Call AddParameter(":BIndex", OracleDbType.Int32, 32, Device.Tables("Device").Rows(0)("BIndex"), ParameterDirection.Input)
                 Call AddParameter(":IsCloud", OracleDbType.Int32, 32, Device.Tables("Device").Rows(0)("IsCloud"), ParameterDirection.Input)
