@@ -15,7 +15,7 @@ Partial Module DalModuleFunction
         Dim conn As New OleDbConnection(connectionString)
         Try
             Dim cmd As New OleDbCommand
-            Dim tran As OleDbTransaction
+            Dim tran As OleDbTransaction = Nothing
             Try
                 conn.Open()
                 tran = conn.BeginTransaction()
@@ -220,6 +220,7 @@ Partial Module DalModuleFunction
                 cmd.ExecuteNonQuery()
 
                 cmd.CommandText = "drop table tmpImport"
+                cmd.ExecuteNonQuery()
 
                 ' The default-filling updates below have no filter on the imported rows. Any
                 ' existing employee with the same blank field is filled as well.
@@ -568,7 +569,10 @@ Partial Module DalModuleFunction
                 tran.Commit()
                 result = result
             Catch ex As Exception
-                tran.Rollback()
+                If tran IsNot Nothing Then
+                    tran.Rollback()
+                End If
+                Throw
             End Try
         Finally
             ' Disposing the connection also ends any transaction that is still open.
