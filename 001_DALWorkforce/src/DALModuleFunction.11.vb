@@ -71,9 +71,10 @@ Partial Module DalModuleFunction
                 InitializeDataAdapter(Com, "ACCESS")
                 AccessDataAdapter.Fill(Ds, "ReportGroupTra")
             Catch ex As Exception
-                ' After a failure the DataSet comes back empty or partly filled, and the caller
-                ' gets no error.
+                ' After a failure the transaction is rolled back and the error is passed on to
+                ' the caller.
                 If Tran IsNot Nothing Then Tran.Rollback()
+                Throw
             End Try
         End Using
         Return Ds
@@ -143,10 +144,14 @@ Partial Module DalModuleFunction
                 ' A date in month 3 gives months 3 to 12 and nothing for months 1 and 2.
                 Startdate = New Date(dtApplyFrom.Year, dtApplyFrom.Month, 1)
                 enddate = New Date(dtApplyFrom.Year, 12, 31)
-                ' The group's existing rows are removed first so the inserts below fully replace
-                ' them. The rollback in the handler restores them if a later step fails.
-                Com.CommandText = "delete  from ReportGroupEmpTra where report_groupid =" & intReportGroupID.ToString & " "
+                ' The group's rows from the first of the apply-from month on, its yearly row for
+                ' that year and its 01/01/1900 calendar row are removed first so the inserts below
+                ' replace them; earlier periods stay. The rollback in the handler restores them if
+                ' a later step fails.
+                Com.CommandText = "delete  from ReportGroupEmpTra where report_groupid =" & intReportGroupID.ToString & " and (fromdate >= @Startdate or year(fromdate)=1900 or (tag='yearly' and year(fromdate)=year(@Startdate)))"
+                Com.Parameters.Add("@Startdate", OleDbType.Date).Value = Startdate
                 Com.ExecuteNonQuery()
+                Com.Parameters.Clear()
 
                 TmpCaltable = Create_RandomTableName()
                 If TableExist(TmpCaltable, Con) = True Then
@@ -211,9 +216,9 @@ Partial Module DalModuleFunction
                     Com.ExecuteNonQuery()
                 End If
 
-                ' The yearly period comes from the current system year through date(), not from
-                ' the apply-from year. This select has no FROM clause and yields one row.
-                Com.CommandText = "select DateSerial(Year(date()), 01, 01) as fromdate,DateSerial(Year(date()), 12, 31) as todate  into " & TmpYearTable & ""
+                ' The yearly period is the apply-from year, the one year of the calendar, and
+                ' yields one row.
+                Com.CommandText = "select distinct DateSerial(Year(cal_date), 01, 01) as fromdate,DateSerial(Year(cal_date), 12, 31) as todate  into " & TmpYearTable & " from " & TmpCaltable & " where year(cal_date)>1900"
                 Com.ExecuteNonQuery()
                 Com.CommandText = "insert into ReportGroupEmpTra select " & intReportGroupID.ToString & " as report_groupid,b.emp_id as emp_id ,a.fromdate,a.todate,'yearly' as tag,0 as status  from " & TmpYearTable & " a," & TmpTable & " b "
                 Com.ExecuteNonQuery()
@@ -240,9 +245,8 @@ Partial Module DalModuleFunction
                 Tran.Commit()
             Catch ex As Exception
                 If Tran IsNot Nothing Then Tran.Rollback()
-                ' The error is only shown in a message box and is not rethrown, so the caller
-                ' carries on after a failed rebuild.
-                MsgBox(ex.Message)
+                ' The error is passed on to the caller, which shows it.
+                Throw
             End Try
         End Using
 
