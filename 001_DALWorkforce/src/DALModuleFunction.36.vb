@@ -42,11 +42,10 @@ Partial Module DalModuleFunction
                     MyAccessCommand.Connection = MyAccessConnection
                     MyAccessCommand.Transaction = Transaction
 
-                    ' Together with the three Add calls above, this moves the bound one day plus
-                    ' 23:59:59 past the given end day. An end day D at midnight becomes D+1
-                    ' 23:59:59, so the first query also admits punches from D+1. Every later use
-                    ' of @dt_End, including the month checks, reads this shifted value.
-                    dt_End = dt_End.AddDays(1)
+                    ' The three Add calls above move the bound to 23:59:59 on the given end day.
+                    ' An end day D at midnight becomes D 23:59:59, so the first query admits
+                    ' punches up to the end of D. Every later use of @dt_End, including the
+                    ' month checks, reads this value.
                     ' OleDb binds parameters by position, not by name, so @dt_Start must be added
                     ' before @dt_End. The same command, with these two parameters, is reused for
                     ' the later queries.
@@ -156,7 +155,7 @@ Partial Module DalModuleFunction
                     ' keeps the text.
                     MyAccessCommand.CommandText = "select distinct a.employee_code as [Employee Code], a.card_no as  [Card No], trim(a.employee_fname) & ' ' & trim(iif(isnull(a.employee_lname),'',a.employee_lname)) as [Employee Name],f.name as [Branch], g.name as [Department], h.name as [Designation],a.machine_no as [Machine No],a.employee_id,i.company_nm as [Company Name]," & _
                                            "b.att_punchrecdate,cdate(b.indate) as Punch_Date,iif(isnull(b.punch_tag),'',b.punch_tag) as punch_from,iif(isnull(c.dev_sortname),'',c.dev_sortname) as aprved_tag,iif(isnull(b.dev_id),'',b.dev_id) as remarks,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag into " & strtable & " from ((((((employees a inner join branch_master f on a.branch_id=f.id) inner join emp_common_master g on" & _
-                                           " (a.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on (a.comp_id=i.id)) inner join " & punch_tblname & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1))))) inner join device_info c on b.dev_id=c.dev_code)"
+                                           " (a.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on (a.comp_id=i.id)) inner join " & punch_tblname & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0))))) inner join device_info c on b.dev_id=c.dev_code)"
                     MyAccessCommand.ExecuteNonQuery()
 
                     ' The four branches cover device code set or blank and punch tag set or blank.
@@ -166,11 +165,11 @@ Partial Module DalModuleFunction
                         ' Numeric employee codes are left-padded with zeros to 49 characters so
                         ' they sort as numbers. For example, "7" sorts before "12". Non-numeric
                         ' codes sort as trimmed text.
-                        MyAccessCommand.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strtable & " where employee_id > 0  and dev_id = '" & strDevice_Code.Replace("'", "''") & "' and punch_tag=" & CLng(strPunchTag) & " order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
+                        MyAccessCommand.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strtable & " where employee_id > 0  and remarks = '" & strDevice_Code.Replace("'", "''") & "' and punch_tag=" & CLng(strPunchTag) & " order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
                     ElseIf strDevice_Code.Trim.Length = 0 And strPunchTag.Trim.Length > 0 Then
                         MyAccessCommand.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strtable & " where employee_id > 0 " & " and punch_tag=" & CLng(strPunchTag) & " order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
                     ElseIf strDevice_Code.Trim.Length > 0 And strPunchTag.Trim.Length = 0 Then
-                        MyAccessCommand.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strtable & " where employee_id > 0  and dev_id = '" & strDevice_Code.Replace("'", "''") & "' order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
+                        MyAccessCommand.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strtable & " where employee_id > 0  and remarks = '" & strDevice_Code.Replace("'", "''") & "' order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
                     Else
                         MyAccessCommand.CommandText = "select *,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])) as Row_num from " & strtable & " where employee_id > 0  order by Punch_Date,iif(isnumeric(trim([employee code]))=True, right(String(49,'0') & [Employee Code],49),trim([employee code])),att_punchrecdate"
                     End If
@@ -179,12 +178,13 @@ Partial Module DalModuleFunction
                     InitializeDataAdapter(MyAccessCommand, "ACCESS")
                     AccessDataAdapter.Fill(mydstAccess, "Present_Absent")
                 Catch MyEx As Exception
-                    Transaction.Rollback()
+                    If Transaction IsNot Nothing Then Transaction.Rollback()
+                    Transaction = Nothing
                     MsgBox(MyEx.Message)
                 Finally
-                    ' The transaction is never committed. This rollback runs on every path, so
-                    ' nothing done through the transaction is kept.
-                    Transaction.Rollback()
+                    ' The transaction is never committed. A rollback runs on every path, here or
+                    ' in the Catch above, so nothing done through the transaction is kept.
+                    If Transaction IsNot Nothing Then Transaction.Rollback()
                     ' The caller's employee-id table named by strEmpId is dropped here on every
                     ' path, so it cannot be reused after this call.
                     Drop_Table(connectionString, strEmpId)
@@ -233,7 +233,6 @@ Partial Module DalModuleFunction
                     MyAccessCommand.Connection = MyAccessConnection
                     MyAccessCommand.Transaction = Transaction
 
-                    dt_End = dt_End.AddDays(1)
                     MyAccessCommand.Parameters.Add("@dt_Start", OleDbType.Date, 16).Value = dt_Start
                     MyAccessCommand.Parameters.Add("@dt_End", OleDbType.Date, 16).Value = dt_End
 
@@ -309,8 +308,8 @@ Partial Module DalModuleFunction
                     ' gives Updated, D gives Device, and anything else gives an empty string.
                     MyAccessCommand.CommandText = "select distinct a.employee_code as [Employee Code], a.card_no as  [Card No], trim(a.employee_fname) & ' ' & trim(iif(isnull(a.employee_lname),'',a.employee_lname)) as [Employee Name],f.name as [Branch], g.name as [Department], h.name as [Designation],a.machine_no as [Machine No],a.employee_id,i.company_nm as [Company Name]," & _
                                            "b.att_punchrecdate,cdate(b.indate) as Punch_Date,iif(isnull(b.punch_tag),'',b.punch_tag) as punch_from,Switch(iif(isnull(b.aprved_tag),'',b.aprved_tag)='A' ,'Added'," & _
-                                           " iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'U' ,'Updated', iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'D', 'Device',True, '')  as aprved_tag,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag into " & strtable & " from (((((employees a inner join branch_master f on a.branch_id=f.id) inner join emp_common_master g on" & _
-                                           " (a.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on (a.comp_id=i.id)) inner join " & punch_tblname & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1)))))"
+                                           " iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'U' ,'Updated', iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'D', 'Device',True, '')  as aprved_tag,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag,b.dev_id into " & strtable & " from (((((employees a inner join branch_master f on a.branch_id=f.id) inner join emp_common_master g on" & _
+                                           " (a.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on (a.comp_id=i.id)) inner join " & punch_tblname & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0)))))"
 
                     MyAccessCommand.ExecuteNonQuery()
 
@@ -328,10 +327,11 @@ Partial Module DalModuleFunction
                     InitializeDataAdapter(MyAccessCommand, "ACCESS")
                     AccessDataAdapter.Fill(mydstAccess, "Present_Absent")
                 Catch MyEx As Exception
-                    Transaction.Rollback()
+                    If Transaction IsNot Nothing Then Transaction.Rollback()
+                    Transaction = Nothing
                     MsgBox(MyEx.Message)
                 Finally
-                    Transaction.Rollback()
+                    If Transaction IsNot Nothing Then Transaction.Rollback()
                     Drop_Table(connectionString, strEmpId)
                 End Try
             End Using
