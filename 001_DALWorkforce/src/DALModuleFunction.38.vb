@@ -158,9 +158,9 @@ Partial Module DalModuleFunction
                     Month_Calender(connection, cmd, dt_Start, dt_End, strTblName2, "Days", "Y")
                     strEmptyPunchTble = Create_RandomTableName() & "_default_Shift"
                     ' Builds fallback night windows from each employee's own shift_id, one per day
-                    ' in the Days table (cross join). Here the rule 17 hours widen both ends.
+                    ' in the Days table (cross join), widened by the rule 17 and rule 18 hours.
                     cmd.CommandText = "select * into " & strEmptyPunchTble & "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') &' '& format([D.shift_start],'Short Time'))  as InTime, " & _
-                        "dateadd('h',D.time_value,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' '& format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id  from (select  d.time_value as time_value,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from ((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N'))" & _
+                        "dateadd('h',D.time_valueN,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' '& format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id  from (select  d.time_value as time_value,e.time_value as time_valueN,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from ((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N'))" & _
                         " inner join  category_master_tra d on (d.id=b.category_id and d.rule_id =17))  inner join category_master_tra e on (e.id=b.category_id and e.rule_id =18)) where b.employee_id in (select * from " & strEmpId & ") ) as D," & strTblName2 & "  a order by  D.employee_id,a.days ) as res"
                     cmd.ExecuteNonQuery()
                     ' Only punches still without a shift (0 or null) take a fallback window.
@@ -272,14 +272,14 @@ Partial Module DalModuleFunction
                        " trim(a.employee_fname) &' '& trim(iif(isnull(a.employee_lname),'',a.employee_lname)) as [Employee Name],f.name as [Branch], g.name as [Department], h.name as [Designation],iif(isnull(a.machine_no),'',a.machine_no) as [Machine No],a.employee_id," & _
                        "i.company_nm as [Company Name],j.name as Grade,b.dev_id as dev_id,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag  into " & strMainQuery & " from (((((((((employees a inner join branch_master f on a.branch_id=f.id) inner join emp_common_master g on (a.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on (a.comp_id=i.id))" & _
                        " inner join emp_common_master j on (a.grade_id=j.id and j.tag_type='grade')) inner join " & strTblName1 & " b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and " & _
-                       " (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1))))) inner join " & strTblName2 & " c on (b.emp_id=c.emp_id and c.total_minute=0)) inner join " & strtempTableName & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End)))" & _
+                       " (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0))))) inner join " & strTblName2 & " c on (b.emp_id=c.emp_id and c.total_minute=0)) inner join " & strtempTableName & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End)))" & _
                        " where b.att_punchrecdate=d.att_punchrecdate and c.indate=d.indate"
                     ElseIf intRepType = 0 Then
                         cmd.CommandText = "select distinct cdate(d.indate) as Punch_Date, a.employee_code as [Employee Code], a.card_no as [Card No], " & _
                        " trim(a.employee_fname) &' '& trim(iif(isnull(a.employee_lname),'',a.employee_lname)) as [Employee Name],f.name as [Branch], g.name as [Department], h.name as [Designation],iif(isnull(a.machine_no),'',a.machine_no) as [Machine No],a.employee_id," & _
                        "i.company_nm as [Company Name],j.name as Grade,b.dev_id as dev_id,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag  into " & strMainQuery & " from ((((((((employees a inner join branch_master f on a.branch_id=f.id) inner join emp_common_master g on (a.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on (a.comp_id=i.id))" & _
                        " inner join emp_common_master j on (a.grade_id=j.id and j.tag_type='grade')) inner join " & strTblName1 & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and " & _
-                       " (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1))))) inner join " & strtempTableName & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End)))" & _
+                       " (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0))))) inner join " & strtempTableName & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End)))" & _
                        " where b.att_punchrecdate=d.att_punchrecdate"
                     ElseIf intRepType = 2 Then
                         cmd.CommandText = "delete from " & strTblName2 & " as a where indate in (select indate from " & strTblName2 & " where emp_id=a.emp_id and indate=a.indate and total_minute=0)"
@@ -288,7 +288,7 @@ Partial Module DalModuleFunction
                        " trim(a.employee_fname) &' '& trim(iif(isnull(a.employee_lname),'',a.employee_lname)) as [Employee Name],f.name as [Branch], g.name as [Department], h.name as [Designation],iif(isnull(a.machine_no),'',a.machine_no) as [Machine No],a.employee_id," & _
                        "i.company_nm as [Company Name],j.name as Grade,b.dev_id as dev_id,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag  into " & strMainQuery & " from (((((((((employees a inner join branch_master f on a.branch_id=f.id) inner join emp_common_master g on (a.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on (a.comp_id=i.id))" & _
                        " inner join emp_common_master j on (a.grade_id=j.id and j.tag_type='grade')) inner join " & strTblName1 & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and " & _
-                       " (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1))))) inner join " & strTblName2 & "  c on (b.emp_id=c.emp_id)) inner join " & strtempTableName & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End)))" & _
+                       " (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0))))) inner join " & strTblName2 & "  c on (b.emp_id=c.emp_id)) inner join " & strtempTableName & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End)))" & _
                        " where b.att_punchrecdate=d.att_punchrecdate and c.indate=d.indate"
                     End If
                     cmd.ExecuteNonQuery()
@@ -321,7 +321,7 @@ Partial Module DalModuleFunction
                     ' The transaction is never committed. After this rollback its Connection is
                     ' Nothing, so Finally rolls back again only on the success path, once the
                     ' DataSet has been filled.
-                    AccessTrans.Rollback()
+                    If AccessTrans IsNot Nothing Then AccessTrans.Rollback()
                     MsgBox(ex.Message)
                 Finally
                     If AccessTrans IsNot Nothing AndAlso AccessTrans.Connection IsNot Nothing Then
