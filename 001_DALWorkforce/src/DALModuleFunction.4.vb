@@ -394,10 +394,10 @@ Partial Module DalModuleFunction
                     strEmpPunchdtl_D = Create_RandomTableName() & "_emppunchdtl_D"
                     ' Punches already claimed by an automatic night shift are left out before
                     ' looking for an automatic day or night match for each remaining date.
-                    cmd.CommandText = "select emp_id,indate,min(att_punchrecdate) as in_time into " & strEmpPunchdtl_D & " from " & strEmpPunchdtl & " where cdate(att_punchrecdate) not in (select cdate(in_time) from  " & strNightShift & ") group by emp_id,indate "
+                    cmd.CommandText = "select emp_id,indate,min(att_punchrecdate) as in_time into " & strEmpPunchdtl_D & " from " & strEmpPunchdtl & " where cdate(att_punchrecdate) not in (select cdate(in_time) from  " & strNightShift & " where " & strNightShift & ".emp_id=" & strEmpPunchdtl & ".emp_id) group by emp_id,indate "
                     cmd.ExecuteNonQuery()
                     strAutoDayShift = Create_RandomTableName() & "_auto_dayshift"
-                    cmd.CommandText = "select distinct b.emp_id,b.Indate,b.in_time,a.master_id,a.shift_status into " & strAutoDayShift & " from " & strAutoShift & " a inner join " & strEmpPunchdtl_D & " b on a.employee_id=b.emp_id and (cdate(b.in_time)>=cdate((format(b.in_time,'yyyy/MM/dd') &' '& format(a.time_from,'Short Time')) ) and cdate(b.in_time)<=cdate((format(b.in_time,'yyyy/MM/dd') &' '& format(a.time_till,'Short Time')) )) where cdate(b.in_time) not in (select cdate(in_time) from  " & strNightShift & " ) order by b.emp_id"
+                    cmd.CommandText = "select distinct b.emp_id,b.Indate,b.in_time,a.master_id,a.shift_status into " & strAutoDayShift & " from " & strAutoShift & " a inner join " & strEmpPunchdtl_D & " b on a.employee_id=b.emp_id and (cdate(b.in_time)>=cdate((format(b.in_time,'yyyy/MM/dd') &' '& format(a.time_from,'Short Time')) ) and cdate(b.in_time)<=cdate((format(b.in_time,'yyyy/MM/dd') &' '& format(a.time_till,'Short Time')) )) where cdate(b.in_time) not in (select cdate(in_time) from  " & strNightShift & " where " & strNightShift & ".emp_id=b.emp_id) order by b.emp_id"
                     cmd.ExecuteNonQuery()
                     ' Punches of an automatic night shift take the shift and its start date, so a
                     ' morning out-punch moves to the previous Indate.
