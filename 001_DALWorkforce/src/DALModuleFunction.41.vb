@@ -32,14 +32,15 @@ Partial Module DalModuleFunction
                 InitializeDataAdapter(command, "ACCESS")
                 AccessDataAdapter.Fill(dt_Att, "Attendance_info1")
 
-                command.CommandText = "select * from emp_leave_entry where id<>" & intTranId.ToString & " and employee_id = ? and leave_from>=cdate('" & dt_Start & "') and leave_from <= cdate('" & dt_Start & "') or leave_till>= cdate('" & dt_End & "') and leave_till <=cdate('" & dt_End & "') "
+                command.CommandText = "select * from emp_leave_entry where id<>" & intTranId.ToString & " and employee_id = ? and (leave_from <= cdate('" & dt_End & "') and leave_till >= cdate('" & dt_Start & "')) "
                 command.Parameters.Clear()
                 command.Parameters.AddWithValue("@employee_id", strEmpId.ToString)
                 InitializeDataAdapter(command, "ACCESS")
                 AccessDataAdapter.Fill(dt_Att, "Attendance_info2")
 
             Catch ex As Exception
-                Transc.Rollback()
+                If Transc IsNot Nothing Then Transc.Rollback()
+                Throw
             End Try
         End Using
         Return dt_Att
@@ -123,10 +124,15 @@ Partial Module DalModuleFunction
                 command.CommandText = "select m.* from (select distinct a.emp_id,b.employee_code,b.card_no,b.employee_fname +''+iif(isnull(b.employee_lname),'',b.employee_lname) as emp_name,c.name as depart,d.name as design,e.name as branch,f.name as category,format(g.holiday_date,'dd-mm-yyyy') as join_date,a.Result as status,iif(isnumeric(trim(b.employee_code))=True, right(String(49,'0') + b.employee_code,49),trim(b.employee_code)) as row_num from (((((" & strTabLast & " a inner join employees b on (a.emp_id=b.employee_id)) left join emp_common_master c on (b.department_id=c.id and c.tag_type='DEPARTMENT')) left join emp_common_master d on (b.designation_id=d.id and d.tag_type ='DESIGNATION')) left join branch_master e on (b.branch_id=e.id)) inner join category_master_tra f on (b.category_id=f.id)) left join holiday_master g on (a.HolidayId=g.id))m order by m.row_num;"
                 InitializeDataAdapter(command, "ACCESS")
                 AccessDataAdapter.Fill(dt_Att, "Attendance_info1")
+                For Each strDropTab As String In New String() {tempTable, strTabTemp3, strTabTemp, strTabTemp1, strTabTemp2, strTabLast, strEmpHoliday}
+                    command.CommandText = "drop table " & strDropTab
+                    command.ExecuteNonQuery()
+                Next
                 Transc.Commit()
                 Return dt_Att
             Catch ex As Exception
-                Transc.Rollback()
+                If Transc IsNot Nothing Then Transc.Rollback()
+                Throw
             End Try
         End Using
         Return dt_Att
@@ -159,7 +165,8 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(dt_Att, "Attendance_info1")
                 Return dt_Att
             Catch ex As Exception
-                Transc.Rollback()
+                If Transc IsNot Nothing Then Transc.Rollback()
+                Throw
             End Try
         End Using
         Return dt_Att
@@ -187,7 +194,7 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(dt_Att, "Attendance_info")
                 Return dt_Att
             Catch ex As Exception
-                Transc.Rollback()
+                If Transc IsNot Nothing Then Transc.Rollback()
             End Try
         End Using
         Return dt_Att
@@ -247,9 +254,9 @@ Partial Module DalModuleFunction
                 Return AccessDataTable
 
             Catch ex As Exception
-                MsgBox(ex.Message)
+                Throw
             Finally
-                Transc.Rollback()
+                If Transc IsNot Nothing Then Transc.Rollback()
                 Drop_Table(strConstring, Emp_TableNm)
             End Try
 
