@@ -101,7 +101,7 @@ Partial Module DalModuleFunction
                 'create table of leave deduction
                 dbAccess_sqlcmd.CommandText = "SELECT a.employee_id,a.leave_id,a.leave_status, dateadd('d',b.num,a.leave_from) as strdate,switch(leave_status ='full day',1,leave_status='half day',0.5,leave_status='3/4 day',0.75,true,0.25) as taken ,a.leave_from as FromDate, a.leave_till as ToDate into " _
         & strMyDateTable _
-        & " FROM (emp_leave_entry AS a  inner join " & strTempTBNum & " b on (b.num between 0 and datediff('d',a.leave_from,a.leave_till))) where a.leave_id<>1006 "
+        & " FROM ((emp_leave_entry AS a  inner join " & strTempTBNum & " b on (b.num between 0 and datediff('d',a.leave_from,a.leave_till))) inner join " & strMyEmpLeave & " e on a.leave_id=e.id) where a.leave_id<>1006 "
                 ' Each leave entry becomes one row per day, with offsets from 0 up to the day
                 ' count between leave_from and leave_till. A three-day leave therefore needs nums
                 ' 0, 1 and 2 in the number table, and any day past its largest value is lost. Any
@@ -132,7 +132,7 @@ Partial Module DalModuleFunction
                     ' Each day's taken value is replaced by what fn_WO_HO returns for that
                     ' employee and date. This is one UPDATE per day row, so the cost grows with
                     ' the total number of leave days.
-                    dbAccess_sqlcmd.CommandText = "update " & strMyDateTable & " set taken = " & fn_WO_HO(dbAccess_Conn, dbAccess_sqlcmd, _strEmployee, _strLeaveDate, _strLeaveTaken, "ACCESS").ToString & " where sno =" & _strLeaveSno.ToString & ""
+                    dbAccess_sqlcmd.CommandText = "update " & strMyDateTable & " set taken = " & Convert.ToString(fn_WO_HO(dbAccess_Conn, dbAccess_sqlcmd, _strEmployee, _strLeaveDate, _strLeaveTaken, "ACCESS"), System.Globalization.CultureInfo.InvariantCulture) & " where sno =" & _strLeaveSno.ToString & ""
                     dbAccess_sqlcmd.ExecuteNonQuery()
                 Next
 
@@ -268,7 +268,7 @@ Partial Module DalModuleFunction
                 'create table of leave deduction
                 dbAccess_sqlcmd.CommandText = "SELECT a.ID,a.employee_id,a.leave_id,a.leave_status, dateadd('d',b.num,a.leave_from) as strdate,switch(leave_status ='full day',1,leave_status='half day',0.5,leave_status='3/4 day',0.75,true,0.25) as taken ,a.leave_from as FromDate, a.leave_till as ToDate into " _
                                 & strMyDateTable _
-                                & " FROM ((emp_leave_entry AS a  inner join " & strTempTBNum & " b on (b.num between 0 and datediff('d',a.leave_from,a.leave_till)))) inner join " & QuoteTableName(Emp_TableNm) & " k on a.employee_id=k.emp_id where a.leave_id<>1006 "
+                                & " FROM ((emp_leave_entry AS a  inner join " & strTempTBNum & " b on (b.num between 0 and datediff('d',a.leave_from,a.leave_till))) inner join " & strMyEmpLeave & " e on a.leave_id=e.id) inner join " & QuoteTableName(Emp_TableNm) & " k on a.employee_id=k.emp_id where a.leave_id<>1006 "
                 ' Joining Emp_TableNm keeps only the listed employees. a.ID carries the source
                 ' entry's id so days can be regrouped per entry later.
                 dbAccess_sqlcmd.ExecuteNonQuery()
@@ -315,7 +315,7 @@ Partial Module DalModuleFunction
                     _strEmployee = Integer.Parse(CStr(oDataSet.Tables("LeaveTaken").Rows(ii).Item("employee_id")))
                     _strLeaveSno = Integer.Parse(CStr(oDataSet.Tables("LeaveTaken").Rows(ii).Item("sno")))
                     _strLeaveId = Integer.Parse(CStr(oDataSet.Tables("LeaveTaken").Rows(ii).Item("ID")))
-                    dbAccess_sqlcmd.CommandText = "update " & strMySummary & " set taken = " & fn_WO_HO(dbAccess_Conn, dbAccess_sqlcmd, _strEmployee, _strLeaveDate, _strLeaveTaken, "ACCESS").ToString & " where sno=" & _strLeaveSno.ToString & ""
+                    dbAccess_sqlcmd.CommandText = "update " & strMySummary & " set taken = " & Convert.ToString(fn_WO_HO(dbAccess_Conn, dbAccess_sqlcmd, _strEmployee, _strLeaveDate, _strLeaveTaken, "ACCESS"), System.Globalization.CultureInfo.InvariantCulture) & " where sno=" & _strLeaveSno.ToString & ""
                     dbAccess_sqlcmd.ExecuteNonQuery()
 
                 Next
@@ -340,12 +340,11 @@ Partial Module DalModuleFunction
                 dbAccess_sqlcmd.ExecuteNonQuery()
 
                 dbAccess_sqlcmd.CommandText = "SELECT a.ID,b.[Employee Code], b.[Card No], b.[Employee Name], b.Branch, b.[Father Name], b.Department,b.Designation,b.[Machine No],b.[Company Name], b.Category, b.[Birth Date], b.[Joining Date], b.[EMP Gender], " _
-                                    & "b.[Employment Type], b.[Left Date], b.is_active, b.comp_id, b.employee_id, b.Row_num ,sum(a.taken) as taken ,c.disp_name ,cc.leave_id,iif(isnull(cc.reason),'N/A',trim(cc.reason))as reason,cc.leave_status,cc.leave_from as FromDate,cc.leave_till as ToDate into " & strMyResult & " FROM  ((" & strMyView & " AS b INNER JOIN " & strMySummary & " AS a ON b.employee_id = a.employee_id )inner  join emp_common_master c on a.leave_id = c.id) inner join emp_leave_entry cc on ((cc.leave_from = a.LeaveDate or cc.leave_till = a.LeaveDate) and cc.employee_id = a.employee_id) group by b.[Employee Code], b.[Card No], b.[Employee Name], b.Branch, b.[Father Name], b.Department,b.Designation,b.[Machine No],b.[Company Name], b.Category, b.[Birth Date], b.[Joining Date], b.[EMP Gender], " _
+                                    & "b.[Employment Type], b.[Left Date], b.is_active, b.comp_id, b.employee_id, b.Row_num ,sum(a.taken) as taken ,c.disp_name ,cc.leave_id,iif(isnull(cc.reason),'N/A',trim(cc.reason))as reason,cc.leave_status,cc.leave_from as FromDate,cc.leave_till as ToDate into " & strMyResult & " FROM  ((" & strMyView & " AS b INNER JOIN " & strMySummary & " AS a ON b.employee_id = a.employee_id )inner  join emp_common_master c on a.leave_id = c.id) inner join emp_leave_entry cc on (cc.ID = a.ID and cc.employee_id = a.employee_id) group by b.[Employee Code], b.[Card No], b.[Employee Name], b.Branch, b.[Father Name], b.Department,b.Designation,b.[Machine No],b.[Company Name], b.Category, b.[Birth Date], b.[Joining Date], b.[EMP Gender], " _
                                     & "b.[Employment Type], b.[Left Date], b.is_active, b.comp_id, b.employee_id, b.Row_num ,a.employee_id,a.leave_id,c.disp_name,cc.leave_id,iif(isnull(cc.reason),'N/A',trim(cc.reason)),cc.leave_status,cc.leave_from ,cc.leave_till,a.ID,b.Row_num " _
                                   & "  order by a.employee_id,a.leave_id"
-                ' The join to emp_leave_entry matches a day equal to an entry's first or last day
-                ' for the same employee, not the entry's ID. So sum(a.taken) here covers only
-                ' those matched days, and the next update replaces it with MM.
+                ' The join to emp_leave_entry matches each day to its source entry by the entry's
+                ' ID for the same employee. The next update sets taken to MM.
                 dbAccess_sqlcmd.ExecuteNonQuery()
 
                 dbAccess_sqlcmd.CommandText = "update  " & strMyResult & " a inner join " & strMyValue & " b on (a.employee_id = b.employee_id and a.leave_id=b.leave_id and a.ID = b.ID) set a.taken = b.MM "
