@@ -104,8 +104,8 @@ Public Class DALUser : Inherits DALBase
 
                 InitializeCommand(strDbType)
                 AddParameter("@id", SqlDbType.Int, 32, User.Tables("User").Rows(0).Item("id"))
-                AddParameter("@login_name", SqlDbType.NVarChar, 50, User.Tables("User").Rows(0).Item("login_name"))
-                AddParameter("@user_password", SqlDbType.NVarChar, 50, User.Tables("User").Rows(0).Item("user_password"))
+                AddParameter("@login_name", SqlDbType.NVarChar, 100, User.Tables("User").Rows(0).Item("login_name"))
+                AddParameter("@user_password", SqlDbType.NVarChar, 100, User.Tables("User").Rows(0).Item("user_password"))
                 AddParameter("@login_type", SqlDbType.NVarChar, 50, User.Tables("User").Rows(0).Item("login_type"))
                 AddParameter("@permission_id", SqlDbType.Int, 32, User.Tables("User").Rows(0).Item("permission_id"))
                 AddParameter("@mobile_no", SqlDbType.NVarChar, 50, User.Tables("User").Rows(0).Item("mobile_no"))
@@ -134,8 +134,8 @@ Public Class DALUser : Inherits DALBase
                 SQL = "sp_Update_Login_info"
                 InitializeCommand(strDbType)
                 AddParameter(":id", OracleDbType.Int32, 32, User.Tables("User").Rows(0).Item("id"), ParameterDirection.Input)
-                AddParameter(":login_name", OracleDbType.NVarchar2, 50, User.Tables("User").Rows(0).Item("login_name"), ParameterDirection.Input)
-                AddParameter(":user_password", OracleDbType.NVarchar2, 50, User.Tables("User").Rows(0).Item("user_password"), ParameterDirection.Input)
+                AddParameter(":login_name", OracleDbType.NVarchar2, 100, User.Tables("User").Rows(0).Item("login_name"), ParameterDirection.Input)
+                AddParameter(":user_password", OracleDbType.NVarchar2, 100, User.Tables("User").Rows(0).Item("user_password"), ParameterDirection.Input)
                 AddParameter(":login_type", OracleDbType.NVarchar2, 50, User.Tables("User").Rows(0).Item("login_type"), ParameterDirection.Input)
                 AddParameter(":permission_id", OracleDbType.Int32, 32, User.Tables("User").Rows(0).Item("permission_id"), ParameterDirection.Input)
                 AddParameter(":mobile_no", OracleDbType.NVarchar2, 50, User.Tables("User").Rows(0).Item("mobile_no"), ParameterDirection.Input)
@@ -215,9 +215,9 @@ Public Class DALUser : Inherits DALBase
                 SQL = "Select User_Name as [User Name] from Login_info where User_Name=@UserName " & _
                   "Order by User_Name"
                 InitializeCommand(strDbType)
-                AddParameter("@User_Name", SqlDbType.NVarChar, 100, UserName)
+                AddParameter("@UserName", SqlDbType.NVarChar, 100, UserName)
             Else
-                SQL = "Select User_Name as " & _
+                SQL = "Select User_Name as ""User Name"" " & _
                     " from Login_info where User_Name=:UserName " & _
                 "Order by User_Name"
                 InitializeCommand(strDbType)
@@ -466,10 +466,11 @@ Public Class DALUser : Inherits DALBase
                     SQL = "select distinct module_id,ModuleType from form_master where module_id>0 order by ModuleType"
                     InitializeCommand(strDbType)
                 ElseIf strTag.ToUpper = "DELETE_ROLE" Then
-                    SQL = "delete from emp_common_master where tag_type='ROLE' and id=@intRoleID " & _
-                        " delete from user_access_master where userid=@intRoleID"
-                    InitializeCommand(strDbType)
-                    AddParameter("@intRoleID", SqlDbType.Int, 32, intRoleID)
+                    Dim strQueries(1) As String
+                    strQueries(0) = "delete from emp_common_master where tag_type='ROLE' and id=" & intRoleID.ToString & ""
+                    strQueries(1) = "delete from user_access_master where userid=" & intRoleID.ToString & ""
+                    Insert_Multiple_Tran(strConstring, strQueries, strDbType)
+                    Return ds
                 ElseIf strTag.ToUpper = "ASSIGN_PERMISSION" Then
                     ds = MySp_UserAccessPermission(strConstring, intUserID, strDbType)
                     Return ds
@@ -519,10 +520,11 @@ Public Class DALUser : Inherits DALBase
                     SQL = "select distinct module_id,ModuleType from form_master where module_id>0 order by ModuleType"
                     InitializeCommand(strDbType)
                 ElseIf strTag.ToUpper = "DELETE_ROLE" Then
-                    SQL = "delete from emp_common_master where tag_type='ROLE' and id=@intRoleID " & _
-                        " delete from user_access_master where userid=@intRoleID"
-                    InitializeCommand(strDbType)
-                    AddParameter("@intRoleID", SqlDbType.Int, 32, intRoleID)
+                    Dim strQueries(1) As String
+                    strQueries(0) = "delete from emp_common_master where tag_type='ROLE' and id=" & intRoleID.ToString & ""
+                    strQueries(1) = "delete from user_access_master where userid=" & intRoleID.ToString & ""
+                    Insert_Multiple_Tran(strConstring, strQueries, strDbType)
+                    Return ds
                 End If
             End If
             FillDataSet(ds, "User_info", strDbType)
