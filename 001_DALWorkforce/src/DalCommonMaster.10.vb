@@ -464,7 +464,7 @@ Partial Public Class DalCommonMaster
                         SQL = "select 1 as chk ,b.master_id as id,trim(a.name) as name from emp_common_master a " _
                         & "left join user_app_permission b on a.id=b.master_id where b.userid=@userid and a.tag_type= @Tag_type and b.master_tag=@Tag_type  union all select 0 as chk,a.id,trim(a.name) as name from emp_common_master a where  a.id not in(select master_id from user_app_permission where userid=@userid and master_tag=@Tag_type) and tag_type=@Tag_type"
 
-                    ElseIf strEmpId = "BRANCH" Then
+                    ElseIf strEmpId.ToUpper = "BRANCH" Then
                         SQL = "select 1 as chk ,b.master_id as id,trim(a.name) as name from branch_master a " _
                         & "left  join user_app_permission b on a.id=b.master_id where b.userid=@userid and b.master_tag=@Tag_type union all select 0 as chk,a.id,trim(a.name) as name from branch_master a where  a.id not in(select master_id from user_app_permission where userid=@userid and master_tag=@Tag_type) "
                     ElseIf strEmpId.ToUpper = "CATEGORY" Then
