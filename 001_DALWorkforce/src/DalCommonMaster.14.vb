@@ -70,8 +70,8 @@ Partial Public Class DalCommonMaster
                 intYear = end_date.Year
                 strEndDate = intDay.ToString & "-" & intMonth.ToString & "-" & intYear.ToString
 
-                AddParameter("strStart", OracleDbType.Date, 16, strStartDate, ParameterDirection.Input)
-                AddParameter("strEnd", OracleDbType.Date, 16, strEndDate, ParameterDirection.Input)
+                AddParameter("strStart", OracleDbType.Date, 16, start_date.Date, ParameterDirection.Input)
+                AddParameter("strEnd", OracleDbType.Date, 16, end_date.Date, ParameterDirection.Input)
                 AddParameter("intEmp_Id", OracleDbType.Int32, 32, intEmp_Id, ParameterDirection.Input)
                 ' The Oracle procedure returns its rows through this ref cursor output.
                 AddParameter("strCur", OracleDbType.RefCursor, ParameterDirection.Output)
