@@ -93,7 +93,7 @@ Partial Public Class DalCommonMaster
                 ' duplicates.
                 SQL = "select * from scheduler_master where type=@MasterName and id =@Master_Id"
             ElseIf strMasterTag.ToUpper = "REPORTGROUPMAIN" Then
-                SQL = "select trim(a.name) as name from ReportGroupMain a where a.id<>@Master_Id and a.name=@MasterName"
+                SQL = "select trim(a.name) as name from ReportGroupMain a where a.name=@MasterName and a.id<>@Master_Id"
             ElseIf strMasterTag.ToUpper = "REPORTCONFIGTRA" Then
                 SQL = "select distinct  trim(a.name) as name from Report_Group_Tra a where a.name=@MasterName and a.report_groupid<>@Master_Id  "
             ElseIf strMasterTag.ToUpper = "REPORTGROUPEMP" Then
@@ -201,9 +201,10 @@ Partial Public Class DalCommonMaster
             InitializeCommand(strDbtype)
             ' Parameters are added in this order: MasterName, Master_Id, PARENT_ID, then Date_App.
             ' OLE DB binds them by position, not by name, so the placeholders in a query must
-            ' appear in that same order. DUP_CALC_MONTH and LEAVE_ENTRY name no MasterName and get
-            ' none.
-            If strMasterTag.ToUpper <> "DUP_CALC_MONTH" And strMasterTag.ToUpper <> "LEAVE_ENTRY" Then
+            ' appear in that same order. DUP_CALC_MONTH, LEAVE_ENTRY and the in-use checks name no
+            ' MasterName and get none.
+            If strMasterTag.ToUpper <> "DUP_CALC_MONTH" And strMasterTag.ToUpper <> "LEAVE_ENTRY" And strMasterTag.ToUpper <> "COMPMST_DEL" And strMasterTag.ToUpper <> "ROSTER_EXIST" _
+                And strMasterTag.ToUpper <> "DEFAULT_SHIFT" And strMasterTag.ToUpper <> "ROSTER_SCHEDULE_EXIST" And strMasterTag.ToUpper <> "SHIFTGROUP_USED" And strMasterTag.ToUpper <> "USERPERMISSION" Then
                 AddParameter("@MasterName", System.Data.OleDb.OleDbType.Char, 100, MasterName)
             End If
             AddParameter("@Master_Id", System.Data.OleDb.OleDbType.Integer, 32, Master_Id)
