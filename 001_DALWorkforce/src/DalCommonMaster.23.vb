@@ -35,7 +35,7 @@ Partial Public Class DalCommonMaster
                     Or strMasterTag.ToUpper = "RESIGNED DATE" Or strMasterTag.ToUpper = "MARRIAGE DATE" Or strMasterTag.ToUpper = "RETIRED DATE" _
                     Or strMasterTag.ToUpper = "EMPLOYEE CODE" Or strMasterTag.ToUpper = "CARD NUMBER" Or strMasterTag.ToUpper = "RESIGN REASON" _
                     Or strMasterTag.ToUpper = "BANK ACCOUNT NO" Or strMasterTag.ToUpper = "BANK NAME" Or strMasterTag.ToUpper = "BANK BRANCH" _
-                    Or strMasterTag.ToUpper = "IFSC CODE" Or strMasterTag.ToUpper = "PHONE NO" Or strMasterTag.ToUpper = "MOBILE NO" Or strMasterTag.ToUpper = "EXTN NO" Or strMasterTag = "EMERGENCY NO" Or strMasterTag.ToUpper = "EMAIL" Or strMasterTag.ToUpper = "BIRTH PLACE" _
+                    Or strMasterTag.ToUpper = "IFSC CODE" Or strMasterTag.ToUpper = "PHONE NO" Or strMasterTag.ToUpper = "MOBILE NO" Or strMasterTag.ToUpper = "EXTN NO" Or strMasterTag.ToUpper = "EMERGENCY NO" Or strMasterTag.ToUpper = "EMAIL" Or strMasterTag.ToUpper = "BIRTH PLACE" _
                     Or strMasterTag.ToUpper = "EMPLOYEE GROUP" Or strMasterTag.ToUpper = "HOLIDAY GROUP" Or strMasterTag.ToUpper = "BULK_UPDATE_EMP_LIST" Or strMasterTag.ToUpper = "UPDATE_BULK_EMP" Then
 
                     ' Each fld_more_trans value starts with a comma because it is spliced in
@@ -131,7 +131,7 @@ Partial Public Class DalCommonMaster
                     Or strMasterTag.ToUpper = "RESIGNED DATE" Or strMasterTag.ToUpper = "MARRIAGE DATE" Or strMasterTag.ToUpper = "RETIRED DATE" _
                     Or strMasterTag.ToUpper = "EMPLOYEE CODE" Or strMasterTag.ToUpper = "CARD NUMBER" Or strMasterTag.ToUpper = "RESIGN REASON" _
                     Or strMasterTag.ToUpper = "BANK ACCOUNT NO" Or strMasterTag.ToUpper = "BANK NAME" Or strMasterTag.ToUpper = "BANK BRANCH" _
-                    Or strMasterTag.ToUpper = "IFSC CODE" Or strMasterTag.ToUpper = "PHONE NO" Or strMasterTag.ToUpper = "MOBILE NO" Or strMasterTag.ToUpper = "EXTN NO" Or strMasterTag = "EMERGENCY NO" Or strMasterTag.ToUpper = "EMAIL" Or strMasterTag.ToUpper = "BIRTH PLACE" _
+                    Or strMasterTag.ToUpper = "IFSC CODE" Or strMasterTag.ToUpper = "PHONE NO" Or strMasterTag.ToUpper = "MOBILE NO" Or strMasterTag.ToUpper = "EXTN NO" Or strMasterTag.ToUpper = "EMERGENCY NO" Or strMasterTag.ToUpper = "EMAIL" Or strMasterTag.ToUpper = "BIRTH PLACE" _
                     Or strMasterTag.ToUpper = "EMPLOYEE GROUP" Or strMasterTag.ToUpper = "HOLIDAY GROUP" Or strMasterTag.ToUpper = "BULK_UPDATE_EMP_LIST" Or strMasterTag.ToUpper = "UPDATE_BULK_EMP" Then
 
                     ' Access IsNull takes one argument and returns a boolean, so defaults are
@@ -224,7 +224,7 @@ Partial Public Class DalCommonMaster
                     Or strMasterTag.ToUpper = "RESIGNED DATE" Or strMasterTag.ToUpper = "MARRIAGE DATE" Or strMasterTag.ToUpper = "RETIRED DATE" _
                      Or strMasterTag.ToUpper = "EMPLOYEE CODE" Or strMasterTag.ToUpper = "CARD NUMBER" Or strMasterTag.ToUpper = "RESIGN REASON" _
                     Or strMasterTag.ToUpper = "BANK ACCOUNT NO" Or strMasterTag.ToUpper = "BANK NAME" Or strMasterTag.ToUpper = "BANK BRANCH" _
-                    Or strMasterTag.ToUpper = "IFSC CODE" Or strMasterTag.ToUpper = "PHONE NO" Or strMasterTag.ToUpper = "MOBILE NO" Or strMasterTag.ToUpper = "EXTN NO" Or strMasterTag = "EMERGENCY NO" Or strMasterTag.ToUpper = "EMAIL" Or strMasterTag.ToUpper = "BIRTH PLACE" _
+                    Or strMasterTag.ToUpper = "IFSC CODE" Or strMasterTag.ToUpper = "PHONE NO" Or strMasterTag.ToUpper = "MOBILE NO" Or strMasterTag.ToUpper = "EXTN NO" Or strMasterTag.ToUpper = "EMERGENCY NO" Or strMasterTag.ToUpper = "EMAIL" Or strMasterTag.ToUpper = "BIRTH PLACE" _
                     Or strMasterTag.ToUpper = "EMPLOYEE GROUP" Or strMasterTag.ToUpper = "HOLIDAY GROUP" Or strMasterTag.ToUpper = "BULK_UPDATE_EMP_LIST" Or strMasterTag.ToUpper = "UPDATE_BULK_EMP" Then
 
                 ' This is reached for every strDbType other than SQL or ACCESS, because the
