@@ -251,6 +251,9 @@ Partial Public Class DalCommonMaster
             End Using
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)
+        Finally
+            If da IsNot Nothing Then da.Dispose()
+            If ORACmd IsNot Nothing Then ORACmd.Dispose()
         End Try
         Return status
     End Function
@@ -358,7 +361,7 @@ Partial Public Class DalCommonMaster
             Catch ex As Exception
 
             Finally
-
+                conSql.Dispose()
             End Try
         Else
 
