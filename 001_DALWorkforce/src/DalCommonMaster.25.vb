@@ -103,6 +103,9 @@ Partial Public Class DalCommonMaster
 
         Catch ex As Exception
             _resultant = False
+        Finally
+            If ObjOleDbDataReader IsNot Nothing Then CType(ObjOleDbDataReader, OleDbDataReader).Close()
+            If cmd IsNot Nothing Then cmd.Dispose()
         End Try
         Return _resultant
     End Function
@@ -149,6 +152,7 @@ Partial Public Class DalCommonMaster
 
                     ds_ExlData.Tables.Add(dt_Filtered)
                 Else
+                    cn.Close()
                     pErrorMsg = "No records found in selected Excel."
                     Return False
                 End If
@@ -165,6 +169,8 @@ Partial Public Class DalCommonMaster
             ' A locked file is recognised only by this provider message text.
             If (ex.Message.Contains("The Microsoft Office Access database engine cannot open or write to the file")) Then
                 pErrorMsg = "Selected excel file is already open..."
+            Else
+                pErrorMsg = ex.Message
             End If
 
         End Try
