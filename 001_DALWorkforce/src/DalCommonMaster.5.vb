@@ -91,7 +91,7 @@ Partial Public Class DalCommonMaster
                 ' The blood group is bound as an Int32, not as text, so the row must hold a number
                 ' or DBNull here.
                 AddParameter(":bloodgroup", OracleDbType.Int32, 32, Master.Tables("Master_info").Rows(0)("bloodgroup"), ParameterDirection.Input)
-                AddParameter(":physical_status", OracleDbType.NVarchar2, 30, Master.Tables("Master_info").Rows(0)("extension_no"), ParameterDirection.Input)
+                AddParameter(":physical_status", OracleDbType.NVarchar2, 30, Master.Tables("Master_info").Rows(0)("physical_status"), ParameterDirection.Input)
                 AddParameter(":extension_no", OracleDbType.NVarchar2, 20, Master.Tables("Master_info").Rows(0)("extension_no"), ParameterDirection.Input)
                 AddParameter(":login_name", OracleDbType.NVarchar2, 50, Master.Tables("Master_info").Rows(0)("login_name"), ParameterDirection.Input)
                 AddParameter(":login_password", OracleDbType.NVarchar2, 50, Master.Tables("Master_info").Rows(0)("login_password"), ParameterDirection.Input)
@@ -648,6 +648,7 @@ Partial Public Class DalCommonMaster
                 AddParameter(":cdate", OracleDbType.Date, 16, Master.Tables("Master_info").Rows(0)("cdate"), ParameterDirection.Input)
                 AddParameter(":mdate", OracleDbType.Date, 16, Master.Tables("Master_info").Rows(0)("mdate"), ParameterDirection.Input)
                 AddParameter(":cuser", OracleDbType.Int32, 32, Master.Tables("Master_info").Rows(0)("cuser"), ParameterDirection.Input)
+                AddParameter(":muser", OracleDbType.Int32, 32, Master.Tables("Master_info").Rows(0)("muser"), ParameterDirection.Input)
 
             ElseIf strMasterTag.ToUpper() = "SLABMST" Then
                 ' Insert statement: the nine parameters below follow the order of the nine
