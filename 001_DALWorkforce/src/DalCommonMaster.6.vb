@@ -978,7 +978,7 @@ Partial Public Class DalCommonMaster
                     AddParameter("@is_intl_wrkr", SqlDbType.Bit, 1, Master.Tables("Master_info").Rows(0).Item("is_intl_wrkr"))
                     ' The document image is sent as binary (VarBinary) from the row's doc_image
                     ' column.
-                    AddParameter("@doc_image", SqlDbType.VarBinary, 8060, Master.Tables("Master_info").Rows(0).Item("doc_image"))
+                    AddParameter("@doc_image", SqlDbType.VarBinary, -1, Master.Tables("Master_info").Rows(0).Item("doc_image"))
                 ElseIf strMasterTag.ToUpper = "FIN_YEAR" Then
                     ' The financial year is found by id, which is added after the values it
                     ' updates. Binding is by name, so the position of @id does not matter.
@@ -1103,7 +1103,7 @@ Partial Public Class DalCommonMaster
                     AddParameter("@taken", SqlDbType.Decimal, 10, Master.Tables("Master_info").Rows(0).Item("taken"))
                     AddParameter("@is_approved", SqlDbType.NVarChar, 3, Master.Tables("Master_info").Rows(0).Item("is_approved"))
                     AddParameter("@approval_id", SqlDbType.Int, 32, Master.Tables("Master_info").Rows(0).Item("approval_id"))
-                    AddParameter("@pre_taken", SqlDbType.Int, 32, Master.Tables("Master_info").Rows(0).Item("pre_taken"))
+                    AddParameter("@pre_taken", SqlDbType.Decimal, 10, Master.Tables("Master_info").Rows(0).Item("pre_taken"))
                     AddParameter("@reason", SqlDbType.NVarChar, 100, Master.Tables("Master_info").Rows(0).Item("reason"))
                     AddParameter("@remarks", SqlDbType.NVarChar, 100, Master.Tables("Master_info").Rows(0).Item("remarks"))
                     AddParameter("@Tran_id", SqlDbType.Int, 32, Master.Tables("Master_info").Rows(0).Item("Tran_id"))
