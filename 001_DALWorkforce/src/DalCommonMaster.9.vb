@@ -19,9 +19,9 @@ Partial Public Class DalCommonMaster
                 strMasterTag.ToUpper = "LEAVE_APPROVAL" Or strMasterTag.ToUpper = "ROLE" Or strMasterTag.ToUpper = "REPORTGROUPMASTER" Or strMasterTag.ToUpper = "LOANTYPE" Or strMasterTag.ToUpper = "RELATIONSHIP" Then
                 If strDbType.ToUpper = "ACCESS" Then
                     ' Ids 1001 to 1099 are left out of the search. A maximum of exactly 1000 is
-                    ' reported as 1100, so the next id is 1101 rather than 1001. A maximum below
-                    ' 1000 is used as is, so 57 gives 58.
-                    SQL = "Select switch(max(id)=1000,1100,max(id)<1000,max(id)) as MaxID from emp_common_master where id<=1000 or id>=1100"
+                    ' reported as 1100, so the next id is 1101 rather than 1001. Any other maximum
+                    ' is used as is, so 57 gives 58.
+                    SQL = "Select switch(max(id)=1000,1100,true,max(id)) as MaxID from emp_common_master where id<=1000 or id>=1100"
                 Else
                     SQL = "Select MaxID=case when max(id)=1000 then 1100 else max(id) end from emp_common_master where id<=1000 or id>=1100"
                 End If
