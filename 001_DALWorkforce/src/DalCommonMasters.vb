@@ -104,9 +104,8 @@ Partial Public Class DalCommonMaster
                         "d.employee_fname + ' ' + isnull(d.employee_lname,'') as backupemp_name " & _
                         "from " & _
                         "emp_leave_entry a left outer join emp_common_master b on a.leave_id=b.id and b.tag_type='leavetype' " & _
-                        "left outer join emp_common_master c on a.approval_id=c.id " & _
+                        "left outer join emp_common_master c on a.approval_id=c.id and c.tag_type='leave_approval' " & _
                         "left outer join employees d on a.backup_emp=d.employee_id " & _
-                        "and c.tag_type='leave_approval' " & _
                         "where a.employee_id=@Master_Id and a.leave_id<>1006"
                 ElseIf strMasterTag.ToUpper = "LEAVE_TAKEN_YEAR" Then
                     SQL = "select distinct Year(isnull(leave_till,'01/01/1900')) as LYear from emp_leave_entry where employee_id=@Master_Id  order by Lyear desc"
@@ -248,7 +247,7 @@ Partial Public Class DalCommonMaster
                     ' even with no amount for that month.
                     SQL = "select a.PerkName,b.sno,b.Month,b.EmpId,b.perk_id,b.perkamt,b.EmpContr,a.disp_pos " _
                     & " from Perquisites_Mst a left join Perquisites_details b on a.id=b.perk_Id " _
-                    & " and b.empId=" & Master_Id & " and b.Month='" & Dt_Applicable_Month.Date & "' "
+                    & " and b.empId=" & Master_Id & " and b.Month=@Dt_Applicable_Month "
                 ElseIf strMasterTag.ToUpper = "EMP_ADJUSTMENT_PROCESS" Then
                     SQL = "exec sp_getAdjustment @Master_Id,@Dt_Applicable_Month"
                 ElseIf strMasterTag.ToUpper = "OTGROUP" Then
@@ -375,7 +374,7 @@ Partial Public Class DalCommonMaster
 
                 ' This substitution runs after the SQL text is built, so it only reaches the bound
                 ' @Dt_Applicable_Month. Branches that paste the month, year or date into the text
-                ' (SHIFTGROUPDTL, HOLIDAY_GROUP_ID, REIMBURSE_FILL_GRID, PERQUSITIS_DETAILS, the
+                ' (SHIFTGROUPDTL, HOLIDAY_GROUP_ID, REIMBURSE_FILL_GRID, the
                 ' leave summary window) still see year 1. It is needed because SQL Server datetime
                 ' cannot hold dates before 1753.
                 If Dt_Applicable_Month = Nothing Then
@@ -392,7 +391,7 @@ Partial Public Class DalCommonMaster
                 strMasterTag.ToUpper = "EMP_ADJUSTMENT_PROCESS" Or strMasterTag.ToUpper = "COMP_OFF" Or _
                 strMasterTag.ToUpper = "LEAVEGROUP_NEW" Or strMasterTag.ToUpper = "LEAVEGROUP_OVERRIDE" Or strMasterTag.ToUpper = "LEAVEGROUP_REMOVE" Or _
                 strMasterTag.ToUpper = "COMPOFF_COMBO" Or strMasterTag.ToUpper = "FILL_SELECTED_COMPOFF_RULES" Or strMasterTag.ToUpper = "GET_EMP_ID" Or _
-                strMasterTag.ToUpper = "ROSTERMASTERBYDATE" Or strMasterTag.ToUpper = "COMPOFF_RULE" Then
+                strMasterTag.ToUpper = "ROSTERMASTERBYDATE" Or strMasterTag.ToUpper = "COMPOFF_RULE" Or strMasterTag.ToUpper = "PERQUSITIS_DETAILS" Then
                     AddParameter("@Dt_Applicable_Month", SqlDbType.DateTime, 16, Dt_Applicable_Month)
                 End If
                 ' Only these two tags get @intOptId1. Keep this list in step with any query text
