@@ -138,7 +138,7 @@ Partial Module DalModuleFunction
                         InitializeDataAdapter(cmdToCheckExperience, "ACCESS")
                         AccessDataAdapter.Fill(Ds_master, "strLeaveName")
                         If Ds_master.Tables("strLeaveName").Rows.Count > 0 Then
-                            strLeaveName = CStr(Ds_master.Tables("strLeaveName").Rows(0)("disp_name"))
+                            strLeaveName = Convert.ToString(Ds_master.Tables("strLeaveName").Rows(0)("disp_name"))
                         End If
                         ' Rows with leave_id 1010 are excluded from this count.
                         cmdToCheckExperience.CommandText = "select count(leave_id) as rowcount from emp_leave where leave_group=@master_id and for_year=cdate('" & dateApp.ToString("yyyy-MM-dd") & "') and leave_id=@group_id and leave_id<>1010"
@@ -283,9 +283,9 @@ Partial Module DalModuleFunction
                             Master_Row("Caption") = "This Master is used in Employee Master...."
                         ElseIf Cntr2 > 0 Then
                             Master_Row("Caption") = "This Master is used in Branch Master...."
-                        ElseIf Cntr3 > 0 And (Master_Tag.ToUpper) = "COUNTRY" Then
+                        ElseIf Cntr3 > 0 And (Master_Tag.ToUpper.Trim) = "COUNTRY" Then
                             Master_Row("Caption") = "This Master is used in State Master...."
-                        ElseIf Cntr3 > 0 And (Master_Tag.ToUpper) = "STATE" Then
+                        ElseIf Cntr3 > 0 And (Master_Tag.ToUpper.Trim) = "STATE" Then
                             Master_Row("Caption") = "This Master is used in City Master...."
                         Else
                             Master_Row("Caption") = ""
