@@ -73,24 +73,23 @@ Partial Module DalModuleFunction
                 objOleDbCommand.ExecuteNonQuery()
                 objOleDbCommand.CommandText = "UPDATE employees SET gender = 'Male' where gender IS NULL or len(gender) <= 0 or trim(gender) not in ('Male','Female')  "
                 objOleDbCommand.ExecuteNonQuery()
-                objOleDbCommand.CommandText = "select max(id) from company_detail"
-                ' ExecuteScalar returns DBNull when the looked-up table is empty. Assigning that
-                ' to an Integer throws, which rolls back the whole import. The holiday group
-                ' lookup further down uses iif to return 0 instead.
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from company_detail"
+                ' ExecuteScalar returns DBNull when the looked-up table is empty, so these lookups
+                ' use iif to return 0 instead, as the holiday group lookup further down does.
                 Dim comp_id As Integer = objOleDbCommand.ExecuteScalar
                 objOleDbCommand.CommandText = "UPDATE employees SET comp_id = " & comp_id.ToString & " where comp_id IS NULL or len(comp_id) <= 0  "
                 objOleDbCommand.ExecuteNonQuery()
-                objOleDbCommand.CommandText = "select max(id) from branch_master"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from branch_master"
                 Dim branch_id As Integer = objOleDbCommand.ExecuteScalar
-                objOleDbCommand.CommandText = "select max(id) from emp_common_master where cstr(tag_type)='DEPARTMENT'"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from emp_common_master where cstr(tag_type)='DEPARTMENT'"
                 Dim dept_id As Integer = objOleDbCommand.ExecuteScalar
-                objOleDbCommand.CommandText = "select max(id)  from emp_common_master where tag_type='DESIGNATION'"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id))  from emp_common_master where tag_type='DESIGNATION'"
                 Dim dsgn_id As Integer = objOleDbCommand.ExecuteScalar
-                objOleDbCommand.CommandText = "select max(id) from emp_common_master where tag_type='GRADE'"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from emp_common_master where tag_type='GRADE'"
                 Dim grade_id As Integer = objOleDbCommand.ExecuteScalar
-                objOleDbCommand.CommandText = "select max(id) from category_master_tra"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from category_master_tra"
                 Dim cat_id As Integer = objOleDbCommand.ExecuteScalar
-                objOleDbCommand.CommandText = "select max(id) from emp_common_master where tag_type='BLOODGROUP'"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from emp_common_master where tag_type='BLOODGROUP'"
                 Dim bldgrp_id As Integer = objOleDbCommand.ExecuteScalar
                 objOleDbCommand.CommandText = "UPDATE employees SET branch_id = " & branch_id.ToString & " where branch_id IS NULL or len(branch_id) <= 0  "
                 objOleDbCommand.ExecuteNonQuery()
@@ -148,7 +147,7 @@ Partial Module DalModuleFunction
                 objOleDbCommand.ExecuteNonQuery()
                 objOleDbCommand.CommandText = "UPDATE employees SET per_country_id = -1 where per_country_id IS NULL or len(trim(per_country_id)) <= 0"
                 objOleDbCommand.ExecuteNonQuery()
-                objOleDbCommand.CommandText = "UPDATE employees SET per_state_id = -1 where per_state_id IS NULL or len(trim(per_country_id)) <= 0"
+                objOleDbCommand.CommandText = "UPDATE employees SET per_state_id = -1 where per_state_id IS NULL or len(trim(per_state_id)) <= 0"
                 objOleDbCommand.ExecuteNonQuery()
                 objOleDbCommand.CommandText = "UPDATE employees SET per_city_id = -1 where per_city_id IS NULL or len(trim(per_city_id)) <= 0"
                 objOleDbCommand.ExecuteNonQuery()
@@ -183,13 +182,13 @@ Partial Module DalModuleFunction
                 Dim hd_id As Integer = objOleDbCommand.ExecuteScalar
                 objOleDbCommand.CommandText = "UPDATE employees SET holiday_group =" & hd_id.ToString & " where holiday_group IS NULL or len(holiday_group) <= 0 "
                 objOleDbCommand.ExecuteNonQuery()
-                objOleDbCommand.CommandText = "select max(id) from leavegroup_master"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from leavegroup_master"
                 Dim lv_id As Integer = objOleDbCommand.ExecuteScalar
                 objOleDbCommand.CommandText = "UPDATE employees SET leave_group = " & lv_id.ToString & " where leave_group IS NULL or len(leave_group) <= 0 "
                 objOleDbCommand.ExecuteNonQuery()
                 ' The shift group takes the lowest grp_id, whereas the other lookups take the
                 ' highest id.
-                objOleDbCommand.CommandText = "select min(grp_id) from grp_master_assign"
+                objOleDbCommand.CommandText = "select iif(isnull(min(grp_id)),0,min(grp_id)) from grp_master_assign"
                 Dim shft_id As Integer = objOleDbCommand.ExecuteScalar
                 objOleDbCommand.CommandText = "UPDATE employees SET shift_groupid = " & shft_id.ToString & " where shift_groupid IS NULL or len(shift_groupid) <= 0  "
                 objOleDbCommand.ExecuteNonQuery()
@@ -214,17 +213,17 @@ Partial Module DalModuleFunction
                 objOleDbCommand.CommandText = "UPDATE employees SET marital_status = 'Unmarried' where marital_status IS NULL or len(trim(marital_status)) <= 0  "
                 objOleDbCommand.ExecuteNonQuery()
 
-                objOleDbCommand.CommandText = "select max(id) from emp_common_master where tag_type='NATIONALITY'"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from emp_common_master where tag_type='NATIONALITY'"
                 Dim nat_id As Integer = objOleDbCommand.ExecuteScalar
                 objOleDbCommand.CommandText = "UPDATE employees SET nationality = " & nat_id.ToString & " where nationality IS NULL or len(nationality) <= 0 "
                 objOleDbCommand.ExecuteNonQuery()
 
-                objOleDbCommand.CommandText = "select max(id) from emp_common_master where tag_type='RELIGION'"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from emp_common_master where tag_type='RELIGION'"
                 Dim rel_id As Integer = objOleDbCommand.ExecuteScalar()
-                objOleDbCommand.CommandText = "select max(id) from emp_common_master where tag_type='SOCIALSTATUS'"
+                objOleDbCommand.CommandText = "select iif(isnull(max(id)),0,max(id)) from emp_common_master where tag_type='SOCIALSTATUS'"
                 Dim soc_id As Integer = objOleDbCommand.ExecuteScalar()
                 objOleDbCommand.CommandText = "select max(Dev_Code) from Device_info"
-                Dim dev_id As String = objOleDbCommand.ExecuteScalar()
+                Dim dev_id As String = Convert.ToString(objOleDbCommand.ExecuteScalar())
                 objOleDbCommand.CommandText = "Update employees SET religion = " & rel_id.ToString & " where religion IS NULL or len(religion) <= 0 "
                 objOleDbCommand.ExecuteNonQuery()
 
