@@ -90,7 +90,7 @@ Partial Module DalModuleFunction
                     ' OleDb requires for every command run on a connection with an open
                     ' transaction.
                     command.CommandText = "update " + strTempTableDateRange + " set taken = " & _
-                                                      fn_WO_HO(connection, command, strEmpID, dt, strtaken, "ACCESS").ToString & _
+                                                      fn_WO_HO(connection, command, strEmpID, dt, strtaken, "ACCESS").ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                                           " where sno =" & strDayTaken.ToString
 
                     command.ExecuteNonQuery()
@@ -168,7 +168,7 @@ Partial Module DalModuleFunction
             Catch e As Exception
                 ' Errors are not rethrown. The caller gets ds with whatever tables were filled
                 ' before the failure, so it must check that a table exists before reading it.
-                tran.Rollback()
+                If tran IsNot Nothing Then tran.Rollback()
             End Try
         End Using
         Return ds
@@ -235,7 +235,7 @@ Partial Module DalModuleFunction
                 tran.Commit()
                 Return ds
             Catch e As Exception
-                tran.Rollback()
+                If tran IsNot Nothing Then tran.Rollback()
             End Try
         End Using
         Return ds
@@ -444,9 +444,12 @@ Partial Module DalModuleFunction
                 ' Uses the day of att_start_date, or 1 when it is null.
                 weekStartDay = Integer.Parse(ds.Tables("monthStartDay").Rows(0).Item(0).ToString)
                 'take fromdate
-                strDate = New Date(dtDate.Year, dtDate.Month, weekStartDay)
+                Dim periodMonth As Date = New Date(dtDate.Year, dtDate.Month, 1)
+                If dtDate.Day < Math.Min(weekStartDay, Date.DaysInMonth(dtDate.Year, dtDate.Month)) Then periodMonth = periodMonth.AddMonths(-1)
+                strDate = periodMonth.AddDays(Math.Min(weekStartDay, Date.DaysInMonth(periodMonth.Year, periodMonth.Month)) - 1)
                 'tal todate
-                endDate = strDate.AddMonths(+1).AddDays(-1)
+                Dim nextMonth As Date = periodMonth.AddMonths(1)
+                endDate = nextMonth.AddDays(Math.Min(weekStartDay, Date.DaysInMonth(nextMonth.Year, nextMonth.Month)) - 2)
                
 
                 ' Year-month-day with no zero padding, so month 3, day 5 ends in -3-5.
@@ -492,6 +495,8 @@ Partial Module DalModuleFunction
                 InitializeDataAdapter(command, "ACCESS")
                 AccessDataAdapter.Fill(ds, "Master_info")
                 outVal = Integer.Parse(ds.Tables("Master_info").Rows(0).Item(0).ToString)
+                command.CommandText = "DROP TABLE " + strDayTable + ""
+                command.ExecuteNonQuery()
 
                 If outVal > 0 Then
                     fn_II_WO = 1
