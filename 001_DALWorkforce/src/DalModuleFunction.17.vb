@@ -35,13 +35,14 @@ Partial Module DalModuleFunction
             AccessDataAdapter.Fill(MyData, "monthStartDay")
             iStartDay = Int32.Parse(MyData.Tables("monthStartDay").Rows(0)(0).ToString)
 
-            ' If dtDate falls before the start day, the period begins after dtDate. For example,
-            ' start day 26 and dtDate 10 Mar give 26 Mar–25 Apr, so the result is 0. A start day
-            ' past the month's length, such as 31 in April, throws ArgumentOutOfRangeException,
-            ' which the OleDbException handler does not catch.
-            StartDate = New DateTime(dtDate.Year, dtDate.Month, iStartDay)
+            ' The period is the one that contains dtDate. A start day past the month's length,
+            ' such as 31 in April, falls on the month's last day.
+            StartDate = New DateTime(dtDate.Year, dtDate.Month, 1)
+            If dtDate.Day < Math.Min(iStartDay, DateTime.DaysInMonth(dtDate.Year, dtDate.Month)) Then StartDate = StartDate.AddMonths(-1)
+            StartDate = StartDate.AddDays(Math.Min(iStartDay, DateTime.DaysInMonth(StartDate.Year, StartDate.Month)) - 1)
 
-            EndDate = StartDate.AddMonths(1)
+            EndDate = New DateTime(StartDate.Year, StartDate.Month, 1).AddMonths(1)
+            EndDate = EndDate.AddDays(Math.Min(iStartDay, DateTime.DaysInMonth(EndDate.Year, EndDate.Month)) - 1)
 
             ' The period ends the day before the next start. For example, 26 Jan 2024 to 25 Feb
             ' 2024.
@@ -75,6 +76,8 @@ Partial Module DalModuleFunction
 
             InitializeDataAdapter(command, "ACCESS")
             AccessDataAdapter.Fill(MyData, "Master_info")
+            command.CommandText = "DROP TABLE " & TempTBNum & ""
+            command.ExecuteNonQuery()
             NumOfRow = Int32.Parse(MyData.Tables("Master_info").Rows(0)(0).ToString)
             If NumOfRow > 0 Then
                 fn_II_WO = 1
@@ -152,6 +155,8 @@ Partial Module DalModuleFunction
 
             InitializeDataAdapter(command, "ACCESS")
             AccessDataAdapter.Fill(myDataSet, "MyTaken")
+            command.CommandText = "DROP TABLE " & tempDaysTBN & ""
+            command.ExecuteNonQuery()
             For counter = 0 To myDataSet.Tables("MyTaken").Rows.Count - 1
                 day0a1 = CDate(myDataSet.Tables("MyTaken").Rows(counter).Item("strdate"))
                 taken = Decimal.Parse(CStr(myDataSet.Tables("MyTaken").Rows(counter).Item("MyTaken")))
@@ -165,8 +170,8 @@ Partial Module DalModuleFunction
             Return fn_getTaken
 
         Catch ex As Exception
-            ' On error a message is shown and the function returns 0.
-            MsgBox(ex.Message)
+            ' The error is passed on to the caller, which shows it.
+            Throw
         End Try
     End Function
 #End Region
