@@ -1,6 +1,7 @@
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports Oracle.DataAccess.Client
+Imports System.Globalization
 
 
 Partial Module DalModuleFunction
@@ -55,7 +56,8 @@ Partial Module DalModuleFunction
                     Next
                 End If
                 ' Only items that parse as whole numbers reach the IN list, and any others are
-                ' dropped silently. A null or all-invalid leave_id yields "in()".
+                ' dropped silently. A null or all-invalid leave_id yields "in(null)", which matches nothing.
+                If leaveIds.Count = 0 Then leaveIds.Add("null")
                 Cmd.CommandText = "select id into " & EmpLeaveTable & " from  emp_common_master where id in(" & String.Join(",", leaveIds) & ")"
                 Cmd.ExecuteNonQuery()
                 If TableExist(TempTBNum, con) = True Then
@@ -94,7 +96,7 @@ Partial Module DalModuleFunction
                     Dim sno As Integer = Integer.Parse(ds.Tables("MyTaken").Rows(i).Item("sno"))
                     ' Each day's weight is replaced by whatever fn_WO_HO returns for that
                     ' employee, date and weight. This costs one round trip per day row.
-                    Cmd.CommandText = "update " & DateTable & " set taken = " & fn_WO_HO(con, Cmd, empid, d2, d3, "ACCESS").ToString & " where sno =" & sno.ToString
+                    Cmd.CommandText = "update " & DateTable & " set taken = " & fn_WO_HO(con, Cmd, empid, d2, d3, "ACCESS").ToString(CultureInfo.InvariantCulture) & " where sno =" & sno.ToString
                     Cmd.ExecuteNonQuery()
                 Next
                 Cmd.CommandText = "SELECT a.employee_id, datepart('m',a.strdate) AS [CMonth], format(a.strdate,'mmmm') AS CMonthName, year(d.dtStart) AS [year], a.leave_id, b.disp_name, iif(isnull(c.opening),0,c.opening) AS opening, sum(a.taken) AS taken, (IIf(isnull(c.opening),0,c.opening)-sum(a.taken)) AS balance into " & FinalResult & _
