@@ -122,7 +122,7 @@ Partial Module DalModuleFunction
                     cmd.ExecuteNonQuery()
                     Month_Calender(Con, cmd, dt_Start, dt_End, DayTable, "Days", "Y")
                     TMpEMployeeShiftTableName1 = Create_RandomTableName() & "_default_Shift"
-                    cmd.CommandText = "select * into " & TMpEMployeeShiftTableName1 & "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') &' ' & format([D.shift_start],'Short Time'))  as InTime, dateadd('h',D.time_value,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' ' & format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id  from (select  d.time_value as time_value,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from ((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N')) inner join  category_master_tra d on (d.id=b.category_id and d.rule_id =17))  inner join category_master_tra e on (e.id=b.category_id and e.rule_id =18)) where b.employee_id =" & emp_id.ToString & " ) as D," & DayTable & "  a order by  D.employee_id,a.days ) as res"
+                    cmd.CommandText = "select * into " & TMpEMployeeShiftTableName1 & "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') &' ' & format([D.shift_start],'Short Time'))  as InTime, dateadd('h',D.time_valueN,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' ' & format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id  from (select  d.time_value as time_value,e.time_value as time_valueN,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from ((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N')) inner join  category_master_tra d on (d.id=b.category_id and d.rule_id =17))  inner join category_master_tra e on (e.id=b.category_id and e.rule_id =18)) where b.employee_id =" & emp_id.ToString & " ) as D," & DayTable & "  a order by  D.employee_id,a.days ) as res"
                     cmd.ExecuteNonQuery()
 
 
@@ -203,7 +203,7 @@ Partial Module DalModuleFunction
                     ' already been copied into Ds.
                     DbTransaction.Rollback()
                 Catch ex As Exception
-                    DbTransaction.Rollback()
+                    If DbTransaction IsNot Nothing Then DbTransaction.Rollback()
                     MsgBox(ex.Message)
                 End Try
 
@@ -261,7 +261,7 @@ Partial Module DalModuleFunction
                     ' replaced for the month or left untouched.
                     DbTransaction.Commit()
                 Catch ex As Exception
-                    DbTransaction.Rollback()
+                    If DbTransaction IsNot Nothing Then DbTransaction.Rollback()
                     MsgBox(ex.Message)
                 Finally
                     Drop_Table(connectionString, strEmpId)
