@@ -27,7 +27,7 @@ Partial Module DalModuleFunction
                 ' balance 12 with a limit of 10 carries 10, and balance 4 carries 4. Only leave
                 ' types with carry_forward_alwd='Yes' appear here. "select *" in the IN list means
                 ' strTableName must have a single employee-id column.
-                mySQLCommand.CommandText = "select a.employee_id,a.leave_group,a.leave_id,max(a.balance) as balance,max(b.max_carry_forward) as max_carry_forward,iif(max(b.max_carry_forward)<max(a.balance) , max(b.max_carry_forward) , max(a.balance) ) as carry_forward,cdate('" & dt_process & "') as for_year into " & strcarryforward & " from emp_leave a,leavegroup_master b inner join " & Group_Start_Month & " c on (b.id=c.id and b.start_month=c.start_month) where (a.leave_group=b.id and a.leave_id=b.leave_id and b.carry_forward_alwd='Yes') and a.employee_id in (select * from " & strTableName & ") group by a.employee_id,a.leave_group,a.leave_id order by a.employee_id"
+                mySQLCommand.CommandText = "select a.employee_id,a.leave_group,a.leave_id,max(a.balance) as balance,max(b.max_carry_forward) as max_carry_forward,iif(max(b.max_carry_forward)<max(a.balance) , max(b.max_carry_forward) , max(a.balance) ) as carry_forward,cdate('" & dt_process & "') as for_year into " & strcarryforward & " from emp_leave a,leavegroup_master b inner join " & Group_Start_Month & " c on (b.id=c.id and b.start_month=c.start_month) where (a.leave_group=b.id and a.leave_id=b.leave_id and b.carry_forward_alwd='Yes') and a.for_year=(select max(x.for_year) from emp_leave x where x.employee_id=a.employee_id and x.leave_group=a.leave_group and x.leave_id=a.leave_id) and a.employee_id in (select * from " & strTableName & ") group by a.employee_id,a.leave_group,a.leave_id order by a.employee_id"
                 mySQLCommand.ExecuteNonQuery()
                 Dim strOpening As Object = Create_RandomTableName() & "_opening"
                 ' The opening covers every leave type in the current group row, not only those
@@ -93,6 +93,7 @@ Partial Module DalModuleFunction
                 sqlCommand.CommandText = "update employees a inner join " & strTableName & " b on a.employee_id=b.emp_id set a.leave_group=" & Group_Id.ToString & "  "
                 RowsAffected = sqlCommand.ExecuteNonQuery()
                 mySQLTrans.Commit()
+                SP_ApplyLeaveGroup_Assign = True
 
             Catch ex As Exception
                 If mySQLTrans IsNot Nothing Then mySQLTrans.Rollback()
