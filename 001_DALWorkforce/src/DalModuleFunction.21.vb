@@ -138,7 +138,7 @@ Partial Module DalModuleFunction
                 ' use.
                 AccessDataAdapter.Fill(DsResult, "Salary_Report")
             Catch ex As Exception
-                transaction.Rollback()
+                If transaction IsNot Nothing Then transaction.Rollback()
                 ' Errors are shown with MsgBox and not rethrown, so the caller gets back a DataSet
                 ' that may have no table.
                 MsgBox(ex.Message)
