@@ -56,7 +56,7 @@ Partial Module DalModuleFunction
                 ' 1001–1007, full days included. Holiday is 1003, weekly off 1001 and 1002,
                 ' on-duty 1006. Work_id 1007 falls in no day bucket and only feeds the overtime
                 ' and minute totals.
-                OleDbSelectCon.CommandText = "select distinct emp_id,shift_id,iif(isnull((select distinct sum(cnt_day) as Present from " & tbl_CountDays & _
+                OleDbSelectCon.CommandText = "select distinct emp_id,(select max(shift_id) from " & tbl_CountDays & " as ShiftDays where ShiftDays.emp_id=TempCountDays.emp_id) as shift_id,iif(isnull((select distinct sum(cnt_day) as Present from " & tbl_CountDays & _
                                            " as CountDays where (work_id=1005 or day_status='Half Day' or day_status='Qtr Day') and work_id in (1004,1005) and emp_id=TempCountDays.emp_id group by emp_id)),0," & _
                                            "(select distinct sum(cnt_day) as Present from " & tbl_CountDays & " as CountDays where (work_id=1005 or day_status='Half Day' or day_status='Qtr Day') and work_id in (1004,1005) and emp_id=TempCountDays.emp_id group by emp_id))" & _
                                            " + iif(isnull((select distinct sum(cnt_day) as Present from " & tbl_CountDays & " as CountDays where tot_min>0 and cnt_day<1 and work_id not in (1001,1002,1003,1004,1005) and emp_id=TempCountDays.emp_id group by emp_id)),0," & _
@@ -90,10 +90,10 @@ Partial Module DalModuleFunction
                                              "iif(isnull(e.tot_leave),0,e.tot_leave) as tot_leave,((iif(isnull(e.tot_leave),0,e.tot_leave)*100)/(" & No_Of_Days.ToString & ")) as leave_per," & _
                                              "iif(isnull(e.tot_holiday),0,e.tot_holiday) as tot_holiday,((iif(isnull(e.tot_holiday),0,e.tot_holiday)*100)/(" & No_Of_Days.ToString & ")) as holiday_per," & _
                                              "iif(isnull(e.tot_weeklyoff),0,e.tot_weeklyoff) as tot_weeklyoff,((iif(isnull(e.tot_weeklyoff),0,e.tot_weeklyoff)*100)/(" & No_Of_Days.ToString & ")) as weeklyoff_per," & _
-                                             "cstr(Int(e.tot_ot/60))+':'+ right('0'+cstr(int(e.tot_ot/60) ),2) as tot_ot," & _
+                                             "cstr(Int(e.tot_ot/60))+':'+ right('0'+cstr(int(e.tot_ot) mod 60 ),2) as tot_ot," & _
                                              "iif(isnull(e.total_od),0,e.total_od) as total_od,((iif(isnull(e.total_od),0,e.total_od)*100)/(" & No_Of_Days.ToString & ")) as Od_per," & _
                                              "iif(isnull(e.tot_att_days),0,e.tot_att_days) as tot_att_days,((iif(isnull(e.tot_att_days),0,e.tot_att_days)*100)/(" & No_Of_Days.ToString & ")) as totalDay_per, " & _
-                                             "Cstr(int(e.tot_minute/60))+':'+ right('0'+cstr(int(e.tot_minute/60)),2) as tot_hour ," & _
+                                             "Cstr(int(e.tot_minute/60))+':'+ right('0'+cstr(int(e.tot_minute) mod 60),2) as tot_hour ," & _
                                              "iif(isnumeric(trim(c.employee_code))=True, right(String(49,'0') + Employee_Code,49),trim(c.employee_code)) as row_num " & _
                                              "  from ((((((((finalday_attendance a " & _
                                              " inner join " & Emp_Master_Tra & " as emp on " & _
@@ -111,9 +111,9 @@ Partial Module DalModuleFunction
                 InitializeDataAdapter(OleDbSelectCon, "ACCESS")
                 AccessDataAdapter.Fill(ds_Percentage, "Dt_Percentage")
             Catch ex As Exception
-                ' The message box swallows the error, and the DataSet is returned without the
-                ' report table because Fill runs last.
+                ' The message box shows the error, which is then passed on to the caller.
                 MsgBox(ex.Message)
+                Throw
             Finally
                 ' Rollback is the only way the transaction ends; Commit is never called, so
                 ' nothing done under it is kept. It runs only if BeginTransaction was reached, and
@@ -202,7 +202,7 @@ Partial Module DalModuleFunction
                 OleDbSelectCon.CommandText = OleDbSelectCon.CommandText & _
                                              "Trim(c.employee_fname + ' ' + iif(isnull(c.employee_lname),'',c.employee_lname)) as  [Employee Name]," & _
                                              "Trim(c.father_fname + ' ' + iif(isnull(c.father_lname),'',c.father_lname)) as [Father Name],Trim(f.name) as Branch ,Trim(h.name) as Designation,Trim(g.name) as Department,trim(c.card_no) as [Machine No],Trim(i.company_nm) as [Company Name],d.disp_name as shift," & _
-                                             "iif(isnull(e.tot_present),0,e.tot_present) as tot_present,cstr(Int(e.tot_ot/60))+':'+ right('0'+cstr(int(e.tot_ot/60) ),2) as tot_ot from (((((((((finalday_attendance a  " & _
+                                             "iif(isnull(e.tot_present),0,e.tot_present) as tot_present,cstr(Int(e.tot_ot/60))+':'+ right('0'+cstr(int(e.tot_ot) mod 60 ),2) as tot_ot from (((((((((finalday_attendance a  " & _
                                              "inner join " & Emp_Master_Tra & " as  emp on  a.emp_id=emp.emp_id)  " & _
                                              "inner join emp_common_master b on (a.work_id=b.id and (b.tag_type='LEAVETYPE' or b.tag_type='DAYSTATUS'))) " & _
                                              "inner join employees c on a.emp_id=c.employee_id)  " & _
@@ -224,7 +224,7 @@ Partial Module DalModuleFunction
                 OleDbSelectCon.CommandText = OleDbSelectCon.CommandText & _
                                              "Trim(c.employee_fname + ' ' + iif(isnull(c.employee_lname),'',c.employee_lname)) as  [Employee Name]," & _
                                              "Trim(c.father_fname + ' ' + iif(isnull(c.father_lname),'',c.father_lname)) as [Father Name],Trim(f.name) as Branch ,Trim(h.name) as Designation,Trim(g.name) as Department,trim(c.card_no) as [Machine No],Trim(i.company_nm) as [Company Name],d.disp_name as shift," & _
-                                             "iif(isnull(e.tot_present),0,e.tot_present) as tot_present,cstr(Int(e.tot_ot/60))+':'+ right('0'+cstr(int(e.tot_ot/60) ),2) as tot_ot from (((((((((finalday_attendance a  " & _
+                                             "iif(isnull(e.tot_present),0,e.tot_present) as tot_present,cstr(Int(e.tot_ot/60))+':'+ right('0'+cstr(int(e.tot_ot) mod 60 ),2) as tot_ot from (((((((((finalday_attendance a  " & _
                                              "inner join " & Emp_Master_Tra & " as emp on  a.emp_id=emp.emp_id)  " & _
                                              "inner join emp_common_master b on (a.work_id=b.id and (b.tag_type='LEAVETYPE' or b.tag_type='DAYSTATUS'))) " & _
                                              "inner join employees c on a.emp_id=c.employee_id)  " & _
@@ -258,6 +258,7 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(ds_Form12, "Salary_Report")
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Throw
             Finally
                 ' As above, the transaction is rolled back, never committed, and the caller's
                 ' table is dropped on every exit.
