@@ -110,9 +110,10 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(DsPercentage, "Dt_Percentage")
 
             Catch ex As Exception
-                ' The error is only shown, not rethrown. The caller then gets an empty or partly
-                ' filled DataSet.
+                ' The error is shown and then rethrown, so the caller does not get an empty or
+                ' partly filled DataSet.
                 MsgBox(ex.Message)
+                Throw
             Finally
                 If AccessTransaction IsNot Nothing Then
                     ' This rollback runs on success as well as on failure.
@@ -251,6 +252,7 @@ Partial Module DalModuleFunction
 
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Throw
             Finally
                 If AccessTransaction IsNot Nothing Then
                     AccessTransaction.Rollback()
