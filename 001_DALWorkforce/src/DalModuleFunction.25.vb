@@ -135,7 +135,7 @@ Partial Module DalModuleFunction
                 ' possibly nothing.
                 MsgBox(ex.Message)
             Finally
-                ADOtrans.Rollback()
+                If ADOtrans IsNot Nothing Then ADOtrans.Rollback()
                 ' The employee table is dropped through the module-level strConstring after every
                 ' run, whether it succeeded or failed.
                 Call Drop_Table(strConstring, Emp_TableNm)
