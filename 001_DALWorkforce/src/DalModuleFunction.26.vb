@@ -165,7 +165,7 @@ Partial Module DalModuleFunction
                 Gn_Cmd.ExecuteNonQuery()
 
                 'Leave Records
-                Gn_Cmd.CommandText = "insert into " & TotalDay_Result & "  select a.leave_id as sno,2 as alw_id,'Leave' as Field_Value,a.employee_id,a.FieldName as Field_Name,Format('01/01/1900','dd-MM-yyyy hh:mm:ss') as Month_Date,str(a.FieldValue) as day_status, " & _
+                Gn_Cmd.CommandText = "insert into " & TotalDay_Result & "  select distinct a.leave_id as sno,2 as alw_id,'Leave' as Field_Value,a.employee_id,a.FieldName as Field_Name,Format('01/01/1900','dd-MM-yyyy hh:mm:ss') as Month_Date,str(a.FieldValue) as day_status, " & _
                     "Trim(iif(isnull(c.Employee_Code),'',c.Employee_Code)+chr(13)+ Trim(c.employee_fname) + ' ' + iif(isnull(c.employee_lname),'',c.employee_lname)+chr(13)+iif(isnull(c.father_fname),'',c.father_fname) + ' ' + iif(isnull(c.father_lname),'',c.father_lname)+chr(13)+ Trim(g.name)+chr(13)+Trim(h.name)+chr(13)+Format(c.birth_date,'dd-MM-yyyy')+chr(13)+Format(c.join_date,'dd-MM-yyyy')) as [Employee Name] ," & _
                     "c.Employee_Code, Trim(f.name)as  [Branch], Trim(g.name) as  [Department], Trim(h.name) as  [Designation],c.machine_no as [Machine No],Trim(i.company_nm) as [Company Name] " & _
                     "from ((((((" & TempTotal_Leave & " a  inner join " & Emp_Table & " as emp on  a.employee_id=emp.emp_id)  inner join employees c on a.employee_id=c.employee_id)  inner join branch_master f on c.branch_id=f.id) inner join emp_common_master g on (c.department_id=g.id and g.tag_type='department')) inner join emp_common_master h on (c.designation_id=h.id and h.tag_type='designation')) inner join company_detail i on c.comp_id=i.id) inner join finalday_attendance b on (a.employee_id=b.emp_id and (b.att_month between Cdate(@dt_Start) and Cdate(@dt_End))) "
@@ -240,7 +240,7 @@ Partial Module DalModuleFunction
 
                 ' Expands each OD entry (leave_id 1006) into one row per calendar day: a leave
                 ' from the 3rd to the 5th joins num 0, 1 and 2 and gives three rows. An entry is
-                ' picked when its start or its end falls in the range. taken is 1 for full day,
+                ' picked when any of its days falls in the range. taken is 1 for full day,
                 ' 0.5 for half day, 0.75 for 3/4 day and 0.25 for any other status.
                 ExecSqlStr = "SELECT a.employee_id,a.leave_id,a.leave_status, dateadd('d',b.num,a.leave_from) as strdate," & _
                                 "switch(leave_status ='full day',1,leave_status='half day',0.5,leave_status='3/4 day',0.75,true,0.25) as taken ," & _
@@ -249,7 +249,8 @@ Partial Module DalModuleFunction
                                 " inner join " & TableTbNumName & " b on (b.num between 0 and datediff('d',a.leave_from,a.leave_till))))" & _
                                 " inner join " + Emp_TableNm + " k on a.employee_id=k.emp_id  where a.leave_id=1006 and " & _
                                 "( (a.leave_from between cdate(@dt_Start) and cdate(@dt_End)) or " & _
-                                "(a.leave_till between cdate(@dt_Start) and cdate(@dt_End) ) )"
+                                "(a.leave_till between cdate(@dt_Start) and cdate(@dt_End) ) or " & _
+                                "(a.leave_from < cdate(@dt_Start) and a.leave_till > cdate(@dt_End)) )"
                 Gn_Cmd.CommandText = ExecSqlStr
                 Gn_Cmd.ExecuteNonQuery()
 
@@ -272,14 +273,14 @@ Partial Module DalModuleFunction
                 Gn_Cmd.ExecuteNonQuery()
 
                 ExecSqlStr = "select  distinct  trim(ev.employee_code) as  [Employee Code],(trim(ev.employee_fname)  & ' ' & iif(isnull(ev.employee_lname),' ',trim(ev.employee_lname))) as  [Employee Name],trim(b.name) as  [Branch],trim(c.name) as  [Department], trim(d.name) as  [Designation],ev.machine_no as [Machine No],i.company_nm as [Company Name],a.employee_id,a.leave_id,j.disp_name,a.reason,format(a.fromdate,'short date')as FromDate,format(a.ToDate,'short date')as ToDate,a.leave_status,a.taken  " & _
-                            " ,iif(isnumeric(trim(ev.employee_code))=True, right(String(49,'0') + Employee_Code,49),trim(ev.employee_code))   as Row_num" & _
+                            " ,iif(isnumeric(trim(ev.employee_code))=True, right(String(49,'0') + Employee_Code,49),trim(ev.employee_code))   as Row_num, a.fromdate as FromDate_Sort" & _
                             " From ((((((" & TakenTable & " a inner join employees ev on ev.Employee_id=a.employee_id)" & _
                             "  inner join branch_master   b on   ev.branch_id = b.id )" & _
                             " inner join emp_common_master   c on  (ev.department_id = c.id and c.tag_type = 'department' ) )" & _
                             " inner join emp_common_master   d  on  (ev.designation_id = d.id and d.tag_type='designation') )" & _
                             " inner join  company_detail i on ev.comp_id=i.id) inner join emp_common_master j on j.id = a.leave_id)  " & _
                             " inner join " + Emp_TableNm + " k on a.employee_id=k.emp_id" & _
-                            " Order By  iif(isnumeric(trim(ev.employee_code))=True, right(String(49,'0') + Employee_Code,49),trim(ev.employee_code)),format(a.fromdate,'short date')"
+                            " Order By  iif(isnumeric(trim(ev.employee_code))=True, right(String(49,'0') + Employee_Code,49),trim(ev.employee_code)),a.fromdate"
 
                 Gn_Cmd.CommandText = ExecSqlStr
 
