@@ -215,12 +215,11 @@ Partial Module DalModuleFunction
                     Dim TempTable3 As String
                     TempTable3 = Create_RandomTableName() & "_default_Shift"
                     ' These are the same windows built from each employee's default shift in
-                    ' employees, for every day in ShiftDays through the cross join. Both offsets
-                    ' come from the rule-17 value, so the window closes that many hours after the
-                    ' shift end.
+                    ' employees, for every day in ShiftDays through the cross join, with the same
+                    ' rule 17 and rule 18 offsets.
                     objOleDbCmd.CommandText = "select * into " & TempTable3 & "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') &' '& format([D.shift_start],'Short Time'))  as InTime," _
-                                            & " dateadd('h',D.time_value,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' '& format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id" _
-                                            & "  from (select  d.time_value as time_value,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id" _
+                                            & " dateadd('h',D.time_valueN,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' '& format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id" _
+                                            & "  from (select  d.time_value as time_value,e.time_value as time_valueN,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id" _
                                             & "  from ((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N')) inner join  category_master_tra d" _
                                             & " on (d.id=b.category_id and d.rule_id =17))  inner join category_master_tra e on (e.id=b.category_id and e.rule_id =18))" _
                                             & " where b.employee_id in (select * from " & tempEmployee & ") ) as D," & ShiftDays & "  a order by  D.employee_id,a.days ) as res"
@@ -347,7 +346,7 @@ Partial Module DalModuleFunction
                     ' The first remaining punch per emp/Indate, leaving out timestamps already
                     ' taken by the auto night shift, becomes the candidate for an auto day shift.
                     objOleDbCmd.CommandText = "select emp_id,indate,min(att_punchrecdate) as in_time into " & tempEmpPunchDtlD & " from " & TempTable2 & "" _
-                                              & " where cdate(att_punchrecdate) not in (select cdate(in_time) from  " & AutoNightShift & ")" _
+                                              & " where cdate(att_punchrecdate) not in (select cdate(in_time) from  " & AutoNightShift & " where " & AutoNightShift & ".emp_id=" & TempTable2 & ".emp_id)" _
                                               & " group by emp_id,indate "
                     objOleDbCmd.ExecuteNonQuery()
 
@@ -356,7 +355,7 @@ Partial Module DalModuleFunction
                     ' Several shifts whose windows contain the same in-time each produce a row.
                     objOleDbCmd.CommandText = "select distinct b.emp_id,b.Indate,b.in_time,a.master_id,a.shift_status into " & AutoDayShift & " " _
                                               & "from " & AutoShift & " a inner join " & tempEmpPunchDtlD & " b on a.employee_id=b.emp_id and (cdate(b.in_time)>=cdate((format(b.in_time,'yyyy/MM/dd') &' '& format(a.time_from,'Short Time')) ) and cdate(b.in_time)<=cdate((format(b.in_time,'yyyy/MM/dd') &' '& format(a.time_till,'Short Time')) ))" _
-                                              & " where cdate(b.in_time) not in (select cdate(in_time) from  " & AutoNightShift & " ) order by b.emp_id"
+                                              & " where cdate(b.in_time) not in (select cdate(in_time) from  " & AutoNightShift & " where " & AutoNightShift & ".emp_id=b.emp_id) order by b.emp_id"
                     objOleDbCmd.ExecuteNonQuery()
 
                     ' Night-shift punches receive the shift and the night shift's Indate first.
@@ -621,7 +620,7 @@ Partial Module DalModuleFunction
                     ' Days covered by emp_shift_schedule are taken out of the calendar-based
                     ' second weekly offs, and the schedule's own 1002 days are added next. For
                     ' scheduled employees, the schedule therefore sets the second weekly off.
-                    objOleDbCmd.CommandText = "delete from " & tbl_WEEK_DAYS1 & " where days in (select distinct days from " & tbl_WO2_EmpSchedule & ") and employee_id in (select distinct employee_id from " & tbl_WO2_EmpSchedule & ")"
+                    objOleDbCmd.CommandText = "delete from " & tbl_WEEK_DAYS1 & " where exists (select * from " & tbl_WO2_EmpSchedule & " s where s.employee_id=" & tbl_WEEK_DAYS1 & ".employee_id and s.days=" & tbl_WEEK_DAYS1 & ".days)"
                     objOleDbCmd.ExecuteNonQuery()
 
                     ' insert … select * matches columns by position. Both tables list employee_id,
@@ -797,7 +796,7 @@ Partial Module DalModuleFunction
                     ' Offs found in both lists have such a day on each side and become absent
                     ' (1004) below. Example: an off on day 7 with days 6 and 8 absent turns day 7
                     ' absent.
-                    objOleDbCmd.CommandText = "select a.* into " & temp_Rule_3 & " from " & temp_absent_before & " a inner join " & temp_absent_after & " b on a.att_month=b.att_month  "
+                    objOleDbCmd.CommandText = "select a.* into " & temp_Rule_3 & " from " & temp_absent_before & " a inner join " & temp_absent_after & " b on a.att_month=b.att_month and a.emp_id=b.emp_id  "
                     objOleDbCmd.ExecuteNonQuery()
 
                     objOleDbCmd.CommandText = "update " & tempDailyPunchRec & " inner join  " & temp_Rule_3 & "  on (" & temp_Rule_3 & ".emp_id=" & tempDailyPunchRec & ".emp_id and " & temp_Rule_3 & ".enter_time=" & tempDailyPunchRec & ".enter_time) set " & tempDailyPunchRec & ".work_id=1004  "
@@ -819,7 +818,7 @@ Partial Module DalModuleFunction
 
                     Dim temp_Rule_21 As String
                     temp_Rule_21 = Create_RandomTableName() & "_Rule_21"
-                    objOleDbCmd.CommandText = "select a.* into " & temp_Rule_21 & " from " & temp_absent_before_H & " a inner join " & temp_absent_after_H & " b on a.att_month=b.att_month"
+                    objOleDbCmd.CommandText = "select a.* into " & temp_Rule_21 & " from " & temp_absent_before_H & " a inner join " & temp_absent_after_H & " b on a.att_month=b.att_month and a.emp_id=b.emp_id"
                     objOleDbCmd.ExecuteNonQuery()
 
                     objOleDbCmd.CommandText = "update " & tempDailyPunchRec & "  inner join " & temp_Rule_21 & "  on " & temp_Rule_21 & ".emp_id=" & tempDailyPunchRec & ".emp_id and " & temp_Rule_21 & ".enter_time=" & tempDailyPunchRec & ".enter_time  set " & tempDailyPunchRec & ".work_id=1004  "
@@ -1956,14 +1955,12 @@ Partial Module DalModuleFunction
                 Catch ex As Exception
                     ' Rollback undoes the emp_leave_entry changes. The error text is shown, and
                     ' the method still returns objdataset.
-                    objOleDbTransaction.Rollback()
+                    If objOleDbTransaction IsNot Nothing Then objOleDbTransaction.Rollback()
                     MsgBox(ex.Message)
                 Finally
                 End Try
             End Using
         Catch ex As Exception
-            ' If Open or BeginTransaction failed, objOleDbTransaction is still Nothing and the
-            ' Rollback call throws; that exception ends up here.
             MsgBox(ex.Message)
         End Try
         Return objdataset
