@@ -123,7 +123,7 @@ Partial Module DalModuleFunction
                 End If
                 ' A SELECT without FROM returns exactly one row, so Rows(0) of "Result" exists
                 ' below. Every value is quote-doubled because it is embedded as a literal.
-                cmd.CommandText = "select  '" + Empcode.Replace("'", "''") + "' as [Employee_Code],'" + cardno.Replace("'", "''") + " 'as Card_no, '" + empname.Replace("'", "''") + "' as [Employee_Name], '" + Branch.Replace("'", "''") + "' as Branch, '" + Department.Replace("'", "''") + "'as Department,'" + Designation.Replace("'", "''") + "'as Designation, format(cdate('" + Pmonth + "'),'dd-mm-yyyy') as[Punch_Date],'" + Moblieno.Replace("'", "''") + "' as [mobile_no],'" + Email.Replace("'", "''") + "' as email "
+                cmd.CommandText = "select  '" + Empcode.Replace("'", "''") + "' as [Employee_Code],'" + cardno.Replace("'", "''") + "' as Card_no, '" + empname.Replace("'", "''") + "' as [Employee_Name], '" + Branch.Replace("'", "''") + "' as Branch, '" + Department.Replace("'", "''") + "'as Department,'" + Designation.Replace("'", "''") + "'as Designation, format(cdate('" + Pmonth + "'),'dd-mm-yyyy') as[Punch_Date],'" + Moblieno.Replace("'", "''") + "' as [mobile_no],'" + Email.Replace("'", "''") + "' as email "
                 InitializeDataAdapter(cmd, "ACCESS")
                 AccessDataAdapter.Fill(ds, "Result")
 
@@ -220,7 +220,7 @@ Partial Module DalModuleFunction
 
             Catch ex As Exception
                 ' Failures are not reported, and the DataSet is returned as filled so far.
-                transaction.Rollback()
+                If transaction IsNot Nothing Then transaction.Rollback()
             End Try
         End Using
         Return ds
@@ -255,7 +255,7 @@ Partial Module DalModuleFunction
             Catch ex As Exception
                 MsgBox(ex.Message)
             Finally
-                transaction.Rollback()
+                If transaction IsNot Nothing Then transaction.Rollback()
             End Try
         End Using
         Return ds
@@ -337,7 +337,7 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(ds, "User_info")
                 transaction.Rollback()
             Catch ex As Exception
-                transaction.Rollback()
+                If transaction IsNot Nothing Then transaction.Rollback()
             End Try
         End Using
         Return ds
