@@ -45,6 +45,7 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(ds, "Salary_Report")
             Catch ex As Exception
                 MsgBox(ex.Message())
+                Throw
             Finally
                 Call Drop_Table(DALWorkforce.strConstring, EmpTable_NM)
             End Try
@@ -95,6 +96,7 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(ds, "Salary_Report")
             Catch ex As Exception
                 MsgBox(ex.Message())
+                Throw
             Finally
                 Call Drop_Table(DALWorkforce.strConstring, EmpTable_NM)
             End Try
@@ -157,6 +159,7 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(ds, "Daily_Attendance")
             Catch ex As Exception
                 MsgBox(ex.Message())
+                Throw
             Finally
                 If trn IsNot Nothing Then trn.Rollback()
                 Call Drop_Table(DALWorkforce.strConstring, strTableName)
@@ -219,6 +222,7 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(ds, "Daily_Attendance")
             Catch ex As Exception
                 MsgBox(ex.Message())
+                Throw
             Finally
                 If trn IsNot Nothing Then trn.Rollback()
                 Call Drop_Table(DALWorkforce.strConstring, strTableName)
