@@ -141,9 +141,9 @@ Partial Module DalModuleFunction
                     ' punches whose shift_id is still 0 or null.
                     objCommand.CommandText = "select * into " & qrytempTable4 & "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') " & _
                                              "&' ' & format([D.shift_start],'Short Time'))  as InTime, " & _
-                                             "dateadd('h',D.time_value,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' " & _
+                                             "dateadd('h',D.time_valueN,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' " & _
                                              "' & format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id  " & _
-                                             "from (select  d.time_value as time_value,c.shift_start as shift_start,c.shift_end,c.shift_status," & _
+                                             "from (select  d.time_value as time_value,e.time_value as time_valueN,c.shift_start as shift_start,c.shift_end,c.shift_status," & _
                                              "b.employee_id,b.shift_id  from ((( employees b " & _
                                              "inner join shift_master c on (b.shift_id=c.id and c.shift_status='N')) inner join " & _
                                              " category_master_tra d on (d.id=b.category_id and d.rule_id =17)) " & _
@@ -268,13 +268,13 @@ Partial Module DalModuleFunction
                                             "iif(isnull(b.punch_tag),'',b.punch_tag) as punch_from,Switch(iif(isnull(b.aprved_tag),'',b.aprved_tag)='A' ,'Added', " & _
                                             "iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'U' ,'Updated', iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'D', 'Device',True, '') " & _
                                             " as aprved_tag,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag," & _
-                                            " iif(isnull(e.disp_name),'',e.disp_name) as shift,format([e.shift_start],'short time') as in_time,format([e.shift_end],'short time') as out_time,b.remarks " & _
+                                            " iif(isnull(e.disp_name),'',e.disp_name) as shift,format([e.shift_start],'short time') as in_time,format([e.shift_end],'short time') as out_time,b.remarks,b.dev_id " & _
                                             " into " & qrytempTable6_1 & _
                                             " from ((((((((employees a inner join branch_master f on a.branch_id=f.id)" & _
                                             " inner join emp_common_master g on (a.department_id=g.id and g.tag_type='department'))" & _
                                             " inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation'))" & _
                                             " inner join company_detail i on (a.comp_id=i.id)) " & _
-                                            " inner join " & qrytempTable & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and  (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1))))) inner join " & _
+                                            " inner join " & qrytempTable & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and  (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0))))) inner join " & _
                                              qrytempTable7 & "  c on (b.emp_id=c.emp_id and c.total_minute=0)) inner join " & _
                                              qrytempTable1 & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End))) " & _
                                              "where b.att_punchrecdate=d.att_punchrecdate and c.indate=d.indate"
@@ -288,13 +288,13 @@ Partial Module DalModuleFunction
                                                 "iif(isnull(b.punch_tag),'',b.punch_tag) as punch_from,Switch(iif(isnull(b.aprved_tag),'',b.aprved_tag)='A' ,'Added', " & _
                                                 "iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'U' ,'Updated', iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'D', 'Device',True, '') " & _
                                                 " as aprved_tag,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag," & _
-                                                " iif(isnull(e.disp_name),'',e.disp_name) as shift,format([e.shift_start],'short time') as in_time,format([e.shift_end],'short time') as out_time,b.remarks " & _
+                                                " iif(isnull(e.disp_name),'',e.disp_name) as shift,format([e.shift_start],'short time') as in_time,format([e.shift_end],'short time') as out_time,b.remarks,b.dev_id " & _
                                                 " into " & qrytempTable6_1 & _
                                                 " from (((((((employees a inner join branch_master f on a.branch_id=f.id)" & _
                                                 " inner join emp_common_master g on (a.department_id=g.id and g.tag_type='department'))" & _
                                                 " inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation'))" & _
                                                 " inner join company_detail i on (a.comp_id=i.id)) " & _
-                                                " inner join " & qrytempTable & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and  (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1))))) inner join " & _
+                                                " inner join " & qrytempTable & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and  (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0))))) inner join " & _
                                                  qrytempTable1 & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End))) " & _
                                                  "where b.att_punchrecdate=d.att_punchrecdate"
                         Else
@@ -308,13 +308,13 @@ Partial Module DalModuleFunction
                                                     "iif(isnull(b.punch_tag),'',b.punch_tag) as punch_from,Switch(iif(isnull(b.aprved_tag),'',b.aprved_tag)='A' ,'Added', " & _
                                                     "iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'U' ,'Updated', iif(isnull(b.aprved_tag),'',b.aprved_tag)= 'D', 'Device',True, '') " & _
                                                     " as aprved_tag,Switch(iif(isnull(b.punch_tag),0,b.punch_tag)='Device',1,True,0) as punch_tag," & _
-                                                    " iif(isnull(e.disp_name),'',e.disp_name) as shift,format([e.shift_start],'short time') as in_time,format([e.shift_end],'short time') as out_time,b.remarks " & _
+                                                    " iif(isnull(e.disp_name),'',e.disp_name) as shift,format([e.shift_start],'short time') as in_time,format([e.shift_end],'short time') as out_time,b.remarks,b.dev_id " & _
                                                     " into " & qrytempTable6_1 & _
                                                     " from ((((((((employees a inner join branch_master f on a.branch_id=f.id)" & _
                                                     " inner join emp_common_master g on (a.department_id=g.id and g.tag_type='department'))" & _
                                                     " inner join emp_common_master h on (a.designation_id=h.id and h.tag_type='designation'))" & _
                                                     " inner join company_detail i on (a.comp_id=i.id)) " & _
-                                                    " inner join " & qrytempTable & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and  (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, -1))))) inner join " & _
+                                                    " inner join " & qrytempTable & "  b on (a.employee_id=b.emp_id and ((cdate(a.left_date)=cdate('01/01/1900') or  (cdate(a.left_date) >= DateSerial(Year(cdate(@dt_Start)), Month(cdate(@dt_Start)), 1))) and  (a.join_date<=DateSerial(Year(cdate(@dt_End)), Month(cdate(@dt_End)) + 1, 0))))) inner join " & _
                                                     qrytempTable7 & "  c on (b.emp_id=c.emp_id)) inner join " & _
                                                      qrytempTable1 & " d on (a.employee_id=d.emp_id)) inner join shift_master e on (d.shift_id=e.id and cdate(d.indate) between cdate(@dt_Start) and cdate(@dt_End))) " & _
                                                      "where b.att_punchrecdate=d.att_punchrecdate and c.indate=d.indate"
