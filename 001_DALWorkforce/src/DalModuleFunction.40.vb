@@ -156,11 +156,11 @@ Partial Module DalModuleFunction
                     sqlComm.CommandText = "insert into " & str1 & " select 'Today Birthday Employee' as objName,employee_id as EmpId" & _
                                    " from employees where left_date=cdate('1900-01-01') and iif(isnull(deleted),0,deleted)=0 and month(birth_date)=month(date()) and day(birth_date)=day(date())"
                 ElseIf strTag = "BIRTHDAYPERIOD" Then
-                    ' The birth date is moved into the current year, then checked against today
-                    ' through today plus 10 days.
+                    ' The birth date is moved to its next occurrence on or after today, then
+                    ' checked against today through today plus 10 days.
                     sqlComm.CommandText = "insert into " & str1 & " select 'Employees having Birthday within upcomming 10 days' as objName,employee_id as EmpId" & _
                                    " from employees where left_date=cdate('1900-01-01') and " & _
-                                   " iif(isnull(deleted),0,deleted)=0 and DATEADD('yyyy',(Year(DATE())-year(birth_date)),birth_date) BETWEEN cdate(Date()) AND datevalue(Date())+10"
+                                   " iif(isnull(deleted),0,deleted)=0 and DATEADD('yyyy',(Year(DATE())-year(birth_date))+iif(DATEADD('yyyy',(Year(DATE())-year(birth_date)),birth_date)<Date(),1,0),birth_date) BETWEEN cdate(Date()) AND datevalue(Date())+10"
                 ElseIf strTag = "CONFIRMATIONDUE" Then
                     ' Confirmation due means still on Probation with no confirm_date set, where
                     ' 1900-01-01 marks an empty date.
@@ -199,7 +199,7 @@ Partial Module DalModuleFunction
                 ' has the same columns for every tag. The BIRTHDAYPERIOD, CONFIRMATIONDUE and
                 ' EMPONNOTIC lists sort by that date first, then by Row_Num.
                 If strTag = "BIRTHDAYPERIOD" Then
-                    sqlComm.CommandText = "select chk,employee_id,Emp_Code,Card_No,Emp_Name,Location,Department,Designation,BirthDate as join_date from " & str5 & " order by BirthDate,row_num"
+                    sqlComm.CommandText = "select chk,employee_id,Emp_Code,Card_No,Emp_Name,Location,Department,Designation,BirthDate as join_date from " & str5 & " order by DATEADD('yyyy',(Year(DATE())-year(birth_date))+iif(DATEADD('yyyy',(Year(DATE())-year(birth_date)),birth_date)<Date(),1,0),birth_date),row_num"
                 ElseIf strTag = "CONFIRMATIONDUE" Then
                     sqlComm.CommandText = "select chk,employee_id,Emp_Code,Card_No,Emp_Name,Location,Department,Designation,DueDate as join_date from " & str5 & " order by DueDate,row_num"
                 ElseIf strTag = "EMPONNOTIC" Then
@@ -324,7 +324,7 @@ Partial Module DalModuleFunction
                 ' Keeps only the group's leave types that no listed employee already holds for
                 ' this group and year. If any one employee in strTableName has a leave_id, that
                 ' leave_id is skipped for the whole list.
-                sqlComm.CommandText = "select * into " & str1 & " from leavegroup_master where ID=" & Group_Id.ToString & " and leave_id not in (select a.leave_id from emp_leave a inner join " & strTableName & _
+                sqlComm.CommandText = "select * into " & str1 & " from leavegroup_master where ID=" & Group_Id.ToString & " and Cdate(start_month)=Cdate('" & dt_start_month & "') and leave_id not in (select a.leave_id from emp_leave a inner join " & strTableName & _
                                         " b on (a.employee_id=b.emp_id and a.leave_group=" & Group_Id.ToString & " and for_year=Cdate('" & dt_for_year & "') )  ) "
                 sqlComm.ExecuteNonQuery()
 
@@ -334,6 +334,7 @@ Partial Module DalModuleFunction
                                       "select a.emp_id as employee_id,b.id as leave_group,b.leave_id,iif(isnull(total_alwd),0,total_alwd) as opening,iif(isnull(total_alwd),0,total_alwd) as balance,0 as carry_forward,Cdate('" & dt_for_year & "') as for_year,0 as Previous_Balance,0 as Already_Availed from " & strTableName & " a," & str1 & " b"
                 numRows = sqlComm.ExecuteNonQuery()
                 Tx.Commit()
+                SP_ApplyLeaveGroup = True
             Catch ex As Exception
                 If Tx IsNot Nothing Then Tx.Rollback()
                 MsgBox(ex.Message)
@@ -368,12 +369,13 @@ Partial Module DalModuleFunction
                                     " b on (a.employee_id=b.emp_id and a.for_year=Cdate('" & dt_for_year & "') )"
                 sqlComm.ExecuteNonQuery()
 
-                ' Unlike SP_ApplyLeaveGroup, this picks group rows by start_month as well as by
+                ' Like SP_ApplyLeaveGroup, this picks group rows by start_month as well as by
                 ' id.
                 sqlComm.CommandText = "insert into emp_leave (employee_id,leave_group,leave_id,opening,balance,carry_forward,for_year,Previous_Balance,Already_Availed) " & _
                                       "select a.emp_id as employee_id,b.id as leave_group,b.leave_id,iif(isnull(total_alwd),0,total_alwd) as opening,iif(isnull(total_alwd),0,total_alwd) as balance,0 as carry_forward,Cdate('" & dt_for_year & "') as for_year,0 as Previous_Balance,0 as Already_Availed from " & strTableName & " a,leavegroup_master b where b.id=" & Group_Id.ToString & " and Cdate(start_month)=Cdate('" & dt_start_month & "')"
                 sqlComm.ExecuteNonQuery()
                 Tx.Commit()
+                SP_ApplyLeaveGroup_Overide = True
             Catch ex As Exception
                 If Tx IsNot Nothing Then Tx.Rollback()
                 MsgBox(ex.Message)
