@@ -146,10 +146,9 @@ Partial Module DalModuleFunction
                     Dim DefaulTShiftTable As String
                     DefaulTShiftTable = Create_RandomTableName() & "_default_Shift"
                     ' Builds the same kind of window for every date in tempdaysTable from
-                    ' employees.shift_id, for default night shifts. D.time_value is the rule-17
-                    ' value and widens both ends: with 2 hours, 22:00-06:00 becomes 20:00 to 08:00
-                    ' the next day.
-                    newCmd.CommandText = "select * into " & DefaulTShiftTable & "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') &' '& format([D.shift_start],'Short Time'))  as InTime, dateadd('h',D.time_value,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' '& format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id  from (select  d.time_value as time_value,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from ((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N')) inner join  category_master_tra d on (d.id=b.category_id and d.rule_id =17))  inner join category_master_tra e on (e.id=b.category_id and e.rule_id =18)) where b.employee_id =" & intEmpId.ToString & "  ) as D," & tempdaysTable & "  a order by  D.employee_id,a.days ) as res"
+                    ' employees.shift_id, for default night shifts: with rule 17 = 2 and rule 18 = 3,
+                    ' 22:00-06:00 becomes 20:00 to 09:00 the next day.
+                    newCmd.CommandText = "select * into " & DefaulTShiftTable & "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') &' '& format([D.shift_start],'Short Time'))  as InTime, dateadd('h',D.time_valueN,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' '& format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id  from (select  d.time_value as time_value,e.time_value as time_valueN,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from ((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N')) inner join  category_master_tra d on (d.id=b.category_id and d.rule_id =17))  inner join category_master_tra e on (e.id=b.category_id and e.rule_id =18)) where b.employee_id =" & intEmpId.ToString & "  ) as D," & tempdaysTable & "  a order by  D.employee_id,a.days ) as res"
                     newCmd.ExecuteNonQuery()
                     ' Only punches still without a shift (0 or Null) take the default night shift,
                     ' so a scheduled shift keeps priority.
@@ -1484,7 +1483,16 @@ Partial Module DalModuleFunction
                     newCmd.ExecuteNonQuery()
                     newCmd.CommandText = "drop table " & Temp_night_B & ""
                     newCmd.ExecuteNonQuery()
+                    newCmd.CommandText = "drop table " & TempWorkResult & ""
+                    newCmd.ExecuteNonQuery()
+                    newCmd.CommandText = "drop table " & TempAppDate & ""
+                    newCmd.ExecuteNonQuery()
+                    newCmd.CommandText = "drop table " & TempEmpCompRule & ""
+                    newCmd.ExecuteNonQuery()
+                    newCmd.CommandText = "drop table " & TempCOffDays & ""
+                    newCmd.ExecuteNonQuery()
                     trans.Commit()
+                    Return True
 
                 Catch ex As Exception
                     ' trans stays Nothing when Open or BeginTransaction fails, so there is nothing
