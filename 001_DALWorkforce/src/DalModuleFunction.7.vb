@@ -33,9 +33,9 @@ Partial Module DalModuleFunction
                     oleDbcmd.ExecuteNonQuery()
                 End If
                 Tx1.Commit()
-                Return blnResult
+                Return True
             Catch exp As Exception
-                Tx1.Rollback()
+                If Tx1 IsNot Nothing Then Tx1.Rollback()
             End Try
         End Using
 
@@ -50,22 +50,6 @@ Partial Module DalModuleFunction
     Public Function InsertImage(ByVal connectionString As String, ByVal intId As Integer, ByVal imageData As Byte(), ByVal strType As String, Optional ByVal strRemarks As String = "", Optional ByVal strDbType As String = "SQL") As Boolean
 
 
-        ' This delete runs on its own connection with no transaction, so it is already final when
-        ' the insert starts. If the insert fails, no image is left for this emp_id and img_tag.
-        Using objconnection As OleDbConnection = New OleDbConnection(connectionString)
-            Dim oleDbcmd As OleDbCommand = New OleDbCommand()
-            objconnection.Open()
-            oleDbcmd.Connection = objconnection
-
-            oleDbcmd.CommandText = "delete from tbl_Image where emp_id=? and img_tag=?"
-            ' OleDb binds parameters by position to the ? markers, not by name. The AddParameter
-            ' calls must stay in the same order as the markers.
-            AddParameter(oleDbcmd, "@intId", OleDbType.Integer, 32, intId)
-            AddParameter(oleDbcmd, "@strType", OleDbType.Char, 20, strType)
-            oleDbcmd.ExecuteNonQuery()
-        End Using
-
-
         Using objconnection As OleDbConnection = New OleDbConnection(connectionString)
             Dim oleDbcmd As OleDbCommand = New OleDbCommand()
             oleDbcmd.Connection = objconnection
@@ -76,6 +60,16 @@ Partial Module DalModuleFunction
                 Tx1 = objconnection.BeginTransaction()
                 oleDbcmd.Connection = objconnection
                 oleDbcmd.Transaction = Tx1
+
+                ' The delete and the insert share Tx1, so a failed insert keeps the old image.
+                oleDbcmd.CommandText = "delete from tbl_Image where emp_id=? and img_tag=?"
+                ' OleDb binds parameters by position to the ? markers, not by name. The AddParameter
+                ' calls must stay in the same order as the markers.
+                AddParameter(oleDbcmd, "@intId", OleDbType.Integer, 32, intId)
+                AddParameter(oleDbcmd, "@strType", OleDbType.Char, 20, strType)
+                oleDbcmd.ExecuteNonQuery()
+                oleDbcmd.Parameters.Clear()
+
                 oleDbcmd.CommandText = "INSERT INTO tbl_Image (emp_id,img_data,img_tag,Remarks) VALUES (?,?,?,?)"
 
                 ' The order must match the column list: emp_id, img_data, img_tag, Remarks.
@@ -87,7 +81,7 @@ Partial Module DalModuleFunction
                 Tx1.Commit()
                 Return True
             Catch exp As Exception
-                Tx1.Rollback()
+                If Tx1 IsNot Nothing Then Tx1.Rollback()
             End Try
         End Using
     End Function
@@ -115,7 +109,7 @@ Partial Module DalModuleFunction
                 Tx1.Commit()
                 Return True
             Catch exp As Exception
-                Tx1.Rollback()
+                If Tx1 IsNot Nothing Then Tx1.Rollback()
             End Try
         End Using
     End Function
@@ -145,7 +139,7 @@ Partial Module DalModuleFunction
                     Tx1.Commit()
                     Return True
                 Catch exp As Exception
-                    Tx1.Rollback()
+                    If Tx1 IsNot Nothing Then Tx1.Rollback()
                     ' Exit Function returns False. The Access path shows no message, unlike the
                     ' SQL and Oracle paths.
                     Exit Function
@@ -171,7 +165,7 @@ Partial Module DalModuleFunction
                     Tx1sql.Commit()
                     Return True
                 Catch exp As Exception
-                    Tx1sql.Rollback()
+                    If Tx1sql IsNot Nothing Then Tx1sql.Rollback()
                     MsgBox(exp.Message, MsgBoxStyle.Exclamation)
                     Exit Function
                 End Try
@@ -196,7 +190,7 @@ Partial Module DalModuleFunction
                 Tx1Oracle.Commit()
                 Return True
             Catch exp As Exception
-                Tx1Oracle.Rollback()
+                If Tx1Oracle IsNot Nothing Then Tx1Oracle.Rollback()
                 MsgBox(exp.Message, MsgBoxStyle.Exclamation)
 
             End Try
@@ -277,7 +271,7 @@ Partial Module DalModuleFunction
                     Tx1.Commit()
                     Return True
                 Catch exp As Exception
-                    Tx1.Rollback()
+                    If Tx1 IsNot Nothing Then Tx1.Rollback()
                 End Try
             End Using
         Catch ex As Exception
