@@ -45,6 +45,7 @@ Partial Module DalModuleFunction
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            Throw
         End Try
     End Function
     Private Function Month_Calender(ByVal connectionString As String, ByVal dt_Start As Date, ByVal dt_End As Date, ByVal strCalenderName As String, ByVal strColName As String) As String
@@ -70,6 +71,7 @@ Partial Module DalModuleFunction
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            Throw
         End Try
     End Function
     Private Function Month_Calender(ByRef connection As OleDbConnection, ByRef command As OleDbCommand, ByVal dt_Start As Date, ByVal dt_End As Date, ByVal strCalenderName As String, ByVal strColName As String, Optional ByVal strIsDate As String = "Y") As String
@@ -101,6 +103,7 @@ Partial Module DalModuleFunction
         Catch ex As Exception
 
             MsgBox(ex.Message)
+            Throw
         End Try
     End Function
     Public Function Drop_Table(ByVal connectionString As String, ByVal strTableName As String) As Boolean
@@ -115,10 +118,11 @@ Partial Module DalModuleFunction
                 AccessCommand.ExecuteNonQuery()
 
             End Using
+            Return True
         Catch ex As Exception
 
             MsgBox(ex.Message)
-
+            Return False
         End Try
     End Function
     Public Function TableExist(ByVal tblName As String, ByVal cnnStr As String) As Boolean
@@ -181,7 +185,12 @@ Partial Module DalModuleFunction
 
         Adp = New OleDbDataAdapter(SQLTest, dbconn)
 
-        Adp.Fill(DTtst)
+        Try
+            Adp.Fill(DTtst)
+        Catch
+            dbconn.Dispose()
+            Throw
+        End Try
 
         ColIndex = DTtst.Columns.IndexOf(fldName)
 
@@ -199,6 +208,7 @@ Partial Module DalModuleFunction
 
     End Function
     Public Function Create_RandomTableName(ByVal cnnStr As String) As String
+        Dim dbconn As OleDbConnection = Nothing
         Try
             Create_RandomTableName = ""
             Dim rndNo As String = ""
@@ -208,7 +218,7 @@ Partial Module DalModuleFunction
             Next
             Create_RandomTableName = "Emp_Selected_Random" & rndNo.ToString
 
-            Dim dbconn = New OleDbConnection(cnnStr)
+            dbconn = New OleDbConnection(cnnStr)
             dbconn.Open()
 
             Dim dtTables As DataTable
@@ -231,7 +241,8 @@ Partial Module DalModuleFunction
             dbconn = Nothing
 
         Catch ex As Exception
-            Create_RandomTableName = Create_RandomTableName = ""
+            If dbconn IsNot Nothing Then dbconn.Dispose()
+            Create_RandomTableName = ""
         End Try
 
 
@@ -246,7 +257,7 @@ Partial Module DalModuleFunction
             Next
             Create_RandomTableName = "Emp_Selected_Random" & rndNo.ToString
         Catch ex As Exception
-            Create_RandomTableName = Create_RandomTableName = ""
+            Create_RandomTableName = ""
         End Try
 
 
@@ -431,6 +442,7 @@ Partial Module DalModuleFunction
 
 
                 AccessCommand.CommandText = "insert into shiftbreak_dtl (sno,shift_id,name,start_time,end_time,Total_minute,applicable_month) values (@sno,@shift_id,@name,@start_time,@end_time,@Total_minute,@applicable_month)"
+                AccessCommand.Parameters.Clear()
 
                 AddParameter(AccessCommand, "@sno", OleDbType.Integer, 32, Master.Tables("Master_info").Rows(0).Item("sno"))
                 AddParameter(AccessCommand, "@shift_id", OleDbType.Integer, 32, Master.Tables("Master_info").Rows(0).Item("shift_id"))
