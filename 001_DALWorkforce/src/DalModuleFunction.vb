@@ -52,10 +52,10 @@ Partial Module DalModuleFunction
                 tran = conn.BeginTransaction
                 cmd.Connection = conn
                 cmd.Transaction = tran
-                ' Counts this employee's working-master rows whose month and whose year both
-                ' differ from the given ones. Any such row blocks the delete. The numbers are
+                ' Counts this employee's working-master rows whose month or whose year
+                ' differs from the given ones. Any such row blocks the delete. The numbers are
                 ' concatenated into the SQL as integers, so no quoting is needed.
-                cmd.CommandText = "select count(*) from emp_working_master where month(month_date)<>" & _Month.ToString & " and year(month_date)<>" & _Year.ToString & " and employee_id=" & Master_Id.ToString & ""
+                cmd.CommandText = "select count(*) from emp_working_master where (month(month_date)<>" & _Month.ToString & " or year(month_date)<>" & _Year.ToString & ") and employee_id=" & Master_Id.ToString & ""
                 Dim count As Integer = cmd.ExecuteScalar
                 ' All deletes share one transaction, so the employee and the linked rows are
                 ' removed together or not at all.
