@@ -85,7 +85,7 @@ Partial Module DalModuleFunction
                     taken = Decimal.Parse(dtSet.Tables("MyTaken").Rows(tmpPosition).Item("taken"))
                     intEmployeeID = Integer.Parse(dtSet.Tables("MyTaken").Rows(tmpPosition).Item("employee_id"))
                     intIdentityID = Integer.Parse(dtSet.Tables("MyTaken").Rows(tmpPosition).Item("sno"))
-                    cmd.CommandText = "update " & MyTakenTable & " set taken = " & fn_WO_HO(cn, cmd, intEmployeeID, dtyMyTakenDate, taken, "ACCESS").ToString & " where sno =" & intIdentityID.ToString
+                    cmd.CommandText = "update " & MyTakenTable & " set taken = " & fn_WO_HO(cn, cmd, intEmployeeID, dtyMyTakenDate, taken, "ACCESS").ToString(System.Globalization.CultureInfo.InvariantCulture) & " where sno =" & intIdentityID.ToString
                     cmd.ExecuteNonQuery()
                 Next
 
@@ -152,14 +152,15 @@ Partial Module DalModuleFunction
                 If Transaction IsNot Nothing Then
                     Transaction.Rollback()
                 End If
+                Throw
             End Try
         Finally
             If Not cn Is Nothing Then
                 cn.Dispose()
             End If
         End Try
-        ' Reached only after an OleDbException; the set then holds whatever was filled before the
-        ' failure, with no "Master_info" table.
+        ' Not reached in practice: the Try block returns its result and an OleDbException is
+        ' passed on to the caller.
         Return dtSet
     End Function
 
@@ -240,9 +241,9 @@ Partial Module DalModuleFunction
                 ' cycle day of 21, the 5th falls in the cycle running from the 21st of the
                 ' previous month to the 20th of this month.
                 If dtStart.Day < fidate Then
-                    strStartDate = dtStart.AddMonths(-1).Year & "-" & dtStart.AddMonths(-1).Month & "-" & fidate
+                    strStartDate = New Date(dtStart.AddMonths(-1).Year, dtStart.AddMonths(-1).Month, Math.Max(1, Math.Min(fidate, Date.DaysInMonth(dtStart.AddMonths(-1).Year, dtStart.AddMonths(-1).Month))))
                 Else
-                    strStartDate = dtStart.Year & "-" & dtStart.Month & "-" & fidate
+                    strStartDate = New Date(dtStart.Year, dtStart.Month, Math.Max(1, Math.Min(fidate, Date.DaysInMonth(dtStart.Year, dtStart.Month))))
                 End If
                 Dim strEndDate As Date = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Month, 1, strStartDate))
 
