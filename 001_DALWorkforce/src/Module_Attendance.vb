@@ -62,6 +62,7 @@ Module Module_Attendance
                 Catch ex As Exception
                     ' Attempt to roll back the transaction. 
                     If trans IsNot Nothing Then trans.Rollback()
+                    Throw
                 Finally
                     conn.Close()
                     conn.Dispose()
