@@ -4258,7 +4258,7 @@ Public Class BCLCommonMaster
     Public Function IsExistsScheduler(ByVal type As String, Optional strDbtype As String = "SQL") As Boolean
 
         Try
-            objDALCommonMaster.IsExistsScheduler(type, strDbtype)
+            Return objDALCommonMaster.IsExistsScheduler(type, strDbtype)
 
         Catch Ex As Exception
             Throw New Exception(Ex.Message, Ex.InnerException)
@@ -4453,7 +4453,7 @@ Public Class BCLCommonMaster
         If objDALCommonMaster.func_ValidateLeaveEntry(ds_ExlData, pstrDatabaseType, pErrorMessage, dt_IncorrectRecords) = False Then Return False
         Return True
     End Function
-    Public Function func_SaveExlDataInDB(ByVal ds_ExlData As DataSet, pstrDatabaseType As String, pErrorMessage As String, ByRef dt_IncorrectRecords As DataTable) As Boolean
+    Public Function func_SaveExlDataInDB(ByVal ds_ExlData As DataSet, pstrDatabaseType As String, ByRef pErrorMessage As String, ByRef dt_IncorrectRecords As DataTable) As Boolean
         If objDALCommonMaster.func_SaveExlDataInDB(ds_ExlData, pstrDatabaseType, pErrorMessage, dt_IncorrectRecords) = False Then Return False
         Return True
     End Function
