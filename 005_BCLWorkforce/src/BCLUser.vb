@@ -179,9 +179,8 @@ Public Class BCLUser
             Dim dt As DataTable = dsData.Tables.Add("User") ' Add the first table.
 
             Dim dc As DataColumn
-            ' Int16 columns hold -32768 to 32767, while the lookup and delete methods take Integer
-            ' ids.
-            dc = New DataColumn("id", System.Type.GetType("System.Int16"))
+            ' The id column is Int32, matching the Integer ids the lookup and delete methods take.
+            dc = New DataColumn("id", System.Type.GetType("System.Int32"))
             ' A row left null in a column with AllowDBNull False is rejected when it is added to
             ' the table, so id, login_name and permission_id must be set first.
             dc.AllowDBNull = False
