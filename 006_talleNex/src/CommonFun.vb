@@ -126,7 +126,7 @@ Class CommonFun
     End Function
 
     Public Shared Function isValidIPPort(ByVal strIPPort As String) As Boolean
-        Dim match As Boolean = Regex.IsMatch(strIPPort, "[0-9]{1,6}")
+        Dim match As Boolean = Regex.IsMatch(strIPPort, "^[0-9]{1,6}$")
         If match Then
             ' 1024 < Port < 65535
             If Integer.Parse(strIPPort) > 1024 AndAlso Integer.Parse(strIPPort) < 65535 Then
@@ -141,7 +141,7 @@ Class CommonFun
 
     Public Shared Function isValidPassword(ByVal strPwd As String) As Boolean
         ' An empty password counts as valid.
-        If strPwd = "" OrElse Regex.IsMatch(strPwd, "[0-9]{1,8}") Then
+        If strPwd = "" OrElse Regex.IsMatch(strPwd, "^[0-9]{1,8}$") Then
             Return True
         Else
             Return False
