@@ -64,10 +64,14 @@ Class FileAces
         Dim strFileName As String = strPath & "\\" & strPicName
         ' An existing picture with the same name is overwritten.
         Dim file As New System.IO.FileStream(strFileName, System.IO.FileMode.Create)
-        Dim stream As New System.IO.StreamWriter(file)
-        stream.Write(pImageData, CObj(nImageSize))
-        stream.Flush()
-        stream.Close()
-        file.Close()
+        Dim stream As System.IO.StreamWriter = Nothing
+        Try
+            stream = New System.IO.StreamWriter(file, System.Text.Encoding.GetEncoding("iso-8859-1"))
+            stream.Write(pImageData)
+            stream.Flush()
+        Finally
+            If stream IsNot Nothing Then stream.Close()
+            file.Close()
+        End Try
     End Sub
 End Class
