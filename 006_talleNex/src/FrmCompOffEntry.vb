@@ -243,9 +243,10 @@ Public Class FrmCompOffEntry
         Dim ctl As Control = CType(sender, Control)
         If ctl.Name = Me.Name Then
             Dim g As Graphics = e.Graphics
-            Dim borderPen As New Pen(Color.Blue)
-            Dim borderRect As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-            g.DrawRectangle(borderPen, borderRect)
+            Using borderPen As New Pen(Color.Blue)
+                Dim borderRect As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
+                g.DrawRectangle(borderPen, borderRect)
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -810,8 +811,8 @@ Public Class FrmCompOffEntry
                     selectionType = 0
                 End If
                 ' The days are stamped with int_maxTran as it stands now. AddCompoffLeaveEntry
-                ' reads GetMaxTranID again before writing the master row, so the days and the
-                ' entry share a Tran_id only while both reads return the same value.
+                ' reads GetMaxTranID just before calling this function and writes the master row
+                ' with that same value, so the days and the entry share a Tran_id.
                 Dt = dtpFrom.Value
                 If Dt_CompoffBalance.Rows.Count > 0 Then
                     ' Balance row i is consumed for calendar day From+i. For example, From on the
@@ -865,12 +866,12 @@ Public Class FrmCompOffEntry
         Try
             Dim dr As DataRow
             Dim compoffDays As Integer
+            int_maxTran = GetMaxTranID()
             If Update_CompoffDays() Then
                 Get_Master_Id()
                 Using OBJ_Master = New BCLCommonMaster(G_ConString, "COMPOFF_ENTRY", strDatabaseType, 1)
                     objDataSet = OBJ_Master.GetNewMasterDS()
                     dr = objDataSet.Tables("Master_info").NewRow
-                    int_maxTran = GetMaxTranID()
                     intMaxId = LoadMaxCompoffID()
                     dr("id") = intMaxId
                     dr("employee_id") = intEmpID
@@ -1019,7 +1020,6 @@ Public Class FrmCompOffEntry
                     blndelete = OBJ_Master.DeleteMaster(intMaxId.ToString, Date.Now.Date, int_maxTran.ToString, strDatabaseType)
                 End Using
 
-                blndelete = True
                 Dim strQuery As String = ""
                 If blndelete = True Then
                     If rbtn_CompoffAtt.Checked Then
