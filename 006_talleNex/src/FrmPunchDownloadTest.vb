@@ -85,6 +85,7 @@ Public Class frmPunchDownloadTest
     Private strEmpDept As String
     Private strEmpDesig As String
     Private strFieldNm As String
+    Private strDevFieldNm As String
     Private Const gMaxLow As Short = 30000
     Dim blnDownload As Boolean = False
 
@@ -396,6 +397,8 @@ Public Class frmPunchDownloadTest
 
                             If bRet = False Then
                                 blnFlag = False
+                                RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                                RealTimeFPclock.Dispose()
                             ElseIf bRet = blnConnect Then
                                 blnFlag = True
                                 intDownloadLogsRec = PunchDownload_RealTime(strDevCode, strDevDirection, strDevSrGot, blnNewRec, _
@@ -909,12 +912,12 @@ Public Class frmPunchDownloadTest
     End Sub
 
     ''' <summary>
-    ''' strFieldNm is shared by both grids' searches. The last cell entered in either grid decides
-    ''' which column is searched.
+    ''' strDevFieldNm holds the device grid's search column and strFieldNm the punch grid's. The
+    ''' last cell entered in each grid decides which column its search box searches.
     ''' </summary>
     Private Sub dgvDev_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgvDev.CellEnter
         '' To get the Column name
-        strFieldNm = dgvDev.Columns.Item(e.ColumnIndex).Name
+        strDevFieldNm = dgvDev.Columns.Item(e.ColumnIndex).Name
     End Sub
 
     ''' <summary>
@@ -971,7 +974,7 @@ Public Class frmPunchDownloadTest
             ' they cannot end the string. Typing Ma with Dev_Name chosen gives Like 'Ma%'.
             If txt_Search.Text.Trim.Length > 0 Then
                 '' Replace Single qoute from string   
-                Dt_Device.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_Device.DefaultView.RowFilter = " Convert([" & strDevFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
             Else
                 Dt_Device.DefaultView.RowFilter = ""
             End If
@@ -1052,7 +1055,7 @@ Public Class frmPunchDownloadTest
                 ' With no punches there is nothing to filter.
                 If Ds_GridRec.Tables("Emp_Punch").Rows.Count <= 0 Then : Exit Sub : End If
                 '' Replace Single qoute from string   
-                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search1.Text.Trim, "'", " ") & "%'  "
+                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search1.Text.Trim, "'", " ")) & "%'  "
                 ' The total shown is the filtered count; with no search text it is the full row
                 ' count.
                 LabelTotal.Text = "Total : " & Ds_GridRec.Tables("Emp_Punch").DefaultView.Count
@@ -1099,7 +1102,7 @@ Public Class frmPunchDownloadTest
 
                 ' Employees are grouped by dt_start alone. The date is turned into filter text
                 ' with the current culture's format.
-                dt_GridRec.DefaultView.RowFilter = "dt_start='" & dt_start & "'"
+                dt_GridRec.DefaultView.RowFilter = "Employee_name<>'NA' AND dt_start='" & dt_start & "'"
 
                 dt_SelectedEmp = dt_GridRec.DefaultView.ToTable(String.Empty, True, "employee_id")
                 ' If a period has no employees, the remaining periods are not processed either.
