@@ -51,6 +51,7 @@ Partial Public Class Frm_ApplyRateToAlw
             Dim rc As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1) 'change difference to see how border moves
 
             g.DrawRectangle(p, rc)
+            p.Dispose()
         End If
         GC.Collect()
     End Sub
@@ -126,7 +127,7 @@ Partial Public Class Frm_ApplyRateToAlw
                 ' Convert to String lets Like work on numeric columns too. The trailing % makes
                 ' this a prefix match, so typing "12" finds "120" and "1205". Single quotes become
                 ' spaces so the typed text cannot close the literal early.
-                dt_FilterEmp.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%' "
+                dt_FilterEmp.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%' "
                 dgv_EmpList.DataSource = dt_FilterEmp.DefaultView.ToTable
                 lblNoOfEmp.Text = dgv_EmpList.RowCount
             Else
@@ -156,7 +157,7 @@ Partial Public Class Frm_ApplyRateToAlw
                 strSearch = ""
                 dt_FilterPaygrp.Clear()
                 dt_FilterPaygrp = dt_Paygroup.Copy()
-                dt_FilterPaygrp.DefaultView.RowFilter = "Convert([" & strFieldNmPaygrp & "],'System.String') Like '" & Replace(txt_SearchPayGrp.Text.Trim, "'", " ") & "%' "
+                dt_FilterPaygrp.DefaultView.RowFilter = "Convert([" & strFieldNmPaygrp & "],'System.String') Like '" & EscapeLikeText(Replace(txt_SearchPayGrp.Text.Trim, "'", " ")) & "%' "
                 dgv_PayGrp.DataSource = dt_FilterPaygrp.DefaultView.ToTable
             Else
                 dt_FilterPaygrp = dt_Paygroup.Copy()
@@ -280,6 +281,7 @@ Partial Public Class Frm_ApplyRateToAlw
             strShiftGrpID = New StringBuilder
             strShiftID = New StringBuilder
             strEmpGroupID = New StringBuilder
+            strEmpGrpID = New StringBuilder
             strPayGrpID = New StringBuilder
             ' A DBNull check value counts as 0. Only a check value of exactly 1 adds the row's id,
             ' followed by a comma that Mid strips later.
@@ -365,6 +367,7 @@ Partial Public Class Frm_ApplyRateToAlw
             If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
             If strShiftID.Length = 0 Then strShiftID.Append(0 & ",")
             If strEmpGroupID.Length = 0 Then strEmpGroupID.Append(0 & ",")
+            If strEmpGrpID.Length = 0 Then strEmpGrpID.Append(0 & ",")
             If strPayGrpID.Length = 0 Then strPayGrpID.Append(0 & ",")
 
 
@@ -380,7 +383,7 @@ Partial Public Class Frm_ApplyRateToAlw
                      ") and shift_groupid in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & _
                   ") and shift_id in (" & Mid(strShiftID.ToString, 1, strShiftID.Length - 1) & _
                ") and grade_id in (" & Mid(strGradId.ToString, 1, strGradId.Length - 1) & _
-                ")  and category_id in (" & Mid(strEmpGroupID.ToString, 1, strEmpGroupID.Length - 1) & _
+                ")  and category_id in (" & Mid(strEmpGrpID.ToString, 1, strEmpGrpID.Length - 1) & _
                ") and paygroup_id in (" & Mid(strPayGrpID.ToString, 1, strPayGrpID.Length - 1) & _
                ") and " & filter.Trim & " "
             ' The filter runs on a copy of Dt_EmpList, so the full list stays intact for later
