@@ -204,9 +204,9 @@ Partial Public Class Frm_EmpTransfer
             ' Dt_Record is a separate table copied from the filtered view. Later filter changes do
             ' not alter it until this method runs again.
             Dt_Record = DT_Employee.DefaultView.ToTable.Copy()
-            ' When any of the four header boxes is not "All", this block replaces the category
-            ' filter above. Only company, branch, department and employee group conditions remain.
-            ' Grade, designation, leave, holiday and shift conditions are dropped.
+            ' When any of the four header boxes is not "All", this block rebuilds the company,
+            ' branch, department and employee group conditions from the header boxes. Grade,
+            ' designation, leave, holiday and shift conditions from the category are kept.
             If ddl_company.Text <> "All" Or ddl_branch.Text <> "All" Or ddl_department.Text <> "All" Or ddl_EmpGroup.Text <> "All" Then
                 ' The ids come from Get_Master_Id at the start of this method. An id of 0 adds no
                 ' condition.
@@ -223,7 +223,7 @@ Partial Public Class Frm_EmpTransfer
                 Next
                 ' Example: company 2 and department 7 give "employee_id>0 and department_id=7 and
                 ' comp_id=2".
-                DT_Employee.DefaultView.RowFilter = tempFilterString & strFilter1 & strfilter2 & strCatfilter & stempgrp
+                DT_Employee.DefaultView.RowFilter = tempFilterString & strFilter1 & strfilter2 & strCatfilter & stempgrp & strGrd & strDesign & strleavegrp & strHoliday & strShift
                 Dt_Record = DT_Employee.DefaultView.ToTable.Copy()
             End If
         Catch ex As Exception
