@@ -113,7 +113,7 @@ Partial Public Class Frm_EmpTransfer
                 Exit Sub
             End If
             If chk_All.Checked Then
-                dgv_CurrentEmpList.Rows(0).Cells(0).Selected = True
+                If dgv_CurrentEmpList.Rows.Count > 0 Then dgv_CurrentEmpList.Rows(0).Cells(0).Selected = True
                 For intRowCheck = 0 To dgv_CurrentEmpList.Rows.Count - 1
                     dgv_CurrentEmpList.Item("chk", intRowCheck).Value = 1
                 Next
