@@ -9,8 +9,9 @@ Partial Public Class Frm_EmpTransfer
 
     ''' <summary>
     ''' Resolves the names in the current and new combos into ids for the selected transfer type,
-    ''' filling intOldId and intNewId. Apostrophes are turned into spaces so the filter expression
-    ''' stays well-formed. If a combo is empty, the id from an earlier call is kept.
+    ''' filling intOldId and intNewId. Apostrophes are turned into spaces (doubled in the shift
+    ''' name) so the filter expression stays well-formed. If a combo is empty, the id from an
+    ''' earlier call is kept.
     ''' </summary>
     Private Sub GetComboId()
         Try
@@ -188,7 +189,7 @@ Partial Public Class Frm_EmpTransfer
                 If ddl_newtext.Text.Length > 0 Then
                     ' Shift group transfers also resolve the chosen default shift. Its master_id
                     ' goes into intshift_id, which is written to employees.shift_id when saving.
-                    Dim dr() As DataRow = Dt_shift.Select("name='" & ddl_shift.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_shift.Select("name='" & ddl_shift.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intshift_id = dr(0)("master_id")
                     Else
@@ -281,7 +282,7 @@ Partial Public Class Frm_EmpTransfer
                     ' Any existing record for the same employee, type and valid_from is deleted
                     ' first. Saving twice therefore replaces that record instead of adding a
                     ' second one.
-                    strSqlFieldName = "delete from emp_transfer_status where emp_id=" & intEmpIDs & " and tag_type='" & ddl_SelectText.Text.Replace("'", "''") & "' and valid_from = '" & dtp_validfrom & "' "
+                    strSqlFieldName = "delete from emp_transfer_status where emp_id=" & intEmpIDs & " and tag_type='" & ddl_SelectText.Text.Replace("'", "''") & "' and valid_from = '" & dtp_validfrom.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "' "
                     Using clsDevice As New BCLDevice(G_ConString, 0, strDatabaseType)
                         ' A failed insert throws, which ends the loop. Employees already processed
                         ' keep their history rows.
@@ -356,6 +357,7 @@ Partial Public Class Frm_EmpTransfer
             End If
 
         Catch ex As Exception
+            AddEmployeeStatus = False
             ShowErrorMessage(ex)
         End Try
     End Function
@@ -511,17 +513,15 @@ Partial Public Class Frm_EmpTransfer
 
             '''''' Create the pen
 
-            Dim myPen As New Pen(Drawing.Color.Blue)
+            Using myPen As New Pen(Drawing.Color.Blue)
 
-            '''''' Create a rectangle equal to the Clientrectangle
-            Dim eRecangle As New Rectangle(0, 0, Width - 1, Height - 1)
+                '''''' Create a rectangle equal to the Clientrectangle
+                Dim eRecangle As New Rectangle(0, 0, Width - 1, Height - 1)
 
-            '''''' Draw the Rectangle to the screen
-            graphicsObj.DrawRectangle(myPen, eRecangle)
+                '''''' Draw the Rectangle to the screen
+                graphicsObj.DrawRectangle(myPen, eRecangle)
+            End Using
         End If
-
-        '''''' Garbage Collection of the GraphicsObj
-        GC.Collect()
     End Sub
     ' Force-Update the Form
     Private Sub Invalidate(ByVal sender As Object, ByVal e As EventArgs)
