@@ -64,9 +64,9 @@ Partial Public Class Frm_EmpTransfer
             ' value.
             If ddl_newtext.Text.Length > 0 Then 'datacheck
                 Dim dr() As DataRow
-                ' Single quotes become spaces so the filter expression stays valid. A shift name
-                ' containing a quote then matches no row, and intshift_id falls back to 0.
-                dr = Dt_shift.Select("name='" & ddl_shift.Text.Trim.Replace("'", " ") & "'")
+                ' Single quotes are doubled so the filter expression stays valid and a shift name
+                ' containing a quote still matches its row.
+                dr = Dt_shift.Select("name='" & ddl_shift.Text.Trim.Replace("'", "''") & "'")
                 If dr.Length > 0 Then
                     intshift_id = dr(0).Item("master_id")
                 Else
