@@ -119,7 +119,7 @@ Public Class frm_ReimburseMaster
                 Dim objDr As DataRow = objDataSet.Tables("Master_info").NewRow
                 ' The ID is fetched again here rather than reusing the value from Load, which was
                 ' only passed to the duplicate check.
-                intMaxMstId = LoadMaxID()
+                intMaxMstId = objmaster.GetMaxMasterID(strDatabaseType)
                 objDr("id") = intMaxMstId
                 objDr("name") = Trim(txt_Name.Text.Trim)
                 objDr("disp_name") = Trim(txt_printname.Text.Trim)
@@ -227,7 +227,7 @@ Public Class frm_ReimburseMaster
 
     Public Function IsAlreadyExistCommonDispName(ByVal CompanyNm As String, ByVal strcompcode As String) As Boolean
         Using objcmm As New BCLCommonMaster(m_Variable.G_ConString, strTagType, strDatabaseType, 1)
-            IsAlreadyExistCommonDispName = objcmm.IsAlreadyMasterName(txt_amount.Text.Trim, intMaxMstId.ToString, 1, strDatabaseType, Date.MinValue)
+            IsAlreadyExistCommonDispName = objcmm.IsAlreadyMasterName(txt_printname.Text.Trim, intMaxMstId.ToString, 1, strDatabaseType, Date.MinValue)
         End Using
     End Function
 
