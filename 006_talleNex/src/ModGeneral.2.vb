@@ -9,6 +9,13 @@ Imports System.Security.Cryptography
 Partial Module ModGeneral
 
 #Region "Export Functionality"
+    Private Function ExportCsvField(ByVal value As String) As String
+        If value.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & value.Replace("""", """""") & """"
+        End If
+        Return value
+    End Function
+
     ''' <summary>
     ''' Exports the visible columns of the grid to the file type picked in the save dialog: filter 1
     ''' or 2 goes through Excel, 3 writes CSV, 4 writes an HTML table. An empty grid returns before
@@ -52,6 +59,7 @@ Partial Module ModGeneral
                 Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
                 Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
 
+                Try
                 xlWorkBook = ex.Workbooks().Add
                 xlWorkSheet = DirectCast(xlWorkBook.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
 
@@ -154,7 +162,7 @@ Partial Module ModGeneral
                             ex.Cells(a1 + 1, KK) = DataGrid(a, b).Value
                             strValue = DataGrid(a, b).OwningColumn.ValueType.Name
                             If strValue.ToUpper = "DATETIME" Then
-                                TIME = Format(DataGrid(a, b).Value, "hh:mm")
+                                TIME = Format(DataGrid(a, b).Value, "HH:mm")
                                 xlWorkSheet.Cells(a1 + 1, KK) = "'" & TIME
                             End If
 
@@ -194,6 +202,11 @@ Partial Module ModGeneral
                 ' AutoFit runs after all cells are filled so widths fit the longest values.
                 xlWorkSheet.Columns.AutoFit()
                 xlWorkBook.SaveAs(FileName)
+                Catch
+                    ex.DisplayAlerts = False
+                    ex.Quit()
+                    Throw
+                End Try
 
                 ' Answering Yes leaves this Excel instance running and visible. Answering No
                 ' closes the workbook and quits Excel.
@@ -223,19 +236,17 @@ Partial Module ModGeneral
 
 
                 For Each row As DataGridViewRow In DataGrid.Rows
+                    If row.IsNewRow Then Continue For
                     For Each cel As DataGridViewCell In row.Cells
                         If cel.Visible = False Then Continue For
                         If cel.Value IsNot Nothing Then
-                            TextLine += cel.Value.ToString + ","
+                            TextLine += ExportCsvField(cel.Value.ToString)
                         End If
+                        TextLine += ","
                     Next
+                    If TextLine.EndsWith(",") Then TextLine = TextLine.Substring(0, TextLine.Length - 1)
                     TextLine += Environment.NewLine.ToString()
                 Next
-
-                ' Environment.NewLine is two characters on Windows, so removing three drops the
-                ' final line break and the comma before it. Earlier rows keep their trailing
-                ' comma.
-                TextLine = TextLine.Substring(0, (TextLine.Length - 3)) + Environment.NewLine.ToString()
 
                 ' StreamWriter created this way replaces any existing file at that path.
                 Dim CsvWriter As TextWriter = New StreamWriter(FileName)
