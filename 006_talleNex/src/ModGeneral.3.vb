@@ -48,7 +48,7 @@ Partial Module ModGeneral
                 ' literal. The trailing % makes this a prefix match: typing "12" keeps "12",
                 ' "120" and "12A". The filter stays set on the source table's DefaultView
                 ' after this call.
-                Dt_Datatable.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim(), "'", " ") & "%'  "
+                Dt_Datatable.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim(), "'", " ")) & "%'  "
                 dt_tempdate = Dt_Datatable.DefaultView.ToTable()
                 dt_tempdate.AcceptChanges()
             Else
@@ -73,6 +73,18 @@ Partial Module ModGeneral
             MsgBox(ex.Message)
         End Try
     End Sub
+
+    Public Function EscapeLikeText(ByVal strText As String) As String
+        Dim sb As New StringBuilder()
+        For Each c As Char In strText
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
     ''' <summary>
     ''' Copies keystrokes typed in a grid into the search box, and that text drives the filter.
@@ -140,7 +152,7 @@ Partial Module ModGeneral
     End Function
 
     Public Function ValidateWebsiteUrlAddress(ByVal ctl As Control, Optional ByVal ErrorMessage As String = "") As Boolean
-        Dim regx As String = "(https?|ftp)://|(www|ftp)\.([\w+?\.\w+])+([a-zA-Z0-9\~\!\@\#\$\%\^\&amp;\*\(\)_\-\=\+\\\/\?\.\:\;\'\,]*)?"
+        Dim regx As String = "^((https?|ftp)://|(www|ftp)\.)([\w+?\.\w+])+([a-zA-Z0-9\~\!\@\#\$\%\^\&amp;\*\(\)_\-\=\+\\\/\?\.\:\;\'\,]*)?$"
         Dim regEx As New Regex(regx, RegexOptions.IgnoreCase)
 
         If regEx.IsMatch(ctl.Text) Then
@@ -184,11 +196,13 @@ Partial Module ModGeneral
                          & " end"
 
                 Using objTemp As New BCLWorkforce.BCLCreateDatabase(G_ConString, strDbtype)
-                    ' A failed create is only reported, and the bulk insert below still runs.
+                    ' A failed create is reported, and the sub then ends with no table name.
                     Try
                         objTemp.ExecuteQry(strQry, strDbtype)
                     Catch ex As Exception
                         MessageBox.Show(ex.Message.ToString)
+                        strstaticTable = ""
+                        Exit Sub
                     End Try
                 End Using
 
@@ -265,6 +279,8 @@ Partial Module ModGeneral
                             objTemp.ExecuteQry(strQry, strDbtype)
                         Catch ex As Exception
                             MessageBox.Show(ex.Message.ToString)
+                            strstaticTable = ""
+                            Exit Sub
                         End Try
                     End Using
 
@@ -409,8 +425,9 @@ Partial Module ModGeneral
         Try
             Dim isodt As String = String.Empty
             ' Parts are not zero-padded. Month 3, day 7, 9:05:03 becomes "-3-7 9:5:3". Now is
-            ' read separately for each part.
-            isodt = Now.Year.ToString + "-" + Now.Month.ToString + "-" + Now.Day.ToString + " " + Now.Hour.ToString + ":" + Now.Minute.ToString + ":" + Now.Second.ToString
+            ' read once for all parts.
+            Dim dtNow As Date = Now
+            isodt = dtNow.Year.ToString + "-" + dtNow.Month.ToString + "-" + dtNow.Day.ToString + " " + dtNow.Hour.ToString + ":" + dtNow.Minute.ToString + ":" + dtNow.Second.ToString
             Return isodt
         Catch ex As Exception
 
@@ -472,9 +489,9 @@ Partial Module ModGeneral
         Dim pt As Reflection.PropertyInfo() = GetType(T).GetProperties()
 
         For Each p As Reflection.PropertyInfo In pt
-            ' Columns follow the order GetType(T).GetProperties returns. A DataColumn rejects
-            ' Nullable(Of T) property types, so such a T fails here.
-            tb.Columns.Add(p.Name, p.PropertyType)
+            ' Columns follow the order GetType(T).GetProperties returns. A Nullable(Of T)
+            ' property type is added as its underlying type, with nulls stored as DBNull.
+            tb.Columns.Add(p.Name, If(Nullable.GetUnderlyingType(p.PropertyType), p.PropertyType))
         Next
 
         ' An empty collection yields a table with columns and no rows.
@@ -483,7 +500,7 @@ Partial Module ModGeneral
             row.BeginEdit()
 
             For Each p As Reflection.PropertyInfo In pt
-                row(p.Name) = p.GetValue(item, Nothing)
+                row(p.Name) = If(p.GetValue(item, Nothing), DBNull.Value)
             Next
 
             row.EndEdit()
