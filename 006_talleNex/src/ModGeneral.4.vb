@@ -88,6 +88,7 @@ Partial Module ModGeneral
                     ' Group buttons first compare against Dt_GrpDtl, but only outside a group
                     ' transaction. HOLIDAY GROUP and SHIFT GROUP then compare per item. LEAVE
                     ' GROUP has no item comparison.
+                    button_name = button_name.Replace("&", "")
                     If button_name.ToUpper = "LEAVE GROUP" Or button_name.ToUpper = "HOLIDAY GROUP" Or button_name.ToUpper = "SHIFT GROUP" Then
 
                         If bln_GrpTranGlobal = False Then
@@ -109,7 +110,7 @@ Partial Module ModGeneral
                             Next
                         End If
 
-                        If button_name.ToUpper = "HOLIDAY GROUP" Then
+                        If button_name.ToUpper = "HOLIDAY GROUP" AndAlso Dt_previous IsNot Nothing Then
 
                             ' Only the first previous row whose holiday_id matches is compared,
                             ' because Exit For stops the search. If no row matches, no item rows
@@ -224,18 +225,21 @@ Partial Module ModGeneral
 
     Public Function getMacAddress() As String
         Dim strMacAddress As String = String.Empty
-        Dim mc As ManagementClass = New ManagementClass("Win32_NetworkAdapterConfiguration")
-        Dim moc As ManagementObjectCollection = mc.GetInstances()
+        Using mc As ManagementClass = New ManagementClass("Win32_NetworkAdapterConfiguration")
+            Using moc As ManagementObjectCollection = mc.GetInstances()
 
 
-        For Each mo As ManagementObject In moc
+                For Each mo As ManagementObject In moc
 
-            ' Returns the MAC address of the first IP-enabled adapter in enumeration order, or an
-            ' empty string if there is none.
-            If strMacAddress = String.Empty And CBool(mo.Properties("IPEnabled").Value) Then
-                strMacAddress = mo.Properties("MacAddress").Value.ToString()
-            End If
-        Next
+                    ' Returns the MAC address of the first IP-enabled adapter in enumeration order, or an
+                    ' empty string if there is none.
+                    If strMacAddress = String.Empty And CBool(mo.Properties("IPEnabled").Value) Then
+                        strMacAddress = mo.Properties("MacAddress").Value.ToString()
+                    End If
+                    mo.Dispose()
+                Next
+            End Using
+        End Using
         Return strMacAddress
     End Function
 
@@ -289,9 +293,9 @@ Partial Module ModGeneral
             ' The length must be exactly 10 characters.
             MessageBox.Show("Please Enter Valid Mobile Number, Each Mobile No Length should be 10 digit", "Require", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
-        ElseIf strMobileNo.IndexOf(".") > 0 Then
-            ' A dot after the first character is rejected, for example "123456789.", which
-            ' IsNumeric would accept.
+        ElseIf strMobileNo.IndexOf(".") >= 0 OrElse Not System.Text.RegularExpressions.Regex.IsMatch(strMobileNo, "^[0-9]+$") Then
+            ' A dot or any character other than a digit is rejected, for example "123456789.",
+            ' which IsNumeric would accept.
             MessageBox.Show("Please Enter Valid Mobile Number, Each Mobile No should be Numeric", "Require", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         ElseIf IsNumeric(strMobileNo) = False Then
