@@ -56,6 +56,7 @@ Partial Module ModGeneral
             '-----------------------------------------------------------------------------------
             If SaveFileDialog1.FilterIndex = 1 Or SaveFileDialog1.FilterIndex = 2 Then
                 excelApp = New Excel.Application
+                Try
                 excelBK = excelApp.Workbooks.Add
                 excelSht = excelBK.ActiveSheet
                 k = 0
@@ -79,12 +80,11 @@ Partial Module ModGeneral
                 Next
 
                 If pNoTitle = False Then
-                    excelSht.Range(excelSht.Cells(iCurRow, 1), excelSht.Cells(iCurRow, maxCol)).HorizontalAlignment = -4108 'Alignment Middle 
-                    excelSht.Range(excelSht.Cells(iCurRow, 1), excelSht.Cells(iCurRow, maxCol)).VerticalAlignment = -4107 'Alignment Bottom
-                    excelSht.Range(excelSht.Cells(iCurRow, 1), excelSht.Cells(iCurRow, maxCol)).Merge()     'Merge cells
-                    excelSht.Range(excelSht.Cells(iCurRow, 1), excelSht.Cells(iCurRow, maxCol)).Font.Size = 14 '14  Font size
-                    excelSht.Range(excelSht.Cells(iCurRow, 1), excelSht.Cells(iCurRow, maxCol)).Font.Bold = True 'Font-Bold
-                    iCurRow = iCurRow + 1
+                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).HorizontalAlignment = -4108 'Alignment Middle 
+                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).VerticalAlignment = -4107 'Alignment Bottom
+                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).Merge()     'Merge cells
+                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).Font.Size = 14 '14  Font size
+                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).Font.Bold = True 'Font-Bold
                 End If
                 '-----------------------------------------------------------------------------------
                 ColHdr_fR = DataGrid.ColumnHeadersDefaultCellStyle.BackColor.R
@@ -115,8 +115,8 @@ Partial Module ModGeneral
                             k = k + 1
                             'to avoid the borders between the cells 
                             excelSht.Range(excelSht.Cells(iCurRow + 1, k), excelSht.Cells(iCurRow + 1, k)).BorderAround(1, 2, -4105, RGB(DataGrid.GridColor.R, DataGrid.GridColor.G, DataGrid.GridColor.B))
-                            ' These columns are written as text. The red-background check uses k -
-                            ' 1, the position among visible columns.
+                            ' These columns are written as text. The red-background check uses j, the
+                            ' grid column index of the exported cell.
                             If DataGrid.Columns(j).HeaderText.ToUpper = "CODE" Or DataGrid.Columns(j).HeaderText.ToUpper = "EMPLOYEE CODE" Or DataGrid.Columns(j).HeaderText.ToUpper = "CARD NO" _
                             Or DataGrid.Columns(j).HeaderText.ToUpper = "CARD NUMBER" Or DataGrid.Columns(j).HeaderText.ToUpper = "BIRTH DATE" Or DataGrid.Columns(j).HeaderText.ToUpper = "JOINING DATE" _
                             Or DataGrid.Columns(j).HeaderText.ToUpper = "HOLIDAY DATE" Or DataGrid.Columns(j).HeaderText.ToUpper = "IN TIME" Or DataGrid.Columns(j).HeaderText.ToUpper = "OUT TIME" Then
@@ -124,7 +124,7 @@ Partial Module ModGeneral
                                 ' codes keep their leading zeros and dates and times are not
                                 ' reinterpreted.
                                 excelApp.Cells(iCurRow + 1, k) = "'" & DataGrid.Item(j, i).Value
-                                If DataGrid.Rows(i).Cells(k - 1).Style.BackColor = Color.Red Then
+                                If DataGrid.Rows(i).Cells(j).Style.BackColor = Color.Red Then
                                     excelSht.Range(excelSht.Cells(iCurRow + 1, k), excelSht.Cells(iCurRow + 1, k)).Interior.Color = ColorTranslator.ToOle(Color.FromArgb(255, 0, 0))
                                 End If
                             ElseIf DataGrid.Columns(j).HeaderText.ToUpper = "APPLICABLE MONTH" Or DataGrid.Columns(j).HeaderText.ToUpper = "MONTH" Or DataGrid.Columns(j).HeaderText.ToUpper = "YEAR START" Then
@@ -158,15 +158,14 @@ Partial Module ModGeneral
                                 excelApp.Cells(iCurRow + 1, k) = DataGrid.Item(j, i).Value
                                 strColType = DataGrid.Columns(j).ValueType.Name
                                 If strColType.ToUpper = "DATETIME" Then
-                                    ' "hh" is the 12-hour clock with no AM/PM marker, so 14:30 is
-                                    ' written as "02:30".
-                                    Dim TestDte As Object = Format(DataGrid.Item(j, i).Value, "hh:mm")
+                                    ' "HH" is the 24-hour clock, so 14:30 is written as "14:30".
+                                    Dim TestDte As Object = Format(DataGrid.Item(j, i).Value, "HH:mm")
                                     excelSht.Cells(iCurRow + 1, k) = "'" & TestDte
                                 End If
                             Else
                                 excelApp.Cells(iCurRow + 1, k) = DataGrid.Item(j, i).Value
                                 excelSht.Cells(iCurRow + 1, k) = DataGrid.Item(j, i).Value
-                                If DataGrid.Rows(i).Cells(k - 1).Style.BackColor = Color.Red Then
+                                If DataGrid.Rows(i).Cells(j).Style.BackColor = Color.Red Then
                                     excelSht.Range(excelSht.Cells(iCurRow + 1, k), excelSht.Cells(iCurRow + 1, k)).Interior.Color = ColorTranslator.ToOle(Color.FromArgb(255, 0, 0))
                                 End If
                             End If
@@ -192,16 +191,20 @@ Partial Module ModGeneral
 
                     Exit Sub
                 Else
-                    ' The workbook is closed and Excel quit before KillProcessByName is called, so
-                    ' nothing is left open when it runs.
+                    ' The workbook is closed and this export's Excel quit; no other Excel process is
+                    ' ended, so the user's own workbooks stay open.
                     excelBK.Close()
                     excelSht = Nothing
                     excelBK = Nothing
                     excelApp.Quit()
                     excelApp = Nothing
-                    KillProcessByName("EXCEL")
                     Exit Sub
                 End If
+                Catch
+                    If excelBK IsNot Nothing Then excelBK.Close(False)
+                    If excelApp IsNot Nothing Then excelApp.Quit()
+                    Throw
+                End Try
             ElseIf SaveFileDialog1.FilterIndex = 3 Then  'Export the data into the CSV file 
                 ' The CSV header uses column.Name, while the Excel and HTML exports use
                 ' HeaderText.
@@ -218,19 +221,17 @@ Partial Module ModGeneral
                 For Each row As DataGridViewRow In DataGrid.Rows
                     For Each cell As DataGridViewCell In row.Cells
                         If cell.Visible = False Then Continue For
-                        ' A cell with no value writes nothing, not even its comma, so the later
-                        ' values in that row move one column left.
+                        ' A cell with no value writes an empty field, so the later values in that
+                        ' row keep their columns.
                         If Not cell.Value Is Nothing Then
-                            strColHead = strColHead & cell.Value.ToString & ","
+                            strColHead = strColHead & ExportCsvField(cell.Value.ToString) & ","
+                        Else
+                            strColHead = strColHead & ","
                         End If
                     Next
                     '++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++++
-                    strColHead = strColHead & System.Environment.NewLine.ToString
+                    strColHead = strColHead.Substring(0, strColHead.Length - 1) & System.Environment.NewLine.ToString
                 Next
-                ' Length - 3 strips the last row's line break (two characters, CR and LF) and its
-                ' trailing comma, then puts one line break back. For example, "a,b," followed by
-                ' CR LF becomes "a,b" followed by CR LF.
-                strColHead = strColHead.Substring(0, strColHead.Length - 3) & System.Environment.NewLine.ToString
 
                 ' StreamWriter(path) replaces an existing file and writes UTF-8.
                 Dim CSVsw As New StreamWriter(SaveFileName)
