@@ -67,6 +67,7 @@ Partial Module ModGeneral
                 Dim HeaderColIndex As Integer
                 Dim CellColIndex As Integer
 
+                Try
                 oWB = oXL.WorkBooks.Add
 
                 oSheet = oWB.ActiveSheet
@@ -193,7 +194,11 @@ Partial Module ModGeneral
                 ' Fit the columns and save to a file
                 oSheet.Columns.AutoFit()
 
-                oWB.SaveAs(currcell)
+                If Path.GetExtension(currcell).Equals(".xls", StringComparison.OrdinalIgnoreCase) Then
+                    oWB.SaveAs(currcell, Excel.XlFileFormat.xlExcel8)
+                Else
+                    oWB.SaveAs(currcell)
+                End If
 
                 If MessageBox.Show("Do You Wish To Open File Now ?", "Record Exported Successfully !!", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = WinForms.DialogResult.Yes Then
 
@@ -218,6 +223,12 @@ Partial Module ModGeneral
                     oXL = Nothing
 
                 End If
+
+                Catch
+                    If oWB IsNot Nothing Then oWB.Close(False)
+                    oXL.Quit()
+                    Throw
+                End Try
 
             End If
         End If

@@ -37,6 +37,10 @@ Namespace Global.Microsoft.Office.Interop.Excel
         xlNoChange = 1
     End Enum
 
+    Public Enum XlFileFormat
+        xlExcel8 = 56
+    End Enum
+
     <ProgId("Excel.Application")>
     Public Class Application
         Public ReadOnly Property Workbooks As New Workbooks()
