@@ -52,7 +52,7 @@ Partial Module ModGeneral
                                     End If
                                 End While
                             End If
-                            .Item(CurCol - 1, CurRow).Selected = True
+                            .CurrentCell = .Item(CurCol - 1, CurRow)
                             ' Focus goes to the grid and straight back so typing continues in the
                             ' search box.
                             dgv_SearchGridName.Focus()
@@ -70,7 +70,7 @@ Partial Module ModGeneral
                                     End If
                                 End While
                             End If
-                            .Item(CurCol + 1, CurRow).Selected = True
+                            .CurrentCell = .Item(CurCol + 1, CurRow)
                             dgv_SearchGridName.Focus()
                             txtSearcnTextBoxName.Focus()
                         End If
@@ -78,11 +78,11 @@ Partial Module ModGeneral
                         ' ColMaxSearch above 0 means at least two rows; Up stops at the first row
                         ' and Down at the last.
                         If ColMaxSearch > 0 And e.KeyCode = Keys.Up And CurRow > 0 Then
-                            .Item(CurCol, CurRow - 1).Selected = True
+                            .CurrentCell = .Item(CurCol, CurRow - 1)
                             dgv_SearchGridName.Focus()
                             txtSearcnTextBoxName.Focus()
                         ElseIf ColMaxSearch > 0 And e.KeyCode = Keys.Down And CurRow < ColMaxSearch Then
-                            .Item(CurCol, CurRow + 1).Selected = True
+                            .CurrentCell = .Item(CurCol, CurRow + 1)
                             dgv_SearchGridName.Focus()
                             txtSearcnTextBoxName.Focus()
                         End If
@@ -196,9 +196,9 @@ Partial Module ModGeneral
                 txt.Enabled = True
             ElseIf (fld.FieldType.Name.ToLower = "combobox") Then
                 Dim dt As ComboBox = _
-                New ComboBox
+                CType(fld.GetValue(frm), ComboBox)
 
-                dt.Enabled = True
+                If dt IsNot Nothing Then dt.Enabled = True
             ElseIf (fld.FieldType.Name.ToLower = "customcombobox") Then
                 Dim cmb As CustomComboBox = _
                 CType(fld.GetValue(frm), CustomComboBox)
@@ -262,7 +262,7 @@ Partial Module ModGeneral
                 ' back, so 1 April lands on 31 December of the same year.
                 Custom_Date = Date_.AddMonths(12 - Date_.Month).AddMonths(1).AddDays(-1)
             ElseIf strPeriodType.ToUpper = "Y" And strBacK_Fwd.ToUpper = "B" Then
-                Custom_Date = Date_.AddMonths(0 - (12 - Date_.Month)).AddMonths(-1)
+                Custom_Date = New Date(Date_.Year, 1, 1)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -290,8 +290,8 @@ Partial Module ModGeneral
                     Dim txt As CustomTextBox.CustomTextBox = CType(fld.GetValue(frm), CustomTextBox.CustomTextBox)
                     txt.Enabled = False
                 ElseIf (fld.FieldType.Name.ToLower = "combobox") Then
-                    Dim dt As ComboBox = New ComboBox
-                    dt.Enabled = False
+                    Dim dt As ComboBox = CType(fld.GetValue(frm), ComboBox)
+                    If dt IsNot Nothing Then dt.Enabled = False
                 ElseIf (fld.FieldType.Name.ToLower = "customcombobox") Then
                     Dim cmb As CustomComboBox = CType(fld.GetValue(frm), CustomComboBox)
                     cmb.Enabled = False
