@@ -32,12 +32,13 @@ Partial Module ModMain
             For iLoop = 0 To arrSQL.Count - 1
                 Dim sSQL As String = arrSQL(iLoop)
                 Using BclCreateDatabase = New BCLWorkforce.BCLCreateDatabase(m_Variable.G_ConString, "ORACLE")
-                    ' A failing statement is reported and the loop goes on to the next one.
+                    ' A failing statement is reported and the function returns False.
                     Try
 
                         BclCreateDatabase.ExecuteQry(sSQL, "ORACLE")
                     Catch ex As Exception
                         MessageBox.Show(ex.Message.ToString)
+                        Return False
                     End Try
                 End Using
 
