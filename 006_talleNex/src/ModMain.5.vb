@@ -36,7 +36,7 @@ Partial Module ModMain
             ' separator. Each insert ends in ")" so the next keyword stays a separate token, and a
             ' new fragment needs the same boundary.
             strSQL = "create procedure Insert_Default_Data as " & _
-                                " BEGIN TRANSACTION "
+                                " SET XACT_ABORT ON BEGIN TRANSACTION "
 
             'Company
             strSQL = strSQL & "insert into company_detail(id,code,company_nm,user_id,addressl1,phone_no,email_id,comp_tag) values(1,'0001','Demo Company',1,'','','','No')"
@@ -419,10 +419,11 @@ Partial Module ModMain
             strSQL = strSQL & "insert into compoff_rules (rule_id,rule_Name,rule_Value,applied,disp_pos) values (3,'Minimum OT minute in day for comp-off',0,0,3)"
             strSQL = strSQL & "insert into compoff_rules (rule_id,rule_Name,rule_Value,applied,disp_pos) values (4,'For each comp-off, deduct ot minutes',0,0,4)"
 
-            ' @@ERROR is reset by every statement, so this test sees only the result of the
-            ' compoff insert just above it. A step added after that insert moves the check's
-            ' target to itself. On error the procedure rolls back, raises severity 16 and returns,
-            ' which also skips the category_master_tra copy.
+            ' With XACT_ABORT ON, set at the start, a failing insert rolls back the whole
+            ' transaction and ends the procedure with its error. @@ERROR is reset by every
+            ' statement, so this test sees only the compoff insert just above it. On error the
+            ' procedure rolls back, raises severity 16 and returns, which also skips the
+            ' category_master_tra copy.
             strSQL = strSQL & "IF @@ERROR <> 0 " & _
                             " BEGIN " & _
                              "  ROLLBACK " & _
