@@ -86,8 +86,13 @@ Partial Module ModMain
             Dim enginge As New JRO.JetEngine
             G_ConString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & G_strDbPath & "\" & strGlobalDbName & ".mdb;Jet OLEDB:Engine Type=5;  Jet OLEDB:Database Password=" & G_strDbPassword & ";"
             ' The compacted copy is written to the destination in the second connection string,
-            ' and the source file is left in place.
-            enginge.CompactDatabase(G_ConString, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=C:\NewNwind.mdb;Jet OLEDB:Engine Type=5")
+            ' and then copied over the source file.
+            Dim strDbFile As String = G_strDbPath & "\" & strGlobalDbName & ".mdb"
+            Dim strTmpFile As String = G_strDbPath & "\" & strGlobalDbName & "_compact.mdb"
+            If System.IO.File.Exists(strTmpFile) Then System.IO.File.Delete(strTmpFile)
+            enginge.CompactDatabase(G_ConString, "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strTmpFile & ";Jet OLEDB:Engine Type=5;Jet OLEDB:Database Password=" & G_strDbPassword & ";")
+            System.IO.File.Copy(strTmpFile, strDbFile, True)
+            System.IO.File.Delete(strTmpFile)
             MsgBox("Finished Compacting Database!")
         Catch ex As Exception
             MsgBox(ex.Message)
