@@ -188,6 +188,19 @@ Public Class DatabaseTests
         End Using
     End Sub
 
+    ' Employee Master > New: the insert also bound a deleted flag, which its text writes as 0, so
+    ' probation_month, aadhar_no and pan_no each took the value before them.
+    <Fact>
+    Public Sub Employee_SavedThroughBcl_KeepsProbationAadharAndPan()
+        Dim cs As String = NewDatabase()
+        AddMaster(cs, "EMPMST", "employee_id", 8, "employee_code", "E008", "employee_fname", "Emp8", "gender", "Male",
+                  "comp_id", 1, "branch_id", 1, "department_id", 1, "designation_id", 2, "grade_id", 3, "category_id", 1,
+                  "birth_date", #1/1/1990#, "join_date", #2/15/2020#, "confirm_date", #2/15/2020#, "left_date", #1/1/1900#,
+                  "probation_month", 6, "aadhar_no", "123412341234", "pan_no", "ABCDE1234F")
+        Dim row As DataRow = Query(cs, "select probation_month,aadhar_no,pan_no from employees where employee_id=8").Rows(0)
+        Assert.Equal({"6", "123412341234", "ABCDE1234F"}, row.ItemArray.Select(Function(v) Convert.ToString(v)).ToArray())
+    End Sub
+
     <Fact>
     Public Sub JetQueries_ReturnTheRightRows()
         Dim cs As String = NewDatabase()
