@@ -1,4 +1,5 @@
 Imports System.Windows.Forms
+Imports BCLWorkforce
 Imports talleNex
 
 ''' <summary>Leave and Holiday: Leave Entry's Delete and the year-end Leave Process, on the Access database.</summary>
@@ -46,6 +47,22 @@ Public Class LeaveTests
         Using form As New frmLevEntry("VIEW", "Employee Leave Entry", 1, Nothing, "LEAVEFROM_EMP", Today, Today, "Asha", 1, "ACCESS")
             form.Show()
             Assert.False(Find(Of DateTimePicker)(form, "dtpFrom").Enabled Or Find(Of DateTimePicker)(form, "dtpTo").Enabled)
+        End Using
+    End Sub
+
+    ' Leave Entry > Save on Access: the clash checks bound their values one place out. A leave that
+    ' ends inside another was checked by its start date, and the closed-month check took the
+    ' entry's id for the employee's.
+    <Fact>
+    Public Sub LeaveEntry_Checks_FindALeaveEndingInAnotherAndAClosedMonth()
+        Dim cs As String = LeaveSession(New Date(2024, 1, 1), 10)
+        Execute(cs, "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group) values (1,1,20,#2024-03-10#,#2024-03-12#,'Full Day',3,'A',1)",
+                "insert into FinalDay_Attendance (Att_month,Emp_id,Card_Number,Dev_Id,comp_id,calc_mode) values (#2024-02-05#,1,'101','1',1,'M')")
+        ' As frmLevEntry checks a new entry (id 2).
+        Using objCommon As New BCLCommonMaster(cs, "LEAVE_ENTRY", "ACCESS", 1)
+            Assert.True(objCommon.IsAlreadyDate(2, 1, "validate_till", #3/8/2024#, #3/11/2024#, "ACCESS", 20))
+            Assert.False(objCommon.IsAlreadyDate(2, 1, "validate_till", #3/6/2024#, #3/8/2024#, "ACCESS", 20))
+            Assert.True(objCommon.IsAlreadyDate(2, 1, "att_month", #2/5/2024#, #2/5/2024#, "ACCESS", 20))
         End Using
     End Sub
 
