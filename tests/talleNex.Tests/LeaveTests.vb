@@ -66,6 +66,19 @@ Public Class LeaveTests
         End Using
     End Sub
 
+    ' Leave Encashment > Save on Access: the month check had no Access query for the encashment
+    ' tag, so every save stopped on "Object reference not set".
+    <Fact>
+    Public Sub LeaveEncashment_Check_FindsAMonthAlreadyEncashed()
+        Dim cs As String = LeaveSession(New Date(2024, 1, 1), 10)
+        Execute(cs, "insert into leave_encash_entry (att_month,emp_id,leave_group,leave_id,encash_days) values (#2024-04-01#,1,1,20,2)")
+        ' As frmLevEncashEntry checks a new entry.
+        Using objCommon As New BCLCommonMaster(cs, "LEAVE_ENCASHMENT", "ACCESS", 1)
+            Assert.True(objCommon.IsAlreadyDate(0, 1, "validate_encash", #4/1/2024#, #1/1/1900#, "ACCESS", 20))
+            Assert.False(objCommon.IsAlreadyDate(0, 1, "validate_encash", #5/1/2024#, #1/1/1900#, "ACCESS", 20))
+        End Using
+    End Sub
+
     ' Leave Entry > Leave Process > Save for January of this year: the Access branch had no
     ' LEAVE_ENTRY query for the leave group of the year nor for the leave already given, so Save
     ' stopped on "Object reference not set"; the carry-forward then dropped the staged employees'
