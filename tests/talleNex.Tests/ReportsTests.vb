@@ -221,4 +221,20 @@ Public Class ReportsTests
         Assert.Equal("0", days.Rows(0)("day_status"))
     End Sub
 
+    <Fact>
+    Public Sub DevicePunch_ListsThePunchesOfTheRangeFromTheChosenDevice()
+        Dim cs As String = NewEmployees()
+        Dim punch = Function(at As String, dev As String) "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchRecDate,Dev_Id,Punch_Tag,comp_id) values (#03/01/2024#,1,'C1',#" & at & "#,'" & dev & "','Device',1)"
+        Execute(cs, "update employees set category_id=1",
+                "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_SortName,Dev_WorkingStat,Product) values (2,'2','Gate','Gate','ONLINE','K40')",
+                punch("03/04/2024 09:00", "1"), punch("03/04/2024 18:00", "2"), punch("03/05/2024 09:00", "1"))
+
+        ' Device punch (caller 2, Cond2 DEVICE_PUNCH) of 3/4 alone: the punch of 3/5 is out of the range.
+        Dim all As DataTable = Report(cs, 2, Selected(1), #3/4/2024#, #3/4/2024#, "0", "DEVICE_PUNCH", "", "").Tables("Present_Absent")
+        Assert.Equal({"1", "2"}, Column(all, "remarks"))
+        ' The Gate terminal's punches only (Cond3, the device code).
+        Dim gate As DataTable = Report(cs, 2, Selected(1), #3/4/2024#, #3/4/2024#, "0", "DEVICE_PUNCH", "2", "").Tables("Present_Absent")
+        Assert.Equal({#3/4/2024 6:00:00 PM#}, gate.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("att_punchrecdate"))).ToArray())
+    End Sub
+
 End Class
