@@ -30,4 +30,21 @@ Public Class ReportSchedulerTests
         GC.Collect() : GC.WaitForPendingFinalizers()
         Assert.Equal({"Weekly Set", "Wednesday"}, shown)
     End Sub
+
+    ' Saving a report group again from a later apply-from date rebuilds its periods from that month
+    ' on, and keeps the earlier months of the year.
+    <Fact>
+    Public Sub ReportGroup_SavedFromALaterMonth_KeepsTheEarlierPeriods()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into ReportGroupMain (id,name,shortname,reportconfig_id,empconfig_id,withdate,tag_type) values (1,'Managers','MG',1,5,#01/01/2024#,'N')",
+                "insert into ReportGroupEmpRelation (sno,id,name,shortname,emp_id) values (1,5,'Managers','MG',1)",
+                "insert into Report_Group_Tra (report_groupid,name,shortname,report_id,daily,weekly,monthly,yearly,weekdayno) values (1,'Managers','MG',2,1,1,1,1,2)")
+        Using group As New BCLWorkforce.BCLCommonMaster(cs, "", "ACCESS", 1)
+            group.Execute_StoredProcedure(1, #1/1/2024#, "", "ACCESS")
+            group.Execute_StoredProcedure(1, #6/1/2024#, "", "ACCESS")
+        End Using
+        Dim months As DataTable = Query(cs, "select fromdate from ReportGroupEmpTra where tag='monthly' order by fromdate")
+        Assert.Equal(Enumerable.Range(1, 12).ToArray(), months.Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).Month).ToArray())
+        Assert.Equal(1, Query(cs, "select count(*) from ReportGroupEmpTra where tag='yearly'").Rows(0)(0))
+    End Sub
 End Class
