@@ -196,14 +196,14 @@ Public Class frmImportEmpLeaveEntry
         For Each dr As DataRow In ds_ExlData.Tables(0).Rows
             strEmpno = dr.Item(EmpNo_Col).ToString()
             ' Only the first 10 characters of the date cell are compared, so a time part is
-            ' ignored.
-            strDoj = (DirectCast(dr.Item(Doj_Col).ToString(), String)).Substring(0, 10)
+            ' ignored. A cell shorter than ten characters is kept whole.
+            strDoj = Microsoft.VisualBasic.Left(dr.Item(Doj_Col).ToString(), 10)
             Date.TryParseExact(strDoj, SYS_DATE, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.None, date1)
 
             For i = index_Rows + 1 To (ds_ExlData.Tables(0).Rows.Count - 1)
 
                 Dim strtempEmpno = ds_ExlData.Tables(0).Rows(i).Item(EmpNo_Col).ToString()
-                Dim strtempDoj = (DirectCast(ds_ExlData.Tables(0).Rows(i).Item(Doj_Col).ToString(), String)).Substring(0, 10)
+                Dim strtempDoj = Microsoft.VisualBasic.Left(ds_ExlData.Tables(0).Rows(i).Item(Doj_Col).ToString(), 10)
                 Date.TryParseExact(strtempDoj, SYS_DATE, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.None, date2)
                 If (strtempEmpno = strEmpno And Date.Compare(date2, date1) = 0) Then
                     mb_CorrectAppNoExist = False
