@@ -95,4 +95,24 @@ Public Class LeaveTests
         Dim carried As DataRow = Query(cs, "select opening,balance,carry_forward from emp_leave where employee_id=1 and leave_id=20 and year(for_year)=" & Today.Year).Rows(0)
         Assert.Equal({17.0, 17.0, 5.0}, {carried("opening"), carried("balance"), carried("carry_forward")})
     End Sub
+
+    ' Leave Entry import > Process: leave dates in the short form that the sheet's check takes
+    ' (5/3/2024) are saved too, and each leave is taken off the balance.
+    <Fact>
+    Public Sub LeaveEntryImport_Process_SavesDatesInTheShortForm()
+        Dim cs As String = LeaveSession(New Date(2024, 1, 1), 10)
+        Dim sheet As New DataTable()
+        For Each name As String In {"Employee Name", "Employee Code", "Leave Type", "Leave From", "Leave Till", "Duration", "Approved By", "Reason", "Remarks"}
+            sheet.Columns.Add(name)
+        Next
+        sheet.Rows.Add("Asha", "E1", "CL", "5/3/2024", "6/3/2024", "Full Day", "", "Fever", "")
+        sheet.Rows.Add("Asha", "E1", "CL", "11/03/2024", "11/03/2024", "Half Day", "", "", "")
+        Dim ds As New DataSet(), message As String = "", wrong As DataTable = Nothing
+        ds.Tables.Add(sheet)
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "IMPORT_EMP_LEAVE_ENTRY", "ACCESS", 1)
+            Assert.True(m.func_SaveExlDataInDB(ds, "ACCESS", message, wrong), message)
+        End Using
+        Assert.Equal({#3/5/2024#, #3/11/2024#}, Query(cs, "select leave_from from emp_leave_entry order by id").Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0))).ToArray())
+        Assert.Equal(7.5, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20").Rows(0)(0))
+    End Sub
 End Class
