@@ -89,7 +89,7 @@ Partial Module DalModuleFunction
                 ' rolling back.
                 sp_Update_Device_info = True
             Catch ex As Exception
-                sqlTran.Rollback()
+                If sqlTran IsNot Nothing Then sqlTran.Rollback()
             End Try
         End Using
     End Function
@@ -153,7 +153,7 @@ Partial Module DalModuleFunction
                 sqlTran.Commit()
                 Exit Function
             Catch ex As Exception
-                sqlTran.Rollback()
+                If sqlTran IsNot Nothing Then sqlTran.Rollback()
             End Try
         End Using
     End Function
@@ -192,7 +192,7 @@ Partial Module DalModuleFunction
                 sqlTran.Commit()
                 Return True
             Catch Ex As Exception
-                sqlTran.Rollback()
+                If sqlTran IsNot Nothing Then sqlTran.Rollback()
                 ' On failure the staged table is dropped through a separate connection built from
                 ' strConstring, so its rows are discarded in both cases.
                 Call Drop_Table(strConstring, strTableName)
