@@ -59,7 +59,7 @@ Partial Module DalModuleFunction
                 trans.Commit()
                 Return True
             Catch ex As Exception
-                trans.Rollback()
+                If trans IsNot Nothing Then trans.Rollback()
             End Try
         End Using
     End Function
@@ -90,7 +90,7 @@ Partial Module DalModuleFunction
                 trans.Rollback() 'rollback
                 Return dsLeaveInfo
             Catch ex As OleDbException
-                trans.Rollback()
+                If trans IsNot Nothing Then trans.Rollback()
             End Try
         End Using
         Return dsLeaveInfo
@@ -180,7 +180,7 @@ Partial Module DalModuleFunction
 
                 ' Each day's weight is replaced by the value fn_WO_HO returns for that employee
                 ' and date.
-                cmd.CommandText = "update " & strDateTable & " set taken = " & fn_WO_HO(cn, cmd, intRowEmpId, dtWeekoff, intTaken8, "ACCESS").ToString & " where sno =" & intSno.ToString
+                cmd.CommandText = "update " & strDateTable & " set taken = " & fn_WO_HO(cn, cmd, intRowEmpId, dtWeekoff, intTaken8, "ACCESS").ToString(System.Globalization.CultureInfo.InvariantCulture) & " where sno =" & intSno.ToString
                 cmd.ExecuteNonQuery()
 
             Next
@@ -239,7 +239,7 @@ Partial Module DalModuleFunction
             trans.Rollback() 'rollback
             Return dsLeaveInfo
         Catch ex As OleDbException
-            trans.Rollback()
+            If trans IsNot Nothing Then trans.Rollback()
         Finally
             If cn IsNot Nothing Then cn.Dispose()
         End Try
