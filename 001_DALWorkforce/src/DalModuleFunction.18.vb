@@ -114,7 +114,7 @@ Partial Module DalModuleFunction
                         ' returns, so anything it runs on comm is replaced before ExecuteNonQuery.
                         ' Its result becomes that day's taken.
                         comm.CommandText = "update " & strtbl_DateTable & " set taken = " & _
-                                           fn_WO_HO(ActiveCon, comm, emp_id, dttDateTable, taken, "ACCESS").ToString() & _
+                                           fn_WO_HO(ActiveCon, comm, emp_id, dttDateTable, taken, "ACCESS").ToString(CultureInfo.InvariantCulture) & _
                                            " where sno =" & sno.ToString()
                         comm.ExecuteNonQuery()
                     Next
@@ -227,7 +227,7 @@ Partial Module DalModuleFunction
                         emp_id = Integer.Parse(lst.Tables("MyTaken").Rows(i).Item("employee_id"))
                         sno = Integer.Parse(lst.Tables("MyTaken").Rows(i).Item("sno"))
                         comm.CommandText = "update " & strtbl_DateTable & " set taken = " & _
-                                           fn_WO_HO(ActiveCon, comm, emp_id, dttDateTable, taken, "ACCESS").ToString() & _
+                                           fn_WO_HO(ActiveCon, comm, emp_id, dttDateTable, taken, "ACCESS").ToString(CultureInfo.InvariantCulture) & _
                                            " where sno =" & sno.ToString()
                         comm.ExecuteNonQuery()
                     Next
@@ -293,7 +293,7 @@ Partial Module DalModuleFunction
                         emp_id = Integer.Parse(lst.Tables("PreviousTaken").Rows(i).Item("employee_id"))
                         sno = Integer.Parse(lst.Tables("PreviousTaken").Rows(i).Item("sno"))
                         comm.CommandText = "update " & strtbl_PreviousTaken & " set taken = " & _
-                                          fn_WO_HO(ActiveCon, comm, emp_id, dttDateTable, taken, "ACCESS").ToString() & _
+                                          fn_WO_HO(ActiveCon, comm, emp_id, dttDateTable, taken, "ACCESS").ToString(CultureInfo.InvariantCulture) & _
                                           " where sno =" & sno.ToString()
                         comm.ExecuteNonQuery()
                     Next
