@@ -76,7 +76,7 @@ Partial Module DalModuleFunction
 
                     ' This is one UPDATE per expanded leave day. The sno key from the line above
                     ' picks the row, so run time grows with the total number of leave days.
-                    sqlCommand1.CommandText = "update " & Tmp_DateTable & " set taken = " & fn_WO_HO(sqlConnection1, sqlCommand1, int_EmpId, dtTaken, TakenVal, "ACCESS").ToString & " where sno =" & intRowNo.ToString()
+                    sqlCommand1.CommandText = "update " & Tmp_DateTable & " set taken = " & fn_WO_HO(sqlConnection1, sqlCommand1, int_EmpId, dtTaken, TakenVal, "ACCESS").ToString(System.Globalization.CultureInfo.InvariantCulture) & " where sno =" & intRowNo.ToString()
                     sqlCommand1.ExecuteNonQuery()
                 Next
 
