@@ -189,6 +189,17 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub LeaveDetail_ListsTheChosenLeaveTypesEntriesThatRunThroughTheRange()
+        Dim cs As String = NewEmployees()
+        ' A CL of 5 to 10 May and an SL on the 6th; the report asks for 6 to 9 May and for CL alone.
+        Execute(cs, "update employees set category_id=1",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,is_approved) values (1,1,20,#05/05/2024#,#05/10/2024#,'Full Day','A')",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,is_approved) values (2,1,22,#05/06/2024#,#05/06/2024#,'Full Day','A')")
+        Dim detail As DataTable = Report(cs, 8, Selected(1), #5/6/2024#, #5/9/2024#, "DETAIL", "20", "").Tables("Emp_Leave")
+        Assert.Equal({"10|CL|05/05/2024|10/05/2024"}, detail.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("Employee Code"), r("disp_name"), r("FromDate"), r("ToDate"))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub AttendanceGraph_CountsTheChosenEmployeesDaysAndWholeLeavesOfTheRange()
         Dim cs As String = NewEmployees()
         Dim leave = Function(id As Integer, emp As Integer, type As Integer, from As String, till As String) "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,is_approved,leave_group) values (" & id & "," & emp & "," & type & ",#" & from & "#,#" & till & "#,'Full Day','A',1)"
