@@ -189,6 +189,16 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PunchSummary_ListsAnEmployeeWhoJoinedOnTheLastDayOfTheMonth()
+        Dim cs As String = NewEmployees()
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'C1',#03/31/2024#,#03/31/2024 {0}#,'1',1,'IN/OUT',#03/31/2024 {0}#,'Fp','Device','A',0,1,1)"
+        Execute(cs, "update employees set category_id=1, join_date=#03/31/2024# where employee_id=1", String.Format(punch, "09:00"), String.Format(punch, "17:00"))
+        ' frmReportCaller_Daily's Punch Type Summary, all punches, for March.
+        Dim summary As DataTable = Report(cs, 2, Selected(1), #3/1/2024#, #3/31/2024#, "0", "SUMMARY", "", "").Tables("Present_Absent")
+        Assert.Equal({"10"}, Column(summary, "Employee Code"))
+    End Sub
+
+    <Fact>
     Public Sub LeaveDetail_ListsTheChosenLeaveTypesEntriesThatRunThroughTheRange()
         Dim cs As String = NewEmployees()
         ' A CL of 5 to 10 May and an SL on the 6th; the report asks for 6 to 9 May and for CL alone.
