@@ -115,4 +115,17 @@ Public Class LeaveTests
         Assert.Equal({#3/5/2024#, #3/11/2024#}, Query(cs, "select leave_from from emp_leave_entry order by id").Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0))).ToArray())
         Assert.Equal(7.5, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20").Rows(0)(0))
     End Sub
+
+    ' Comp-Off Entry's Save asks whether leave is already taken in the chosen days (EXISTCOFFDATE):
+    ' the employee's own leave that runs through them, not another employee's.
+    <Fact>
+    Public Sub CompOffEntry_FindsTheEmployeesOwnLeaveInTheChosenDays()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,is_approved) values (1,1,20,#2024-05-05#,#2024-05-07#,'Full Day','A')",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,is_approved) values (2,2,20,#2024-05-08#,#2024-05-08#,'Full Day','A')")
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "EXISTCOFFDATE", "ACCESS", 1)
+            Dim taken As DataTable = m.Execute_StoredProcedure("1", #5/6/2024#, #5/8/2024#, 0, "ACCESS", 0, "").Tables("Attendance_info2")
+            Assert.Equal({"1"}, taken.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r("id"))).ToArray())
+        End Using
+    End Sub
 End Class
