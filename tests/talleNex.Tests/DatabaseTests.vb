@@ -172,6 +172,17 @@ Public Class DatabaseTests
         End Using
     End Sub
 
+    ' A department's new id follows the highest id, also above 1100: the query's switch had no
+    ' case for it, gave null and so the id 1, which the default department holds.
+    <Fact>
+    Public Sub Department_NewId_FollowsAHighestIdAbove1100()
+        Dim cs As String = NewDatabase()
+        AddMaster(cs, "DEPARTMENT", "id", 1105, "name", "Sales", "tag_type", "DEPARTMENT", "disp_name", "Sales")
+        Using m As New BCLCommonMaster(cs, "DEPARTMENT", "ACCESS")
+            Assert.Equal(1106, m.GetMaxMasterID("ACCESS"))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Employee_SavedThroughBcl_IsReadBackById()
         Dim cs As String = NewDatabase()
