@@ -128,4 +128,19 @@ Public Class LeaveTests
             Assert.Equal({"1"}, taken.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r("id"))).ToArray())
         End Using
     End Sub
+
+    ' Leave Entry's leaves taken, where the category deducts weekly offs and its attendance month
+    ' starts on the 26th: a leave on Friday 8 and Saturday 9 March falls in the period from 26
+    ' February, so its second weekly off (Saturday) is not counted. The period was taken from 26
+    ' March, after the leave, and both days counted.
+    <Fact>
+    Public Sub LeavesTaken_LeaveOutTheSecondWeeklyOffOfThePeriodThatHoldsTheLeave()
+        Dim cs As String = LeaveSession(#1/1/2024#, 10)
+        Execute(cs, "update category_master_tra set second_weekly_off='Saturday',att_start_date=#2024-01-26# where id=1",
+                "update category_master_tra set applied=1 where id=1 and rule_id=25",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group) values (1,1,20,#2024-03-08#,#2024-03-09#,'Full Day',2,'A',1)")
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "EMP_LEAVE_TAKEN", "ACCESS", 1)
+            Assert.Equal(1D, CDec(m.GetMasterById(1, Nothing, "ACCESS").Tables("Master_info").Rows(0)("taken")))
+        End Using
+    End Sub
 End Class
