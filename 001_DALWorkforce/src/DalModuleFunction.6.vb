@@ -231,8 +231,8 @@ Partial Module DalModuleFunction
           ' build the same kind of window as the schedule.
           cmd.CommandText = "select * into " & strdefaultshift & _
                             "  from (select dateadd('h',-D.time_value,format([a.days],'short Date') &' ' & format([D.shift_start],'Short Time'))  as InTime," & _
-                            " dateadd('h',D.time_value,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' ' & format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id " & _
-                             " from (select  d.time_value as time_value,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from " & _
+                            " dateadd('h',D.time_valueN,iif(D.shift_status='N',dateadd('d',1,a.days), a.days) &' ' & format(D.shift_end,'Short Time') )  as outTime,D.employee_id,D.shift_id " & _
+                             " from (select  d.time_value as time_value,e.time_value as time_valueN,c.shift_start as shift_start,c.shift_end,c.shift_status,b.employee_id,b.shift_id  from " & _
                              "((( employees b inner join shift_master c on (b.shift_id=c.id and c.shift_status='N'))" & _
                             " inner join  category_master_tra d on (d.id=b.category_id and d.rule_id =17))  inner join category_master_tra e on (e.id=b.category_id and e.rule_id =18))" & _
                             " where b.employee_id in (select * from " & strEmpId & ") ) as D," & strShd & "  a" & _
