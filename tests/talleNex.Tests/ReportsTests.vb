@@ -258,4 +258,17 @@ Public Class ReportsTests
         Assert.Equal({#3/4/2024 6:00:00 PM#}, gate.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("att_punchrecdate"))).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub ShiftWiseAttendance_ListsAnEmployeeOnce_WithHoursAndMinutes()
+        Dim cs As String = NewEmployees()
+        Execute(cs, "insert into shift_master (id,name,disp_name,shift_start,shift_end,shift_status) values (2,'Second','S2',#12/30/1899 14:00#,#12/30/1899 22:00#,'D')",
+                Attendance(1, #3/4/2024#, 1005, 480, "Full Day").Replace(",1,0,0,0,1005", ",1,90,0,0,1005"),
+                Attendance(1, #3/5/2024#, 1005, 495, "Full Day").Replace(",1,0,0,0,1005", ",2,0,0,0,1005"))
+
+        ' Monthly > Shift Wise Attendance (caller 6, SHIFTWISEATT): one row for the month's two
+        ' shifts, with 90 minutes of overtime and 975 minutes worked as hours:minutes.
+        Dim shifts As DataTable = Report(cs, 6, Selected(1), #3/1/2024#, #3/31/2024#, "SHIFTWISEATT").Tables("Dt_Percentage")
+        Assert.Equal({"1:30|16:15"}, shifts.Rows.Cast(Of DataRow).Select(Function(r) r("tot_ot") & "|" & r("tot_hour")).ToArray())
+    End Sub
+
 End Class
