@@ -271,4 +271,16 @@ Public Class ReportsTests
         Assert.Equal({"1:30|16:15"}, shifts.Rows.Cast(Of DataRow).Select(Function(r) r("tot_ot") & "|" & r("tot_hour")).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub PunchDetail_ListsWhoJoinedOnTheMonthsLastDay()
+        Dim cs As String = NewEmployees()
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,{0},'C{0}',#03/31/2024#,#{1}#,'1',1,'IN/OUT',#{1}#,'Fp','Device','D',0,1,1)"
+        Execute(cs, "update employees set category_id=1", "update employees set join_date=#03/31/2024# where employee_id=1",
+                String.Format(punch, 1, "03/31/2024 09:02"), String.Format(punch, 1, "03/31/2024 18:05"), String.Format(punch, 2, "03/30/2024 10:10"))
+
+        ' Punch Detail (caller 2, DETAIL) of March: employee 1 joined on the 31st.
+        Dim punches As DataTable = Report(cs, 2, Selected(1, 2), #3/1/2024#, #3/31/2024#, "0", "DETAIL", "", "").Tables("Present_Absent")
+        Assert.Equal({"9", "10", "10"}, Column(punches, "Employee Code"))
+    End Sub
+
 End Class
