@@ -143,4 +143,17 @@ Public Class LeaveTests
             Assert.Equal(1D, CDec(m.GetMasterById(1, Nothing, "ACCESS").Tables("Master_info").Rows(0)("taken")))
         End Using
     End Sub
+
+    ' The same Save with CL rows of the two years before: the carry was the largest balance of any
+    ' year (9, two years back) instead of last year's.
+    <Fact>
+    Public Sub LeaveProcess_Save_CarriesLastYearsBalance_NotAnEarlierYears()
+        Dim cs As String = LeaveSession(New Date(Today.Year - 1, 1, 1), 5)
+        Execute(cs, "insert into emp_leave (employee_id,leave_group,leave_id,opening,balance,carry_forward,for_year,Previous_Balance,Already_Availed) values (1,1,20,12,9,0,#" & New Date(Today.Year - 2, 1, 1).ToString("yyyy-MM-dd") & "#,0,0)")
+        Using form As New frmLeaveProcess("LEAVE_ENTRY", "All", "All", "All", "All", "Leave Grp", New Date(Today.Year, 1, 1), New Date(Today.Year, 1, 1), "ACCESS")
+            form.Show()
+            Answering("MessageBoxForm", Sub(box) AnswerMessage(box), AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
+        End Using
+        Assert.Equal(5.0, Query(cs, "select carry_forward from emp_leave where employee_id=1 and leave_id=20 and year(for_year)=" & Today.Year).Rows(0)(0))
+    End Sub
 End Class
