@@ -91,9 +91,9 @@ Public Class JetStandInTests
         Dim cs As String = NewDatabase()
         Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,holiday_group,leave_group,autoshift_alwd,join_date,left_date,is_active) values (1,'E1','Emp1',1,1,1,2,3,1,'101',1,25,0,0,'No',#01/01/2020#,#01/01/1900#,1)",
                 "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'101',#03/05/2024#,#03/04/2024 09:02#,'1',1,'IN/OUT',#03/04/2024 09:02#,'Fp','D','A',0,1,1)")
-        ' As On Duty Entry's Save recalculates the employee's day (its result is always False).
+        ' As On Duty Entry's Save recalculates the employee's day.
         Using m As New BCLCommonMaster(cs, "ATTENDANCE_PROCESS_BYID", "ACCESS", 1)
-            m.DML_Punch("1", #3/4/2024#, #3/4/2024#, "ACCESS")
+            Assert.True(m.DML_Punch("1", #3/4/2024#, #3/4/2024#, "ACCESS"))
         End Using
         Assert.Equal(1, Query(cs, "select * from finalday_attendance where emp_id=1 and att_month=#03/04/2024#").Rows.Count)
     End Sub
