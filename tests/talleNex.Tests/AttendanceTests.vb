@@ -45,4 +45,22 @@ Public Class AttendanceTests
             Assert.Equal({"E1", "E2"}, list.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Employee Code"))).ToArray())
         End Using
     End Sub
+
+    ''' <summary>A day's recalculation (ATTENDANCE_PROCESS_BYID, as Leave and On Duty Entry's Save run
+    ''' it) of a default night shift, 22:00-06:00: the out-punch counts up to the category's rule 18
+    ''' hours (5) after the shift end, not its rule 17 hours (2).</summary>
+    <Fact>
+    Public Sub RecalculatedNightShift_KeepsTheOutPunchWithinTheRule18Hours()
+        Dim cs As String = NewDatabase()
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'101',#03/06/2024#,#{0}#,'1',1,'IN/OUT',#{0}#,'Fp','D','A',0,1,2)"
+        Execute(cs, "insert into shift_master (id,name,disp_name,shift_start,shift_end,shift_minute,expected_minute,totalbreak_no,shift_status) values (2,'Night','Night',#01/01/1900 22:00#,#01/01/1900 06:00#,480,480,0,'N')",
+                "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,holiday_group,leave_group,autoshift_alwd,join_date,left_date,is_active) values (1,'E1','Emp1',1,1,1,2,3,1,'101',2,25,0,0,'No',#01/01/2020#,#01/01/1900#,1)",
+                String.Format(punch, "03/04/2024 21:30"), String.Format(punch, "03/05/2024 10:30"))
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "ATTENDANCE_PROCESS_BYID", "ACCESS", 1)
+            m.DML_Punch("1", #3/4/2024#, #3/4/2024#, "ACCESS")
+        End Using
+        Dim night As DataRow = Query(cs, "select in_time, out_time, tot_min from finalday_attendance where emp_id=1 and att_month=#03/04/2024#").Rows(0)
+        Assert.Equal({#3/4/2024 9:30:00 PM#, #3/5/2024 10:30:00 AM#}, {CDate(night("in_time")), CDate(night("out_time"))})
+        Assert.Equal(780, CInt(night("tot_min")))
+    End Sub
 End Class
