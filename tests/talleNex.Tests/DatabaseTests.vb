@@ -212,6 +212,20 @@ Public Class DatabaseTests
         Assert.Equal({"6", "123412341234", "ABCDE1234F"}, row.ItemArray.Select(Function(v) Convert.ToString(v)).ToArray())
     End Sub
 
+    ' The list's Delete passes today: a working month of the same month last year is history that
+    ' keeps the employee.
+    <Fact>
+    Public Sub Employee_WithAWorkedMonthOfAnotherYear_IsNotDeleted()
+        Dim cs As String = NewDatabase()
+        AddEmployee(cs, 7, "E007", DBNull.Value, #2/15/2020#)
+        Execute(cs, "insert into emp_working_master (month_date,employee_id,tot_present) values (#" & Now.AddYears(-1).ToString("yyyy-MM-01") & "#,7,20)")
+        Using m As New BCLCommonMaster(cs, "EMPMST", "ACCESS")
+            Assert.False(m.DeleteMaster(7, Now, 0, "ACCESS"))
+        End Using
+        Assert.Equal(1, Query(cs, "select * from employees where employee_id=7").Rows.Count)
+        Assert.Equal(1, Query(cs, "select * from emp_working_master where employee_id=7").Rows.Count)
+    End Sub
+
     <Fact>
     Public Sub JetQueries_ReturnTheRightRows()
         Dim cs As String = NewDatabase()
