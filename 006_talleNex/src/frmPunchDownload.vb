@@ -17,7 +17,7 @@ Public Class frmPunchDownload
     Dim m_intTMachineNumber, m_IntSMachineNumber, m_IntSEnrollNumber, m_IntVerifyMode, m_intYear, m_IntMonth, m_IntDay, m_IntHour, m_IntMinute, m_IntSecond, m_intErrorCode, idwInOutMode, idwWorkcode As Integer, intLogCount As Integer = 1
     Dim n, vMaxLogCnt As Integer
     Dim strEmpCode, strEmpCard, strEmpName, strEmpBranch, strEmpDept, strEmpDesig As String
-    Dim strFieldNm As String
+    Dim strFieldNm, strDevFieldNm As String
     Const gMaxLow As Int16 = 30000
     Dim blnDownload As Boolean = False
     Dim dtDeviceForRestore As New DataTable
@@ -252,11 +252,13 @@ Public Class frmPunchDownload
                             End Select
                         ElseIf intBindex = 7 Then 'RealTime Biometric Machine
                             ' A fresh RealTimeOcx is built for every RealTime device and disposed
-                            ' after its download.
+                            ' after its download or a failed connect.
                             RealTimeFPclock = New RealTimeOcx
                             Select Case mRealTime.Connect_RealTime(mRealTime.RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
                                 Case False
                                     blnStat = False
+                                    mRealTime.RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                                    mRealTime.RealTimeFPclock.Dispose()
                                 Case True
                                     blnStat = True
                                     intDownloadLogsRec = mRealTime.PunchDownload_RealTime(strDevCode, strDevDirection, strDevSrGot, blnNewRec, dtStart, dtEnd, Ds_GridRec, Ds_Emp, strDevCategory, intLogCount, LabelTotal)
@@ -687,9 +689,9 @@ Public Class frmPunchDownload
     End Sub
 
     Private Sub dgvDev_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDev.CellEnter
-        ' The column name is kept so the search filter applies to the column the user last
-        ' entered.
-        strFieldNm = dgvDev.Columns(e.ColumnIndex).Name
+        ' The column name is kept so the device search applies to the column the user last
+        ' entered in this grid.
+        strDevFieldNm = dgvDev.Columns(e.ColumnIndex).Name
     End Sub
 
     ''' <summary>
@@ -736,7 +738,7 @@ Public Class frmPunchDownload
             If txt_Search.Text.Trim.Length > 0 Then
                 ' The column is converted to text and matched as a prefix. Single quotes become
                 ' spaces so the filter expression stays valid; typing O'Ne filters on "O Ne%".
-                Dt_Device.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_Device.DefaultView.RowFilter = " Convert([" & strDevFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
             Else
                 Dt_Device.DefaultView.RowFilter = ""
             End If
@@ -799,7 +801,7 @@ Public Class frmPunchDownload
                 ' An empty punch table is never filtered, and the total label keeps its last
                 ' value.
                 If Ds_GridRec.Tables("Emp_Punch").Rows.Count <= 0 Then Exit Sub
-                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search1.Text.Trim, "'", " ") & "%'  "
+                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search1.Text.Trim, "'", " ")) & "%'  "
                 LabelTotal.Text = "Total : " & Ds_GridRec.Tables("Emp_Punch").DefaultView.Count
                 LabelTotal.Refresh()
             Else
@@ -835,9 +837,9 @@ Public Class frmPunchDownload
             dtGrid = dtTemp.DefaultView.ToTable(True, "dt_start", "dt_end")
             For CurrRow = 0 To dtGrid.Rows.Count - 1
                 dt_start = dtGrid.Rows(CurrRow).Item("dt_start") : dt_end = dtGrid.Rows(CurrRow).Item("dt_end")
-                ' The rows are narrowed to one period by dt_start alone, then reduced to distinct
-                ' employee_id values.
-                dtTemp.DefaultView.RowFilter = "dt_start='" & dt_start & "'"
+                ' The rows other than 'NA' are narrowed to one period by dt_start alone, then
+                ' reduced to distinct employee_id values.
+                dtTemp.DefaultView.RowFilter = "Employee_name<>'NA' AND dt_start='" & dt_start & "'"
                 dtDeviceEmp = dtTemp.DefaultView.ToTable(String.Empty, True, "employee_id")
                 ' An empty employee list ends the whole method. Any periods after it in dtGrid are
                 ' not processed.
