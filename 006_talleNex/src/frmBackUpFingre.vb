@@ -697,10 +697,12 @@ ByVal e As System.EventArgs) Handles Me.Resize
                             End If
                         ElseIf intBindex = 7 Then
                             ' A new RealTimeOcx is created for each device and disposed after a
-                            ' successful backup.
+                            ' successful backup or a failed connect.
                             RealTimeFPclock = New RealTimeOcx
                             Dim vRetVal As Boolean = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
                             If vRetVal = False Then
+                                RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                                RealTimeFPclock.Dispose()
                                 lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                                 lblStatus.Refresh()
                                 dgvDev.Rows(i).DefaultCellStyle.BackColor = Color.Red
@@ -1111,6 +1113,8 @@ AA:
                         RealTimeFPclock = New RealTimeOcx
                         Dim vRetVal As Boolean = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
                         If vRetVal = False Then
+                            RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                            RealTimeFPclock.Dispose()
 
                         ElseIf vRetVal = True Then
                             If SetCompanyName_RealTime(strCompanyName) Then
@@ -1300,6 +1304,8 @@ AA:
                         RealTimeFPclock = New RealTimeOcx
                         Dim vRetVal As Boolean = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
                         If vRetVal = False Then
+                            RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                            RealTimeFPclock.Dispose()
                         ElseIf vRetVal = True Then
                             If SetTime_RealTime() Then
                                 blnsettime = True
@@ -1411,7 +1417,7 @@ AA:
                 ' String lets numeric columns be matched. For example, typing 10 in Dev_Code gives
                 ' Convert([Dev_Code],'System.String') Like '10%', which matches 10, 101 and 1024.
                 Ds_Device.Tables(0).DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & _
-                Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
             Else
                 Ds_Device.Tables(0).DefaultView.RowFilter = ""
             End If
@@ -1660,6 +1666,8 @@ AA:
                             RealTimeFPclock = New RealTimeOcx
                             Dim vRetVal As Boolean = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
                             If vRetVal = False Then
+                                RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                                RealTimeFPclock.Dispose()
                                 blnIsConnected = False
                                 Continue For
                             ElseIf vRetVal = True Then
