@@ -266,6 +266,8 @@ Partial Public Class frmEmpFrmDevice
                             RealTimeFPclock = New RealTimeOcx
                             Dim blnret_RealTime As Boolean = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
                             If blnret_RealTime = False Then
+                                RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                                RealTimeFPclock.Dispose()
                                 Continue For
                             Else
                                 If blnret_RealTime = ret Then
@@ -763,7 +765,7 @@ Partial Public Class frmEmpFrmDevice
                 ' are replaced by spaces so the typed text cannot end the literal. Typing 10 while
                 ' on Dev_Code matches codes that begin with 10.
                 Dt_Device.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & _
-                                                        Replace(txt_Search.Text.Trim(), "'", " ") & "%'  "
+                                                        EscapeLikeText(Replace(txt_Search.Text.Trim(), "'", " ")) & "%'  "
             Else
                 Dt_Device.DefaultView.RowFilter = ""
             End If
@@ -816,7 +818,7 @@ Partial Public Class frmEmpFrmDevice
                 ' The label shows the filtered row count while a filter is set, and the full row
                 ' count once it is cleared.
                 Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & _
-                                                   Replace(txt_Search1.Text.Trim(), "'", " ") & "%'  "
+                                                   EscapeLikeText(Replace(txt_Search1.Text.Trim(), "'", " ")) & "%'  "
                 LabelTotal.Text = "Total : " & Ds_GridRec.Tables("Emp_Punch").DefaultView.Count
 
                 LabelTotal.Refresh()
