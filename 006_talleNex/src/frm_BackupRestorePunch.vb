@@ -642,6 +642,8 @@ Public Class frm_BackupRestorePunch
                         vConStatus = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
 
                         If vConStatus = False Then
+                            RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                            RealTimeFPclock.Dispose()
 
                         ElseIf vConStatus = True Then
                             If Me.rdRestore.Checked Then
@@ -1366,6 +1368,8 @@ Nextone:
                     vConStatus = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
 
                     If vConStatus = False Then
+                        RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                        RealTimeFPclock.Dispose()
                     ElseIf vConStatus = True Then
                         Me.Ds_Permission = GetAdmin_Secureye_Dataset(dsEnrolls, Me.Ds_Permission)
                         RealTimeFPclock.AxFPCLOCK.CloseCommPort()
@@ -1460,9 +1464,9 @@ Nextone1:
                     ' Single quotes are replaced by spaces, so typing O'Neil searches for names
                     ' starting with "O Neil". The Convert to System.String lets the prefix LIKE
                     ' also match numeric columns.
-                    Ds_Permission.Tables(0).DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(Me.txt_Search.Text.Trim, "'", " ") & "%'  "
+                    Ds_Permission.Tables(0).DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(Me.txt_Search.Text.Trim, "'", " ")) & "%'  "
                 Else
-                    Me.Dt_Emp.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(Me.txt_Search.Text.Trim, "'", " ") & "%'  "
+                    Me.Dt_Emp.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(Me.txt_Search.Text.Trim, "'", " ")) & "%'  "
                 End If
             Else
                 ' In delete-admin mode the grid is bound to Ds_Permission, so that table is
@@ -1728,6 +1732,8 @@ Nextone1:
                             vConStatus = Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
 
                             If vConStatus = False Then
+                                RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+                                RealTimeFPclock.Dispose()
                                 GoTo 10
 
                             ElseIf vConStatus = blnStaus Then
@@ -1851,7 +1857,7 @@ Nextone1:
             End If
 
             If Me.txt_backupdev.Text.Trim.Length > 0 Then
-                Me.Dt_Device.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(Me.txt_backupdev.Text.Trim, "'", " ") & "%'  "
+                Me.Dt_Device.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(Me.txt_backupdev.Text.Trim, "'", " ")) & "%'  "
             Else
                 Me.Dt_Device.DefaultView.RowFilter = ""
             End If
@@ -1916,7 +1922,7 @@ Nextone1:
             End If
 
             If Me.txt_restoredev.Text.Trim.Length > 0 Then
-                Me.Dt_ToDevice.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(Me.txt_restoredev.Text.Trim, "'", " ") & "%'  "
+                Me.Dt_ToDevice.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(Me.txt_restoredev.Text.Trim, "'", " ")) & "%'  "
             Else
                 Me.Dt_ToDevice.DefaultView.RowFilter = ""
             End If
