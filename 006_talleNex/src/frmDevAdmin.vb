@@ -466,12 +466,12 @@ Public Class frmDevAdmin
                         End If
 
                     ElseIf intBindex = 7 Then
-                        ' A new RealTimeOcx is created on every connect. The disconnect branch
-                        ' closes its port and disposes it.
+                        ' A new RealTimeOcx is created on every connect. A failed connect and the
+                        ' disconnect branch close its port and dispose it.
                         RealTimeFPclock = New RealTimeOcx
                         Select Case Connect_RealTime(RealTimeFPclock.AxFPCLOCK, strDevCode, strIpAddress, strCommunication, _
                                     intPortNum, intPassword, intCommPort, intbaudRate, intIsCloud)
-                            Case False : blnDevConStat = False
+                            Case False : blnDevConStat = False : RealTimeFPclock.AxFPCLOCK.CloseCommPort() : RealTimeFPclock.Dispose()
                             Case blConStatus : blnDevConStat = True
                             Case Else : GoTo NoDevice
                         End Select
