@@ -15,7 +15,7 @@ Partial Public Class UserControlMain
             Dim dvList As DataView = TryCast(DgvMain.DataSource, DataView)
             If dvList Is Nothing AndAlso TypeOf DgvMain.DataSource Is DataTable Then dvList = CType(DgvMain.DataSource, DataTable).DefaultView
             If dvList IsNot Nothing AndAlso Not String.IsNullOrEmpty(strSearchField) AndAlso txt_Search.Text.Trim <> "" Then
-                Dim strSearch As String = "Convert([" & strSearchField & "],'System.String') Like '" & txt_Search.Text.Trim.Replace("'", "''") & "%'"
+                Dim strSearch As String = "Convert([" & strSearchField & "],'System.String') Like '" & EscapeLikeText(txt_Search.Text.Trim.Replace("'", "''")) & "%'"
                 dvList.RowFilter = If(dvList.RowFilter = "", strSearch, "(" & dvList.RowFilter & ") and " & strSearch)
             End If
             strFieldNm = strSearchField
