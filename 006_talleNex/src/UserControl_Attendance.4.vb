@@ -325,28 +325,28 @@ Partial Public Class UserControl_Attendance
                         ' The search matches values that start with the typed text, compared as
                         ' strings. Typing "10" therefore matches codes such as 10, 101 and 1005.
                         ' The id clauses added depend on which filter ids are non-zero.
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and department_id=" & intMaster_Filter2_Id.ToString & " and comp_id=" & intCompany_Id.ToString & " and Category='" & ddl_EmpGroup.Text.Trim & "' "
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and department_id=" & intMaster_Filter2_Id.ToString & " and comp_id=" & intCompany_Id.ToString & " and Category='" & ddl_EmpGroup.Text.Trim & "' "
                     ElseIf intMaster_Filter1_Id <> 0 And intMaster_Filter2_Id = 0 And intCompany_Id <> 0 And intEmp_category_Id <> 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and branch_id=" & intMaster_Filter1_Id.ToString & " and comp_id=" & intCompany_Id.ToString & "   and Category='" & ddl_EmpGroup.Text.Trim & "' "
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and branch_id=" & intMaster_Filter1_Id.ToString & " and comp_id=" & intCompany_Id.ToString & "   and Category='" & ddl_EmpGroup.Text.Trim & "' "
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 And intCompany_Id = 0 And intEmp_category_Id = 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'"
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'"
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 And intEmp_category_Id = 0 And intCompany_Id <> 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and comp_id=" & intCompany_Id.ToString & ""
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and comp_id=" & intCompany_Id.ToString & ""
                     ElseIf intMaster_Filter1_Id <> 0 And intMaster_Filter2_Id = 0 And intCompany_Id = 0 And intEmp_category_Id = 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and  branch_id=" & intMaster_Filter1_Id.ToString & ""
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and  branch_id=" & intMaster_Filter1_Id.ToString & ""
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id <> 0 And intCompany_Id = 0 And intEmp_category_Id = 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and department_id=" & intMaster_Filter2_Id.ToString & ""
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and department_id=" & intMaster_Filter2_Id.ToString & ""
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 And intCompany_Id = 0 And intEmp_category_Id <> 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and Category='" & ddl_EmpGroup.Text.Trim & "'"
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and Category='" & ddl_EmpGroup.Text.Trim & "'"
                     Else
                         ' Any combination of ids not matched above ends here, and all four id
                         ' clauses are added, including those whose id is 0.
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and branch_id=" & intMaster_Filter1_Id.ToString & " and department_id=" & intMaster_Filter2_Id.ToString & " and comp_id=" & intCompany_Id.ToString & "   and Category='" & ddl_EmpGroup.Text.Trim & "'"
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and branch_id=" & intMaster_Filter1_Id.ToString & " and department_id=" & intMaster_Filter2_Id.ToString & " and comp_id=" & intCompany_Id.ToString & "   and Category='" & ddl_EmpGroup.Text.Trim & "'"
                     End If
                     Dt_Record = Dt_FilterEmployee.DefaultView.ToTable.Copy
                 Else
                     If objMasterDataSet.Tables("Attendance_info").Rows.Count <= 0 Then Return
-                    objMasterDataSet.Tables("Attendance_info").DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                    objMasterDataSet.Tables("Attendance_info").DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
                     Dt_Record = objMasterDataSet.Tables("Attendance_info").DefaultView.ToTable.Copy
                 End If
             Else
