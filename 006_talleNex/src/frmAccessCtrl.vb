@@ -733,7 +733,7 @@ Public Class frmAccessCtrl
                 ' The column is converted to text so LIKE works on the numeric EventID as a prefix
                 ' match. Typing 12 keeps 12, 120 and 1234. Quotes become spaces so typed text
                 ' cannot end the literal. strFieldNm comes from the last CellEnter.
-                dsAccess.Tables(0).DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'"
+                dsAccess.Tables(0).DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'"
             Else
                 dsAccess.Tables(0).DefaultView.RowFilter = ""
             End If
