@@ -324,7 +324,7 @@ Public Class frmEmpMonthly_Working
                 ' This is a prefix match on the column last entered, converted to text so numeric
                 ' columns match too. For example, "10" matches "101" and "1002". Single quotes
                 ' become spaces so the filter expression stays valid.
-                Dt_Attendance.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_Attendance.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
 
             Else
                 Dt_Attendance.DefaultView.RowFilter = ""
