@@ -965,7 +965,7 @@ Public Class frmEmpUpDown
                         ' spaces such as "Employee Name", and the trailing % makes this a prefix
                         ' match.
                         Ds_Permission.Tables(0).DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & _
-                       Replace(Me.txt_Search.Text.Trim, "'", " ") & "%'  "
+                       EscapeLikeText(Replace(Me.txt_Search.Text.Trim, "'", " ")) & "%'  "
                     End If
                 Else
                     If dsEnrolls.Tables(0).Rows.Count <= 0 Then
@@ -973,7 +973,7 @@ Public Class frmEmpUpDown
                     Else
 
                         dsEnrolls.Tables(0).DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & _
-                       Replace(Me.txt_Search.Text.Trim, "'", " ") & "%'  "
+                       EscapeLikeText(Replace(Me.txt_Search.Text.Trim, "'", " ")) & "%'  "
 
                     End If
                 End If
