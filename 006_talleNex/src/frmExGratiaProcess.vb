@@ -401,7 +401,7 @@ Public Class frmExGratiaProcess
                 ' This is a prefix match on the column converted to text. Single quotes become
                 ' spaces so they cannot end the filter literal. For example, typing E01 in
                 ' Employee Code gives Like 'E01%'.
-                Dt_Datatable.DefaultView.RowFilter = " Convert(" & "[" & strFieldNm & "]" & ",'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_Datatable.DefaultView.RowFilter = " Convert(" & "[" & strFieldNm & "]" & ",'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
                 Dt_DataTable_Temp = Dt_Datatable.DefaultView.ToTable
                 Dt_DataTable_Temp.AcceptChanges()
             Else
