@@ -850,7 +850,7 @@ Public Class frmImportEmp
                 ' would end the literal in the filter expression. Filtering Dt_Record's
                 ' DefaultView changes what dgvDisp shows, since a grid bound to a table displays
                 ' that view.
-                Dt_Record.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_Record.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
             Else
                 Dt_Record.DefaultView.RowFilter = ""
             End If
