@@ -545,7 +545,7 @@ Public Class frmImportSalaryEmp
                 ' Example: typing "AB" in Employee Code gives the filter Convert([Employee
                 ' Code],'System.String') Like 'AB%'. A single quote is replaced by a space, so
                 ' "O'B" searches for "O B%".
-                Dt_Record.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_Record.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
             Else
                 Dt_Record.DefaultView.RowFilter = ""
             End If
