@@ -903,7 +903,7 @@ Public Class frmImportTxtNew
                 ' Prefix match on the current column as text; for example, 12 on Card_No also
                 ' keeps 120 and 1234. Single quotes become spaces so the search cannot close the
                 ' literal. SortDate holds dates only, so the range includes the whole To day.
-                Ds_Record.Tables(0).DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%' and sortdate >= '" & dtpFrom.Value.Date & "' and sortdate <=  '" & dtpTo.Value.Date & "'   "
+                Ds_Record.Tables(0).DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%' and sortdate >= '" & dtpFrom.Value.Date & "' and sortdate <=  '" & dtpTo.Value.Date & "'   "
             Else
                 Ds_Record.Tables(0).DefaultView.RowFilter = "sortdate >= '" & dtpFrom.Value.Date & "' and sortdate <=  '" & dtpTo.Value.Date & "'   "
             End If
