@@ -687,13 +687,13 @@ Public Class frmLeaveProcess
                 If intMaster_Filter1_Id = 0 And intMaster_Filter2_Id <> 0 Then
                     ' Values are converted to text so that numeric and date columns can be
                     ' prefix-matched. Quotes become spaces to keep the expression valid.
-                    Dt_Employee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and department_id=" & intMaster_Filter2_Id.ToString() & ""
+                    Dt_Employee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and department_id=" & intMaster_Filter2_Id.ToString() & ""
                 ElseIf intMaster_Filter1_Id <> 0 And intMaster_Filter2_Id = 0 Then
-                    Dt_Employee.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and branch_id=" & intMaster_Filter1_Id.ToString() & " "
+                    Dt_Employee.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and branch_id=" & intMaster_Filter1_Id.ToString() & " "
                 ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 Then
-                    Dt_Employee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%' "
+                    Dt_Employee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%' "
                 Else
-                    Dt_Employee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  and branch_id=" & intMaster_Filter1_Id.ToString() & " and department_id=" & intMaster_Filter2_Id.ToString() & ""
+                    Dt_Employee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and branch_id=" & intMaster_Filter1_Id.ToString() & " and department_id=" & intMaster_Filter2_Id.ToString() & ""
                 End If
                 Dt_Record = Dt_Employee.DefaultView.ToTable().Copy()
             Else
