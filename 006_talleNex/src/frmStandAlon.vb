@@ -329,7 +329,7 @@ EndSub:
                 ' This is a prefix match on the text form of the column chosen in CellEnter, so
                 ' "12" matches card "123". Single quotes become spaces so they cannot end the
                 ' filter literal.
-                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
                 LabelTotal.Text = "Total : " & Ds_GridRec.Tables("Emp_Punch").DefaultView.Count
                 LabelTotal.Refresh()
             Else
