@@ -432,7 +432,7 @@ Public Class frm_EmpSalary
                 End If
             End If
             If txt_Search.Text.Trim.Length > 0 Then
-                Dt_Salary.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_Salary.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
             Else
                 Dt_Salary.DefaultView.RowFilter = ""
             End If
@@ -921,7 +921,7 @@ Public Class frm_EmpSalary
                 ' can be searched too. Typing "10" on employee_code keeps "1001" and "1024" but
                 ' not "2100". Single quotes become spaces because one would close the filter's
                 ' string literal.
-                Dt_Salary.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(textsearchSalarydetail.Text.Trim, "'", " ") & "%'  "
+                Dt_Salary.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(textsearchSalarydetail.Text.Trim, "'", " ")) & "%'  "
             Else
                 Dt_Salary.DefaultView.RowFilter = ""
             End If
@@ -951,7 +951,7 @@ Public Class frm_EmpSalary
             If txt_Search.Text.Trim.Length > 0 Then
                 ' Same filter against the negative list. It also decides which rows the
                 ' recalculation and check-all can reach.
-                Dt_NegSalary.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txt_Search.Text.Trim, "'", " ") & "%'  "
+                Dt_NegSalary.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
             Else
                 Dt_NegSalary.DefaultView.RowFilter = ""
             End If
