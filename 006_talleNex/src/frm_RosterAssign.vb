@@ -519,7 +519,7 @@ Public Class frm_RosterAssign
                 ' Converting to String lets numeric and date columns be matched by prefix. Quotes
                 ' become spaces to keep the literal closed, so "O'Ne" searches for "O Ne". The
                 ' column is the one last entered in the grid, held in strFieldNm.
-                dt_Employees.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & Replace(txtSearch.Text.Trim(), "'", " ") & "%'  "
+                dt_Employees.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txtSearch.Text.Trim(), "'", " ")) & "%'  "
             Else
                 Call Filter_EmployeeList()
             End If
