@@ -435,22 +435,22 @@ Public Class frmuseremployee
                 If intMaster_Filter1_Id = 0 And Not intMaster_Filter2_Id = 0 Then
                     objMasterDataSet.Tables("Master_info").DefaultView.RowFilter = "Convert([" & _
                                                             strFieldNm & "],'System.String') Like '" & _
-                                                           Replace(txt_Search.Text.Trim, "'", " ") & "%' " & _
+                                                           EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%' " & _
                                                             " and department_id=" & intMaster_Filter2_Id.ToString & ""
 
                 ElseIf Not intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 Then
                     objMasterDataSet.Tables("Master_info").DefaultView.RowFilter = " Convert([" & _
                                                             strFieldNm & "],'System.String') Like '" & _
-                                                           Replace(txt_Search.Text.Trim, "'", " ") & "%' " & _
+                                                           EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%' " & _
                                                             " and branch_id=" & intMaster_Filter1_Id.ToString & " "
                 ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 Then
                     objMasterDataSet.Tables("Master_info").DefaultView.RowFilter = "Convert([" & _
                                                             strFieldNm & "],'System.String') Like '" & _
-                                                           Replace(txt_Search.Text.Trim, "'", " ") & "%' "
+                                                           EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%' "
                 Else
                     objMasterDataSet.Tables("Master_info").DefaultView.RowFilter = "Convert([" & _
                                                         strFieldNm & "],'System.String') Like '" & _
-                                                       Replace(txt_Search.Text.Trim, "'", " ") & "%' " & _
+                                                       EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%' " & _
                                                       " and branch_id=" & intMaster_Filter1_Id.ToString & _
                                                         " and department_id=" & intMaster_Filter2_Id.ToString & ""
 
