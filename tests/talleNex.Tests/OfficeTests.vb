@@ -50,15 +50,46 @@ Public Class OfficeTests
     End Sub
 
     ''' <summary>
-    ''' Saves the open save dialog to path and answers No to a question, through the fields of
-    ''' Mono's own file dialog.
+    ''' The CSV export of the same grid: a name holding a comma stays one field, and each row has
+    ''' as many fields as the header, the last row whole.
     ''' </summary>
-    Private Shared Sub AnswerDialogs(ByVal path As String)
+    <Fact>
+    Public Sub EmployeeGridCsvExportKeepsEachValueInItsColumn()
+        Dim table As New DataTable()
+        table.Columns.Add("card_number")
+        table.Columns.Add("Employee Name")
+        table.Columns.Add("Total_Present", GetType(Decimal))
+        table.Rows.Add("00123", "Rao, Asha", 22D)
+        table.Rows.Add("00456", "Vikram Shah", 19.5D)
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "export_" & Guid.NewGuid().ToString("N") & ".csv")
+
+        Using form As New Form(), grid As New CustomGridView.CustomGridView.CustomGridView()
+            grid.AllowUserToAddRows = False
+            form.Controls.Add(grid)
+            form.Show()
+            grid.DataSource = table
+            Dim answer As New Timer With {.Interval = 300}
+            AddHandler answer.Tick, Sub() AnswerDialogs(path, 3)
+            answer.Start()
+            ModGeneral.ExportData_FromGrid(grid, "Employee Monthly Attendance", New Label(), New ProgressBar(), New Panel())
+            answer.Stop()
+        End Using
+
+        Assert.Equal({"card_number,Employee Name,Total_Present", "00123,""Rao, Asha"",22", "00456,Vikram Shah,19.5"}, IO.File.ReadAllLines(path))
+        IO.File.Delete(path)
+    End Sub
+
+    ''' <summary>
+    ''' Saves the open save dialog to path, as the file type of the given filter index, and answers
+    ''' No to a question, through the fields of Mono's own file dialog.
+    ''' </summary>
+    Private Shared Sub AnswerDialogs(ByVal path As String, Optional ByVal filterIndex As Integer = 1)
         Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Select Case open.GetType().Name
                 Case "DialogForm"
                     Dim dialog = open.GetType().GetField("owner", Hidden).GetValue(open)
+                    CType(GetType(FileDialog).GetField("fileTypeComboBox", Hidden).GetValue(dialog), ComboBox).SelectedIndex = filterIndex - 1
                     CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
                     CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
                 Case "MessageBoxForm"
