@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Imports BCLWorkforce
 Imports talleNex
 
-''' <summary>Leave and Holiday: Leave Entry's Delete and the year-end Leave Process, on the Access database.</summary>
+''' <summary>Leave and Holiday: Leave Entry's Delete, the year-end Leave Process and Comp Off Entry's New, on the Access database.</summary>
 Public Class LeaveTests
 
     ''' <summary>Employee 1 in the default leave group (1), whose CL (20) carries up to 10 days, with a
@@ -155,5 +155,23 @@ Public Class LeaveTests
             Answering("MessageBoxForm", Sub(box) AnswerMessage(box), AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
         End Using
         Assert.Equal(5.0, Query(cs, "select carry_forward from emp_leave where employee_id=1 and leave_id=20 and year(for_year)=" & Today.Year).Rows(0)(0))
+    End Sub
+
+    ' Comp Off Entry > New, saved after another leave entry was saved since the form opened: the
+    ' comp-off day and the entry take the same Tran_id, which links them for Consumed and Delete.
+    <Fact>
+    Public Sub CompOffEntry_New_LinksTheDayTakenToTheEntry()
+        Dim cs As String = LeaveSession(New Date(Today.Year, 1, 1), 10)
+        Execute(cs, "insert into emp_common_master (id,name,tag_type) values (900,'Ravi','LEAVE_APPROVAL')",
+                "insert into emp_compoffdays (Att_month,Emp_id,work_id,Is_used,Tran_id,agnst_tag) values (#" & Today.AddDays(-7).ToString("yyyy-MM-dd") & "#,1,1005,False,0,'ATT')")
+        Dim employee As New DataTable()
+        employee.Columns.Add("leave_group", GetType(Integer)) : employee.Columns.Add("Employee Name")
+        employee.Rows.Add(1, "Asha")
+        Using form As New FrmCompOffEntry("NEW", "Comp Off Entry", 1, employee, "", 1, "ACCESS")
+            form.Show()
+            Execute(cs, "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group,Tran_id) values (1,1,20,#" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "#,#" & Today.AddDays(-1).ToString("yyyy-MM-dd") & "#,'Full Day',1,'A',1,1)")
+            Assert.True(form.AddCompoffLeaveEntry())
+        End Using
+        Assert.Equal(Query(cs, "select Tran_id from emp_leave_entry where leave_id=1010").Rows(0)(0), Query(cs, "select Tran_id from emp_compoffdays where Emp_id=1").Rows(0)(0))
     End Sub
 End Class
