@@ -49,6 +49,42 @@ Public Class OfficeTests
         IO.File.Delete(path)
     End Sub
 
+    ' A screen's Export (ModGeneral.5's ExportData_FromGrid) to Excel, with the title: the title
+    ' row is merged above the headers, and the rows follow the headers with no blank row.
+    <Fact>
+    Public Sub GridExportWithATitlePutsTheHeadersUnderItAndTheRowsUnderThem()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "export_" & Guid.NewGuid().ToString("N") & ".xlsx")
+        ExportGrid(path)
+        Using package As New ExcelPackage(New IO.FileInfo(path))
+            Dim sheet = package.Workbook.Worksheets.First()
+            Assert.Equal("Shift List", sheet.Cells(1, 1).Text)
+            Assert.True(sheet.Cells(1, 1).Merge)
+            Assert.Equal({"Card No", "Employee Name", "Present"}, Enumerable.Range(1, 3).Select(Function(c) sheet.Cells(2, c).Text).ToArray())
+            Assert.Equal("Asha Rao", sheet.Cells(3, 2).Text)
+            Assert.Equal(4, sheet.Dimension.End.Row)
+        End Using
+        IO.File.Delete(path)
+    End Sub
+
+    Private Shared Sub ExportGrid(ByVal path As String)
+        Using form As New Form(), grid As New CustomGridView.CustomGridView.CustomGridView()
+            grid.AllowUserToAddRows = False
+            form.Controls.Add(grid)
+            form.Show()
+            grid.CreateTextBox("emp_id", "emp_id", 0, False, False)
+            grid.CreateTextBox("card_number", "Card No", 60, True, True)
+            grid.CreateTextBox("Employee Name", "Employee Name", 150, True, True)
+            grid.CreateTextBox("Total_Present", "Present", 50, True, True)
+            grid.Rows.Add(1, "00123", "Asha Rao", 22D)
+            grid.Rows.Add(2, Nothing, "Vikram Shah", 19.5D)
+            Dim answer As New Timer With {.Interval = 300}
+            AddHandler answer.Tick, Sub() AnswerDialogs(path)
+            answer.Start()
+            ModGeneral.ExportData_FromGrid(grid, "Shift List")
+            answer.Stop()
+        End Using
+    End Sub
+
     ''' <summary>
     ''' The CSV export of the same grid: a name holding a comma stays one field, and each row has
     ''' as many fields as the header, the last row whole.
