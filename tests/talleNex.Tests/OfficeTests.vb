@@ -66,6 +66,15 @@ Public Class OfficeTests
         IO.File.Delete(path)
     End Sub
 
+    ' The same export to CSV: every row has one field a column, an empty cell too.
+    <Fact>
+    Public Sub GridExportToCsvKeepsEveryValueInItsColumn()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "export_" & Guid.NewGuid().ToString("N") & ".csv")
+        ExportGrid(path)
+        Assert.Equal({"card_number,Employee Name,Total_Present", "00123,Asha Rao,22", ",Vikram Shah,19.5"}, IO.File.ReadAllLines(path))
+        IO.File.Delete(path)
+    End Sub
+
     Private Shared Sub ExportGrid(ByVal path As String)
         Using form As New Form(), grid As New CustomGridView.CustomGridView.CustomGridView()
             grid.AllowUserToAddRows = False
@@ -105,7 +114,7 @@ Public Class OfficeTests
             form.Show()
             grid.DataSource = table
             Dim answer As New Timer With {.Interval = 300}
-            AddHandler answer.Tick, Sub() AnswerDialogs(path, 3)
+            AddHandler answer.Tick, Sub() AnswerDialogs(path)
             answer.Start()
             ModGeneral.ExportData_FromGrid(grid, "Employee Monthly Attendance", New Label(), New ProgressBar(), New Panel())
             answer.Stop()
@@ -116,17 +125,17 @@ Public Class OfficeTests
     End Sub
 
     ''' <summary>
-    ''' Saves the open save dialog to path, as the file type of the given filter index, and answers
-    ''' No to a question, through the fields of Mono's own file dialog.
+    ''' Saves the open save dialog to path (a .csv path as the CSV file type), and answers No to a
+    ''' question, through the fields of Mono's own file dialog.
     ''' </summary>
-    Private Shared Sub AnswerDialogs(ByVal path As String, Optional ByVal filterIndex As Integer = 1)
+    Private Shared Sub AnswerDialogs(ByVal path As String)
         Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Select Case open.GetType().Name
                 Case "DialogForm"
                     Dim dialog = open.GetType().GetField("owner", Hidden).GetValue(open)
-                    CType(GetType(FileDialog).GetField("fileTypeComboBox", Hidden).GetValue(dialog), ComboBox).SelectedIndex = filterIndex - 1
                     CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
+                    If path.EndsWith(".csv") Then CType(GetType(FileDialog).GetField("fileTypeComboBox", Hidden).GetValue(dialog), ComboBox).SelectedIndex = 2
                     CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
                 Case "MessageBoxForm"
                     open.DialogResult = DialogResult.No
