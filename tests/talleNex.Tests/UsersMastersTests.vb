@@ -83,6 +83,18 @@ Public Class UsersMastersTests
         End Using
     End Sub
 
+    ' Company Master's Delete asks whether employees still belong to the company (COMPMST_DEL, as
+    ' UserControlMain's IsAlreadyExistCommonMaster): the check bound the empty name to the id.
+    <Fact>
+    Public Sub ACompanyOfEmployeesIsFoundInUse()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id) values (1,'E1','Asha',1)")
+        Using m As New BCLCommonMaster(cs, "COMPMST_DEL", "ACCESS", 1)
+            Assert.True(m.IsAlreadyMasterName("", "1", 0, "ACCESS", Nothing))
+            Assert.False(m.IsAlreadyMasterName("", "2", 0, "ACCESS", Nothing))
+        End Using
+    End Sub
+
     ' The Role list's Assign Rights opens frmUserAccess for the role clicked, listing the forms of
     ' the set-up and none of another role's rights; Save keeps the rights ticked, and View Rights
     ' shows them, read-only.
