@@ -444,13 +444,6 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                 pintEntryId = pintEntryId + 1
                 p = p + 1
             Next
-            If pstrDatabaseType.Trim.ToUpper = "SQL" Then
-                Connection.Close()
-            ElseIf pstrDatabaseType.Trim.ToUpper = "ACCESS" Then
-                AccessConnection.Close()
-            Else
-                OraConnection.Close()
-            End If
             ' Per-row messages live only in dt_IncorrectRecords, so pErrorMessage is cleared. It
             ' carries text only when an exception ends the run.
             pErrorMessage = ""
@@ -460,6 +453,8 @@ Partial Public Class DalCommonMaster : Inherits DALBase
             ' Any exception here, including the lookup failures above, aborts the
             ' remaining rows and returns False with the message.
             pErrorMessage = ex.Message
+            Return False
+        Finally
             If pstrDatabaseType IsNot Nothing Then
                 If pstrDatabaseType.Trim.ToUpper = "SQL" Then
                     Connection.Close()
@@ -469,7 +464,6 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                     OraConnection.Close()
                 End If
             End If
-            Return False
         End Try
     End Function
 
