@@ -15,15 +15,17 @@ Module ModSql
     ''' </summary>
     Public Function GetDataTable(ByVal strSql As String, ByVal strConStr As String) As DataTable
         Try
-            Dim mycon As New SqlConnection(strConStr)
+            Using mycon As New SqlConnection(strConStr)
             Dim mycmd As New SqlCommand(strSql, mycon)
             If mycon.State = ConnectionState.Closed Then
                 mycon.Open()
             End If
-            Dim DR As SqlDataReader = mycmd.ExecuteReader()
+            Using DR As SqlDataReader = mycmd.ExecuteReader()
             Dim dt As New DataTable()
             dt.Load(DR)
             Return dt
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
         End Try
@@ -37,7 +39,7 @@ Module ModSql
             ' The type is trimmed and compared case-insensitively. Any value other than SQL or
             ' ACCESS falls through to Oracle.
             If strDbtype.Trim.ToUpper = "SQL" Then
-                Dim mycon As New SqlConnection(strConStr)
+                Using mycon As New SqlConnection(strConStr)
                 Dim mycmd As New SqlCommand(strSql, mycon)
                 mycmd.CommandTimeout = 30
                 Dim da As New SqlDataAdapter
@@ -48,8 +50,9 @@ Module ModSql
                 GetdataSet = New DataSet
                 da.Fill(GetdataSet)
                 mycon.Close()
+                End Using
             ElseIf strDbtype.Trim.ToUpper = "ACCESS" Then
-                Dim mycon As New OleDb.OleDbConnection(strConStr)
+                Using mycon As New OleDb.OleDbConnection(strConStr)
                 Dim mycmd As New OleDb.OleDbCommand(strSql, mycon)
                 mycmd.CommandTimeout = 30
                 Dim da As New OleDb.OleDbDataAdapter
@@ -60,8 +63,9 @@ Module ModSql
                 GetdataSet = New DataSet
                 da.Fill(GetdataSet)
                 mycon.Close()
+                End Using
             Else
-                Dim mycon As New Oracle.DataAccess.Client.OracleConnection(strConStr)
+                Using mycon As New Oracle.DataAccess.Client.OracleConnection(strConStr)
                 Dim mycmd As New Oracle.DataAccess.Client.OracleCommand(strSql, mycon)
                 mycmd.CommandTimeout = 30
                 Dim da As New Oracle.DataAccess.Client.OracleDataAdapter
@@ -72,6 +76,7 @@ Module ModSql
                 GetdataSet = New DataSet
                 da.Fill(GetdataSet)
                 mycon.Close()
+                End Using
             End If
             Return GetdataSet
         Catch ex As Exception When Err().Number = 53 Or Err().Number = 5
@@ -90,7 +95,7 @@ Module ModSql
         Dim mycon As New SqlConnection(strConStr)
         ExecuteSQL = 0
         Try
-            Dim mycmd As New SqlCommand(strSql, mycon)
+            Using mycmd As New SqlCommand(strSql, mycon)
             If mycon.State = ConnectionState.Closed Then
                 mycon.Open()
             End If
@@ -100,8 +105,11 @@ Module ModSql
             mycmd.CommandTimeout = 3600
             ExecuteSQL = mycmd.ExecuteNonQuery
             mycmd.Dispose()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
+        Finally
+            mycon.Close()
         End Try
     End Function
 
