@@ -604,9 +604,9 @@ Partial Public Class MyMenu
         Try
             m_Variable.strBtnName = ""
             If strSelectedNode = "menuHelp" Then
-                ' Opens the help file for any user, owned by myStartupForm, at the topic id
+                ' Opens the help file for any user, owned by myStartupForm, at the index keyword
                 ' "Introduction".
-                Help.ShowHelp(ModMain.myStartupForm, "talleNex.chm", HelpNavigator.TopicId, "Introduction")
+                Help.ShowHelp(ModMain.myStartupForm, "talleNex.chm", HelpNavigator.KeywordIndex, "Introduction")
 
             ElseIf strSelectedNode = "menuProductLicense" Then
                 If DialogFormUserPermission(strSelectedNode) = True Then
