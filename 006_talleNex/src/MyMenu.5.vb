@@ -195,6 +195,8 @@ Partial Public Class MyMenu
             End If
 
         Catch ex As Exception
+            DisableMenuButtons()
+            ShowErrorMessage(ex)
         End Try
 
     End Sub
