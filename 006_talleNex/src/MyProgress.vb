@@ -65,14 +65,14 @@ Public Class MyProgress
     End Sub
 
     Public Sub FillText(ByVal val As String)
-        Label1.Refresh()
         Label1.Text = val
+        Label1.Refresh()
     End Sub
 
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
         Dim objToolStip As Control = CType(sender, Control)
         If objToolStip.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Gray), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Gray, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
 
         System.GC.Collect()
