@@ -70,16 +70,6 @@ Partial Public Class TimeMain1
 
             ' The main panels stay hidden until login succeeds and are shown again further down.
             IsVisibleCtrl(False)
-            ' blnIsPayroll is tested here before start_up.ini is read, so the title uses whatever
-            ' value the flag held at this point.
-            If blnIsPayroll Then
-                Me.Text = "Attendance and Payroll Management"
-                LblProjectTitle.Text = "Attendance and Payroll Management"
-            Else
-                Me.Text = "Attendance Management"
-                LblProjectTitle.Text = "Attendance Management"
-                menuPayGroup.Visible = False
-            End If
 
             strAppTag = "SYW"
             SetFileName()
@@ -170,6 +160,16 @@ Partial Public Class TimeMain1
                 frmDBCfg.ShowDialog()
                 Application.Exit()
                 Exit Sub
+            End If
+            ' blnIsPayroll is tested here after start_up.ini is read, so the title follows the
+            ' configured modules.
+            If blnIsPayroll Then
+                Me.Text = "Attendance and Payroll Management"
+                LblProjectTitle.Text = "Attendance and Payroll Management"
+            Else
+                Me.Text = "Attendance Management"
+                LblProjectTitle.Text = "Attendance Management"
+                menuPayGroup.Visible = False
             End If
             '------------------------Validate DB Connection------------------------------------
             If CheckSqlDatabaseConnection() = False Then
@@ -339,6 +339,7 @@ Partial Public Class TimeMain1
             If strAppVersion <> strVersion Then
                 MessageBox.Show("Payroll version is not compatible with current database", "Require", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
                 Application.Exit()
+                Exit Sub
             Else
                 Dim frmID As New frmLogin
                 frmID.ShowDialog()
@@ -346,6 +347,7 @@ Partial Public Class TimeMain1
             ' Closing or cancelling login leaves the user id at 0 or below, which ends the app.
             If intGlobalUserID <= 0 Then
                 Application.Exit()
+                Exit Sub
             End If
 
             lbl_SerialNo.Text = strProdSerial
