@@ -9,6 +9,9 @@ Partial Public Class TimeMain1
 
     Public Sub frmShowDialog(ByVal strFormTag As String)
         Try
+            While pnlMain.Controls.Count > 0
+                pnlMain.Controls(0).Dispose()
+            End While
             pnlMain.Controls.Clear()
             pnlMain.Refresh()
             Dim objForm As New Form
@@ -127,6 +130,7 @@ Partial Public Class TimeMain1
             Else
                 objForm.StartPosition = FormStartPosition.CenterParent
                 objForm.ShowDialog()
+                objForm.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -301,6 +305,10 @@ Partial Public Class TimeMain1
         Finally
             Me.Cursor = Cursors.Default
             If df IsNot Nothing Then df.Dispose()
+            If G_strDatabaseNm = "master" Then
+                G_strDatabaseNm = strGlobalDbName
+                CheckSqlDatabaseConnection()
+            End If
         End Try
     End Sub
     Private Sub RestoreDatabase()
@@ -375,7 +383,7 @@ Partial Public Class TimeMain1
             End If
         Catch ex As Exception
             Me.Cursor = Cursors.Default
-            df.Dispose()
+            If df IsNot Nothing Then df.Dispose()
             MessageBox.Show(ex.Message.ToString)
         End Try
     End Sub
