@@ -40,7 +40,7 @@ Partial Public Class TimeMain1
                 If strMsg = Windows.Forms.DialogResult.Yes Then
                     df = New MyProgress
                     df.show_data("Please Wait ...Processing")
-                    Me.Cursor = Cursors.Hand
+                    Me.Cursor = Cursors.WaitCursor
 
                     'Empty variable
                     Dim dtEntry As New DataSet
@@ -90,8 +90,8 @@ Partial Public Class TimeMain1
                         strQuery = "exec Kill_ConDb '" & strBackupName.Replace("'", "''") & "' "
                         obj_B.DeleteBackup(strQuery, "SQL")
                     End Using
-                    ' The database name is switched back from master only on this success path,
-                    ' just before the program ends.
+                    ' The database name is switched back from master here, just before the
+                    ' program ends; the Finally block does the same on every other path.
                     G_strDatabaseNm = strGlobalDbName
                     Me.Cursor = Cursors.Default
                     df.Dispose()
@@ -113,6 +113,11 @@ Partial Public Class TimeMain1
             ' The error can come before the progress form exists, hence the Nothing check.
             If df IsNot Nothing Then df.Dispose()
             MessageBox.Show(ex.Message.ToString())
+        Finally
+            If G_strDatabaseNm = "master" Then
+                G_strDatabaseNm = strGlobalDbName
+                CheckSqlDatabaseConnection()
+            End If
         End Try
     End Sub
 
