@@ -98,6 +98,8 @@ Partial Public Class TimeMain1
             End If
 
         Catch ex As Exception
+            Call DisableMenuButtons()
+            ShowErrorMessage(ex)
         End Try
     End Sub
     ''' <summary>
