@@ -313,10 +313,11 @@ Public Class UserAccess
             ' only when this form's btn_New row has value False.
             blnMasterCreationDisable = False
 
-            If blnApply Then
+            Dim objRights As New UserAccess(intFormId, intUserId, strDatabaseType)
+            If objRights.blnApply Then
                 Dim strButtonName As String = String.Empty
                 Dim blnValue As Boolean
-                Dim dtTable As DataTable = GetRightByFormID()
+                Dim dtTable As DataTable = objRights.GetRightByFormID()
                 For i As Integer = 0 To dtTable.Rows.Count - 1
                     strButtonName = dtTable.Rows(i).Item("ctrName")
                     blnValue = dtTable.Rows(i).Item("value")
@@ -401,7 +402,7 @@ Public Class UserAccess
                     intFrmId = 47
             End Select
             ' A new instance is built for the form ID so rights are reloaded on each call.
-            Dim obj As New talleNex.UserAccess(intFrmId, intGlobalUserID, strDbtype)
+            Dim obj As New talleNex.UserAccess(intFrmId, intUserId, strDbtype)
             obj.ApplyRestriction(frm)
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -416,7 +417,7 @@ Public Class UserAccess
                 Case "DEVADMIN"
                     intFrmId = 27
             End Select
-            Dim obj As New talleNex.UserAccess(intFrmId, intGlobalUserID, strDbtype)
+            Dim obj As New talleNex.UserAccess(intFrmId, intUserId, strDbtype)
             obj.ApplyRestriction(frm)
         Catch ex As Exception
             MsgBox(ex.Message)
