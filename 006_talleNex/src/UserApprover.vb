@@ -60,7 +60,9 @@ Public Class UserApprover
         Dim gp As Control = sender
         If gp.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom lines inside the drawable area.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -114,6 +116,8 @@ Public Class UserApprover
                 DgvMain.AlternatingRowsDefaultCellStyle.BackColor = Color.Bisque
                 DgvMain.Focus()
             Catch ex As Exception
+                blnFillGrid = False
+                ShowErrorMessage(ex)
             End Try
         End Using
     End Sub
