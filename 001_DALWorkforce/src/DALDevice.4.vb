@@ -134,16 +134,13 @@ Partial Public Class DALDevice
             Throw New Exception(ex.Message, ex.InnerException)
         End Try
     End Function
-    ''' <summary>
-    ''' Always queries with the "SQL" database type, whatever backend GetMax_MinDate is given.
-    ''' </summary>
-    Public Function Device_Count() As Integer
+    Public Function Device_Count(Optional ByVal strDbtype As String = "SQL") As Integer
         Try
             Dim ds As New DataSet
 
                 SQL = "Select count(Dev_Id) as Dev_Count from Device_info"
 
-            FillDataSet(ds, "Device", "SQL")
+            FillDataSet(ds, "Device", strDbtype)
 
             Return (CInt(Val(ds.Tables("Device").Rows(0).Item("Dev_Count").ToString)))
         Catch ex As Exception

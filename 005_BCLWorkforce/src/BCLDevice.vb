@@ -362,9 +362,9 @@ Public Class BCLDevice
         End Try
     End Function
 
-    Public Function Device_Count() As Integer
+    Public Function Device_Count(Optional ByVal strDbtype As String = "SQL") As Integer
         Try
-            Return objDALDevice.Device_Count()
+            Return objDALDevice.Device_Count(strDbtype)
 
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)

@@ -80,9 +80,10 @@ Partial Public Class UserControlMain
                         Exit Sub
                     End If
                 End If
-            ElseIf strFrmTag.ToUpper = "DEVICE" Then
-                Using obj As New BCLDevice(G_ConString, 0, "SQL")
-                    Dim dev_id As Integer = obj.Device_Count()
+            End If
+            If strFrmTag.ToUpper = "DEVICE" Then
+                Using obj As New BCLDevice(G_ConString, 0, strDbtype)
+                    Dim dev_id As Integer = obj.Device_Count(strDbtype)
                     If dev_id <= 1 Then
                         MessageBox.Show("Device can't be deleted !", "Delete  ", MessageBoxButtons.OK, MessageBoxIcon.Stop)
                     Exit Sub
