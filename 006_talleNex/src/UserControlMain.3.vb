@@ -558,6 +558,7 @@ Partial Public Class UserControlMain
                             DgvMain.CreateTextBox("remarks", "Remarks", 300, True, True)
                             DgvMain.Columns("name").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
                         ElseIf strFrmTag.ToUpper = "TEMPLATE" Then
+                            strHeaderNm = "Template List"
                             DgvMain.CreateTextBox("name", "Template Name", 200, True, True)
                             DgvMain.CreateTextBox("id", "id", 0, True, False)
                             DgvMain.CreateTextBox("short_name", "Short Name", 200, True, True)
@@ -582,6 +583,7 @@ Partial Public Class UserControlMain
                             DgvMain.CreateTextBox("remarks", "Remarks", 400, True, True)
                             DgvMain.Columns("name").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
                         ElseIf strFrmTag.ToUpper = "REPORTTEMPLATE" Then
+                            strHeaderNm = "Report Template List"
                             DgvMain.CreateTextBox("Name", "Template Name", 100, True, True)
                             DgvMain.CreateTextBox("sno", "sno", 0, True, False)
                             DgvMain.CreateTextBox("template_id", "template_id", 0, True, False)
@@ -651,7 +653,16 @@ Partial Public Class UserControlMain
                             DgvMain.Columns("remarks").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
                         ElseIf strFrmTag.ToUpper = "LOANSCHEDULE" Or strFrmTag.ToUpper = "ADVANCESCHEDULE" Or strFrmTag.ToUpper = "ADVANCEPAYMENT" Or strFrmTag.ToUpper = "LOANPAYMENT" Then
-                            strHeaderNm = "Employee List for On Duty Entry"
+                            Select Case strFrmTag.ToUpper
+                                Case "LOANSCHEDULE"
+                                    strHeaderNm = "Loan Schedule Details"
+                                Case "ADVANCESCHEDULE"
+                                    strHeaderNm = "Advance Schedule Details"
+                                Case "ADVANCEPAYMENT"
+                                    strHeaderNm = "Advance Payment Details"
+                                Case "LOANPAYMENT"
+                                    strHeaderNm = "Loan Payment  Details"
+                            End Select
                             lbl_EmpStatus.Visible = True
                             ddl_EmpStatus.Visible = True
                             Dim objitem(2) As MTGCComboBoxItem
@@ -874,6 +885,7 @@ Partial Public Class UserControlMain
                             DgvMain.Columns("remarks").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
                         ElseIf strFrmTag.ToUpper = "REIMBURSE" Then
+                            strHeaderNm = "Reimbursement Details"
                             DgvMain.CreateTextBox("name", "Reimbursement Name", 200, True, True)
                             DgvMain.CreateTextBox("id", "ID", 100, False, False)
                             DgvMain.CreateTextBox("disp_name", "Short Name", 100, True, True)
@@ -884,6 +896,7 @@ Partial Public Class UserControlMain
                             DgvMain.Columns("remarks").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
                         ElseIf strFrmTag.ToUpper = "REIMBURSE_GRP" Then
+                            strHeaderNm = "Reimbursement Group Details"
                             DgvMain.CreateTextBox("name", "Reimbursement Group Name", 200, True, True)
                             DgvMain.CreateTextBox("id", "ID", 0, False, False)
                             DgvMain.CreateTextBox("reimb_id", "reimb_id", 0, False, False)
@@ -893,6 +906,7 @@ Partial Public Class UserControlMain
                             DgvMain.Columns("remarks").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
                         ElseIf strFrmTag.ToUpper = "FIN_YEAR" Then
+                            strHeaderNm = "Finance Year Details"
                             DgvMain.CreateTextBox("year_name", "Finance year", 200, True, True)
                             DgvMain.CreateTextBox("id", "id", 0, True, False)
                             DgvMain.CreateTextBox("assessment_year", "Assessment Year", 200, True, True)
