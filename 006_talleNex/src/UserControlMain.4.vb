@@ -53,20 +53,20 @@ Partial Public Class UserControlMain
                         strBranch = ""
                     Else
                         ' Branch, department and category are matched by the displayed name, not
-                        ' by id. A single quote is turned into a space so it cannot end the
-                        ' literal, so "O'Hara" is compared as "O Hara".
-                        strBranch = " and branch='" + ddl_Location.Text.Trim.Replace("'", " ") + "'"
+                        ' by id. A single quote is doubled so it cannot end the literal, so
+                        ' "O'Hara" is compared as "O'Hara".
+                        strBranch = " and branch='" + ddl_Location.Text.Trim.Replace("'", "''") + "'"
                     End If
                     If intMaster_Filter2_Id = 0 And ddl_Department.Text.ToUpper = "ALL" Then
                         strDepartment = ""
                     Else
-                        strDepartment = " and department='" + ddl_Department.Text.Trim.Replace("'", " ") + "'"
+                        strDepartment = " and department='" + ddl_Department.Text.Trim.Replace("'", "''") + "'"
                     End If
 
                     If intEmp_category_Id = 0 And ddl_EmpGroup.Text.ToUpper = "ALL" Then
                         strCategory = ""
                     Else
-                        strCategory = " and Category='" + ddl_EmpGroup.Text.Trim.Replace("'", " ") + "'"
+                        strCategory = " and Category='" + ddl_EmpGroup.Text.Trim.Replace("'", "''") + "'"
                     End If
                     If strFrmTag.ToUpper = "LEAVE_ENTRY" Or strFrmTag.ToUpper = "LEAVE_ENCASHMENT" Or strFrmTag.ToUpper = "COMPOFF_ENTRY" Or strFrmTag.ToUpper = "COMPOFF_ENCASH" Then
                         ' Any text other than ASSIGNED, including an empty combo, lists unassigned
@@ -121,7 +121,7 @@ Partial Public Class UserControlMain
                 ElseIf strFrmTag.ToUpper() = "CALC_MONTH" Then
                     ' att_month is converted to text and matched anywhere in it, so a partial
                     ' entry keeps every month that contains it.
-                    If ddl_Show.Text.Length > 0 Then objMasterDataSet.Tables("Master_info").DefaultView.RowFilter = "convert(att_month,'System.String') like '%" & ddl_Show.Text.ToString() & "%' "
+                    If ddl_Show.Text.Length > 0 Then objMasterDataSet.Tables("Master_info").DefaultView.RowFilter = "convert(att_month,'System.String') like '%" & System.Text.RegularExpressions.Regex.Replace(ddl_Show.Text.ToString(), "[\[\]]", "[$0]").Replace("'", "''") & "%' "
                 Else
                     objMasterDataSet.Tables("Master_info").DefaultView.RowFilter = ""
                 End If
