@@ -45,6 +45,7 @@ Partial Public Class UserControlMain
                 Dim frm_Employee As New frm_EmployeeMaster("NEW", Dt_Filter_Record, 0, "", strDbtype)
                 frm_Employee.ShowInTaskbar = False
                 frm_Employee.ShowDialog()
+                frm_Employee.Dispose()
 
             ElseIf strFrmTag.ToUpper = "DEVICE" Then
 
@@ -66,6 +67,7 @@ Partial Public Class UserControlMain
 
                 frmDev.ShowInTaskbar = False
                 frmDev.ShowDialog()
+                frmDev.Dispose()
 
             ElseIf strFrmTag.ToUpper = "DEPARTMENT" Or strFrmTag.ToUpper = "DESIGNATION" Or strFrmTag.ToUpper = "GRADE" Or strFrmTag.ToUpper = "QUALIFICATION" Or strFrmTag.ToUpper = "BLOODGROUP" Or strFrmTag.ToUpper = "RELIGION" Or strFrmTag.ToUpper = "NATIONALITY" Or strFrmTag.ToUpper = "SOCIALSTATUS" Or strFrmTag.ToUpper = "LEAVETYPE" Or strFrmTag.ToUpper = "LEAVE_APPROVAL" Or strFrmTag.ToUpper = "ROLE" Or strFrmTag.ToUpper = "REPORTGROUPMASTER" Or strFrmTag.ToUpper = "LOANTYPE" Or strFrmTag.ToUpper = "RELATIONSHIP" Then
 
@@ -133,6 +135,7 @@ Partial Public Class UserControlMain
                 Dim frm_CommonMaster As New frm_CommonMaster("NEW", strFormName, strLabelName, strTagType, intMaster_Id, Dt_Filter_Record, "", strDbtype)
                 frm_CommonMaster.ShowInTaskbar = False
                 frm_CommonMaster.ShowDialog()
+                frm_CommonMaster.Dispose()
 
 
             ElseIf strFrmTag.ToUpper = "BRANCH" Then
@@ -142,6 +145,7 @@ Partial Public Class UserControlMain
                 frm_Branch.ShowInTaskbar = False
 
                 frm_Branch.ShowDialog()
+                frm_Branch.Dispose()
 
             ElseIf strFrmTag.ToUpper = "COUNTRY" Or strFrmTag.ToUpper = "STATE" Or strFrmTag.ToUpper = "CITY" Then
 
@@ -161,24 +165,28 @@ Partial Public Class UserControlMain
                 Dim frm_CommonC As New frm_CountryStateCity("NEW", strTagType, strFormName, Dt_Filter_Record, 0, strLabelName, "", "", strDbtype)
                 frm_CommonC.ShowInTaskbar = False
                 frm_CommonC.ShowDialog()
+                frm_CommonC.Dispose()
 
             ElseIf strFrmTag.ToUpper = "SHIFTMASTER" Then
 
                 Dim frmShift As New frmShift_Master("NEW", Dt_Filter_Record, 0, strDbtype)
                 frmShift.ShowInTaskbar = False
                 frmShift.ShowDialog()
+                frmShift.Dispose()
 
             ElseIf strFrmTag.ToUpper = "SHIFTGROUP" Then
 
                 Dim frmShiftgrp As New frmGroup_Assignment("NEW", Dt_Filter_Record, 0, "Group Details", strDbtype)
                 frmShiftgrp.ShowInTaskbar = False
                 frmShiftgrp.ShowDialog()
+                frmShiftgrp.Dispose()
 
             ElseIf strFrmTag.ToUpper = "ROSTERMASTER" Then
 
                 Dim frmRoster As New frmRoster_Master("NEW", Dt_Filter_Record, 0, strDbtype)
                 frmRoster.ShowInTaskbar = False
                 frmRoster.ShowDialog()
+                frmRoster.Dispose()
 
             ElseIf strFrmTag.ToUpper = "LEAVEGROUP" Then
 
@@ -188,6 +196,7 @@ Partial Public Class UserControlMain
                 frm_lev.ShowInTaskbar = False
 
                 frm_lev.ShowDialog()
+                frm_lev.Dispose()
 
             ElseIf strFrmTag.ToUpper = "HOLIDAYMST" Then
 
@@ -198,6 +207,7 @@ Partial Public Class UserControlMain
                 frm_HolidayMaster.ShowInTaskbar = False
 
                 frm_HolidayMaster.ShowDialog()
+                frm_HolidayMaster.Dispose()
 
             ElseIf strFrmTag.ToUpper = "HOLIDAYGROUP" Then
 
@@ -220,6 +230,7 @@ Partial Public Class UserControlMain
                 frm_HolidayGroup.ShowInTaskbar = False
 
                 frm_HolidayGroup.ShowDialog()
+                frm_HolidayGroup.Dispose()
             ElseIf strFrmTag.ToUpper = "CATEGORY" Then
                 strFormName = "Employee Category Creation"
 
@@ -229,6 +240,7 @@ Partial Public Class UserControlMain
                 frm_Category.ShowInTaskbar = False
 
                 frm_Category.ShowDialog()
+                frm_Category.Dispose()
             ElseIf strFrmTag.ToUpper = "COMPMST" Then
                 strFormName = "Company Creation"
 
@@ -238,11 +250,13 @@ Partial Public Class UserControlMain
                 frm_Company.ShowInTaskbar = False
 
                 frm_Company.ShowDialog()
+                frm_Company.Dispose()
             ElseIf strFrmTag.ToUpper = "USER" Then
                 Dim frm_User As New frmUserMst("NEW", Nothing, 0, strDbtype)
                 frm_User.ShowInTaskbar = False
 
                 frm_User.ShowDialog()
+                frm_User.Dispose()
             ElseIf strFrmTag.ToUpper = "LEAVE_ENTRY" Then
                 ' An empty grid ends the click without opening a dialog or reloading the grid.
                 If DgvMain.RowCount = 0 Then
@@ -260,11 +274,13 @@ Partial Public Class UserControlMain
                     frmLeEn.ShowInTaskbar = False
 
                     frmLeEn.ShowDialog()
+                    frmLeEn.Dispose()
                 Else
                     Fill_SelectedEmployee(intMaster_Id)
                     Dim frm_EmployeeMaster As New frm_EmployeeMaster("ASSIGN", Dt_Filter_Record, intMaster_Id, strEmpName, strDbtype)
                     frm_EmployeeMaster.ShowInTaskbar = False
                     frm_EmployeeMaster.ShowDialog()
+                    frm_EmployeeMaster.Dispose()
                 End If
 
 
@@ -280,6 +296,7 @@ Partial Public Class UserControlMain
                 frmodEn.ShowInTaskbar = False
 
                 frmodEn.ShowDialog()
+                frmodEn.Dispose()
             ElseIf strFrmTag.ToUpper = "USERACCESS" Then
                 If DgvMain.RowCount = 0 Then
                     Exit Sub
@@ -296,6 +313,7 @@ Partial Public Class UserControlMain
                 frm_UseraccessMst.ShowInTaskbar = False
 
                 frm_UseraccessMst.ShowDialog()
+                frm_UseraccessMst.Dispose()
             ElseIf strFrmTag.ToUpper = "USERPERMISSION" Then
 
                 strFormName = "User Pemission"
@@ -304,6 +322,7 @@ Partial Public Class UserControlMain
                 frmpr.ShowInTaskbar = False
 
                 frmpr.ShowDialog()
+                frmpr.Dispose()
             ElseIf strFrmTag.ToUpper = "TEMPLATE_MST" Then
                 strFormName = "Template Master Setting"
 
@@ -311,18 +330,21 @@ Partial Public Class UserControlMain
 
                 frm_Template.ShowInTaskbar = False
                 frm_Template.ShowDialog()
+                frm_Template.Dispose()
             ElseIf strFrmTag.ToUpper = "REPORTGROUPCONFIG" Then
 
                 Dim frm_reportGroup As New frmReportGroupSetTransaction("NEW", intMaster_Id, Dt_Filter_Record, strDbtype)
 
                 frm_reportGroup.ShowInTaskbar = False
                 frm_reportGroup.ShowDialog()
+                frm_reportGroup.Dispose()
             ElseIf strFrmTag.ToUpper = "REPORTGROUPEMP" Then
 
                 Dim frm_reportGroup As New frmReportGroupApplied("NEW", intMaster_Id, Dt_Filter_Record, strDbtype)
 
                 frm_reportGroup.ShowInTaskbar = False
                 frm_reportGroup.ShowDialog()
+                frm_reportGroup.Dispose()
 
             ElseIf strFrmTag.ToUpper = "REPORTCONFIGTRA" Then
 
@@ -330,6 +352,7 @@ Partial Public Class UserControlMain
 
                 frm_reportconfig.ShowInTaskbar = False
                 frm_reportconfig.ShowDialog()
+                frm_reportconfig.Dispose()
 
             ElseIf strFrmTag.ToUpper = "EMAILCONFIQ" Then
 
@@ -339,6 +362,7 @@ Partial Public Class UserControlMain
 
                 frmemailsetup.ShowInTaskbar = False
                 frmemailsetup.ShowDialog()
+                frmemailsetup.Dispose()
             ElseIf strFrmTag.ToUpper = "SCHEDULER" Then
 
                 ' Only one scheduler may exist. Any row already in the grid blocks creation before
@@ -358,6 +382,7 @@ Partial Public Class UserControlMain
 
                         frmSchdeuler.ShowInTaskbar = False
                         frmSchdeuler.ShowDialog()
+                        frmSchdeuler.Dispose()
                     Else
                         MessageBox.Show("Scheduler already exists,you can not create more than one scheduler", GetCaption(Caption.Require), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Exit Sub
@@ -370,6 +395,7 @@ Partial Public Class UserControlMain
 
                 frmSchdeuler.ShowInTaskbar = False
                 frmSchdeuler.ShowDialog()
+                frmSchdeuler.Dispose()
 
             ElseIf strFrmTag.ToUpper = "TEMPLATE" Then
                 strFormName = "Template Master Setting"
@@ -377,6 +403,7 @@ Partial Public Class UserControlMain
 
                 frm_Template.ShowInTaskbar = False
                 frm_Template.ShowDialog()
+                frm_Template.Dispose()
             ElseIf strFrmTag.ToUpper = "SMSAPI" Then
                 ' Only one SMS API entry may exist. Any existing grid row blocks a second one.
                 If DgvMain.RowCount > 0 Then
@@ -387,6 +414,7 @@ Partial Public Class UserControlMain
                 Dim frm_Template As New frm_SmsApi("NEW", strFrmTag, "SMS API Settings", 0, Nothing, "", strDbtype)
                 frm_Template.ShowInTaskbar = False
                 frm_Template.ShowDialog()
+                frm_Template.Dispose()
 
             ElseIf strFrmTag.ToUpper = "REPORTTEMPLATE" Then
 
@@ -394,6 +422,7 @@ Partial Public Class UserControlMain
 
                 frmreptempsetup.ShowInTaskbar = False
                 frmreptempsetup.ShowDialog()
+                frmreptempsetup.Dispose()
             ElseIf strFrmTag.ToUpper = "BANKMST" Then
                 strFormName = "Bank Master Creation"
 
@@ -403,6 +432,7 @@ Partial Public Class UserControlMain
                 frm_Bank.ShowInTaskbar = False
 
                 frm_Bank.ShowDialog()
+                frm_Bank.Dispose()
 
             ElseIf strFrmTag.ToUpper = "SLABMST" Then
                 strFormName = "Slab Master Creation"
@@ -413,6 +443,7 @@ Partial Public Class UserControlMain
                 frm_Slab.ShowInTaskbar = False
 
                 frm_Slab.ShowDialog()
+                frm_Slab.Dispose()
             ElseIf strFrmTag.ToUpper = "PAYGRPMST" Then
 
                 strFormName = "Pay Group Creation"
@@ -421,6 +452,7 @@ Partial Public Class UserControlMain
                 frm_PayGroupMaster.ShowInTaskbar = False
 
                 frm_PayGroupMaster.ShowDialog()
+                frm_PayGroupMaster.Dispose()
 
             ElseIf strFrmTag.ToUpper = "E" Or strFrmTag.ToUpper = "D" Then
 
@@ -438,6 +470,7 @@ Partial Public Class UserControlMain
                 frm_Allow.ShowInTaskbar = False
 
                 frm_Allow.ShowDialog()
+                frm_Allow.Dispose()
 
             ElseIf strFrmTag.ToUpper = "OTMST" Then
 
@@ -446,12 +479,14 @@ Partial Public Class UserControlMain
                 Dim frmOt As New frmOtConfig("NEW", strFormName, intMaster_Id, Dt_Filter_Record, "", strDbtype)
                 frmOt.ShowInTaskbar = False
                 frmOt.ShowDialog()
+                frmOt.Dispose()
             ElseIf strFrmTag.ToUpper = "ESIC" Then
 
                 strFormName = "ESIC Configuration"
                 Dim esicSet As New frm_EsicSetting("NEW", strFormName, intMaster_Id, Dt_Filter_Record, "", strDbtype)
                 esicSet.ShowInTaskbar = False
                 esicSet.ShowDialog()
+                esicSet.Dispose()
             ElseIf strFrmTag.ToUpper = "PF" Then
                 strFormName = "PF Configuration"
 
@@ -459,12 +494,14 @@ Partial Public Class UserControlMain
 
                 frm_pf.ShowInTaskbar = False
                 frm_pf.ShowDialog()
+                frm_pf.Dispose()
             ElseIf strFrmTag.ToUpper = "BONUS" Then
 
                 strFormName = "Bonus Configuration"
                 Dim bonusSet As New frm_bonusSetting("NEW", strFormName, intMaster_Id, Dt_Filter_Record, "", strDbtype)
                 bonusSet.ShowInTaskbar = False
                 bonusSet.ShowDialog()
+                bonusSet.Dispose()
             ElseIf strFrmTag.ToUpper = "ARREARS" Then
                 strFormName = "Arrear Master Configuration"
 
@@ -472,6 +509,7 @@ Partial Public Class UserControlMain
 
                 arrearSet.ShowInTaskbar = False
                 arrearSet.ShowDialog()
+                arrearSet.Dispose()
 
             ElseIf strFrmTag.ToUpper = "GRATMST" Then
                 strFormName = "Gratuity Configuration"
@@ -481,6 +519,7 @@ Partial Public Class UserControlMain
                 frm_grat.ShowInTaskbar = False
 
                 frm_grat.ShowDialog()
+                frm_grat.Dispose()
             ElseIf strFrmTag.ToUpper = "PTMST" Then
 
                 strFormName = "Professional Tax"
@@ -488,6 +527,7 @@ Partial Public Class UserControlMain
                 Dim frmpt As New frm_PTmaster("NEW", strFormName, intMaster_Id, Dt_Filter_Record, strFrmTag, strDbtype)
                 frmpt.ShowInTaskbar = False
                 frmpt.ShowDialog()
+                frmpt.Dispose()
             ElseIf strFrmTag.ToUpper = "REIMBURSE" Then
                 strFormName = "Reimbursement Master Creation"
                 strLabelName = "Reimb. Name"
@@ -499,11 +539,13 @@ Partial Public Class UserControlMain
                 frmReimb.ShowInTaskbar = False
 
                 frmReimb.ShowDialog()
+                frmReimb.Dispose()
             ElseIf strFrmTag.ToUpper = "EMP_REIMBURSE" Then
                 strFormName = "Reimbursement Entry"
                 Dim frmReimb As New frm_EmpReimbursement("NEW", strFormName, intMaster_Id, Nothing, strEmpName, strDbtype)
                 frmReimb.ShowInTaskbar = False
                 frmReimb.ShowDialog()
+                frmReimb.Dispose()
 
             ElseIf strFrmTag.ToUpper = "ADVANCEPAYMENT" Or strFrmTag.ToUpper = "LOANPAYMENT" Then
 
@@ -514,6 +556,7 @@ Partial Public Class UserControlMain
                 frmLoan.ShowInTaskbar = False
 
                 frmLoan.ShowDialog()
+                frmLoan.Dispose()
 
             ElseIf strFrmTag.ToUpper = "FIN_YEAR" Then
                 ' strFormName is not set in this branch either, so the dialog receives the last
@@ -523,6 +566,7 @@ Partial Public Class UserControlMain
                 frmFinYear.ShowInTaskbar = False
 
                 frmFinYear.ShowDialog()
+                frmFinYear.Dispose()
             ElseIf strFrmTag.ToUpper = "CALC_MONTH" Then
 
                 Dim frmCalcMonth As New frm_Salary_Calc_Month("NEW", Nothing, strDbtype)
@@ -530,6 +574,7 @@ Partial Public Class UserControlMain
                 frmCalcMonth.ShowInTaskbar = False
 
                 frmCalcMonth.ShowDialog()
+                frmCalcMonth.Dispose()
             ElseIf strFrmTag.ToUpper = "LEAVE_ENCASHMENT" Then
 
                 ' This works like leave entry: the grid must have rows, and the "ASSIGNED" view
@@ -544,11 +589,13 @@ Partial Public Class UserControlMain
                     frmLevEncash.ShowInTaskbar = False
 
                     frmLevEncash.ShowDialog()
+                    frmLevEncash.Dispose()
                 Else
                     Fill_SelectedEmployee(intMaster_Id)
                     Dim frm_EmployeeMaster As New frm_EmployeeMaster("ASSIGN", Dt_Filter_Record, intMaster_Id, strEmpName, strDbtype)
                     frm_EmployeeMaster.ShowInTaskbar = False
                     frm_EmployeeMaster.ShowDialog()
+                    frm_EmployeeMaster.Dispose()
                 End If
             ElseIf strFrmTag.ToUpper = "COMPOFF_ENTRY" Then
 
@@ -563,6 +610,7 @@ Partial Public Class UserControlMain
                 frmCoff.ShowInTaskbar = False
 
                 frmCoff.ShowDialog()
+                frmCoff.Dispose()
             ElseIf strFrmTag.ToUpper = "COMPOFF_ENCASH" Then
 
                 If DgvMain.RowCount = 0 Then
@@ -575,6 +623,7 @@ Partial Public Class UserControlMain
                 frmCoffEn.ShowInTaskbar = False
 
                 frmCoffEn.ShowDialog()
+                frmCoffEn.Dispose()
 
             End If
 
