@@ -15,7 +15,7 @@ Partial Public Class UserControl_Attendance
         ' Skipped while the header box is setting every row, because HeaderCheckBoxClick sets the
         ' counter itself and per-row changes would count twice.
         If IsHeaderCheckBoxClicked = False Then _
-            RowCheckBoxClick(CType(dgvMain(e.ColumnIndex, e.RowIndex), DataGridViewCheckBoxCell))
+            RowCheckBoxClick(TryCast(dgvMain(e.ColumnIndex, e.RowIndex), DataGridViewCheckBoxCell))
     End Sub
 
     Private Sub dgvSelectAll_CurrentCellDirtyStateChanged(sender As Object, e As EventArgs) Handles dgvMain.CurrentCellDirtyStateChanged
