@@ -9,8 +9,8 @@ Partial Public Class UserControl_Attendance
     Inherits System.Windows.Forms.UserControl
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim dtMinDate As Date
-        Dim dtMaxDate As Date
+        Dim dtMinDate As Date = New Date(Date.Now.Year, Date.Now.Month, 1)
+        Dim dtMaxDate As Date = dtMinDate.AddMonths(1).AddDays(-1)
         Try
             ' The theme is applied first, and the BackColor set below overrides it.
             Call Apply_themeUserControl(Me, gHeadColor, gBodyColor, gGridColor, gGridRowColor, gGridRowAltColor)
@@ -62,7 +62,7 @@ Partial Public Class UserControl_Attendance
                 End Using
             End If
 
-            ' With no row, dtMinDate and dtMaxDate keep the default Date value and the pickers
+            ' With no row, dtMinDate and dtMaxDate keep the current month set above and the pickers
             ' keep their own limits. The mode branches below still assign those values.
             If dt_calc_Month.Rows.Count > 0 Then
                 ' The string is converted to Date implicitly, so it is parsed with the current
