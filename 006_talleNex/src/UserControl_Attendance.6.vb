@@ -226,7 +226,7 @@ Partial Public Class UserControl_Attendance
         Try
             If strFrmTag.ToUpper = "PUNCH_DAILY" Then
                 Get_EmployeeID_List()
-                Dim frm As New frmAddManual_Punch("NEW", dtp_To.Value.Date, strEmpId, 0, "PUNCH_CORRECTION", "SQL")
+                Dim frm As New frmAddManual_Punch("NEW", dtp_To.Value.Date, strEmpId, 0, "PUNCH_CORRECTION", strDbtype)
                 frm.ShowInTaskbar = False
                 frm.ShowDialog()
             End If
@@ -327,6 +327,7 @@ Partial Public Class UserControl_Attendance
             End If
             blnLoad = False
         Catch ex As Exception
+            If strFrmTag.ToUpper = "CALCULATE_SALARY" AndAlso df IsNot Nothing Then df.Dispose()
             ShowErrorMessage(ex)
         End Try
     End Sub
