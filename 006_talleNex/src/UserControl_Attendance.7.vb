@@ -195,6 +195,7 @@ Partial Public Class UserControl_Attendance
                 Dim frm_object As New frmExGratiaProcess("DELETE", dtp_To.Value.Date, strEmpId, 0, "GRATIA_PROCESS", strDbtype)
                 frm_object.ShowInTaskbar = False
                 frm_object.ShowDialog()
+                frm_object.Dispose()
             ElseIf strFrmTag.ToUpper = "SPECIALHOLIDAY" Then
                 Get_Master_Id()
                 Dim Dt_EmpcodeHoliday As New DataTable
