@@ -102,8 +102,9 @@ Public Class frmAccessCtrl
                     ' Record.xml it loads all events.
                     sqlStr = "SELECT EventID,CardNo,EventTime FROM TEvent where EventID > " & strAccessVal.ToString
                     da = New OleDb.OleDbDataAdapter(sqlStr, conAces)
-                    ' dsAccess is not recreated in this handler, so rows from an earlier fill stay
-                    ' and new rows are added to the same "db1" table.
+                    ' dsAccess is recreated in this handler, so rows from an earlier fill are
+                    ' dropped and the "db1" table holds only this query's rows.
+                    dsAccess = New DataSet
                     da.Fill(dsAccess, "db1")
 
                     conAces.Close()
@@ -116,6 +117,8 @@ Public Class frmAccessCtrl
 
             ElseIf rbtSql.Checked = True Then
                 If File.Exists(G_AplPath & "\start_up.ini") = False Then
+                    Me.Cursor = Cursors.Default
+                    df.Dispose()
                     MessageBox.Show("DataBase startup File not Find.", "Pls check the File Name.", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 Else
@@ -132,10 +135,10 @@ Public Class frmAccessCtrl
                         AcsServerNm = fields(3).ToString()
                         AcsDbUserNm = fields(4).ToString()
                         AcsDbPassword = fields(5).ToString()
-                        AcsDatabaseNm = "TEvent"
+                        AcsDatabaseNm = "HXData"
                     End If
-                    If CheckSqlDatabaseConnection() = True Then
-                        Dim conSql As SqlConnection = New SqlConnection(G_ConString)
+                    If CheckAcsSqlCon() = True Then
+                        Dim conSql As SqlConnection = New SqlConnection(AcsConString)
                         Try
 
                             conSql.Open()
@@ -148,6 +151,7 @@ Public Class frmAccessCtrl
                             End If
                             Dim strSel As String = "SELECT EventID,CardNo,EventTime FROM TEvent where EventID > " & strAcsValue.ToString
                             Dim adp As SqlDataAdapter = New SqlDataAdapter(strSel, conSql)
+                            dsAccess = New DataSet
                             adp.Fill(dsAccess, "db1")
                             conSql.Close()
                         Catch sqlEx As Exception When Err.Number = 53 Or Err.Number = 5
@@ -160,6 +164,8 @@ Public Class frmAccessCtrl
                             df.Dispose()
                             MsgBox(ex.Message.ToString)
                             Exit Sub
+                        Finally
+                            conSql.Dispose()
                         End Try
                     End If
                 End If
@@ -173,6 +179,7 @@ Public Class frmAccessCtrl
             Me.Cursor = Cursors.Default
             df.Dispose()
         Catch ex As Exception
+            conAces.Close()
             Me.Cursor = Cursors.Default
             df.Dispose()
             MessageBox.Show(ex.Message)
@@ -184,7 +191,7 @@ Public Class frmAccessCtrl
     ''' case; otherwise AcsConString keeps its earlier value. An instance other than "NO" is
     ''' appended as server\instance, e.g. SRV and INST give "server=SRV\INST". "WINDOWS" auth uses a
     ''' trusted connection; any other value uses the user and password fields. The test open uses
-    ''' G_ConString.
+    ''' AcsConString.
     ''' </summary>
     Function CheckAcsSqlCon() As Boolean
         Dim Con As SqlConnection
@@ -203,7 +210,7 @@ Public Class frmAccessCtrl
                 End If
             End If
         End If
-        Con = New SqlConnection(G_ConString)
+        Con = New SqlConnection(AcsConString)
         Try
             Con.Open()
             CheckAcsSqlCon = True
@@ -521,6 +528,8 @@ Public Class frmAccessCtrl
                             df.Dispose()
                             MsgBox(ex.Message.ToString)
                             Exit Sub
+                        Finally
+                            conSql.Dispose()
                         End Try
                     End If
                 End If
@@ -627,6 +636,7 @@ Public Class frmAccessCtrl
             End If
 
         Catch ex As Exception
+            conAces.Close()
             Me.Cursor = Cursors.Default
             df.Dispose()
             MessageBox.Show(ex.Message)
