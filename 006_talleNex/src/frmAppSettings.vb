@@ -126,6 +126,7 @@ Public Class frmAppSettings
 
     Private Sub btnExit_Click(sender As System.Object, e As System.EventArgs) Handles btnExit.Click
 
+        Try
         Using ObjBcl As New BCLCommonMaster(G_ConString, "APP_RULES", strDatabaseType, 1)
             Dt_Rules = ObjBcl.GetMaster(0, strDatabaseType).Tables("Master_info")
         End Using
@@ -142,6 +143,9 @@ Public Class frmAppSettings
             strAutoReportStat = "No"
             RaiseEvent MyEvent("NO")
         End If
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
         ' The event is raised before Dispose, so handlers run while the form still exists.
         Close()
         myStartupForm.MYHome()
@@ -152,7 +156,9 @@ Public Class frmAppSettings
         Dim ctrlSender As Control = sender
         ' The border is drawn only when the form itself paints.
         If ctrlSender.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
