@@ -158,8 +158,8 @@ Public Class frmApproverMaster
     End Sub
     ''' <summary>
     ''' Holds one row per approval type for the same user. Name and role come from the first row
-    ''' only, and any role other than "Super" shows as Normal. Boxes are only ever checked here,
-    ''' never cleared.
+    ''' only, and any role other than "Super" shows as Normal. Boxes are cleared first, then
+    ''' checked from the rows.
     ''' </summary>
     Private Sub FillDataEditMode()
         Try
@@ -170,6 +170,9 @@ Public Class frmApproverMaster
                 Else
                     rbtnNormal.Checked = True
                 End If
+                chkAtten.Checked = False
+                chkLeaveApproval.Checked = False
+                chkOD.Checked = False
                 For intloop = 0 To Dt_SelectedMaster.Rows.Count - 1
                     If Dt_SelectedMaster.Rows(intloop).Item("ApprovelType") = "Attendance" Then
                         chkAtten.Checked = True
@@ -236,7 +239,7 @@ Public Class frmApproverMaster
                     Using ObjBCLExecuteQry = New BCLWorkforce.BCLCommonMaster(G_ConString, "", strDatabaseType, 1)
                     strQry = "insert into tbl_ApprovelMaster (emp_userid,userName,Tag_Type,User_Type,Role_Type) values(" & intemp_userid & ",'" & struserName & "','" & strApprovalType & "','" & struser_type & "','" & strrole_type & "')"
 
-                    ObjBCLExecuteQry.Execute_DML_Qry(strQry, strDatabaseType)
+                    If Not ObjBCLExecuteQry.Execute_DML_Qry(strQry, strDatabaseType) Then result = False
                     End Using
                 End If
                 If chkLeaveApproval.Checked = True Then
@@ -245,7 +248,7 @@ Public Class frmApproverMaster
                     Using ObjBCLExecuteQry = New BCLWorkforce.BCLCommonMaster(G_ConString, "", strDatabaseType, 1)
                     strQry = "insert into tbl_ApprovelMaster (emp_userid,userName,Tag_Type,User_Type,Role_Type) values(" & intemp_userid & ",'" & struserName & "','" & strApprovalType & "','" & struser_type & "','" & strrole_type & "')"
 
-                    ObjBCLExecuteQry.Execute_DML_Qry(strQry, strDatabaseType)
+                    If Not ObjBCLExecuteQry.Execute_DML_Qry(strQry, strDatabaseType) Then result = False
                     End Using
                 End If
                 If chkOD.Checked = True Then
@@ -254,7 +257,7 @@ Public Class frmApproverMaster
                     Using ObjBCLExecuteQry = New BCLWorkforce.BCLCommonMaster(G_ConString, "", strDatabaseType, 1)
                     strQry = "insert into tbl_ApprovelMaster (emp_userid,userName,Tag_Type,User_Type,Role_Type) values(" & intemp_userid & ",'" & struserName & "','" & strApprovalType & "','" & struser_type & "','" & strrole_type & "')"
 
-                    ObjBCLExecuteQry.Execute_DML_Qry(strQry, strDatabaseType)
+                    If Not ObjBCLExecuteQry.Execute_DML_Qry(strQry, strDatabaseType) Then result = False
                     End Using
                 End If
 
@@ -352,8 +355,8 @@ Public Class frmApproverMaster
                 Roletype = "S"
             End If
             Tagtype = "O"
-            Using ObjBCLExecuteQry As Object = New BCLWorkforce.BCLCommonMaster(G_ConString, "ISALREADYAPPROVEL", "SQL", 1)
-                blnDuplicate = ObjBCLExecuteQry.IsAlreadyApprovelName(Tagtype, Usertype, Roletype, intemp_userid)
+            Using ObjBCLExecuteQry As Object = New BCLWorkforce.BCLCommonMaster(G_ConString, "ISALREADYAPPROVEL", strDatabaseType, 1)
+                blnDuplicate = ObjBCLExecuteQry.IsAlreadyApprovelName(Tagtype, Usertype, Roletype, intemp_userid, strDatabaseType)
             End Using
             If blnDuplicate = True Then
                 MessageBox.Show("Onduty For User Already selected!", "Data Not Saved  ", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -368,7 +371,9 @@ Public Class frmApproverMaster
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim c1 As Control = CType(sender, Control)
         If c1.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(System.Drawing.Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
