@@ -149,9 +149,9 @@ Public Class frmAssignRoleToUser
                 CheckControl = False
                 Exit Function
             End If
-            For i As Integer = 0 To dt.Rows.Count - 1
-                intuserID = IIf(IsDBNull(dt.Rows.Item(i)("id").ToString()), 0, dt.Rows.Item(i)("id").ToString)
-                strUserName = IIf(IsDBNull(dt.Rows(i)("login_name").ToString()), "", dt.Rows.Item(i)("login_name").ToString)
+            For i As Integer = 0 To dr.Length - 1
+                intuserID = IIf(IsDBNull(dr(i)("id").ToString()), 0, dr(i)("id").ToString)
+                strUserName = IIf(IsDBNull(dr(i)("login_name").ToString()), "", dr(i)("login_name").ToString)
                 ' The signed-in user's role may not be changed, so the whole action is refused.
                 If intuserID = intGlobalUserID Then
                     MessageBox.Show(strUserName.ToUpper + "  is current login user you can't remove it's role", "Validation", MessageBoxButtons.OK, MessageBoxIcon.Warning)
