@@ -123,7 +123,7 @@ Public Class frmAutoDownConfig
         Dim owner As Control = DirectCast(sender, Control)
         Dim rect As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
         If owner.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), rect)
+            e.Graphics.DrawRectangle(Pens.Blue, rect)
         End If
         GC.Collect()
     End Sub
