@@ -157,10 +157,11 @@ Public Class frmConsumedCompoff
             Fill_grid()
             Dim dtpFrom As Date
             ' The lower bound is the first day of the From month, so day 17 of a month filters
-            ' from day 1 of that month. The To picker only triggers a reload and does not limit
-            ' rows.
+            ' from day 1 of that month. The upper bound includes the whole To day. Att_month comes as
+            ' dd-mm-yyyy text, so both bounds compare it as a date, not as text.
             dtpFrom = New Date(dtp_FromConsumed.Value.Year, dtp_FromConsumed.Value.Month, 1)
-            dt_CompOffConsumed.DefaultView.RowFilter = "Att_month > = '" & dtpFrom.ToString("dd-MM-yyyy") & "' "
+            Dim dtpToNext As Date = dtp_ToConsumed.Value.Date.AddDays(1)
+            dt_CompOffConsumed.DefaultView.RowFilter = "Convert(Att_month, 'System.DateTime') > = '" & dtpFrom.ToString("dd-MM-yyyy") & "' AND Convert(Att_month, 'System.DateTime') < '" & dtpToNext.ToString("dd-MM-yyyy") & "' "
 
             dt_result = dt_CompOffConsumed.DefaultView.ToTable()
             ' Binding the table copied out of the filtered view replaces the grid source that
