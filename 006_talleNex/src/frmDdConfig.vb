@@ -109,6 +109,7 @@ Public Class frmDdConfig
 
             If (testConnection.State = ConnectionState.Closed) Then
                 testConnection.Open()
+                testConnection.Dispose()
                 MessageBox.Show("Successfully Connected", "Verified", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 btnApply.Enabled = True
             Else
@@ -567,6 +568,7 @@ Public Class frmDdConfig
                             Catch ex As Exception
                                 df.Dispose()
                                 MessageBox.Show(ex.Message.ToString)
+                                Exit Sub
                             End Try
                         End Using
 
@@ -628,7 +630,9 @@ Public Class frmDdConfig
                             ' added only when the database was just created, so an existing
                             ' database keeps its own users.
                             If (objDSTables.Tables(0).Rows.Count - 1 < 0) Then
-                                If (Add_User(G_ConString) = False) Then
+                                Dim csbApp As New SqlConnectionStringBuilder(G_ConString)
+                                csbApp.InitialCatalog = strGlobalDbName
+                                If (Add_User(csbApp.ConnectionString) = False) Then
                                     MessageBox.Show("Sorry Administrator user not add...!", "Please Contact Support team", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 End If
                             End If
@@ -793,6 +797,7 @@ Public Class frmDdConfig
             blnOracle = True
             blnAccess = False
         End If
+        btnApply.Enabled = False
         ' Only one settings page is shown at a time. The pages stay referenced by the form fields,
         ' so they can be added back later.
         Me.tabDatabase.TabPages.Clear()
@@ -828,7 +833,9 @@ Public Class frmDdConfig
             If .Name = Me.Name Then
                 ' One pixel is taken off each size so the right and bottom edges fall inside the
                 ' form. For a width of 723 the frame runs from 0 to 722.
-                e.Graphics.DrawRectangle(New Pen(Color.Gray), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                Using borderPen As New Pen(Color.Gray)
+                    e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                End Using
             End If
         End With
         System.GC.Collect()
