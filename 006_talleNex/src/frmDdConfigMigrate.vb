@@ -81,7 +81,7 @@ Public Class frmDdConfigMigrate
             L_strDbPassword = txtPassword.Text.Trim
             G_strDatabaseNm = txt_DbName.Text.Trim
             If UCase(G_strDbServer) = "SQL" Then
-                If G_strInstanceNm.ToUpper <> "NO" Then
+                If G_strInstanceNm <> "" AndAlso G_strInstanceNm.ToUpper <> "NO" Then
                     If G_strAuthMode.ToUpper = "WINDOWS" Then
                         G_ConMigrate = "server=" & L_strServerNm.ToString & "\" & G_strInstanceNm.ToString & ";Trusted_Connection=true;Initial Catalog=" & G_strDatabaseNm & ";"
                     Else
@@ -101,6 +101,7 @@ Public Class frmDdConfigMigrate
                 ' enabled after a successful test sets them.
                 strDBType = "SQL"
                 testConnection.Open()
+                testConnection.Close()
                 MessageBox.Show("Successfully Connected", "Verified", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 btnApply.Enabled = True
             Else
@@ -422,13 +423,14 @@ Public Class frmDdConfigMigrate
     End Sub
     Public Function sub_update(ByVal S_string As String)
         Try
-            Dim S_Conn As New SqlConnection(G_ConString)
+            Using S_Conn As New SqlConnection(G_ConString)
             S_Conn.Open()
             ' The delete must run before the last update. It matches rows only while
             ' calculation_style is still 'Percent', and the update changes that value to 'Amount'.
             Dim S_Comm As New SqlCommand("update  emp_allowance_master  set alw_id=1004 where alw_name='Advance';update  emp_allowance_tra  set alw_id=1004 where alw_name='Advance';delete m from  emp_allowance_tra a inner join allowance_master b on a.alw_id=b.id inner join mstformula_tra m on a.alw_id=m.master_id and isnull(a.alw_amount,0)>0 and b.calculation_style='Percent';update allowance_master set calculation_style='Amount' from  emp_allowance_tra a inner join allowance_master b on a.alw_id=b.id and isnull(a.alw_amount,0)>0 and b.calculation_style='Percent'", S_Conn)
             S_Comm.ExecuteNonQuery()
             S_Conn.Close()
+            End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -494,6 +496,7 @@ Public Class frmDdConfigMigrate
                             Exit For
                         Catch ex As Exception
                             SQLTran.Rollback()
+                            s_Sqlconnection.Close()
                             ShowErrorMessage(ex)
                             GoTo ErrPart
                         Finally
