@@ -76,8 +76,10 @@ Public Class frmDebug
 
     Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         My.Computer.Clipboard.Clear()
-        My.Computer.Clipboard.SetText(rtfError.Text, TextDataFormat.Text)
-        My.Computer.Clipboard.SetText(rtfError.Rtf, TextDataFormat.Rtf)
+        Dim data As New DataObject
+        data.SetData(DataFormats.Text, rtfError.Text)
+        data.SetData(DataFormats.Rtf, rtfError.Rtf)
+        My.Computer.Clipboard.SetDataObject(data)
     End Sub
 
     Private Sub frmDebug_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -98,6 +100,7 @@ Public Class frmDebug
         Dim g As Graphics = rtfError.CreateGraphics
         Dim L As Integer = CInt(g.MeasureString(wLimit, rtfError.Font).Width) + 88
         Dim H As Integer = CInt(g.MeasureString(rtfError.Text, rtfError.Font).Height) + 200
+        g.Dispose()
         Dim Scr As Screen = Screen.FromControl(Me)
 
         ' The form only ever grows, never past the working area minus 88, and is recentred on its
