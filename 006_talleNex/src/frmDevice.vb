@@ -256,7 +256,7 @@ Public Class frmDevice
             ShowErrorMessage(ex)
             ' This runs in the Catch, after ShowErrorMessage, so the failure is logged together
             ' with the row that was being inserted.
-            Transaction_log(intMaxDevId, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Device"), Nothing, Nothing, "SQL")
+            Transaction_log(intMaxDevId, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Device"), Nothing, Nothing, strDatabaseType)
 
         End Try
     End Function
@@ -416,7 +416,7 @@ Public Class frmDevice
                 Me.cboBrand.Text = Trim(Dt_Selected_Record.Rows(0).Item("Brand"))
                 Me.cboCategory.Text = Trim(Dt_Selected_Record.Rows(0).Item("Dev_Type"))
                 ' A record with a null Product shows "S-B100".
-                Me.cbo_product.Text = IIf(IsDBNull(Dt_Selected_Record.Rows(0).Item("Product")), "S-B100", Trim(Dt_Selected_Record.Rows(0).Item("Product")))
+                Me.cbo_product.Text = If(IsDBNull(Dt_Selected_Record.Rows(0).Item("Product")), "S-B100", Trim(Dt_Selected_Record.Rows(0).Item("Product")))
 
                 ' BIndex is trimmed as text and converted implicitly to Integer, so a non-numeric
                 ' value ends in the Catch below.
@@ -538,7 +538,9 @@ Public Class frmDevice
         ' The border is drawn only when the form itself raised Paint. Width - 1 and Height - 1
         ' keep the rectangle inside the client area.
         If ctr.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -646,7 +648,7 @@ Public Class frmDevice
 
             With Dt_Boud.Rows
                 .Add("0")
-                .Add("6900")
+                .Add("9600")
                 .Add("19200")
                 .Add("38400")
                 .Add("57600")
