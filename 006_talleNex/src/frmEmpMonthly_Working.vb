@@ -232,6 +232,7 @@ Public Class frmEmpMonthly_Working
                 ' grid are processed. Distinct is False, so duplicate ids are kept.
                 dt_empid = Dt_Attendance.DefaultView.ToTable("", False, arrypk(0))
                 If dt_empid.Rows.Count = 0 Then
+                    df.Dispose()
                     MessageBox.Show("Please select employees", "Employee not selected", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
@@ -250,6 +251,7 @@ Public Class frmEmpMonthly_Working
             End If
 
         Catch ex As Exception
+            df.Dispose()
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -437,7 +439,9 @@ Public Class frmEmpMonthly_Working
         If ctrl.Name = Me.Name Then
             ' One is subtracted because DrawRectangle covers width + 1 pixels. Without it the
             ' right and bottom edges would fall outside the form.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -490,12 +494,17 @@ Public Class frmEmpMonthly_Working
 
 
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         End Try
     End Sub
 
     Private Sub BackgroundWorker_Attendance_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker_Attendance.RunWorkerCompleted
         Try
+            If e.Error IsNot Nothing Then
+                MsgBox(e.Error.Message)
+                df.Dispose()
+                Exit Sub
+            End If
             Fill_AttendanceProcess_Grid()
             ' Closes the progress window opened in the Load handler.
             df.Dispose()
