@@ -134,7 +134,7 @@ Public Class frmEmpUpDown
         strDevStatus = strDevStatus1
         intPortNum = intPortNum1
         intPassword = intPassword1
-        intCommPort = intCommPort
+        intCommPort = intCommPort1
         intbaudRate = intbaudRate1
         strOpTag = strOperation
         strUniqueId = strUniqueId1
@@ -625,6 +625,7 @@ Public Class frmEmpUpDown
                             HideWorking()
                             MessageBox.Show("BackUp Successfully taken", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
+                            HideWorking()
                             MessageBox.Show("Sorry, Fingures data is not available", "No Records Found", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                     End Using
@@ -815,6 +816,7 @@ Public Class frmEmpUpDown
             End If
         Catch ex As Exception
             HideWorking()
+            ShowErrorMessage(ex)
         End Try
 
     End Sub
@@ -910,7 +912,9 @@ Public Class frmEmpUpDown
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
         Dim ctrl As Control = CType(sender, Control)
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using penBorder As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(penBorder, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         Call GC.Collect()
     End Sub
