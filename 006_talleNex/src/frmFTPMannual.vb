@@ -68,7 +68,7 @@ Public Class frmFTPMannual
                 Dim toDate As Date = New DateTime(dt_to.Value.Date.Year, dt_to.Value.Date.Month, dt_to.Value.Date.Day, dt_to.Value.Hour, dt_to.Value.Minute, 59)
                 ' Both bounds go to the procedure as MM/dd/yyyy HH:mm:ss text, whatever the
                 ' picker's display format is.
-                strSelect = "exec sp_ftp_punchtransfer  '" & CDate(fromDate).ToString("MM/dd/yyyy HH:mm:ss") & "', '" & CDate(toDate).ToString("MM/dd/yyyy HH:mm:ss") & "'"
+                strSelect = "exec sp_ftp_punchtransfer  '" & CDate(fromDate).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', '" & CDate(toDate).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 tblDataSQL = devF.ExecuteProcedure(strSelect, "SQL")
             End Using
             If tblDataSQL.Rows.Count = 0 Then
@@ -160,8 +160,9 @@ Public Class frmFTPMannual
         Dim buffLength As Integer = 2048
         Dim buff(buffLength - 1) As Byte
         Dim content As FileStream = finfo.OpenRead()
+        Dim s As Stream = Nothing
         Try
-            Dim s As Stream = request.GetRequestStream()
+            s = request.GetRequestStream()
             Dim contentLen As Integer = content.Read(buff, 0, buffLength)
             Do While (contentLen <> 0)
                 s.Write(buff, 0, contentLen)
@@ -171,7 +172,10 @@ Public Class frmFTPMannual
             content.Close()
             Call MessageBox.Show(finfo.Name & "  Uploaded on FTP Server", "Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
-            ShowErrorMessage(ex)
+            Throw
+        Finally
+            If s IsNot Nothing Then s.Close()
+            content.Close()
         End Try
     End Sub
     Private Sub InsertLog()
