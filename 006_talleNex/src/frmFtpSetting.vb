@@ -99,8 +99,9 @@ Public Class frmFtpSetting
         Dim buff(buffLength - 1) As Byte
 
         Dim fs As FileStream = fileInfo.OpenRead()
+        Dim strm As Stream = Nothing
         Try
-            Dim strm As Stream = reqFtp.GetRequestStream()
+            strm = reqFtp.GetRequestStream()
 
             Dim contentLen As Integer = fs.Read(buff, 0, buffLength)
 
@@ -109,11 +110,12 @@ Public Class frmFtpSetting
                 strm.Write(buff, 0, contentLen)
                 contentLen = fs.Read(buff, 0, buffLength)
             End While
-            'Closing the network stream
-            strm.Close()
-            fs.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Upload Error")
+        Finally
+            'Closing the network stream
+            If strm IsNot Nothing Then strm.Close()
+            fs.Close()
         End Try
     End Sub
 
@@ -131,13 +133,18 @@ Public Class frmFtpSetting
             strFTP_ServerInfo = strFTP_ServerInfo & txtUsername.Text & "^"
             strFTP_ServerInfo = strFTP_ServerInfo & txtPassword.Text.Trim() & "^"
             strFTP_ServerInfo = strFTP_ServerInfo & txtEmail_ID.Text.Trim() & "^"
-            ' The old file is removed before writing, so a failed save leaves no settings file at
-            ' all.
-            If System.IO.File.Exists(G_AplPath & "\FTPstart_up.ini") = True Then
-                System.IO.File.Delete(G_AplPath & "\FTPstart_up.ini")
+            ' The new settings are written to a temporary file first, and the old file is replaced
+            ' only after that write succeeds.
+            Dim strTmpPath As String = G_AplPath & "\FTPstart_up.ini.tmp"
+            If System.IO.File.Exists(strTmpPath) = True Then
+                System.IO.File.Delete(strTmpPath)
             End If
 
-            If SaveEncriptFile(G_AplPath & "\FTPstart_up.ini", strFTP_ServerInfo) = True Then
+            If SaveEncriptFile(strTmpPath, strFTP_ServerInfo) = True Then
+                If System.IO.File.Exists(G_AplPath & "\FTPstart_up.ini") = True Then
+                    System.IO.File.Delete(G_AplPath & "\FTPstart_up.ini")
+                End If
+                System.IO.File.Move(strTmpPath, G_AplPath & "\FTPstart_up.ini")
                 MessageBox.Show("FTP Settings Save Successfully...!", "Record saved", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
             Else
