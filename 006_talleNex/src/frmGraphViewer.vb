@@ -257,8 +257,8 @@ Public Class frmGraphViewer
             Dim drFilterRow() As DataRow
             'Location
             If ddl_Master_1.Text.Length > 0 Then
-                ' Quotes are replaced so the DataTable.Select expression stays parseable.
-                drFilterRow = Dt_Master_1.Select("name='" & ddl_Master_1.Text.Trim.Replace("'", " ") & "'")
+                ' Quotes are doubled so the DataTable.Select expression stays parseable.
+                drFilterRow = Dt_Master_1.Select("name='" & ddl_Master_1.Text.Trim.Replace("'", "''") & "'")
                 If drFilterRow.Length > 0 Then
                     intMaster_Filter1_Id = drFilterRow(0)("id")
                 Else
@@ -268,7 +268,7 @@ Public Class frmGraphViewer
 
             'DEPARTMENT
             If ddl_Master_2.Text.Length > 0 Then
-                drFilterRow = Dt_Master_2.Select("name='" & ddl_Master_2.Text.Trim.Replace("'", " ") & "'")
+                drFilterRow = Dt_Master_2.Select("name='" & ddl_Master_2.Text.Trim.Replace("'", "''") & "'")
                 If drFilterRow.Length > 0 Then
                     intMaster_Filter2_Id = drFilterRow(0)("id")
                 Else
@@ -278,7 +278,7 @@ Public Class frmGraphViewer
 
             'COMPANY
             If ddl_Company.Text.Length > 0 Then
-                drFilterRow = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", " ") & "'")
+                drFilterRow = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", "''") & "'")
                 If drFilterRow.Length > 0 Then
                     intCompany_Id = drFilterRow(0)("id")
                 Else
@@ -410,7 +410,9 @@ Public Class frmGraphViewer
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim c As Control = CType(sender, Control)
         If c.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using objBorderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(objBorderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
