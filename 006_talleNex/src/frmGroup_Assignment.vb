@@ -224,7 +224,7 @@ Public Class frmGroup_Assignment
         If IsAlreadyExistDispNm() Then
 
             MessageBox.Show("Please Check Shift Group Short Name....", "Duplicate Shift Group  Short Name", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            txt_GroupName.Focus()
+            txt_ShortName.Focus()
             Exit Function
         End If
 
@@ -241,7 +241,7 @@ Public Class frmGroup_Assignment
 
             ' Every unchecked row is validated for removal, including rows that were never in the
             ' group. The first blocked shift stops the save, with its name put before the message.
-            ' If validation throws, the message is shown and the loop carries on.
+            ' If validation throws, the message is shown and the save stops.
             For ictr As Integer = 0 To dgv_Master.Rows.Count - 1
                 Dim iSelect As Integer = IIf(IsDBNull(dgv_Master.Item("chk", ictr).Value), 0, dgv_Master.Item("chk", ictr).Value)
                 If iSelect = 0 Then
@@ -260,6 +260,7 @@ Public Class frmGroup_Assignment
                             End If
                         Catch ex As Exception
                             MessageBox.Show(ex.Message.ToString)
+                            Exit Function
                         End Try
 
                     End Using
@@ -300,7 +301,7 @@ Public Class frmGroup_Assignment
             Myrow = objDataSet.Tables("Master_info").NewRow
             ' The id is fetched again at save time. The detail rows written afterwards take grp_id
             ' from this value, so this method must run before AddShiftGrpDtl.
-            intMaxGroup_Id = LoadMaxGroupID()
+            intMaxGroup_Id = objMaster.GetMaxMasterID(strDatabaseType)
             Myrow("id") = intMaxGroup_Id
             Myrow("name") = Trim(txt_GroupName.Text.Trim)
             Myrow("disp_name") = Trim(txt_ShortName.Text)
@@ -531,9 +532,11 @@ Public Class frmGroup_Assignment
         Dim ctrl As Control = CType(sender, Control)
         If ctrl.Name = Me.Name Then
 
-            e.Graphics.DrawRectangle( _
-             New System.Drawing.Pen(Color.Blue), _
-             New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New System.Drawing.Pen(Color.Blue)
+                e.Graphics.DrawRectangle( _
+                 borderPen, _
+                 New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
