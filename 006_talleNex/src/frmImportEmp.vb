@@ -39,7 +39,7 @@ Public Class frmImportEmp
     ' Reads a csv file into a data table
     Public Function csvToDatatable(ByVal filename As String, ByVal separator As String) As DataTable
         Try
-            Dim csvReader As New IO.StreamReader(filename)
+            Using csvReader As New IO.StreamReader(filename)
             Dim index As Long = 0
 
             ' The first line supplies the column names. A later line with more fields than there
@@ -67,11 +67,12 @@ Public Class frmImportEmp
                 End If
 
                 aRow = dt.NewRow
-                aRow.ItemArray = line.Split(",")
+                aRow.ItemArray = line.Split(separator)
                 dt.Rows.Add(aRow)
             End While
 
             csvToDatatable = dt
+            End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
 
@@ -161,7 +162,8 @@ Public Class frmImportEmp
             ' On failure the workbook is marked as saved so Close does not prompt, and Excel is
             ' shut down. If the failure came before the assignment above, Dt_Record is still the
             ' empty table set at the top, and the caller reports that as no records found.
-            objBook.Saved = True : objBook.Close() : MyExcel.Quit()
+            If objBook IsNot Nothing Then objBook.Saved = True : objBook.Close()
+            If MyExcel IsNot Nothing Then MyExcel.Quit()
         End Try
     End Sub
 
@@ -181,8 +183,10 @@ Public Class frmImportEmp
                 btnOperation.Text = "&Browse"
                 Exit Sub
             End If
-            ' These handlers are added on every successful read. Browsing again adds them again,
-            ' and each paint or resize then runs them once per addition.
+            ' These handlers are added on every successful read. Any from an earlier read are
+            ' removed first, so each paint or resize runs them once.
+            RemoveHandler Me.Paint, AddressOf BorderPaint
+            RemoveHandler Me.Resize, AddressOf Invalidate
             AddHandler Me.Paint, AddressOf BorderPaint
             AddHandler Me.Resize, AddressOf Invalidate
         Catch ex As Exception
@@ -873,7 +877,9 @@ Public Class frmImportEmp
             ' The form has no border style, so this draws a 1-pixel outline. Width - 1 and Height
             ' - 1 keep the right and bottom lines inside the form; for example, a 1000 x 575 form
             ' gets lines at x = 999 and y = 574.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
