@@ -28,14 +28,14 @@ Public Class frmImportSalaryEmp
     Dim Dt_FailedExport As New DataTable
     Function csvToDatatable(ByVal filename As String, ByVal separator As String) As DataTable
         Try
-            Dim ioFile As New System.IO.StreamReader(filename)
+            Using ioFile As New System.IO.StreamReader(filename)
             Dim lngLineNumber As Long
             lngLineNumber = 0
             Dim x As String
             x = ioFile.ReadLine 'header line
             ' The separator String is converted to a single Char here, so only its first character
             ' is used. An empty file leaves x Nothing, so this line throws and the function
-            ' returns Nothing after ShowErrorMessage.
+            ' returns an empty table after ShowErrorMessage.
             Dim headers() As String = x.Split(separator) 'string array of header column
 
             Dim dt As New DataTable
@@ -63,9 +63,11 @@ Public Class frmImportSalaryEmp
                 dt.Rows.Add(row) 'adding row to datatable
             Loop Until x = String.Empty
             Return dt
+            End Using
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
+        Return New DataTable
     End Function
     Sub Get_Record(ByVal strPath As String, ByVal strFilNm As String)
         Try
@@ -136,21 +138,24 @@ Public Class frmImportSalaryEmp
                 Dim FileDialog As New OpenFileDialog
                 FileDialog.Title = "Open File Dialog"
                 FileDialog.InitialDirectory = "C:\"
-                FileDialog.Filter = "Excel files (*.csv)|*.csv|Excel files(*.xlsx)|*.xlsx|Excel files(*.xls)|*.xls|Excel files(*.xlsm)|*.xlsm"
-                ' FilterIndex is one-based, so 2 preselects the *.xlsx entry.
-                FileDialog.FilterIndex = 2
+                FileDialog.Filter = "Excel files (*.csv)|*.csv"
+                ' FilterIndex is one-based, so 1 preselects the *.csv entry.
+                FileDialog.FilterIndex = 1
                 FileDialog.RestoreDirectory = True
                 If FileDialog.ShowDialog() = DialogResult.OK Then
                     btnOperation.Text = "&Import"
                     strFileNm = FileDialog.FileName
                     txtPath.Text = strFileNm
-                    ' The chosen file is copied into the startup folder and parsed from that copy.
+                    ' The chosen file is copied into the startup folder, unless it is already there,
+                    ' and parsed from that folder.
                     ' An older copy with the same name is deleted first because File.Copy without
                     ' overwrite throws if the target exists.
+                    If Not String.Equals(Path.GetFullPath(strFileNm), Path.GetFullPath(strFilepath & Path.GetFileName(strFileNm)), StringComparison.OrdinalIgnoreCase) Then
                     If File.Exists(strFilepath & Path.GetFileName(strFileNm)) = True Then
                         File.Delete(strFilepath & Path.GetFileName(strFileNm))
                     End If
                     File.Copy(strFileNm, strFilepath & Path.GetFileName(strFileNm))
+                    End If
                     Get_Record(strFilepath, Path.GetFileName(strFileNm))
                     Call Fill_Grid()
                     ' Fill_Grid has already run, so a header-only file still shows its columns
@@ -564,7 +569,9 @@ Public Class frmImportSalaryEmp
         If ctlSender.Name = Me.Name Then
             ' The form has no border style, so a 1-pixel blue frame is drawn instead. Width - 1
             ' and Height - 1 keep the right and bottom edges inside the client area.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
