@@ -161,7 +161,7 @@ Public Class frmImportTxtNew
             Dim Arr(9) As String
             Dim rno As Integer
 
-            Dim FS As FileStream = New FileStream(txtPath.Text, FileMode.Open)
+            Using FS As FileStream = New FileStream(txtPath.Text, FileMode.Open)
             Dim sr As System.IO.StreamReader
             sr = New System.IO.StreamReader(FS)
             sr.BaseStream.Seek(0, SeekOrigin.Begin)
@@ -220,6 +220,7 @@ Public Class frmImportTxtNew
             End While
             sr.Close()
             FS.Close()
+            End Using
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -296,6 +297,12 @@ Public Class frmImportTxtNew
                             Create_AttData()
                             Fill_Grid(strTag)
                             Call Download_Hanvon(strFilepath & Path.GetFileName(strFileNm))
+                            ' As in VerifyPunchDate, the pickers take the log's first and last day,
+                            ' so the date filter that search and Save go through keeps every row.
+                            If Ds_Record.Tables(0).Rows.Count > 0 Then
+                                dtpFrom.Text = Ds_Record.Tables(0).Compute("min(SortDate)", "")
+                                dtpTo.Text = Ds_Record.Tables(0).Compute("max(SortDate)", "")
+                            End If
                         End If
                 End Select
             End If
@@ -779,7 +786,7 @@ Public Class frmImportTxtNew
                         Using BC1 As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbType)
                             strSqlQry = "SELECT * into #tmpTxtImport FROM tmpTxtImport c WHERE NOT EXISTS (SELECT b.* FROM employees a inner join Tran_DeviceAttRec b on b.emp_id = a.employee_id and a.card_no=b.card_number WHERE  b.card_number = c.card_no AND CONVERT(VARCHAR(16),b.Att_PunchRecDate, 120)= CONVERT(VARCHAR(16),c.punch_time, 120) ) order by card_no; " & _
                                           "  insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_direction,Punch_RawDate,Dev_Verify,Punch_tag,Aprved_Tag,apl_userid,comp_id,Punch_Img,remarks) " & _
-                                           "select b.Punch_Month,a.employee_id as Emp_id,b.card_no as Card_Number,getdate() as Att_PunchDownDate,b.Punch_time as Att_PunchRecDate,c.Dev_Code,c.Dev_Location,c.Dev_direction,b.Punch_time as Punch_RawDate,b.Dev_Verify as Dev_Verify,'Text' as Punch_tag,'T' as Aprved_Tag,0 as apl_userid,a.comp_id,0x,'' from employees a inner join tmpTxtImport b on a.card_no=b.Card_No inner join Device_info c on b.Device_id=c.Dev_code;"
+                                           "select b.Punch_Month,a.employee_id as Emp_id,b.card_no as Card_Number,getdate() as Att_PunchDownDate,b.Punch_time as Att_PunchRecDate,c.Dev_Code,c.Dev_Location,c.Dev_direction,b.Punch_time as Punch_RawDate,b.Dev_Verify as Dev_Verify,'Text' as Punch_tag,'T' as Aprved_Tag,0 as apl_userid,a.comp_id,0x,'' from employees a inner join #tmpTxtImport b on a.card_no=b.Card_No inner join Device_info c on b.Device_id=c.Dev_code;"
 
                             BC1.DeleteBackup(strSqlQry, strDbType)
                         End Using
@@ -979,6 +986,7 @@ Public Class frmImportTxtNew
             Dt_Device.Columns.Add("Card_No", Type.GetType("System.String"))
             Dt_Device.Columns.Add("Dev_Verify", Type.GetType("System.String"))
             Dt_Device.Columns.Add("Punch_Time", Type.GetType("System.DateTime"))
+            Dt_Device.Columns.Add("SortDate", Type.GetType("System.DateTime"))
 
             Ds_Record.Tables.Add(Dt_Device)
 
@@ -1000,6 +1008,7 @@ Public Class frmImportTxtNew
 
             Dim objReader As IO.StreamReader
             objReader = IO.File.OpenText(strPath)
+            Try
 
             While objReader.Peek >= 0
                 Dim Line As String = objReader.ReadLine()
@@ -1030,6 +1039,7 @@ Public Class frmImportTxtNew
                         drow("Card_No") = strCardNo
                         drow("Dev_Verify") = strVerifyMode
                         drow("Punch_Time") = strPunchDateTime
+                        drow("SortDate") = CDate(strPunchDateTime).Date
                         Ds_Record.Tables("Emp_Punch").Rows.Add(drow)
 
                         dgvDisp.Refresh()
@@ -1037,7 +1047,9 @@ Public Class frmImportTxtNew
 
                 End If
             End While
+            Finally
             objReader.Close()
+            End Try
 
         Catch ex As Exception
             ShowErrorMessage(ex)
