@@ -223,7 +223,9 @@ Public Class frmLeaveProcess
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
         Dim c As Control = CType(sender, Control)
         If c.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Width - 1, Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Width - 1, Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -309,7 +311,7 @@ Public Class frmLeaveProcess
             ' again gives 5 and checks the header box.
             If c <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf c = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
             If TotalCheckedCheckBoxes < TotalCheckBoxes Then
@@ -468,7 +470,7 @@ Public Class frmLeaveProcess
         Try
             Dim drarr() As DataRow
             If ddl_Location.Text.Length > 0 Then
-                drarr = Dt_Location.Select("name='" & (ddl_Location.Text.Trim() & "'"))
+                drarr = Dt_Location.Select("name='" & (ddl_Location.Text.Trim().Replace("'", "''") & "'"))
                 If drarr.Length > 0 Then
                     intMaster_Filter1_Id = drarr(0).Item("id")
                 Else
@@ -476,7 +478,7 @@ Public Class frmLeaveProcess
                 End If
             End If
             If ddl_Department.Text.Length > 0 Then
-                drarr = Dt_Department.Select("name='" & (ddl_Department.Text.Trim() & "'"))
+                drarr = Dt_Department.Select("name='" & (ddl_Department.Text.Trim().Replace("'", "''") & "'"))
                 If drarr.Length > 0 Then
                     intMaster_Filter2_Id = drarr(0).Item("id")
                 Else
@@ -484,7 +486,7 @@ Public Class frmLeaveProcess
                 End If
             End If
             If ddl_Company.Text.Length > 0 Then
-                drarr = Dt_Comapny.Select("company_nm='" & (ddl_Company.Text.Trim() & "'"))
+                drarr = Dt_Comapny.Select("company_nm='" & (ddl_Company.Text.Trim().Replace("'", "''") & "'"))
                 If drarr.Length > 0 Then
                     intCompany_Id = drarr(0).Item("id")
                 Else
@@ -492,7 +494,7 @@ Public Class frmLeaveProcess
                 End If
             End If
             If ddl_EmpGroup.Text.Length > 0 Then
-                drarr = Dt_EmpGroup.Select("name='" & (ddl_EmpGroup.Text.Trim() & "'"))
+                drarr = Dt_EmpGroup.Select("name='" & (ddl_EmpGroup.Text.Trim().Replace("'", "''") & "'"))
                 If drarr.Length > 0 Then
                     intEmp_category_Id = drarr(0).Item("id")
                 Else
@@ -503,14 +505,14 @@ Public Class frmLeaveProcess
             ' depending on the mode.
             If ddl_LeaveGroup.Text.Length > 0 Then
                 If strMasterTag.ToUpper() = "EMPASSIGN" Or strMasterTag.ToUpper() = "EMPNEWALW" Or strMasterTag.ToUpper() = "EMP_OVERRIGHT_ALW" Or strMasterTag.ToUpper() = "EMP_REMOVE_ALW" Then
-                    drarr = Dt_PayGroup.Select("grp_name='" & (ddl_LeaveGroup.Text.Trim() & "'"))
+                    drarr = Dt_PayGroup.Select("grp_name='" & (ddl_LeaveGroup.Text.Trim().Replace("'", "''") & "'"))
                     If drarr.Length > 0 Then
                         intpaygrp = drarr(0).Item("id")
                     Else
                         intpaygrp = 0
                     End If
                 ElseIf strMasterTag.ToUpper() = "OTGROUP" Then
-                    drarr = Dt_OtGrp.Select("grp_name='" & (ddl_LeaveGroup.Text.Trim() & "'"))
+                    drarr = Dt_OtGrp.Select("grp_name='" & (ddl_LeaveGroup.Text.Trim().Replace("'", "''") & "'"))
                     If drarr.Length > 0 Then
                         intOtgrp = drarr(0).Item("id")
                     Else
@@ -518,14 +520,14 @@ Public Class frmLeaveProcess
                     End If
                 ElseIf strMasterTag.ToUpper() = "LEAVEGROUP_NEW" Then
 
-                    drarr = Dt_LeaveGroup.Select("group_name='" & (ddl_LeaveGroup.Text.Trim() & "'"))
+                    drarr = Dt_LeaveGroup.Select("group_name='" & (ddl_LeaveGroup.Text.Trim().Replace("'", "''") & "'"))
                     If drarr.Length > 0 Then
                         int_LeaveGroup = drarr(0).Item("id")
                     Else
                         int_LeaveGroup = 0
                     End If
                 Else
-                    drarr = Dt_LeaveGroup.Select("group_name='" & (ddl_LeaveGroup.Text.Trim() & "'"))
+                    drarr = Dt_LeaveGroup.Select("group_name='" & (ddl_LeaveGroup.Text.Trim().Replace("'", "''") & "'"))
                     If drarr.Length > 0 Then
                         int_LeaveGroup = drarr(0).Item("id")
                     Else
@@ -910,7 +912,7 @@ Public Class frmLeaveProcess
             ElseIf strMasterTag.ToUpper() = "OTGROUP" Then
                 ' No confirmation is asked here, and the form stays open after OT processing.
                 Using objOtgrp As New BCLWorkforce.BCLCommonMaster(G_ConString, strMasterTag, strDatabaseType, 1)
-                    objOtgrp.GetMasterById(intOtgrp, Nothing, "SQL", 0)
+                    objOtgrp.GetMasterById(intOtgrp, Nothing, strDatabaseType, 0)
                     MessageBox.Show("OT Process successfully", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End Using
             ElseIf strMasterTag.ToUpper() = "LEAVEGROUP_NEW" Then
