@@ -108,7 +108,9 @@ Partial Public Class frmLeaveReportCaller
         'filter in only this form, Check the name while using it
         If c.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges inside the drawable area.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
 
         GC.Collect()
