@@ -321,7 +321,7 @@ Partial Public Class frmLeaveReportCaller
                     .intRec = IIf(IsDBNull(Dt_Branch.Rows(.intRow).Item("id").ToString()) = True, 0, Dt_Branch.Rows(.intRow).Item("id").ToString())
                     ' Rows with id 0 are skipped, which leaves out the "All" row added in
                     ' Fill_AllGrid. The filter then lists only real branch ids.
-                    If .intRec <> 0 Then
+                    If .intRec <> 0 AndAlso (intBranchID = 0 OrElse .intRec = intBranchID) Then
                         strBranchID.Append(Dt_Branch.Rows(.intRow).Item("id").ToString() & ",")
                     End If
                 Next
