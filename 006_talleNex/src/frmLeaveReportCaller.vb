@@ -100,10 +100,10 @@ Partial Public Class frmLeaveReportCaller
 #Region " MOVE FORM USING PANEL CONTROL (MOUSEDOWN,MOUSEMOVE,MOUSEUP EVENT) "
 
     ''' <summary>
-    ''' With no Ansi or Unicode keyword, Declare binds the ANSI entry point. That matters only for
-    ''' string arguments, and this signature passes numbers only.
+    ''' With no Ansi or Unicode keyword, Declare binds the ANSI entry point by its exact name, so the
+    ''' alias names SendMessageA, the one that user32.dll exports.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Releasing mouse capture first lets the window manager take over the drag that the message
     ''' below starts. Otherwise the control that got the press keeps the mouse.
