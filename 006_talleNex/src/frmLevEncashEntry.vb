@@ -48,8 +48,9 @@ Public Class frmLevEncashEntry
             Using objBcl As New BCLCommonMaster(m_Variable.G_ConString, "EMPJOINDATE", _strDbType, 1)
                 ' Takes the first column of the first row as the join date. The encashment month
                 ' picker cannot go below this date.
-                dtstartdate = objBcl.GetMasterById(intEmpID, Date.Now.Date, _strDbType, 0).Tables("Master_info").Rows(0)(0)
-                dtpFrom.MinDate = IIf(IsDBNull(dtstartdate), Date.Now, dtstartdate)
+                Dim objJoinDate As Object = objBcl.GetMasterById(intEmpID, Date.Now.Date, _strDbType, 0).Tables("Master_info").Rows(0)(0)
+                dtstartdate = IIf(IsDBNull(objJoinDate), Date.Now, objJoinDate)
+                dtpFrom.MinDate = dtstartdate
             End Using
 
             If strFormEntry.ToUpper = "LEAVE" Or strFormEntry.ToUpper = "LEAVEFROM_EMP" Or strFormEntry.ToUpper = "LEAVE_DELETE" Then
@@ -121,7 +122,7 @@ Public Class frmLevEncashEntry
     End Sub
     ''' <summary>
     ''' GetMaxMasterID supplies the next sno_id. After an exception, the message is shown and the
-    ''' function returns 0.
+    ''' exception is passed on to the caller.
     ''' </summary>
     Function LoadMaxID() As Integer
         Using ObjCommon As New BCLCommonMaster(m_Variable.G_ConString, "LEAVE_ENCASHMENT", _strDbType, 1)
@@ -129,6 +130,7 @@ Public Class frmLevEncashEntry
                 Return ObjCommon.GetMaxMasterID(_strDbType)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString)
+                Throw
             End Try
         End Using
     End Function
@@ -424,8 +426,11 @@ Public Class frmLevEncashEntry
                         ' Mode 1 returns the days already encashed in the selected month. The
                         ' known days plus the requested days must not exceed MaxEncashInMonth. For
                         ' example, with a maximum of 5 and 3 already encashed, a 3-day request
-                        ' gives 6 and is rejected. A maximum of 0 or less skips this check.
-                        If strMaxEncashInMonth > 0 And intKnown + txt_leaveEncash.Text > strMaxEncashInMonth Then
+                        ' gives 6 and is rejected. A maximum of 0 or less skips this check. An edited
+                        ' row of the same month is in the known days, so its stored days are taken out.
+                        Dim decOwnDays As Decimal = 0
+                        If Not blnNew AndAlso Dt_PrvLeavetaken.Rows.Count > 0 AndAlso Not IsDBNull(Dt_PrvLeavetaken.Rows(0)("encashment_date")) AndAlso CDate(Dt_PrvLeavetaken.Rows(0)("encashment_date")).ToString("yyyyMM") = dtpFrom.Value.ToString("yyyyMM") Then decOwnDays = dec_pre_TakenLeav
+                        If strMaxEncashInMonth > 0 And intKnown - decOwnDays + txt_leaveEncash.Text > strMaxEncashInMonth Then
                             MessageBox.Show("Monthly encashment leave exceeded", "Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Return False
                         End If
@@ -486,7 +491,7 @@ Public Class frmLevEncashEntry
 
 
             '------------------Approved Id-----------------
-            drCombo = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim & "'")
+            drCombo = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim.Replace("'", "''") & "'")
             If drCombo.Length > 0 Then
                 intApproval_Id = Integer.Parse((drCombo(0).Item("id")))
             End If
@@ -494,7 +499,7 @@ Public Class frmLevEncashEntry
             '--------------Leave Type Id---------------
 
             If strFormEntry.ToUpper = "LEAVE" Or strFormEntry.ToUpper = "LEAVEFROM_EMP" Or strFormEntry.ToUpper = "LEAVE_DELETE" Then
-                drCombo = Dt_EmpLeave_Dtl.Select("leave_type='" & ddl_LeaveType.Text.Trim & "'")
+                drCombo = Dt_EmpLeave_Dtl.Select("leave_type='" & ddl_LeaveType.Text.Trim.Replace("'", "''") & "'")
                 If drCombo.Length > 0 Then
                     intLeave_Id = Integer.Parse(drCombo(0).Item("leave_id"))
                 End If
@@ -828,6 +833,7 @@ Public Class frmLevEncashEntry
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
+            Throw
         End Try
     End Sub
     ''' <summary>
