@@ -82,8 +82,9 @@ Public Class frmLevEntry
 
                 ' First field of the join-date lookup, so Rows(0) must exist. A null falls back to
                 ' today, which means no earlier date can be picked.
-                dtRecord = bcl.GetMasterById(intEmpID, Date.Now.Date, _strDbType, 0).Tables("Master_info").Rows(0).Item(0)
-                dtpFrom.MinDate = IIf(IsDBNull(dtRecord) = True, Date.Now, dtRecord)
+                Dim objJoinDate As Object = bcl.GetMasterById(intEmpID, Date.Now.Date, _strDbType, 0).Tables("Master_info").Rows(0).Item(0)
+                dtRecord = IIf(IsDBNull(objJoinDate) = True, Date.Now, objJoinDate)
+                dtpFrom.MinDate = dtRecord
                 dtpTo.MinDate = dtpFrom.MinDate
             End Using
             ' The three leave modes show the balance grid and backup employee. The three on-duty
@@ -456,7 +457,7 @@ Public Class frmLevEntry
             Dim dr() As DataRow
             ' The same rule applies to approver and leave type: an unmatched name leaves
             ' intApproval_Id or intLeave_Id as the previous lookup set it.
-            dr = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim() & "'")
+            dr = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim().Replace("'", "''") & "'")
             If dr.Length > 0 Then intApproval_Id = Integer.Parse(dr(0).Item("id"))
             If strFormEntry.ToUpper = "LEAVE" Or strFormEntry.ToUpper = "LEAVEFROM_EMP" Or strFormEntry.ToUpper = "LEAVE_DELETE" Then
                 dr = Dt_EmpLeave_Dtl.Select("leave_type='" & ddl_LeaveType.Text.Trim() & "'")
@@ -471,7 +472,7 @@ Public Class frmLevEntry
         Dim dr() As DataRow
         ' If no name matches, intBackupemp_Id keeps its earlier value. With duplicate names, the
         ' first row wins.
-        dr = Dt_Backupemp.Select("Ename='" & ddl_backupemp.Text.Trim() & "'")
+        dr = Dt_Backupemp.Select("Ename='" & ddl_backupemp.Text.Trim().Replace("'", "''") & "'")
         If dr.Length > 0 Then intBackupemp_Id = Integer.Parse(dr(0).Item("Eid"))
 
     End Sub
@@ -626,6 +627,8 @@ Public Class frmLevEntry
             decTaken = 0.5
         ElseIf ddl_Duration.Text.Trim.ToUpper = "QTR DAY" Then
             decTaken = 0.25
+        ElseIf ddl_Duration.Text.Trim.ToUpper = "3/4 DAY" Then
+            decTaken = 0.75
         Else
             decTaken = 0
         End If
@@ -646,8 +649,8 @@ Public Class frmLevEntry
             Dt_distinct.DefaultView.RowFilter = "leave_type ='" & ddl_LeaveType.Text.Trim & "'"
 
             Dr_CurrBal = Dt_distinct.DefaultView.ToTable
-            If Dr_CurrBal.Rows(0).Item("negative_alwd") = "Yes" Then
-                If Dr_CurrBal.Rows.Count > 0 Then
+            If Dr_CurrBal.Rows.Count > 0 Then
+                If Dr_CurrBal.Rows(0).Item("negative_alwd") = "Yes" Then
                     Dim decBal As Decimal = Convert.ToDouble(Dr_CurrBal.Rows(0).Item("taken"))
                     ' True when even the negative allowance cannot cover the net request. For
                     ' example, balance 2 plus allowance 3 is 5, which is less than a new 6-day
@@ -679,6 +682,8 @@ Public Class frmLevEntry
             decTaken = 0.5
         ElseIf ddl_Duration.Text.Trim.ToUpper = "QTR DAY" Then
             decTaken = 0.25
+        ElseIf ddl_Duration.Text.Trim.ToUpper = "3/4 DAY" Then
+            decTaken = 0.75
         Else
             decTaken = 0
         End If
@@ -759,7 +764,7 @@ Public Class frmLevEntry
         Dim Dt_distinct As DataTable
         Dim CurrBal As Decimal
         Dim NewBal As Decimal
-        Dim blnmatch As String
+        Dim blnmatch As String = ""
         Try
             If ddl_Duration.Text.Trim.ToUpper = "FULL DAY" Then
                 decTaken = DateDiff(DateInterval.Day, dtpFrom.Value.Date, DateAdd(DateInterval.Day, 1, dtpTo.Value.Date))
@@ -767,6 +772,8 @@ Public Class frmLevEntry
                 decTaken = 0.5
             ElseIf ddl_Duration.Text.Trim.ToUpper = "QTR DAY" Then
                 decTaken = 0.25
+            ElseIf ddl_Duration.Text.Trim.ToUpper = "3/4 DAY" Then
+                decTaken = 0.75
             Else
                 decTaken = 0
             End If
