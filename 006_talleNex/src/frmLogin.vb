@@ -125,12 +125,12 @@ Public Class frmLogin
                     End If
 
                     ' The check runs against master while the backup executes. The name is set
-                    ' back to strGlobalDbName afterwards, but only on this success path.
+                    ' back to strGlobalDbName afterwards.
                     G_strDatabaseNm = "master"
                     If CheckSqlDatabaseConnection() Then
 
 
-                        ExecuteSql("backup log " & strDBname & " with truncate_only", G_ConString)
+                        ExecuteSql("use " & strDBname & "; checkpoint", G_ConString)
                         ExecuteSql("DBCC SHRINKDATABASE (" & strDBname & ")", G_ConString)
 
                         ' Single quotes in the path are doubled for the T-SQL literal. WITH FORMAT
@@ -147,15 +147,20 @@ Public Class frmLogin
                         MessageBox.Show("Sorry could not connect to sql server. Please try again...!", "Start Sql Server", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 Else
-                    ' Wait is False, so control returns as soon as exp starts. The file= argument
-                    ' receives the chosen folder path.
-                    Shell("exp " & G_strDbUserNm.Trim() & "/" & G_strDbPassword & "@" & G_strServerNm & " buffer=4096 grants=Y file=" & strBackupPath, AppWinStyle.NormalFocus, False)
+                    ' Wait is True, so control returns when exp finishes. The file= argument
+                    ' receives a dump file inside the chosen folder.
+                    Shell("exp " & G_strDbUserNm.Trim() & "/" & G_strDbPassword & "@" & G_strServerNm & " buffer=4096 grants=Y file=""" & strBackupPath & "\" & strDBname & ".dmp""", AppWinStyle.NormalFocus, True)
                     MessageBox.Show("Database Backup Completed Successfully.", "File Saved to Path", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
 
+        Finally
+            If G_strDatabaseNm = "master" Then
+                G_strDatabaseNm = strGlobalDbName
+                CheckSqlDatabaseConnection()
+            End If
         End Try
     End Sub
 
@@ -172,6 +177,11 @@ Public Class frmLogin
                 strBackupPath = ""
             End If
 
+            If strBackupPath = String.Empty Then
+                MessageBox.Show("Please Select Folder to Restore BackUp....!", "Backup Path not Specified.")
+                Exit Sub
+            End If
+
             ' The chosen folder must directly hold <database name>.bak, which is the dated folder
             ' the backup creates.
             If strDbtype.ToUpper = "SQL" Then
@@ -183,13 +193,14 @@ Public Class frmLogin
                     Dim Result As DialogResult = MessageBox.Show("Do you want replace dataBase..!", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     If Result = DialogResult.Yes Then
                         Dim objdstcount As New DataSet
-                        ' Kill_ConDb is created only when it is missing. An existing procedure is
-                        ' kept as it is, so edits to the body below only reach databases that lack
-                        ' it.
+                        ' Any existing Kill_ConDb is dropped and created again, so its body always
+                        ' names the current database.
                         Dim strquery As String = "SELECT * FROM sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[Kill_ConDb]') AND type in (N'P', N'PC')"
                         objdstcount = GetdataSet(strquery, G_ConString, "SQL")
-                        ' This condition holds only when the query returned zero rows.
-                        If objdstcount.Tables(0).Rows.Count - 1 < 0 Then
+                        ' The procedure is dropped when the query returned rows.
+                        If objdstcount.Tables(0).Rows.Count > 0 Then
+                            ExecuteSql("drop procedure dbo.Kill_ConDb", G_ConString)
+                        End If
                             ' The procedure kills other sessions on the database, switches it to
                             ' single user, restores with replace, then returns it to multi user.
                             ' The database name is fixed into the body when it is created.
@@ -198,7 +209,6 @@ Public Class frmLogin
                     " and  DBID <> 0 and spid <> @@spid exec(@execSql)" + _
                     " alter database " + strGlobalDbName + " set single_user with rollback immediate;restore database " + strGlobalDbName + " FROM DISK = @FilePath with replace;alter database " + strGlobalDbName + " set multi_user with rollback immediate;"
                             ExecuteSql(qstr_r, G_ConString)
-                        End If
 
                         qstr_r = "restore database " + strGlobalDbName + " FROM DISK = '" + strSource + "'with replace"
 
@@ -230,6 +240,11 @@ Public Class frmLogin
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message.ToString)
+        Finally
+            If G_strDatabaseNm = "master" Then
+                G_strDatabaseNm = strGlobalDbName
+                CheckSqlDatabaseConnection()
+            End If
         End Try
     End Sub
 
@@ -247,9 +262,9 @@ Public Class frmLogin
 
     Private Sub Label1_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.MouseHover, Label1.Click
         Try
-            Dim toolTip As New ToolTip()
+            Static toolTip As New ToolTip()
             ' All times are in milliseconds: 1000 before showing, 5000 visible, 500 between
-            ' reshows. A new ToolTip is created on every hover or click.
+            ' reshows. One ToolTip is created on the first hover or click and reused.
             toolTip.AutoPopDelay = 5000
             toolTip.InitialDelay = 1000
             toolTip.ReshowDelay = 500
