@@ -96,7 +96,7 @@ Private Sub UpdateShift_Schedule()
                 End If
             End Using
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         End Try
     End Sub
 #End Region
@@ -122,18 +122,20 @@ Private Sub UpdateShift_Schedule()
                 UpdateShift_Schedule()
                 'process punch shifts
                 Dim ExitVariable As Boolean
-                ' This has its own Try so a reprocessing error still lets the result message show
-                ' and the dialog close.
+                ' This has its own Try so a reprocessing error is shown here and the dialog
+                ' stays open.
                 Try
                     Using ObjPunchSuperVisior As New BCLWorkforce.BCLCommonMaster(m_Variable.G_ConString, "ATTENDANCE_PROCESS_BYID", strDatabaseType, 1)
                         ' Attendance is reprocessed from the chosen start date up to today, not to
-                        ' the end date. UpdateShift_Schedule shows its own errors and does not
-                        ' rethrow, so this step runs whether or not the schedule was saved.
+                        ' the end date. UpdateShift_Schedule passes its errors on, so this step
+                        ' runs only when the schedule was saved.
                         ExitVariable = ObjPunchSuperVisior.DML_Punch(intEmployee_Id, dtp_Start.Value.Date, Now.Date, strDatabaseType, 0)
+                        If Not ExitVariable Then Throw New Exception("Attendance Process Failed")
                     End Using
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
+                If Not ExitVariable Then Exit Sub
                 MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
             End If
@@ -157,7 +159,9 @@ Private Sub UpdateShift_Schedule()
         Dim c As Control = DirectCast(sender, Control)
         If c.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges inside the form.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
 
         GC.Collect()
