@@ -111,13 +111,18 @@ Public Class frmOracleConfig
             Ora_strServerInfo += txt_OracleTableName.Text.Trim
 
 
-            If IO.File.Exists(G_AplPath + "\Oraclestart_up.ini") Then
-                IO.File.Delete(G_AplPath + "\Oraclestart_up.ini")
+            Dim strTmpFile As String = G_AplPath + "\Oraclestart_up.ini.tmp"
+            If IO.File.Exists(strTmpFile) Then
+                IO.File.Delete(strTmpFile)
             End If
 
             ' The progress form is disposed on both the normal path and the Catch path.
             df.Dispose()
-            If SaveEncriptFile(G_AplPath + "\Oraclestart_up.ini", Ora_strServerInfo) = True Then
+            If SaveEncriptFile(strTmpFile, Ora_strServerInfo) = True Then
+                If IO.File.Exists(G_AplPath + "\Oraclestart_up.ini") Then
+                    IO.File.Delete(G_AplPath + "\Oraclestart_up.ini")
+                End If
+                IO.File.Move(strTmpFile, G_AplPath + "\Oraclestart_up.ini")
                 MessageBox.Show("Database Settings Save Successfully...!", "Record saved",
                   MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
@@ -146,7 +151,11 @@ Public Class frmOracleConfig
         Dim ctrl As Control = DirectCast(sender, Control)
         ' Width - 1 and Height - 1 keep the outline inside the form, because DrawRectangle covers
         ' one pixel more than the given size. A 484-wide form is outlined from x = 0 to x = 483.
-        If ctrl.Name = Me.Name Then e.Graphics.DrawRectangle(New Pen(Color.SkyBlue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+        If ctrl.Name = Me.Name Then
+            Using borderPen As New Pen(Color.SkyBlue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
+        End If
 
         GC.Collect()
     End Sub
