@@ -107,7 +107,9 @@ Public Class frmOtConfig
         Dim ctl As Control = CType(sender, Control)
         ' The name check keeps the frame off any sender other than the form.
         If ctl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using bluePen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(bluePen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         System.GC.Collect()
 
@@ -236,7 +238,7 @@ Public Class frmOtConfig
                 objRow.Item("formula") = Trim(txt_formula.Text.Trim())
                 ' The formula ids are kept only in Formula mode. Other modes save an empty
                 ' formula_id.
-                objRow.Item("formula_id") = IIf(ddl_Calc_Mode.SelectedValue = "Formula", strFormulaId2, "")
+                objRow.Item("formula_id") = IIf(ddl_Calc_Mode.Text = "Formula", strFormulaId2, "")
                 objRow.Item("is_active") = chk_isactive.CheckState
                 objRow.Item("cdate") = Now
                 objRow.Item("mdate") = DBNull.Value
@@ -277,7 +279,7 @@ Public Class frmOtConfig
                 objRow.Item("is_show") = chk_OtinPslip.CheckState
                 objRow.Item("is_esic") = chk_calcOnEsic.CheckState
                 objRow.Item("formula") = Trim(txt_formula.Text.Trim())
-                objRow.Item("formula_id") = IIf(ddl_Calc_Mode.SelectedValue = "Formula", strFormulaId2, "")
+                objRow.Item("formula_id") = IIf(ddl_Calc_Mode.Text = "Formula", strFormulaId2, "")
                 objRow.Item("is_active") = chk_isactive.CheckState
                 objRow.Item("mdate") = Now
                 objRow.Item("muser") = intGlobalUserID
@@ -300,7 +302,7 @@ Public Class frmOtConfig
 
     Public Function AddFormulaMaster() As Boolean
         Try
-            If ddl_Calc_Mode.SelectedValue = "Formula" Then
+            If ddl_Calc_Mode.Text = "Formula" Then
                 ' In Formula mode only rows whose status equals 1 are written. In other modes only
                 ' rows with status 2 are written.
                 Dt_Allowance.DefaultView.RowFilter = "status=1"
@@ -606,13 +608,13 @@ Public Class frmOtConfig
         ' With two characters typed, a further digit is refused unless the dot sits at index 1. So
         ' "12" can take "." but not another digit.
         If t.Text.Length = 2 Then
-            If dotIndex = 1 Then
+            If dotIndex = 1 AndAlso IsNumeric(e.KeyChar) Then
                 e.Handled = False
             ElseIf IsNumeric(e.KeyChar) Then
                 e.Handled = True
             End If
         ElseIf (t.Text.Length >= 3) Then
-            If IsNumeric(e.KeyChar) Then
+            If IsNumeric(e.KeyChar) AndAlso t.SelectionLength > 0 Then
                 e.Handled = False
             End If
         End If
