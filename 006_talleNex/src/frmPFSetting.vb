@@ -31,8 +31,10 @@ Public Class frmPFSetting
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim c As Control = CType(sender, Control)
         If c.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), _
-               New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, _
+                   New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         System.GC.Collect()
     End Sub
@@ -280,7 +282,7 @@ Public Class frmPFSetting
 				objDataset = obj.GetNewMasterDS
 				Dt_row = objDataset.Tables("Master_info").NewRow
 				' The id is read again here rather than reused from Load.
-				intPFId = LoadMaxAllowId()
+				intPFId = obj.GetMaxMasterID(strDatabaseType)
 				Dt_row.Item("pf_id") = intPFId
 				Dt_row.Item("pf_name") = txt_pfname.Text.Trim
 				Dt_row.Item("pf_appldate") = Convert.ToDateTime(dpl_ApplDate.Text.Trim)
@@ -474,21 +476,21 @@ Public Class frmPFSetting
 		' 'Se ce il punto
 		dotIndex = txtbox.Text.IndexOf(".")
 		' Blocks a printable key when the text already has a dot after the first character with
-		' two or more characters from the dot on, e.g. "12.34"; the length checks below can still
-		' reset this.
+		' two or more characters from the dot on, e.g. "12.34"; below, only a digit typed over a
+		' selection is let through again.
 		If ((dotIndex > 0) AndAlso ((txtbox.Text.Substring(dotIndex).Length > 2) And Not (Char.IsControl(e.KeyChar)))) Then
 			e.Handled = True
 		End If
-		' With two characters, a dot in second place lets the key through so "9." can take its
-		' decimals; otherwise a third digit is refused, keeping the whole part at two digits, e.g.
-		' "99" refuses "9".
+		' With two characters, a dot in second place lets a digit or control key through so "9."
+		' can take its decimals; otherwise a third digit is refused, keeping the whole part at two
+		' digits, e.g. "99" refuses "9".
 		If txtbox.Text.Length = 2 Then
 			If dotIndex = 1 Then
-				e.Handled = False
+				e.Handled = Not IsNumeric(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
 			ElseIf IsNumeric(e.KeyChar) Then
 				e.Handled = True 'andrebbe a 99
 			End If
-		ElseIf txtbox.Text.Length >= 3 AndAlso IsNumeric(e.KeyChar) Then
+		ElseIf txtbox.Text.Length >= 3 AndAlso IsNumeric(e.KeyChar) AndAlso txtbox.SelectionLength > 0 Then
             e.Handled = False
         End If
     End Sub
