@@ -124,14 +124,19 @@ Public Class frmQueryAnalyzer
         thisControl = CType(sender, System.Windows.Forms.Control)
         ' Only the form's own Paint draws the gray border. Width - 1 keeps the right and bottom
         ' edges inside the client area: an 800x500 form gets a rectangle from 0,0 to 799,499.
-        If thisControl.Name = Me.Name Then e.Graphics.DrawRectangle(New Pen(Color.Gray), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+        If thisControl.Name = Me.Name Then
+            Using borderPen As New Pen(Color.Gray)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
+        End If
         GC.Collect()
     End Sub
     Private Sub Invalidate(sender As Object, e As System.EventArgs)
-        ' Once btn_Minimize has set this flag, resizes no longer repaint the border. Nothing in
-        ' this class clears it again.
+        ' Once btn_Minimize has set this flag, resizes no longer repaint the border while the
+        ' form stays minimized. The first resize after a restore clears it again.
         If blnWindowState Then
-            Exit Sub
+            If Me.WindowState = FormWindowState.Minimized Then Exit Sub
+            blnWindowState = False
         End If
         MyBase.Invalidate()
     End Sub
@@ -142,6 +147,7 @@ Public Class frmQueryAnalyzer
     ''' as if by its title bar.
     ''' </summary>
     Private Sub pnl_Header_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Lbl_Header.MouseMove, MyBase.MouseMove
+        If e.Button <> MouseButtons.Left Then Exit Sub
         Call ReleaseCapture()
         Call SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
