@@ -71,7 +71,9 @@ Public Class frmQueryLogin
         Dim formRef As Control
         formRef = sender
         If formRef.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Gray), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Gray)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -81,12 +83,14 @@ Public Class frmQueryLogin
     End Sub
 
     ''' <summary>
-    ''' Runs on every mouse move; releasing capture and sending a caption hit lets the system drag
+    ''' Runs on every mouse move; while the left button is held, releasing capture and sending a caption hit lets the system drag
     ''' the borderless form.
     ''' </summary>
     Private Sub pnl_Header_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove, Label2.MouseMove
-        ReleaseCapture()
-        SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            ReleaseCapture()
+            SendMessage(Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
+        End If
     End Sub
 
     Private Sub GetTrialLicense()
