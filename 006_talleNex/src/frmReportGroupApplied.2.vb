@@ -102,7 +102,9 @@ Partial Public Class frmReportGroupApplied
         If CType(sender, Control).Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges inside the form. A
             ' 400-pixel-wide form draws x from 0 to 399.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -110,7 +112,7 @@ Partial Public Class frmReportGroupApplied
     ''' <summary>
     ''' Repaints the whole form on resize so the border is redrawn at the new size.
     ''' </summary>
-    Private Sub Invalidate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Overloads Sub Invalidate(ByVal sender As Object, ByVal e As EventArgs)
         MyBase.Invalidate()
     End Sub
 
