@@ -318,10 +318,10 @@ Partial Public Class frmReportGroupApplied
 
     Private Sub Fill_GridEmployee()
         Try
-            ' The branch is found by its displayed name inside a quoted filter expression. A name
-            ' containing a single quote makes the expression invalid, and the Catch shows the
-            ' error. No match gives branch id 0.
-            Dim dr() As DataRow = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim & "'")
+            ' The branch is found by its displayed name inside a quoted filter expression. Any
+            ' single quote in the name is doubled so the expression stays valid.
+            ' No match gives branch id 0.
+            Dim dr() As DataRow = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim.Replace("'", "''") & "'")
             If dr.Length > 0 Then
                 intBranchID = dr(0).Item("id")
             Else
