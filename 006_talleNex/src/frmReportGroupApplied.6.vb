@@ -344,9 +344,11 @@ Partial Public Class frmReportGroupApplied
 
             Dim Dt_EmpCheck As DataTable
 
-            ' DefaultView.ToTable keeps only the rows that pass the view's current RowFilter, so
-            ' ticked employees hidden by an active search are not saved. The filter on the next
-            ' line accepts chk held either as 1 or as a Boolean.
+            ' A search leaves its own RowFilter on Dt_EmpList's view, so the filter of the ticked
+            ' company, department and other grids (strFilter) is set again first: ticked employees
+            ' hidden only by a search are saved too. The filter on the next line accepts chk held
+            ' either as 1 or as a Boolean.
+            Dt_EmpList.DefaultView.RowFilter = strFilter
             Dt_EmpCheck = Dt_EmpList.DefaultView.ToTable.Copy()
             Dt_EmpCheck.DefaultView.RowFilter = "chk=1 or chk=true"
 
@@ -362,6 +364,7 @@ Partial Public Class frmReportGroupApplied
                 ' keeps the id already held, and the delete below then clears that group's earlier
                 ' rows.
                 intReportGroupID = LoadMaxID()
+                If intReportGroupID = 0 Then Exit Sub
             End If
 
             ' This check receives intReportGroupID, so for a new group it has to run after
