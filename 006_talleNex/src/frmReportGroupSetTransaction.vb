@@ -335,7 +335,7 @@ Public Class frmReportGroupSetTransaction
 
             ' Clearing every tick before setting the clicked row keeps at most one row ticked.
             ' Clicking a ticked row leaves it ticked.
-            If dgvTransaction.Columns(e.ColumnIndex).Name = "chk" Then
+            If e.RowIndex >= 0 AndAlso dgvTransaction.Columns(e.ColumnIndex).Name = "chk" Then
                 For i As Integer = 0 To dgvTransaction.Rows.Count - 1
                     dgvTransaction.Item("chk", i).Value = 0
                 Next
@@ -383,6 +383,7 @@ Public Class frmReportGroupSetTransaction
             If strCallType.ToUpper = "NEW" Then
                 ' Fetched again so the ID reflects groups saved since the form opened.
                 intReportGroupID = LoadMaxID()
+                If intReportGroupID = 0 Then Exit Sub
 
             End If
             ' Runs after the ID is set because intReportGroupID is passed to the check.
@@ -533,7 +534,7 @@ Public Class frmReportGroupSetTransaction
     Private Sub dgvTeam_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTeam.CellClick
         Try
 
-            If dgvTeam.Columns(e.ColumnIndex).Name = "chk" Then
+            If e.RowIndex >= 0 AndAlso dgvTeam.Columns(e.ColumnIndex).Name = "chk" Then
                 For i As Integer = 0 To dgvTeam.Rows.Count - 1
                     dgvTeam.Item("chk", i).Value = 0
                 Next
