@@ -128,21 +128,24 @@ Partial Public Class frmReportScheduler
                         MessageBox.Show("Report Transaction Successfully Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         MessageBox.Show("Report Transaction Successfully not Saved", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 ElseIf strDatabaseType.ToUpper = "ACCESS" Then
                     If dboperation.BulkInsert_tran(Dt_UpdateReportGroup, "report_group_tra", sql, strDatabaseType) Then
                         MessageBox.Show("Report Transaction Successfully Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         MessageBox.Show("Report Transaction Successfully not Saved", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 Else
                     If dboperation.BulkInsert_tran(Dt_UpdateReportGroup, "report_group_tra", sql, strDatabaseType) Then
                         MessageBox.Show("Report Transaction Successfully Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         MessageBox.Show("Report Transaction Successfully not Saved", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 End If
-                ' The form closes after either message, so a failed save also closes the screen.
+                ' The form closes only after a successful save; a failed save keeps the screen open.
                 Me.Close()
             End Using
 
