@@ -135,7 +135,9 @@ Partial Public Class frmReportScheduler
                 ' Width - 1 and Height - 1 keep the right and bottom edges inside the drawable
                 ' area.
                 Rect = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-                .Graphics.DrawRectangle(New Pen(Color.Blue), Rect)
+                Using borderPen As New Pen(Color.Blue)
+                    .Graphics.DrawRectangle(borderPen, Rect)
+                End Using
             End With
         End If
         GC.Collect()
