@@ -285,13 +285,13 @@ Partial Public Class frmReportScheduler
 
     Private Sub Disable_Cell_ModuleWise()
         Try
-            ' Row 0 is skipped, and the upper bound Count - 2 keeps the look-ahead at intRow + 1
-            ' inside the grid. For example, with 5 rows it checks rows 1 to 3, and the look-ahead
-            ' reaches row 4 at most.
-            For intRow = 1 To dgv_Report.Rows.Count - 2
+            ' Row 0 is skipped, and every row after it up to the last row is checked. The
+            ' look-ahead at intRow + 1 is only taken when a row below exists, so it stays inside
+            ' the grid.
+            For intRow = 1 To dgv_Report.Rows.Count - 1
                 intReportId = IIf(IsDBNull(dgv_Report.Item("report_id", intRow).Value), 0, dgv_Report.Item("report_id", intRow).Value)
 
-                If intReportId = 0 Then
+                If intReportId = 0 AndAlso intRow + 1 < dgv_Report.Rows.Count Then
                     ' A row without a report_id (null or 0) borrows the id of the row below it, so
                     ' it gets the same frequency locks as that row.
                     intReportId = IIf(IsDBNull(dgv_Report.Item("report_id", intRow + 1).Value), 0, dgv_Report.Item("report_id", intRow + 1).Value)
