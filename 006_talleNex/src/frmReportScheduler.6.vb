@@ -82,7 +82,7 @@ Partial Public Class frmReportScheduler
 
                         Me.dgv_Report.Item(intColPos, intRec).Value = 1
                     End If
-                    intRowPos = intChild + 1
+                    intRowPos = intChild - 1
 
                 End If
 
