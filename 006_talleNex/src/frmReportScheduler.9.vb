@@ -24,7 +24,7 @@ Partial Public Class frmReportScheduler
         End Try
     End Sub
 
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then Exit Sub
             ' Refilters only when the current cell is a check box, the same as a value change.
@@ -398,7 +398,11 @@ Partial Public Class frmReportScheduler
                 If txt_DispFields.Text.Trim.Length = 0 Then
                     txt_DispFields.Text = txt_DispFields.Text.Replace(strFld, "")
                 Else
-                    If strFld.ToUpper = "BRANCH" And txt_DispFields.Text.EndsWith(strFld) = True Then
+                    If txt_DispFields.Text = strFld Then
+                        txt_DispFields.Text = String.Empty
+                    ElseIf txt_DispFields.Text.StartsWith(strFld & ", ") Then
+                        txt_DispFields.Text = txt_DispFields.Text.Substring(strFld.Length + 2)
+                    ElseIf strFld.ToUpper = "BRANCH" And txt_DispFields.Text.EndsWith(strFld) = True Then
                         ' When Branch is the last entry, the final 8 characters are cut by
                         ' position: ", " (2) plus "Branch" (6). A Replace of ", Branch" would also
                         ' strip that text from any other entry that starts with it.
