@@ -34,6 +34,8 @@ Public Class frmReportTemplate
     Dim strBeforChangeField As String
     Dim colmn() As String
     Dim DtBind As New DataTable
+    Dim DtBindBackup As DataTable
+    Private ttButtons As New ToolTip()
     Dim intColindex As Integer
     Dim intTemplate_Id As Integer
     Dim blnApply, blnRestore, blnRename As Boolean
@@ -66,6 +68,7 @@ Public Class frmReportTemplate
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         Try
             If btn_Exit.Text = "&Cancel" Then
+                If DtBindBackup IsNot Nothing Then DtBind = DtBindBackup
                 dgvReport.DataSource = Nothing
                 dgvReport.DataSource = DtBind
                 btn_Exit.Text = "E&xit"
@@ -181,9 +184,7 @@ Public Class frmReportTemplate
                             MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Update), GetCaption(m_Variable.Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Close()
                         Else
-                            Using objMas As New BCLCommonMaster(G_ConString, "DELETREPORT")
-                                objMas.DeleteMaster(intTemplateID.ToString())
-                            End Using
+                            MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
                     Else
                         MessageBox.Show("Error Updating !", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -288,6 +289,7 @@ Public Class frmReportTemplate
                 Return ObjMas.GetMaxMasterID(strDatabaseType)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString)
+                Throw
             End Try
         End Using
     End Function
@@ -345,6 +347,7 @@ Public Class frmReportTemplate
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return False
         End Try
         Return True
     End Function
@@ -387,7 +390,9 @@ Public Class frmReportTemplate
         Dim thisForm As System.Windows.Forms.Control
         thisForm = CType(sender, Control)
         If thisForm.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -553,8 +558,9 @@ Public Class frmReportTemplate
                 Using objMas As New BCLCommonMaster(G_ConString, "LEAVEREP", strDatabaseType, intGlobalUserID)
                     Dt_Leave = objMas.GetMaster(0, strDatabaseType).Tables("Master_info")
                 End Using
+                strleaveID = Nothing
                 If Dt_Leave.Rows.Count > 0 Then
-                    For inti As Integer = 1 To Dt_Leave.Rows.Count - 1
+                    For inti As Integer = 0 To Dt_Leave.Rows.Count - 1
                         strleaveID = strleaveID & Dt_Leave.Rows(inti).Item(1).ToString & ","
                     Next
                     strleaveID = Strings.Left(strleaveID, strleaveID.Length - 1)
@@ -583,8 +589,9 @@ Public Class frmReportTemplate
                 Using objMas As New BCLCommonMaster(G_ConString, "LEAVEREP", strDatabaseType, intGlobalUserID)
                     Dt_Leave = objMas.GetMaster(0, strDatabaseType).Tables("Master_info")
                 End Using
+                strleaveID = Nothing
                 If Dt_Leave.Rows.Count > 0 Then
-                    For inti As Integer = 1 To Dt_Leave.Rows.Count - 1
+                    For inti As Integer = 0 To Dt_Leave.Rows.Count - 1
                         strleaveID = strleaveID & Dt_Leave.Rows(inti).Item(1).ToString & ","
                     Next
                     strleaveID = Strings.Left(strleaveID, strleaveID.Length - 1)
@@ -680,7 +687,8 @@ Public Class frmReportTemplate
                 Exit Sub
             End If
             Dim intSelIndex As Integer = dgvReport.CurrentCell.ColumnIndex
-            Dim strColName As String = dgvReport.Columns(intSelIndex).HeaderText
+            Dim strColName As String = dgvReport.Columns(intSelIndex).DataPropertyName
+            If btn_Exit.Text <> "&Cancel" Then DtBindBackup = DtBind.Copy()
             DtBind.Columns.Remove(strColName)
             btn_Exit.Text = "&Cancel"
         Catch ex As Exception
@@ -852,7 +860,7 @@ Public Class frmReportTemplate
         RemoveColumnToolStripMenuItem_Click(sender, e)
     End Sub
     Private Sub btn_Forward_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Forward.MouseEnter
-        Dim toolTip1 As New ToolTip()
+        Dim toolTip1 As ToolTip = ttButtons
         toolTip1.AutoPopDelay = 5000
         toolTip1.InitialDelay = 1000
         toolTip1.ReshowDelay = 500
@@ -860,7 +868,7 @@ Public Class frmReportTemplate
         toolTip1.SetToolTip(btn_Forward, "Move Selected Column To Next")
     End Sub
     Private Sub btn_Backward_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Backward.MouseEnter
-        Dim toolTip1 As New ToolTip()
+        Dim toolTip1 As ToolTip = ttButtons
         toolTip1.AutoPopDelay = 5000
         toolTip1.InitialDelay = 1000
         toolTip1.ReshowDelay = 500
@@ -868,7 +876,7 @@ Public Class frmReportTemplate
         toolTip1.SetToolTip(btn_Backward, "Move Selected Column To Previous")
     End Sub
     Private Sub btn_Remove_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Remove.MouseEnter
-        Dim toolTip1 As New ToolTip()
+        Dim toolTip1 As ToolTip = ttButtons
         toolTip1.AutoPopDelay = 5000
         toolTip1.InitialDelay = 1000
         toolTip1.ReshowDelay = 500
@@ -878,5 +886,8 @@ Public Class frmReportTemplate
     Private Sub dgv_Fields_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Fields.CellValueChanged
         If blnLoad Then Exit Sub
         blnRename = False
+    End Sub
+    Private Sub frmReportTemplate_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        ttButtons.Dispose()
     End Sub
 End Class
