@@ -79,6 +79,7 @@ Public Class frmReportsViewer
         If rd IsNot Nothing Then
             rd.Close()
             rd.Dispose()
+            rd = Nothing
         End If
         Me.Close()
     End Sub
@@ -96,7 +97,7 @@ Public Class frmReportsViewer
                 ' caller's Tables(0) check then throws, and its own Catch reports the failure
                 ' instead of a no-record message.
                 objEmpDataSet = New DataSet
-                objEmpDataSet = Provider.GetReport_DataSet(intCaller, strEmpID, dtpFrom, dtpTo, Cond1, Cond2, Cond3, Cond4, Cond5, strDatabaseType)
+                objEmpDataSet = Provider.GetReport_DataSet(intCaller, strEmpID, dtpFrom, dtTo, Cond1, Cond2, Cond3, Cond4, Cond5, strDatabaseType)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString)
             End Try
@@ -1441,6 +1442,7 @@ Public Class frmReportsViewer
     ''' </summary>
     Private Sub btn_Summary_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Summary.Click
         Try
+            ReleaseReport()
 
             If Condition2 = "ESIC_FORM5" Then
                 rd = New rpt_EsicForm
@@ -1492,6 +1494,7 @@ Public Class frmReportsViewer
     ''' </summary>
     Private Sub btn_detail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_detail.Click
         Try
+            ReleaseReport()
             If Condition2 = "ESIC_FORM5" Then
                 rd = New rpt_EsicForm
                 Me.Cursor = Cursors.WaitCursor
@@ -1546,6 +1549,19 @@ Public Class frmReportsViewer
             MsgBox(ex.Message)
 
         End Try
+    End Sub
+
+    Private Sub ReleaseReport()
+        If rd IsNot Nothing Then
+            crReports.ReportSource = Nothing
+            rd.Close()
+            rd.Dispose()
+            rd = Nothing
+        End If
+    End Sub
+
+    Private Sub frmReportsViewer_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ReleaseReport()
     End Sub
 
     Private Sub btnExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExport.Click
@@ -1651,13 +1667,16 @@ Public Class frmReportsViewer
             ElseIf objSfd.FilterIndex = 3 Then  'Window Word
                 crExportOptions.ExportFormatType = ExportFormatType.WordForWindows
                 ExportCrystolReport(Path, CrFrmTxFrmtOptions, crExportOptions)
-            ElseIf objSfd.FilterIndex = 5 Then
-
+            ElseIf objSfd.FilterIndex = 4 Then  'CSV
+                crExportOptions.ExportFormatType = ExportFormatType.CharacterSeparatedValues
+                ExportCrystolReport(Path, New CharacterSeparatedValuesFormatOptions, crExportOptions)
+            ElseIf objSfd.FilterIndex = 5 Then  'Text
+                crExportOptions.ExportFormatType = ExportFormatType.Text
+                ExportCrystolReport(Path, New TextFormatOptions, crExportOptions)
             End If
 
-            ' The file is written only here; ExportCrystolReport just fills rd.ExportOptions. For
-            ' the CSV (4) and text (5) choices nothing is set above, so this call uses whatever
-            ' rd.ExportOptions already holds.
+            ' The file is written only here; ExportCrystolReport just fills rd.ExportOptions. Each
+            ' choice above sets those options before this call.
             rd.Export()
             Dim objResult As New System.Windows.Forms.DialogResult
             objResult = MessageBox.Show("Do You Wish To Open File Now ?", "Record Exported Successfully !!", MessageBoxButtons.YesNo, MessageBoxIcon.Question)

@@ -8,6 +8,8 @@ Namespace Global.CrystalDecisions.[Shared]
         Excel
         PortableDocFormat
         WordForWindows
+        CharacterSeparatedValues
+        Text
     End Enum
 
     Public Enum ExportDestinationType
@@ -23,6 +25,14 @@ Namespace Global.CrystalDecisions.[Shared]
     End Class
 
     Public Class HTMLFormatOptions
+        Inherits ExportFormatOptions
+    End Class
+
+    Public Class CharacterSeparatedValuesFormatOptions
+        Inherits ExportFormatOptions
+    End Class
+
+    Public Class TextFormatOptions
         Inherits ExportFormatOptions
     End Class
 
