@@ -249,7 +249,7 @@ Public Class frmRoster_Master
 
             dgv_WeeklyII_Status.Columns("Day_status").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
-            For Each dgCol In dgv_RosterDetails.Columns
+            For Each dgCol In dgv_WeeklyII_Status.Columns
                 dgCol.SortMode = DataGridViewColumnSortMode.NotSortable
             Next
         Catch ex As Exception
@@ -1099,6 +1099,7 @@ Public Class frmRoster_Master
 
                         If strOnDays.Length > 0 Then
                             Dim intWeekOfs As Integer, str_Ofs As String
+                            dtp_End_ValueChanged(dtp_End, EventArgs.Empty)
 
                             ' "Last" is always the final entry, because the weekly-off rows are
                             ' scanned in order and "Last" is row 6. That is what lets EndsWith
@@ -1340,6 +1341,10 @@ Public Class frmRoster_Master
                                 End If
                             End If
                         End Using
+                        If RData <= 0 Then
+                            df.Dispose()
+                            Exit Sub
+                        End If
                         df.Dispose()
 
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -1426,7 +1431,8 @@ Public Class frmRoster_Master
 
     Private Sub dtp_End_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtp_End.ValueChanged
 
-        ' The calendar is reloaded only when the end date changes, and only in new or modify mode.
+        ' The calendar is reloaded when the end date changes or a new roster is saved, and only in
+        ' new or modify mode.
         If blnNew Or blnEdit Then
             Dim dt_start As Date, dt_end As Date
             dt_start = dtp_Start.Value.Date
@@ -1452,7 +1458,9 @@ Public Class frmRoster_Master
         Dim ctrl As Control
         ctrl = DirectCast(sender, Control)
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
 
         GC.Collect()
@@ -1497,9 +1505,9 @@ Public Class frmRoster_Master
     Private Sub btn_ShiftMonthNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ShiftMonthNext.Click
 
         Try
-            ' Only month numbers are compared, and the year is ignored. A value beyond MaxDate
+            ' Year and month are compared together. A value beyond MaxDate
             ' throws, and the empty Catch leaves the picker where it was.
-            If dtp_ShiftMonth.Value.Month < dtp_End.Value.Month Then
+            If dtp_ShiftMonth.Value.Year * 12 + dtp_ShiftMonth.Value.Month < dtp_End.Value.Year * 12 + dtp_End.Value.Month Then
                 dtp_ShiftMonth.Value = Me.dtp_ShiftMonth.Value.AddMonths(1)
             End If
         Catch ex As Exception
@@ -1509,9 +1517,9 @@ Public Class frmRoster_Master
 
     Private Sub btn_ShiftMonthPre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ShiftMonthPre.Click
         Try
-            ' This mirrors the next-month step: only the month number is compared with the start
+            ' This mirrors the next-month step: year and month are compared with the start
             ' date's, and MinDate also bounds the value.
-            If dtp_ShiftMonth.Value.Month > dtp_Start.Value.Month Then
+            If dtp_ShiftMonth.Value.Year * 12 + dtp_ShiftMonth.Value.Month > dtp_Start.Value.Year * 12 + dtp_Start.Value.Month Then
                 dtp_ShiftMonth.Value = Me.dtp_ShiftMonth.Value.AddMonths(-1)
             End If
         Catch ex As Exception
