@@ -211,11 +211,14 @@ Public Class frmShift_Master
                 Exit Sub
             End If
 
-            ' The new row's sno is one past the break count shown in ddl_Brk, so with 2 breaks the
-            ' new row is BRK-3.
+            ' The new row's sno is one past the larger of the break count shown in ddl_Brk and the
+            ' highest sno in the grid, so with breaks 1 and 2 the new row is BRK-3.
             intBreak = CInt(ddl_Brk.Text)
 
             intRow = intBreak
+            For Each drBreak As DataRow In Dt_Break.Rows
+                intRow = Math.Max(intRow, CInt(drBreak("sno")))
+            Next
 
             dRow = Dt_Break.NewRow
 
@@ -503,8 +506,8 @@ Public Class frmShift_Master
             Using objMaxId As New BCLWorkforce.BCLCommonMaster(G_ConString, "BREAK_SNO", strDatabaseType, 1)
                 lngMaxBreakID = objMaxId.GetMaxMasterID(strDatabaseType)
                 For i = 0 To Dt_Break.Rows.Count - 1
-                    lngMaxBreakID = lngMaxBreakID + i
                     Dt_Break.Rows(i).Item("sno") = lngMaxBreakID
+                    lngMaxBreakID = lngMaxBreakID + 1
                 Next
                 Dt_Break.AcceptChanges()
             End Using
@@ -652,6 +655,7 @@ Public Class frmShift_Master
                 ' Expected hours copy the shift hours only while still blank.
                 If txt_Exp_Hrs.Text.Trim = String.Empty Then
                     txt_Exp_Hrs.Text = txt_ShiftHr.Text
+                    txt_Exp_Minute.Text = txt_ShiftMinute.Text
                 End If
 
             Else
@@ -682,6 +686,7 @@ Public Class frmShift_Master
 
                 If dgvBreak.RowCount > 0 And blnNew = True Then
                     dgvBreak.Item("start_time", 0).Value = DateAdd(DateInterval.Minute, decDefaultBreakTime, dtp_StartTime.Value)
+                    dgvBreak.Item("end_time", 0).Value = DateAdd(DateInterval.Minute, decDefaultBreakTime + 30, dtp_StartTime.Value)
                     dgvBreak.Item("Total_minute", 0).Value = 30
                 End If
             End If
@@ -736,6 +741,7 @@ Public Class frmShift_Master
                 ' Only a new shift with at least one break gets the default on its first row.
                 If dgvBreak.RowCount > 0 And blnNew = True Then
                     dgvBreak.Item("start_time", 0).Value = DateAdd(DateInterval.Minute, decDefaultBreakTime, dtp_StartTime.Value)
+                    dgvBreak.Item("end_time", 0).Value = DateAdd(DateInterval.Minute, decDefaultBreakTime + 30, dtp_StartTime.Value)
                     dgvBreak.Item("Total_minute", 0).Value = 30
                 End If
             End If
@@ -943,7 +949,9 @@ Public Class frmShift_Master
 
         If Tempsender.Name = Me.Name Then
             ' Draws the 1-pixel frame that the borderless form otherwise lacks.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using bluePen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(bluePen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -951,7 +959,7 @@ Public Class frmShift_Master
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
         If blnSizeChange Then Exit Sub
 
-        Me.Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
     Private Sub lbl_Header_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lbl_Header.MouseDown, pnl_Header.MouseDown
