@@ -100,9 +100,10 @@ Public Class frmStandAlon
     ''' so the OLE DB read in Fill_Record can open it. The file the user picked is never changed.
     ''' </summary>
     Private Sub Unprotect_Excel(ByVal strPath As String)
+        Dim Obj_Excel_App As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim Obj_Excel_Wb As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Try
-            Dim Obj_Excel_App As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.ApplicationClass
-            Dim Obj_Excel_Wb As Microsoft.Office.Interop.Excel.Workbook
+            Obj_Excel_App = New Microsoft.Office.Interop.Excel.ApplicationClass
 
             'Opening Excel FIle
             Obj_Excel_Wb = Obj_Excel_App.Workbooks.Open(strPath)
@@ -111,11 +112,19 @@ Public Class frmStandAlon
             'Closing  WorkBook
             Obj_Excel_Wb.Close(True)
             Obj_Excel_Wb = Nothing
-
-            Obj_Excel_App.Quit()
-            Obj_Excel_App = Nothing
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
+        Finally
+            If Obj_Excel_Wb IsNot Nothing Then
+                If Marshal.IsComObject(Obj_Excel_Wb) Then Marshal.ReleaseComObject(Obj_Excel_Wb)
+                Obj_Excel_Wb = Nothing
+            End If
+            If Obj_Excel_App IsNot Nothing Then
+                Obj_Excel_App.DisplayAlerts = False
+                Obj_Excel_App.Quit()
+                If Marshal.IsComObject(Obj_Excel_App) Then Marshal.ReleaseComObject(Obj_Excel_App)
+                Obj_Excel_App = Nothing
+            End If
         End Try
     End Sub
 
@@ -171,7 +180,7 @@ Public Class frmStandAlon
                     End If
 
                     strRec = datareader.Rows(i).Item("F" & a + 1).ToString.Trim
-                    If strRec.Trim <> "" Or strRec.Trim <> "UserID:" Or strRec.Trim <> "Name:" Or strRec.Trim <> "Dept.:" Then
+                    If strRec.Trim <> "" And strRec.Trim <> "UserID:" And strRec.Trim <> "Name:" And strRec.Trim <> "Dept.:" Then
                         ' A cell packs up to two times back to back. For "08:5918:02", the first
                         ' five characters give 08:59 and the remainder gives 18:02. A remainder
                         ' shorter than five characters adds no second row.
@@ -258,6 +267,9 @@ Public Class frmStandAlon
 
             dgvData.DataSource = Ds_GridRec.Tables("Emp_Punch")
         Catch ex As Exception
+            Ds_GridRec = Nothing
+            dgvData.DataSource = Nothing
+            btnImport.Enabled = False
             ModGeneral.ShowErrorMessage(ex)
         End Try
     End Sub
@@ -506,7 +518,7 @@ EndSub:
                                     ' check, loading the same file again adds nothing new.
                                     strinsert = "insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_direction,Punch_RawDate,Dev_Verify,Punch_tag,Aprved_Tag,apl_userid,comp_id,Punch_Img,remarks) select b.Punch_Month,a.employee_id as Emp_id,b.card_no as Card_Number,getdate() as Att_PunchDownDate,b.Punch_time as Att_PunchRecDate,c.Dev_Code,c.Dev_Location,c.Dev_direction,b.Punch_time as Punch_RawDate,'NA' as Dev_Verify,'Excel' as Punch_tag,'E' as Aprved_Tag,0 as apl_userid,a.comp_id,0x,'' from employees a inner join tmpExlImport b on a.card_no=b.Card_No inner join Device_info c on b.Device_id=c.Dev_code and cast(a.employee_id as varchar)+''+cast(b.card_no as varchar)+''+CONVERT(VARCHAR(19), b.punch_time, 120) not in (select cast(emp_id as varchar)+''+cast(Card_Number as varchar)+''+CONVERT(VARCHAR(19), Att_PunchRecDate, 120) from Tran_DeviceAttRec)"
                                 ElseIf strDataBaseType.ToUpper = "ACCESS" Then
-                                    strinsert = "insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_direction,Punch_RawDate,Dev_Verify,Punch_tag,Aprved_Tag,apl_userid,comp_id) select b.Punch_Month,a.employee_id as Emp_id,b.card_no as Card_Number,date() as Att_PunchDownDate,b.Punch_time as Att_PunchRecDate,c.Dev_Code,c.Dev_Location,c.Dev_direction,b.Punch_time as Punch_RawDate,'NA' as Dev_Verify,'Excel' as Punch_tag,'E' as Aprved_Tag,0 as apl_userid,a.comp_id  from employees a inner join tmpExlImport b on a.card_no=b.Card_No) inner join Device_info c on (b.Device_id=c.Dev_code and cstr(a.employee_id) & '' & cstr(b.card_no ) & '' & cstr(b.punch_time) not in (select cstr(emp_id) &'' & cstr(Card_Number) &'' & cstr(Att_PunchRecDate) from Tran_DeviceAttRec)"
+                                    strinsert = "insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_direction,Punch_RawDate,Dev_Verify,Punch_tag,Aprved_Tag,apl_userid,comp_id) select b.Punch_Month,a.employee_id as Emp_id,b.card_no as Card_Number,date() as Att_PunchDownDate,b.Punch_time as Att_PunchRecDate,c.Dev_Code,c.Dev_Location,c.Dev_direction,b.Punch_time as Punch_RawDate,'NA' as Dev_Verify,'Excel' as Punch_tag,'E' as Aprved_Tag,0 as apl_userid,a.comp_id  from (employees a inner join tmpExlImport b on a.card_no=b.Card_No) inner join Device_info c on (b.Device_id=c.Dev_code and cstr(a.employee_id) & '' & cstr(b.card_no ) & '' & cstr(b.punch_time) not in (select cstr(emp_id) &'' & cstr(Card_Number) &'' & cstr(Att_PunchRecDate) from Tran_DeviceAttRec))"
                                 End If
                                 oSql.DeleteBackup(strinsert, strDataBaseType)
                             End Using
