@@ -238,6 +238,7 @@ Public Class frmUserMst
                 LoadMaxEmpID = BClass.GetMaxUserId(strDatabaseType)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString())
+                Throw
             End Try
         End Using
     End Function
@@ -257,7 +258,7 @@ Public Class frmUserMst
     End Sub
     Sub FilertUserEmployee()
         Try
-            If Dt_User_Record.Rows.Count > 0 Then
+            If Dt_User_Record IsNot Nothing AndAlso Dt_User_Record.Rows.Count > 0 Then
                 txtLogNm.Text = Dt_User_Record.Rows(0).Item("login_name")
                 txtMobno.Text = Dt_User_Record.Rows(0).Item("res_mobile_no")
                 txtemail.Text = Dt_User_Record.Rows(0).Item("email")
@@ -265,12 +266,15 @@ Public Class frmUserMst
                 If imagedataExisting.Length > 0 Then
                     Using stream As New MemoryStream(imagedataExisting, 0, imagedataExisting.Length)
                         stream.Write(imagedataExisting, 0, imagedataExisting.Length)
-                        pic_EmpImage.Image = Image.FromStream(stream, True)
+                        stream.Position = 0
+                        Using img As Image = Image.FromStream(stream, True)
+                            pic_EmpImage.Image = New Bitmap(img)
+                        End Using
                     End Using
                 End If
             End If
         Catch ex As Exception
-
+            ShowErrorMessage(ex)
         End Try
     End Sub
     Public Function Add_User() As Boolean
@@ -472,7 +476,9 @@ Public Class frmUserMst
         Dim Ctrl As System.Windows.Forms.Control
         Ctrl = CType(sender, System.Windows.Forms.Control)
         If Ctrl.Name = CType(Me.Name, String) Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using bluePen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(bluePen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
@@ -530,6 +536,7 @@ Public Class frmUserMst
             AddHandler objfilter._GetSelectedEmp, AddressOf FunctionGetSelectedEmp
             objfilter.ShowInTaskbar = False
             objfilter.ShowDialog()
+            objfilter.Dispose()
         End If
     End Sub
     Private Sub FunctionGetSelectedEmp(ByVal Dt_User_Record As DataTable)
