@@ -88,6 +88,7 @@ Public Class frmWizard
                     Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "BRANCH", strDatabaseType, 1)
                         objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                     End Using
+                    If frmBranch IsNot Nothing Then frmBranch.Dispose()
                     frmBranch = New frm_BranchMaster("MODIFY", "", 1, objMasterDataSet.Tables(0), "", strDatabaseType)
                     frmBranch.TopLevel = False
                     frmBranch.Dock = DockStyle.Fill
@@ -285,7 +286,9 @@ Public Class frmWizard
     Private Sub BorderPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim grpControl As Control = CType(sender, Control)
         If grpControl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.DodgerBlue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.DodgerBlue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
