@@ -54,6 +54,7 @@ Public Class frm_Adjustment
             ' Totals are read from the current row only. With no current row this throws and the
             ' error is shown.
             Dedamt = IIf(IsDBNull(dgv_Adjust.Item("total_deduction", dgv_Adjust.CurrentRow.Index).Value), 0, dgv_Adjust.Item("total_deduction", dgv_Adjust.CurrentRow.Index).Value)
+            inttotalDedAmount = Dedamt
             Earamt = IIf(IsDBNull(dgv_Adjust.Item("total_Earning", dgv_Adjust.CurrentRow.Index).Value), 0, dgv_Adjust.Item("total_Earning", dgv_Adjust.CurrentRow.Index).Value)
 
             lblduebalancegrid = Dedamt - Earamt
@@ -148,7 +149,7 @@ Public Class frm_Adjustment
                         DueAmounts = IIf(IsDBNull(dgv_Adjust.Item("DueAmount", dgv_Adjust.Rows(row).Index).Value), 0, dgv_Adjust.Item("DueAmount", dgv_Adjust.Rows(row).Index).Value)
                         individual_id = IIf(IsDBNull(dgv_Adjust.Item("alw_id", dgv_Adjust.Rows(row).Index).Value), 0, dgv_Adjust.Item("alw_id", dgv_Adjust.Rows(row).Index).Value)
                         individual_amt = IIf(IsDBNull(dgv_Adjust.Item("alw_amt", dgv_Adjust.Rows(row).Index).Value), 0, dgv_Adjust.Item("alw_amt", dgv_Adjust.Rows(row).Index).Value)
-                        strName = IIf(IsDBNull(dgv_Adjust.Item("name", dgv_Adjust.CurrentRow.Index).Value), 0, dgv_Adjust.Item("name", dgv_Adjust.Rows(row).Index).Value)
+                        strName = IIf(IsDBNull(dgv_Adjust.Item("name", dgv_Adjust.Rows(row).Index).Value), 0, dgv_Adjust.Item("name", dgv_Adjust.Rows(row).Index).Value)
                         ' A saved row must have a nonzero adjust amount whenever its allowance
                         ' amount is nonzero.
                         If individual_id < 1000 And DueAmounts = 0 And individual_amt <> 0 Then
@@ -206,7 +207,7 @@ Public Class frm_Adjustment
             dt_grid1.AcceptChanges()
             ' The delete removes every emp_alw_due row for this employee and month before the
             ' insert, so a save replaces the month's dues rather than merging with them.
-            Dim strcondition As String = "delete from emp_alw_due where emp_id=" + CStr(intMasterId) + " and Att_Month='" + (adjmonth).ToString("yyyy/MM/dd") + "' "
+            Dim strcondition As String = "delete from emp_alw_due where emp_id=" + CStr(intMasterId) + " and Att_Month='" + (adjmonth).ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture) + "' "
             Using ObjMaster As New BCLDevice(G_ConString, 0, strDatabaseType)
                 If ObjMaster.BulkInsert_tran(dt_grid1, "emp_alw_due", strcondition, strDatabaseType) = False Then Throw New Exception("Insert  Master Failed")
             End Using
@@ -272,8 +273,8 @@ Public Class frm_Adjustment
     Private Sub Findom()
         Dim individual_id, individual_amt As Int32
         Dim TotalDueAmt As Int32 = 0
-        ' inttotalDedAmount is set only in dgv_Adjust_CellEndEdit, so before any edit this limit
-        ' starts at 0. Rows with alw_id above 1000 reduce the limit: a deduction of 5000 with such
+        ' inttotalDedAmount is set on load and again in dgv_Adjust_CellEndEdit, so this limit
+        ' starts at the loaded deduction. Rows with alw_id above 1000 reduce the limit: a deduction of 5000 with such
         ' rows of 1200 and 800 leaves 3000.
         int_TotalComAmt = inttotalDedAmount
         For i As Integer = 0 To Me.dgv_Adjust.Rows.Count - 1
@@ -383,6 +384,7 @@ Public Class frm_Adjustment
             If Me.blnLoad Then Exit Sub
             Dim StrVal As String = Nothing
             TxtBox = CType(e.Control, TextBox)
+            RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
             AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
             ' Six digits cap a typed amount at 999999, which is well within Int32.
             TxtBox.MaxLength = 6
