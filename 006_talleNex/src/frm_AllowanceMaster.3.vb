@@ -4,6 +4,8 @@ Imports System.Data.OleDb
 Partial Public Class frm_AllowanceMaster
     Inherits System.Windows.Forms.Form
 
+    Private blnAllowanceSaved As Boolean
+
 #Region "Drag Form"
 
     ''' <summary>
@@ -82,7 +84,9 @@ Partial Public Class frm_AllowanceMaster
         If ctl.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges inside the form; a 400x300
             ' form gets a rectangle spanning 0..399 by 0..299.
-            e.Graphics.DrawRectangle(New System.Drawing.Pen(System.Drawing.Color.Blue), New System.Drawing.Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New System.Drawing.Pen(System.Drawing.Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New System.Drawing.Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         System.GC.Collect()
     End Sub
@@ -104,9 +108,12 @@ Partial Public Class frm_AllowanceMaster
         End If
         If blnNew Then
             If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                ' And (not AndAlso) evaluates both sides, so AddFormulaMaster runs even when
-                ' AddAllowanceMaster returned False. The form stays open unless both succeed.
-                If AddAllowanceMaster() And AddFormulaMaster() Then
+                ' AddFormulaMaster runs only after the allowance is saved. Once the allowance has
+                ' been inserted, a later save updates it instead of inserting it again. The form
+                ' stays open unless both succeed.
+                Dim blnAllowanceOk As Boolean = If(blnAllowanceSaved, UpdateAllowanceMaster(), AddAllowanceMaster())
+                blnAllowanceSaved = blnAllowanceSaved OrElse blnAllowanceOk
+                If blnAllowanceOk AndAlso AddFormulaMaster() Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.Close()
                 End If
