@@ -66,9 +66,9 @@ Partial Public Class frm_AllowanceMaster
             ' case-insensitive because of ToUpper.
             MessageBox.Show("Invalid Short Name for (" & txt_Allowance_name.Text & ")...", "Please Check Short Name", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             txt_printname.Focus()
-        ElseIf txt_PrtSeq.Text = 0 Then
-            ' Only a priority of exactly zero is refused. A priority already in use is just a
-            ' warning the user may accept.
+        ElseIf Val(txt_PrtSeq.Text) = 0 Then
+            ' A priority of zero, or one that is empty or not a number, is refused. A priority
+            ' already in use is just a warning the user may accept.
             MessageBox.Show("Priority Number should be greater than Zero", "Require", MessageBoxButtons.OK, MessageBoxIcon.Information)
             txt_PrtSeq.Focus()
 
