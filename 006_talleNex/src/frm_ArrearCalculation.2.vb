@@ -42,9 +42,9 @@ Partial Public Class frm_ArrearCalculation
     Private Sub Get_Master_Id()
         ' With empty text, intArrear_ID keeps whatever value it held before.
         If ddl_Arrear.Text.Length > 0 Then
-            ' Apostrophes in the typed text become spaces so the quoted filter expression stays
+            ' Apostrophes in the typed text are doubled so the quoted filter expression stays
             ' well-formed; when several rows share the name, only the first row's id is used.
-            Dim DR_Arrear As DataRow() = Dt_ArrearMaster.Select("name='" & ddl_Arrear.Text.Trim.Replace("'", " ") & "'")
+            Dim DR_Arrear As DataRow() = Dt_ArrearMaster.Select("name='" & ddl_Arrear.Text.Trim.Replace("'", "''") & "'")
             If DR_Arrear.Length > 0 Then
                 intArrear_ID = CInt(DR_Arrear(0)("id"))
             Else
