@@ -273,7 +273,7 @@ Partial Public Class frm_ArrearCalculation
 #Region "Pay Group Search"
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
+            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -577,6 +577,7 @@ Partial Public Class frm_ArrearCalculation
             ' x=0 to x=399.
             Dim rect As Rectangle = New Rectangle(0, 0, (Me.Width - 1), (Me.Height - 1))
             graphics.DrawRectangle(pen, rect)
+            pen.Dispose()
         End If
         GC.Collect()
     End Sub
