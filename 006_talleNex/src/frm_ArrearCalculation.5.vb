@@ -350,10 +350,10 @@ Partial Public Class frm_ArrearCalculation
             ' A left_date equal to the 1900 literal counts as still employed. Anyone else must
             ' have left on or after the picked date. The format writes only the date part, so the
             ' picker's time of day never reaches the filter.
-            strLeftDateFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", Me.dtp_Paid_Month.Value)
+            strLeftDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", Me.dtp_Paid_Month.Value)
             ' Staff who join after the picked date are dropped. With the left-date test, this
             ' keeps only staff employed on that date.
-            strJoinDAteFilter = String.Format("join_date <= #{0:MM/dd/yyyy}#", Me.dtp_Paid_Month.Value)
+            strJoinDAteFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", Me.dtp_Paid_Month.Value)
 
             ' Each builder ends in a comma, which Mid drops by taking Length - 1 characters. For
             ' example, ticked ids 3 and 7 build "3,7," and become "in (3,7)". The nine lists are
