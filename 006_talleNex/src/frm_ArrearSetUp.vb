@@ -41,7 +41,9 @@ Public Class frm_ArrearSetUp
         If ctrl.Name = Me.Name Then
             ' The border is drawn in code because the form has no border style. Subtracting 1
             ' keeps the right and bottom edges inside the client area.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, (Me.Width - 1), Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, (Me.Width - 1), Me.Height - 1))
+            End Using
         End If
         System.GC.Collect()
     End Sub
@@ -383,9 +385,9 @@ Public Class frm_ArrearSetUp
         If CheckControl() = False Then Exit Sub
         If blnNew = True Then
             If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then   ' confirmation Message for Save
-                ' Both sides of And are always evaluated, so the formula rows are written even
-                ' when the master insert returns False.
-                If AddArrearMaster() = True And AddFormulaMaster() = True Then
+                ' AndAlso stops at the first False, so the formula rows are written only
+                ' when the master insert succeeds.
+                If AddArrearMaster() = True AndAlso AddFormulaMaster() = True Then
                     MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.Close()
                 End If
@@ -397,7 +399,7 @@ Public Class frm_ArrearSetUp
                 GoTo 1
             Else
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-1:                  If UpdateArrearMaster() = True And AddFormulaMaster() = True Then
+1:                  If UpdateArrearMaster() = True AndAlso AddFormulaMaster() = True Then
                         If blnWizardOn = False Then
                             MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
@@ -487,6 +489,7 @@ Public Class frm_ArrearSetUp
             ' Only rows whose status equals 1 are saved.
             Dt_Allowance.DefaultView.RowFilter = "status=1"
             Dt_Filter = Dt_Allowance.DefaultView.ToTable()
+            Dt_Allowance.DefaultView.RowFilter = String.Empty
             For i As Integer = 0 To Dt_Filter.Rows.Count - 1
                 selectedCount = IIf(IsDBNull(Dt_Filter.Rows(i)("status")), 0, Dt_Filter.Rows(i)("status")).ToString
                 ' The tag must match the delete query's master_tag, or the next save would not
