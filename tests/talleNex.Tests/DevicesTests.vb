@@ -80,4 +80,32 @@ Public Class DevicesTests
         Dim seen = rows.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("Emp_id"), r("Card_Number"), CDate(r("Att_PunchRecDate")).ToString("yyyy-MM-dd HH:mm"), r("Dev_Id"), r("Dev_Verify"))).ToArray()
         Assert.Equal({"1|101|2024-03-04 09:02|2|Fp", "2|102|2024-03-04 09:10|2|Card", "1|101|2024-03-04 18:05|2|Fp"}, seen)
     End Sub
+
+    ' The device list's Delete (UserControlMain DEVICE on a new Access database): one of two
+    ' devices is deleted after the confirmation; the last device left is refused.
+    <Fact>
+    Public Sub TheDeviceListDeletesADeviceButNotTheLastOne()
+        Dim cs As String = NewSession()
+        ' A new database holds the device Attendance; a second one is added.
+        Execute(cs, "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_WorkingStat,Product,Brand,BIndex,IsCloud) values (2,'2','Gate','1','IN/OUT','NETWORK','Finger','127.0.0.1',4370,0,0,0,'ONLINE','K40','ZKTeco',2,0)")
+        Using form As New Form(), list As New UserControlMain("DEVICE", "Device Configuration", "menuDevice")
+            form.Controls.Add(list)
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(list, "DgvMain")
+            Dim shown As New List(Of String)
+            Dim deleteFirstRow As Action =
+                Sub() Watching(Sub(open) If open.GetType().Name = "MessageBoxForm" AndAlso open.DialogResult = DialogResult.None Then shown.Add(AnswerMessage(open)),
+                               Sub()
+                                   grid.CurrentCell = grid("Dev_Code", 0)
+                                   Find(Of Button)(list, "btn_Delete").PerformClick()
+                               End Sub)
+            deleteFirstRow()
+            Assert.Equal(1, CInt(Query(cs, "select count(*) from Device_info").Rows(0)(0)))
+            shown.Clear()
+            deleteFirstRow()
+            Assert.Equal({"Device can't be deleted !"}, shown)
+            Assert.Equal(1, CInt(Query(cs, "select count(*) from Device_info").Rows(0)(0)))
+        End Using
+    End Sub
+
 End Class
