@@ -443,7 +443,7 @@ Partial Public Class TimeMain1
     End Sub
 
     Private Sub btn_Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Help.Click
-        Help.ShowHelp(Me, "talleNex.chm", HelpNavigator.TopicId, "Introduction")
+        Help.ShowHelp(Me, "talleNex.chm", HelpNavigator.KeywordIndex, "Introduction")
     End Sub
 
     Private Sub menuEmployeeMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuEmployeeMaster.Click
