@@ -244,7 +244,7 @@ Partial Public Class TimeMain1
                 End If
                 df = New MyProgress
                 df.show_data("Please Wait ...Processing")
-                Me.Cursor = Cursors.Hand
+                Me.Cursor = Cursors.WaitCursor
 
                 If My.Computer.FileSystem.DirectoryExists(strFolderName) Then
                     My.Computer.FileSystem.DeleteDirectory(strFolderName, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -283,7 +283,7 @@ Partial Public Class TimeMain1
                     If System.IO.File.Exists(strSourceFileName) = True Then
                         df = New MyProgress
                         df.show_data("Please Wait ...Processing")
-                        Me.Cursor = Cursors.Hand
+                        Me.Cursor = Cursors.WaitCursor
                         Dim objJro As JRO.JetEngine = New JRO.JetEngineClass()
                         strConnstr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDestinationFileName & ";Jet OLEDB:Engine Type=5;  Jet OLEDB:Database Password=" & G_strDbPassword & ";"
                         objJro.CompactDatabase(G_ConString, strConnstr)
@@ -371,13 +371,14 @@ Partial Public Class TimeMain1
                         End If
                         df = New MyProgress
                         df.show_data("Please Wait ...Processing")
-                        Me.Cursor = Cursors.Hand
+                        Me.Cursor = Cursors.WaitCursor
                         System.IO.File.Copy(strSourceFile, strDestinationfile, True)
                         df.Dispose()
                         MessageBox.Show("Database Restored Successfully...!", "Restart Application", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Application.Exit()
                     End If
                 Catch ex As Exception
+                    Me.Cursor = Cursors.Default
                     MessageBox.Show(ex.Message)
                 End Try
             End If
