@@ -8,10 +8,10 @@ Partial Public Class UserControlMain
         Dim date_Leave As Date
         Try
             If ddl_Location.Text.Length > 0 Then
-                ' Apostrophes become spaces to keep the quoted DataTable filter balanced. Only the
+                ' Apostrophes are doubled to keep the quoted DataTable filter balanced. Only the
                 ' first matching row is used. No match sets the id to 0, and an empty dropdown
                 ' leaves the previous id untouched.
-                drMasterId = Dt_Master_1.Select("name='" & ddl_Location.Text.Trim.Replace("'", " ") & "'")
+                drMasterId = Dt_Master_1.Select("name='" & ddl_Location.Text.Trim.Replace("'", "''") & "'")
                 If drMasterId.Length > 0 Then
                     intMaster_Filter1_Id = CInt(drMasterId(0).Item("id"))
                 Else
@@ -20,7 +20,7 @@ Partial Public Class UserControlMain
             End If
 
             If ddl_Department.Text.Length > 0 Then
-                drMasterId = Dt_Master_2.Select("name='" & ddl_Department.Text.Trim.Replace("'", " ") & "'")
+                drMasterId = Dt_Master_2.Select("name='" & ddl_Department.Text.Trim.Replace("'", "''") & "'")
                 If drMasterId.Length > 0 Then
                     intMaster_Filter2_Id = CInt(drMasterId(0).Item("id"))
                 Else
@@ -37,7 +37,7 @@ Partial Public Class UserControlMain
                 Or (strFrmTag.ToUpper = "COMPOFF_ENTRY") Or (strFrmTag.ToUpper = "COMPOFF_ENCASH") Then
                 If ddl_Company.Text.Length > 0 Then
                     ' The company table is matched on company_nm, not on name.
-                    drMasterId = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", " ") & "'")
+                    drMasterId = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", "''") & "'")
                     If drMasterId.Length > 0 Then
                         intCompany_Id = CInt(drMasterId(0).Item("id"))
                     Else
@@ -47,7 +47,7 @@ Partial Public Class UserControlMain
             End If
 
             If ddl_EmpGroup.Text.Length > 0 Then
-                drMasterId = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "'")
+                drMasterId = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'")
                 If drMasterId.Length > 0 Then
                     intEmp_category_Id = CInt(drMasterId(0).Item("id"))
                 Else
@@ -61,7 +61,7 @@ Partial Public Class UserControlMain
                 date_Leave = CDate(Me.ddl_LeaveGroup.SelectedItem.Col2)
                 ' Group name and start month must both match. A group name listed with another
                 ' start month is not picked. The date is formatted as yyyy-MM-dd for the filter.
-                drMasterId = Dt_LeaveGroup.Select("group_name='" & ddl_LeaveGroup.Text.Trim.Replace("'", " ") & "'" &
+                drMasterId = Dt_LeaveGroup.Select("group_name='" & ddl_LeaveGroup.Text.Trim.Replace("'", "''") & "'" &
                                              " and start_month='" & date_Leave.ToString("yyyy-MM-dd") & "' ")
                 If drMasterId.Length > 0 Then
                     int_LeaveGroup = CInt(drMasterId(0).Item("id"))
