@@ -9,8 +9,8 @@ Partial Public Class Frm_EmpTransfer
 
     ''' <summary>
     ''' Resolves the names in the current and new combos into ids for the selected transfer type,
-    ''' filling intOldId and intNewId. Apostrophes are turned into spaces (doubled in the shift
-    ''' name) so the filter expression stays well-formed. If a combo is empty, the id from an
+    ''' filling intOldId and intNewId. Apostrophes are doubled so the filter expression stays
+    ''' well-formed and the stored name is found. If a combo is empty, the id from an
     ''' earlier call is kept.
     ''' </summary>
     Private Sub GetComboId()
@@ -20,7 +20,7 @@ Partial Public Class Frm_EmpTransfer
                 If ddl_text.Text.Length > 0 Then
                     ' The current company is looked up in Dt_Comapny, but the new company is
                     ' looked up in dt_comp, a separate table.
-                    Dim dr() As DataRow = Dt_Comapny.Select("company_nm='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_Comapny.Select("company_nm='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                     Else
@@ -29,7 +29,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 ''''******************* New Comp
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = dt_comp.Select("company_nm='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = dt_comp.Select("company_nm='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -40,7 +40,7 @@ Partial Public Class Frm_EmpTransfer
             ElseIf ddl_SelectText.Text = "BRANCH" Then
                 ''''******************* Old Branch
                 If ddl_text.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_Location.Select("name='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_Location.Select("name='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                     Else
@@ -50,7 +50,7 @@ Partial Public Class Frm_EmpTransfer
 
                 '''''''''****************** New Branch
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_Location.Select("name='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_Location.Select("name='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -61,7 +61,7 @@ Partial Public Class Frm_EmpTransfer
             ElseIf ddl_SelectText.Text = "DEPARTMENT" Then
                 ''''**************** Old Department
                 If ddl_text.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_Department.Select("name='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_Department.Select("name='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                     Else
@@ -70,7 +70,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 '''''''''******************** New Department
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_Department.Select("name='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_Department.Select("name='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -80,7 +80,7 @@ Partial Public Class Frm_EmpTransfer
             ElseIf ddl_SelectText.Text = "GRADE" Then
                 ''''**************** Old Grade
                 If ddl_text.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_grade.Select("name='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_grade.Select("name='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                         ' The current grade id is also kept in intgrade.
@@ -92,7 +92,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 '''''''''******************** New Grade
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_grade.Select("name='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_grade.Select("name='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -102,7 +102,7 @@ Partial Public Class Frm_EmpTransfer
             ElseIf ddl_SelectText.Text = "DESIGNATION" Then
                 ''''**************** Old Designation
                 If ddl_text.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_design.Select("name='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_design.Select("name='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                         ' The current designation id is also kept in intdesign.
@@ -114,7 +114,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 '''''''''******************** New Designation
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_design.Select("name='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_design.Select("name='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -126,7 +126,7 @@ Partial Public Class Frm_EmpTransfer
                 If ddl_text.Text.Length > 0 Then
                     ' Leave group names are read from the leave group combos and matched on
                     ' group_name, not on name.
-                    Dim dr() As DataRow = Dt_leavegrp.Select("group_name='" & ddl_CurrLeavegrp.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_leavegrp.Select("group_name='" & ddl_CurrLeavegrp.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                         intleavegrp = dr(0)("id")
@@ -137,7 +137,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 '''''''''******************** New Leave Group
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_leavegrp.Select("group_name='" & ddl_NewLeavegrp.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_leavegrp.Select("group_name='" & ddl_NewLeavegrp.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -147,7 +147,7 @@ Partial Public Class Frm_EmpTransfer
             ElseIf ddl_SelectText.Text = "EMPLOYEE GROUP" Then
                 ''''**************** Old Employee Group
                 If ddl_text.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_EmpGroup.Select("name='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_EmpGroup.Select("name='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                     Else
@@ -156,7 +156,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 '''''''''******************** New Employee Group
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_EmpGroup.Select("name='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_EmpGroup.Select("name='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -166,7 +166,7 @@ Partial Public Class Frm_EmpTransfer
             ElseIf ddl_SelectText.Text = "SHIFT GROUP" Then
                 ''''**************** Old shift gROUP
                 If ddl_text.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_shiftgrp.Select("name='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_shiftgrp.Select("name='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                         ' The current shift group id is also kept in intshiftgrp.
@@ -178,7 +178,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 '''''''''******************** New Shift Group
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_shiftgrp.Select("name='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_shiftgrp.Select("name='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
@@ -200,7 +200,7 @@ Partial Public Class Frm_EmpTransfer
             ElseIf ddl_SelectText.Text = "HOLIDAY GROUP" Then
                 ''''**************** Old Holiday Group
                 If ddl_text.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_holidaygrp.Select("group_name='" & ddl_text.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_holidaygrp.Select("group_name='" & ddl_text.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intOldId = dr(0)("id")
                         ' The current holiday group id is also kept in intholidaygrp.
@@ -212,7 +212,7 @@ Partial Public Class Frm_EmpTransfer
                 End If
                 '''''''''******************** New Holiday Group
                 If ddl_newtext.Text.Length > 0 Then
-                    Dim dr() As DataRow = Dt_holidaygrp.Select("group_name='" & ddl_newtext.Text.Trim().Replace("'", " ") & "'")
+                    Dim dr() As DataRow = Dt_holidaygrp.Select("group_name='" & ddl_newtext.Text.Trim().Replace("'", "''") & "'")
                     If dr.Length > 0 Then
                         intNewId = dr(0)("id")
                     Else
