@@ -159,4 +159,24 @@ Public Class UsersMastersTests
             intGlobalUserID = 1
         End Try
     End Sub
+
+    ' The employee list's Branch filter (UserControlMain EMPMST): a branch named with an apostrophe
+    ' lists its employee.
+    <Fact>
+    Public Sub TheEmployeeListShowsTheEmployeesOfABranchNamedWithAnApostrophe()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into branch_master (id,name) values (91,'O''Hara Road')",
+                "insert into emp_common_master (id,name,tag_type) values (91,'Stores','department')",
+                "insert into emp_common_master (id,name,tag_type) values (92,'Clerk','designation')",
+                "insert into category_master_tra (id,name,applicable_date,rule_id,disp_pos,applied,rule_name,att_start_date) values (91,'Staff',#2024-01-01#,1,1,1,'rule',#2024-01-01#)",
+                "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,left_date) values (1,'E1','Asha','K',1,91,91,92,91,'101',1,#1900-01-01#)")
+        Using form As New Form(), list As New UserControlMain("EMPMST", "Employee Information", "menuEmployeeMaster")
+            form.Controls.Add(list)
+            form.Show()
+            Dim branch As CustomComboBox = Find(Of CustomComboBox)(list, "ddl_Location")
+            branch.SelectedIndex = Enumerable.Range(0, branch.Items.Count).First(Function(i) branch.Items(i).ToString() = "O'Hara Road")
+            Dim grid As DataGridView = Find(Of DataGridView)(list, "DgvMain")
+            Assert.Equal({"E1"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Employee Code").Value)).ToArray())
+        End Using
+    End Sub
 End Class
