@@ -866,7 +866,7 @@ Public Class frmPunchDownloadTest
             With e.Graphics
                 ' GDI+ draws a rectangle one pixel wider and taller than given. Width - 1 keeps
                 ' the edge inside: a 1031 wide form gives x from 0 to 1030.
-                .DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, (Me.Width - 1), (Me.Height - 1)))
+                .DrawRectangle(Pens.Blue, New Rectangle(0, 0, (Me.Width - 1), (Me.Height - 1)))
             End With
         End If
         GC.Collect()

@@ -237,7 +237,7 @@ Public Class frm_ReimburseMaster
         If pn.Name = Me.Name Then
             ' Width-1 and Height-1 keep the right and bottom edges inside the form. At 559 wide
             ' the line is drawn at x=558.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -983,7 +983,7 @@ NoDevice:
             ' The form has no border style, so a 1-pixel blue outline is drawn. Width and height
             ' minus 1 keep the right and bottom lines inside; a 929-wide form draws x from 0 to
             ' 928.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         '========================================================
         GC.Collect()

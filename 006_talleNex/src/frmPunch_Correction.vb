@@ -1258,7 +1258,7 @@ Public Class frmPunch_Correction
         Try
             Dim ctrl As Control = CType(sender, Control)
             If ctrl.Name = Me.Name Then
-                e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
 
             End If
             GC.Collect()

@@ -449,7 +449,7 @@ Public Class frmSchdeuler
         Dim ctrl As Control
         ctrl = CType(sender, Control)
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

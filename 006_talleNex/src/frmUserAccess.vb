@@ -40,7 +40,7 @@ Public Class frmUserAccess
             ' The form has no frame, so a one-pixel blue border is drawn here. Width - 1 and
             ' Height - 1 keep the right and bottom edges inside the form, since DrawRectangle
             ' draws one pixel past its width and height.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

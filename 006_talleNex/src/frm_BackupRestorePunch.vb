@@ -254,7 +254,7 @@ Public Class frm_BackupRestorePunch
         If frm.Name = Me.Name Then
             ' DrawRectangle covers width + 1 pixels, so subtracting 1 keeps the border inside the
             ' form. A 950 by 627 form gets a border from (0,0) to (949,626).
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -563,7 +563,7 @@ Public Class frm_BranchMaster
         Dim ctl As Control
         ctl = CType(sender, Control)
         If ctl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         System.GC.Collect()
     End Sub

@@ -439,7 +439,9 @@ Partial Public Class frm_BulkUpdateEmp
                 ' DrawRectangle takes in one extra pixel on the right and bottom, so Width - 1 and
                 ' Height - 1 keep the edge visible. For an 800 x 600 form the border runs from
                 ' (0,0) to (799,599).
-                e.Graphics.DrawRectangle(New Pen(borderColor), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                Using borderPen As New Pen(borderColor)
+                    e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                End Using
             End If
             GC.Collect()
         Catch ex As Exception

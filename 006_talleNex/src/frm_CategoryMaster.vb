@@ -1059,7 +1059,7 @@ Public Class frm_CategoryMaster
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
         Dim cntrl As Control = DirectCast(sender, Control)
         If cntrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         System.GC.Collect()
     End Sub

@@ -637,7 +637,7 @@ Public Class frm_CoffEncash
     Private Sub BorderPaint(sender As Object, e As System.Windows.Forms.PaintEventArgs)
         Dim obj As Control = CType(sender, Control)
         If obj.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

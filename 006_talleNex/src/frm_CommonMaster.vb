@@ -362,7 +362,7 @@ Public Class frm_CommonMaster
         ' Draws the 1-pixel blue border only when the form itself raised Paint. The rectangle is
         ' Width - 1 by Height - 1 so the right and bottom edges stay inside the client area.
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

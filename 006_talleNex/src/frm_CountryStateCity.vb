@@ -493,7 +493,7 @@ Public Class frm_CountryStateCity
         If cs.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the 1-pixel outline inside the form. A 386-wide form
             ' gets edges at x = 0 and x = 385.
-            e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(System.Drawing.Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

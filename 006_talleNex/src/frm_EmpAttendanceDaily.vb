@@ -820,7 +820,7 @@ Public Class frm_EmpAttendanceDaily
         If ctl.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges of the rectangle inside the
             ' form.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Width - 1, Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Width - 1, Height - 1))
         End If
         GC.Collect()
     End Sub

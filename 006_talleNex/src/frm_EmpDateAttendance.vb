@@ -55,7 +55,7 @@ Public Class frm_EmpDateAttendance
         Dim c As Control = CType(sender, System.Windows.Forms.Control)
         If c.Name = Name Then
             '~~> Draw a border 1 pixel smaller than the full size to avoid clipping.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Width - 1, Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Width - 1, Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -498,7 +498,7 @@ Public Class frm_EmpMonthlyAttendance
             ' The form has no border style, so a one-pixel outline is drawn on the form itself and
             ' not on child controls.
             If ctl.Name = Me.Name Then
-                e.Graphics.DrawRectangle(New Pen(System.Drawing.Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                e.Graphics.DrawRectangle(System.Drawing.Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
             End If
             System.GC.Collect()
         Catch ex As Exception

@@ -298,7 +298,7 @@ Partial Public Class frm_EmpNomination
         ' The blue border is drawn only when the form itself paints. The size is Width - 1 and
         ' Height - 1 so the one-pixel outline stays inside the client area.
         If ctl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

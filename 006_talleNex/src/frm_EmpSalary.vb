@@ -360,7 +360,7 @@ Public Class frm_EmpSalary
             ' The outline is drawn one pixel in from the right and bottom. On a 1000 x 600 form
             ' the rectangle is 0,0,999,599, which keeps those edges on visible pixels.
             Dim r As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), r)
+            e.Graphics.DrawRectangle(Pens.Blue, r)
         End If
         GC.Collect()
     End Sub

@@ -117,7 +117,7 @@ Partial Public Class frm_EsicReportCaller
         If oControl.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges of the border inside the
             ' client area.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -345,7 +345,7 @@ Public Class frm_GratuityMaster
         If p.Name = Me.Name Then
             ' Width and height are reduced by one so the right and bottom edges fall inside the
             ' form.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -269,7 +269,7 @@ Public Class frm_HolidayMaster
         If ctl.Name = Me.Name Then
             ' Width and Height minus one keep the right and bottom edges inside the client area;
             ' for a 438-wide form the rectangle runs from x 0 to 437.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -457,7 +457,7 @@ Partial Public Class frm_LeaveGroup
         ctl = CType(sender, Control)
         ' The border is drawn only when the form itself is painting.
         If ctl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

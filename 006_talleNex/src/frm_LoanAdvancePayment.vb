@@ -827,7 +827,7 @@ Public Class frm_LoanAdvancePayment
       If ctl.Name = Me.Name Then
          ' The rectangle is one pixel smaller than the form because DrawRectangle draws one pixel
          ' past its width and height.
-         e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+         e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
       End If
       GC.Collect()
    End Sub

@@ -49,7 +49,7 @@ Public Class frm_MasterReportCaller
         If ctrl.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges inside the form, since
             ' DrawRectangle spans one pixel more than the given size.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -1018,7 +1018,7 @@ Public Class frm_PTmaster
         If c.Name = Me.Name Then
             ' The form has no border of its own, so a 1-pixel blue frame is drawn. Width - 1 and
             ' Height - 1 keep the right and bottom edges inside the client area.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -98,7 +98,7 @@ Partial Public Class frm_ReportCaller
 
         ' Only the form itself gets the blue border.
         If R.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
 
         GC.Collect()

@@ -75,7 +75,7 @@ Partial Public Class frm_ReportCallerMonthly
         Dim ctr As Control = CType(sender, Control)
         ' Draws the border only when the form itself is painting.
         If ctr.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -307,7 +307,7 @@ Partial Public Class frm_ReportCallerPf
             ' The rectangle is one pixel smaller than the form because DrawRectangle covers Width
             ' + 1 by Height + 1 pixels. A 400 x 300 form gets a 399 x 299 outline that stays
             ' inside it. Only a paint raised for the form itself draws the border.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -124,7 +124,7 @@ Partial Public Class frm_ReportCaller_Daily
         ' The border is drawn only when the sender is the form itself.
         If ctrl.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges inside the drawable area.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -107,7 +107,7 @@ Partial Public Class frm_ReportLeftJoin
         ' This handler may also run for child controls. The border is drawn only when the form
         ' itself is painted.
         If obj.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), _
+            e.Graphics.DrawRectangle(Pens.Blue, _
                 New Rectangle(0, 0, Width - 1, Height - 1))
         End If
         GC.Collect()

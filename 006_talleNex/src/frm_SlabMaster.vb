@@ -771,7 +771,7 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
         If ctrl.Name = Me.Name Then
             ' Draws a one-pixel outline, since FormBorderStyle is None and there is no system
             ' frame.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         System.GC.Collect()
     End Sub

@@ -428,7 +428,7 @@ Public Class frm_SmsApi
         ' Draws only when the form itself raised Paint, one pixel inside its edges.
         If frm.Name = Me.Name Then
             Dim rectToDraw As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), rectToDraw)
+            e.Graphics.DrawRectangle(Pens.Blue, rectToDraw)
         End If
         GC.Collect()
     End Sub

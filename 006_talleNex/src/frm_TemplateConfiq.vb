@@ -414,7 +414,7 @@ Public Class frm_TemplateConfiq
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As PaintEventArgs)
         Dim c As Control = DirectCast(sender, Control)
         If c.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), _
+            e.Graphics.DrawRectangle(Pens.Blue, _
              New Rectangle(0, 0, Width - 1, Height - 1))
         End If
         GC.Collect()

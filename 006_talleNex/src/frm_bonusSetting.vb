@@ -82,7 +82,7 @@ Public Class frm_bonusSetting
         ' Only the form itself gets the blue border, so sharing this handler with child controls
         ' draws nothing extra.
         If ctl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

@@ -68,7 +68,7 @@ Public Class frmuseremployee
     Private Sub BorderPaint(sender As Object, e As PaintEventArgs)
         Dim c As Control = CType(sender, Control)
         If c.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub
