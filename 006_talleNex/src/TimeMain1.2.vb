@@ -494,6 +494,9 @@ Partial Public Class TimeMain1
                 Dim ObjUserAccess As New UserAccess(28, intGlobalUserID, strDbtype)
                 ObjUserAccess.ApplyRestriction(ucDevice)
             End If
+            While pnlMain.Controls.Count > 0
+                pnlMain.Controls(0).Dispose()
+            End While
             pnlMain.Controls.Clear()
             pnlMain.Controls.Add(ucDevice)
             pnlMain.Refresh()
@@ -502,10 +505,13 @@ Partial Public Class TimeMain1
         End Try
     End Sub
     ''' <summary>
-    ''' Whatever module was in the main panel is removed before the new one is added.
+    ''' Whatever module was in the main panel is removed and disposed before the new one is added.
     ''' </summary>
     Public Sub Common_TeamManagement_Call(ByVal strFrmTag As String, ByVal strFrmHeader As String)
         Dim ucMaster As New UserControl_TeamManageMent(strFrmTag, strFrmHeader)
+        While pnlMain.Controls.Count > 0
+            pnlMain.Controls(0).Dispose()
+        End While
         pnlMain.Controls.Clear()
         pnlMain.Controls.Add(ucMaster)
         pnlMain.Refresh()
@@ -513,12 +519,18 @@ Partial Public Class TimeMain1
 
     Public Sub Common_Master_Call(ByVal strFrmTag As String, ByVal strFrmHeader As String, Optional strTreeNodeName As String = "")
         Dim ucMaster As New UserControlMain(strFrmTag, strFrmHeader, strTreeNodeName)
+        While pnlMain.Controls.Count > 0
+            pnlMain.Controls(0).Dispose()
+        End While
         pnlMain.Controls.Clear()
         pnlMain.Controls.Add(ucMaster)
         pnlMain.Refresh()
     End Sub
     Public Sub Common_Attendance_Call(ByVal strFrmTag As String, ByVal strFrmHeader As String, Optional strTreeNodeName As String = "")
         Dim ucAttendance As New UserControl_Attendance(strFrmTag, strFrmHeader, strTreeNodeName)
+        While pnlMain.Controls.Count > 0
+            pnlMain.Controls(0).Dispose()
+        End While
         pnlMain.Controls.Clear()
         pnlMain.Controls.Add(ucAttendance)
         pnlMain.Refresh()
