@@ -513,6 +513,7 @@ ByVal e As System.EventArgs) Handles Me.Resize
             End If
             ShowWorking()
             CreateTable()
+            dbFaceEnrollTble = Nothing
             dbEnrollTble.Clear()
             Dim i As Integer
             Dim dt_Temp As DataTable
@@ -652,9 +653,11 @@ ByVal e As System.EventArgs) Handles Me.Resize
                                 MyProgress.Value = MyProgress.Value + 1
                                 Continue For
                             ElseIf vRetVal = True Then
-                                ' The face table is created anew before each BIndex 6 backup. It
-                                ' stays Nothing until at least one such device has connected.
-                                CreatefaceTable()
+                                ' The face table is created before the first BIndex 6 backup of a
+                                ' run. It stays Nothing until at least one such device has connected.
+                                If dbFaceEnrollTble Is Nothing Then
+                                    CreatefaceTable()
+                                End If
                                 ' A device that connects but whose face read fails is handled like
                                 ' one that cannot be reached: red row, failed-list entry, one
                                 ' progress step.
@@ -1102,10 +1105,10 @@ AA:
                         ElseIf vRetVal = True Then
                             If SetCompany_WitEasy(1, strCompanyName) Then
                                 blnCmpName = True
-                                FK_DisConnect(1)
                             Else
                                 blnCmpName = False
                             End If
+                            FK_DisConnect(1)
                         Else
                             GoTo AA
                         End If
@@ -1262,11 +1265,11 @@ AA:
                         ElseIf vRetVal = True Then
                             If SetTime_Hseries() Then
                                 blnsettime = True
-                                H_Bio.CloseComMain()
-                                H_Bio.CloseCom()
                             Else
                                 blnsettime = False
                             End If
+                            H_Bio.CloseComMain()
+                            H_Bio.CloseCom()
                         Else
                             GoTo AA
                         End If
@@ -1277,10 +1280,10 @@ AA:
                         ElseIf vRetVal = True Then
                             If SetTime_ZKteco() Then
                                 blnsettime = True
-                                axCZKEM1.Disconnect()
                             Else
                                 blnsettime = False
                             End If
+                            axCZKEM1.Disconnect()
                         Else
                             GoTo AA
                         End If
@@ -1293,10 +1296,10 @@ AA:
                         ElseIf vRetVal = True Then
                             If SetTime_WitEasy(1) Then
                                 blnsettime = True
-                                FK_DisConnect(1)
                             Else
                                 blnsettime = False
                             End If
+                            FK_DisConnect(1)
                         Else
                             GoTo AA
                         End If
@@ -1503,7 +1506,7 @@ AA:
 
     End Sub
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
-        MyClass.Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
     ''' <summary>
@@ -1574,6 +1577,9 @@ AA:
             lblStatus.Text = ""
             For i = 0 To dt_Temp.Rows.Count - 1
                 intCheck = IIf(IsDBNull(dt_Temp.Rows(i)("chk")) = True, 0, dt_Temp.Rows(i)("chk"))
+                intAttCount = 0
+                strDevSerial = ""
+                blnIsConnected = False
                 If intCheck = 1 Then
                     strBrand = Trim(dt_Temp.Rows(i)("Brand").ToString)
                     strDevCategory = Trim(dt_Temp.Rows(i)("Dev_Type").ToString)
