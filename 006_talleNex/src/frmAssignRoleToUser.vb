@@ -24,7 +24,7 @@ Public Class frmAssignRoleToUser
     End Sub
 
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
     Private Sub lbl_Header_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnl_Header.MouseDown
         ' While the wizard is running, the form cannot be dragged.
