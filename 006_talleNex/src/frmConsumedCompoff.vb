@@ -138,7 +138,7 @@ Public Class frmConsumedCompoff
     End Sub
 
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
     Private Sub lbl_Header_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnl_Header.MouseDown, lbl_Header.MouseDown
         ' Releasing the mouse capture and sending a caption hit lets Windows drag this borderless
