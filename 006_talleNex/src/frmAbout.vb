@@ -43,7 +43,7 @@ Public Class frmAbout
 
 
     Private Sub Invalidate(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Invalidate(sender, e)
+        MyBase.Invalidate()
 
 
     End Sub
