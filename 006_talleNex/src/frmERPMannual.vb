@@ -145,7 +145,7 @@ Public Class frmERPMannual
         GC.Collect()
     End Sub
     Private Sub Invalidate(ByVal sender As Object, ByVal e As EventArgs)
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
     Private Sub lbl_Header_MouseDown(sender As Object, e As MouseEventArgs) Handles pnl_Header.MouseDown, lbl_Header.MouseDown
         ' The header holds mouse capture from MouseDown. It must be released before
