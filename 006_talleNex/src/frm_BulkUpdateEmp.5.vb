@@ -450,6 +450,6 @@ Partial Public Class frm_BulkUpdateEmp
     End Sub
 
     Private Sub Invalidate(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 End Class
