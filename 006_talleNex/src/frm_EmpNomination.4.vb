@@ -305,7 +305,7 @@ Partial Public Class frm_EmpNomination
 
     Private Sub Invalidate(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If blnSizeChange = True Then Exit Sub
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
 #End Region
