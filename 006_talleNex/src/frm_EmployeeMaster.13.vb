@@ -502,7 +502,7 @@ Partial Public Class frm_EmployeeMaster
     End Sub
 
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
     Private Sub lbl_Header_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles pnl_Header.MouseDown
