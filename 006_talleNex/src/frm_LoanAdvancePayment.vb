@@ -834,7 +834,7 @@ Public Class frm_LoanAdvancePayment
 #End Region
    Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
       If (blnSizeChange) Then Exit Sub
-      Invalidate(sender, e)
+      MyBase.Invalidate()
    End Sub
 #Region "Mouse_move"
 
