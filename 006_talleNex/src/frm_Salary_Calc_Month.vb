@@ -290,7 +290,7 @@ Public Class frm_Salary_Calc_Month
         If blnSizeChange = True Then
             Exit Sub
         End If
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
     ''' <summary>
