@@ -124,7 +124,7 @@ Public Class frm_SpecialHolidayEntry
     End Sub
 
     Private Sub Invalidate(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        MyClass.Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
 #End Region
