@@ -505,7 +505,7 @@ Public Class frm_loan_advance_schedule
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
         If blnSizeChange = True Then Exit Sub
 
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
     ''' <summary>
