@@ -174,4 +174,23 @@ Public Class LeaveTests
         End Using
         Assert.Equal(Query(cs, "select Tran_id from emp_leave_entry where leave_id=1010").Rows(0)(0), Query(cs, "select Tran_id from emp_compoffdays where Emp_id=1").Rows(0)(0))
     End Sub
+
+    ' Comp Off Entry > Consumed, from April to 15 May 2024: the comp-off day of 20 April shows and
+    ' the one of 20 May, after the To date, does not. The filter had no upper bound, and compared
+    ' the dd-mm-yyyy text of the day, not the date.
+    <Fact>
+    Public Sub ConsumedCompOff_ShowsTheDaysFromTheFromMonthToTheToDate()
+        Dim cs As String = LeaveSession(#1/1/2024#, 10)
+        Execute(cs, "insert into emp_compoffdays (Att_month,Emp_id,work_id,Is_used,Taken_date,Tran_id,agnst_tag) values (#2024-04-20#,1,1005,True,#2024-05-02#,1,'ATT')",
+                "insert into emp_compoffdays (Att_month,Emp_id,work_id,Is_used,Taken_date,Tran_id,agnst_tag) values (#2024-05-20#,1,1005,True,#2024-06-03#,2,'ATT')",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group,Tran_id) values (1,1,1010,#2024-05-02#,#2024-05-02#,'Full Day',1,'A',1,1)",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group,Tran_id) values (2,1,1010,#2024-06-03#,#2024-06-03#,'Full Day',1,'A',1,2)")
+        Using form As New frmConsumedCompoff("CONSUMED", "Consumed detail", 1, Nothing, "", 0, "ACCESS")
+            form.Show()
+            Find(Of DateTimePicker)(form, "dtp_FromConsumed").Value = #4/1/2024#
+            Find(Of DateTimePicker)(form, "dtp_ToConsumed").Value = #5/15/2024#
+            Dim shown As DataTable = CType(Find(Of DataGridView)(form, "Dgv_Consumed").DataSource, DataTable)
+            Assert.Equal({"20-04-2024"}, shown.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r("Att_month"))).ToArray())
+        End Using
+    End Sub
 End Class
