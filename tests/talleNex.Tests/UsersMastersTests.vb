@@ -179,4 +179,28 @@ Public Class UsersMastersTests
             Assert.Equal({"E1"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Employee Code").Value)).ToArray())
         End Using
     End Sub
+
+    ' Assign Role to User, signed in as a listed user who is not ticked: the role goes to the user
+    ' ticked. The check for the signed-in user ran over every listed user, not the ticked ones, so
+    ' the action was always refused.
+    <Fact>
+    Public Sub AssignRole_GivesTheRoleToTheTickedUser_WhileTheSignedInUserIsListed()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into login_info (id,login_name,user_password) values (2,'Ravi','pw')",
+                "insert into login_info (id,login_name,user_password) values (3,'Meena','pw')")
+        intGlobalUserID = 2
+        Try
+            Dim shown As New List(Of String)
+            Using form As New frmAssignRoleToUser("ACCESS")
+                form.Show()
+                Dim grid As DataGridView = Find(Of DataGridView)(form, "dgvUser")
+                grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("login_name").Value) = "Meena").Cells("chk").Value = 1
+                Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(form, "btn_Assign").PerformClick)
+            End Using
+            Assert.Equal({"Role Applied to Selected User"}, shown)
+            Assert.Equal({"40|3"}, Query(cs, "select roleid,userid from role_user_relation").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
+        Finally
+            intGlobalUserID = 1
+        End Try
+    End Sub
 End Class
