@@ -203,4 +203,26 @@ Public Class UsersMastersTests
             intGlobalUserID = 1
         End Try
     End Sub
+
+    ' Approver list > Modify of an approver of Attendance only, saved with the role changed to
+    ' Super: the approver keeps Attendance and gets no Leave approval. The approval boxes kept their
+    ' default (Leave ticked) beside the approver's own, and the user cannot see them.
+    <Fact>
+    Public Sub ModifyingAnApprover_KeepsItsOwnApprovalTypesOnly()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into login_info (id,login_name,user_password) values (2,'Ravi','pw')",
+                "insert into tbl_ApprovelMaster (emp_userid,userName,Tag_Type,User_Type,Role_Type) values (2,'Ravi','A','U','N')")
+        Dim approver As DataTable
+        Using m As New BCLCommonMaster(cs, "APPROVER", "ACCESS", 1)
+            approver = m.GetMaster(0, "ACCESS").Tables("Master_info")
+        End Using
+        Dim shown As New List(Of String)
+        Using form As New frmApproverMaster("MODIFY", "Approver Master Setting Modification", 2, approver, "", "ACCESS")
+            form.Show()
+            Find(Of RadioButton)(form, "rbtnSuper").Checked = True
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(form, "btnSave").PerformClick)
+        End Using
+        Assert.Equal(2, shown.Count)
+        Assert.Equal({"2|A|S"}, Query(cs, "select emp_userid,Tag_Type,Role_Type from tbl_ApprovelMaster").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)).ToArray())
+    End Sub
 End Class
