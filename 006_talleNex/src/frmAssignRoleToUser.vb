@@ -18,7 +18,7 @@ Public Class frmAssignRoleToUser
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim c As Control = DirectCast(sender, Control)
         If c.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub
