@@ -1500,7 +1500,7 @@ AA:
     Private Sub BorderPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim ctrl As Control = CType(sender, Control)
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
 
