@@ -331,12 +331,13 @@ Partial Public Class frmEmpFrmDevice
 
                 ' Order matters: Grid_Dataset replaces Ds_GridRec with an empty Emp_Punch table,
                 ' Fill_grid binds dgvData to it, and only then does the download append rows. Each
-                ' click therefore starts from an empty list.
+                ' click therefore starts from an empty list and a zero count.
                 Using BCLDevice As New BCLDevice(G_ConString, 0, strDatatabaseType)
                     Ds_Emp = BCLDevice.GetDeviceEmployee(strDatatabaseType)
                 End Using
                 Grid_Dataset()
                 Fill_grid()
+                intDownloadRec = 0
 
                 ' Dt_Device is passed rather than dtSelected. The chk test inside the loop is what
                 ' limits the work to ticked rows.
