@@ -61,6 +61,7 @@ Partial Public Class frmEmpFrmDevice
     Const gMaxLow As Short = 30000
     Public Const gCompressPhotoSize As Integer = 8192
     Private blnDownload As Boolean = False
+    Private blnPictureDev As Boolean = False
 
     Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Const WM_NCLBUTTONDOWN As Integer = &HA1
@@ -168,6 +169,7 @@ Partial Public Class frmEmpFrmDevice
                     strDevSrGot = dtSelectedRec.Rows(intDeviceCount).Item("Dev_sno").ToString()
 
                     If strDevStatus.ToUpper = "ONLINE" Then
+                        If strProduct = "S-B500" Or strProduct = "Picture" Then blnPictureDev = True
                         If intBindex = 1 Then
 
                             Dim strdevid As String
@@ -338,6 +340,7 @@ Partial Public Class frmEmpFrmDevice
                 Grid_Dataset()
                 Fill_grid()
                 intDownloadRec = 0
+                blnPictureDev = False
 
                 ' Dt_Device is passed rather than dtSelected. The chk test inside the loop is what
                 ' limits the work to ticked rows.
@@ -386,11 +389,10 @@ Partial Public Class frmEmpFrmDevice
                             ' as a failed import.
                             intRowAffected = BCLDevice.BulkRecordInsert(Ds_GridRec.Tables("Emp_Punch"), Dev_EmpTmp, strDatatabaseType)
                             If intRowAffected > 0 Then
-                                ' strProduct is overwritten for every ticked row in the download
-                                ' loop, so here it holds the product of the last ticked device
-                                ' read. This choice to keep or clear images applies to the whole
-                                ' batch.
-                                If strProduct = "S-B500" Or strProduct = "Picture" Then
+                                ' blnPictureDev is set when any online ticked device read in the
+                                ' download loop is a picture model. This choice to keep or clear
+                                ' images applies to the whole batch.
+                                If blnPictureDev Then
 
                                 Else
                                     Using BCLDeviceImg As New BCLDevice(G_ConString, 0, strDatatabaseType)
@@ -560,7 +562,7 @@ Partial Public Class frmEmpFrmDevice
                         If intRowAffected > 0 Then
 
 
-                            If strProduct = "S-B500" Or strProduct = "Picture" Then
+                            If blnPictureDev Then
 
                             Else
                                 Using BCLDeviceImg As New BCLDevice(G_ConString, 0, strDatatabaseType)
