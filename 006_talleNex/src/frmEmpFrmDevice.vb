@@ -820,7 +820,7 @@ Partial Public Class frmEmpFrmDevice
             If txt_Search1.Text.Trim.Length > 0 Then
                 ' The label shows the filtered row count while a filter is set, and the full row
                 ' count once it is cleared.
-                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & _
+                Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = " Convert([Card_No],'System.String') Like '" & _
                                                    EscapeLikeText(Replace(txt_Search1.Text.Trim(), "'", " ")) & "%'  "
                 LabelTotal.Text = "Total : " & Ds_GridRec.Tables("Emp_Punch").DefaultView.Count
 
