@@ -834,8 +834,8 @@ Partial Public Class frmEmpFrmDevice
             If dgvData.RowCount - 1 < 0 Then
 
             Else
-                ' Reuses the column index last stored from the device grid.
-                dgvData.CurrentCell = dgvData(vCurCelId, 0)
+                ' Reuses the column index last stored from the device grid, kept within this grid's columns.
+                dgvData.CurrentCell = dgvData(Math.Min(vCurCelId, dgvData.ColumnCount - 1), 0)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
