@@ -604,7 +604,9 @@ ErrPart:
             With e.Graphics
                 ' Width - 1 and Height - 1 keep the right and bottom edges inside the drawable
                 ' area.
-                .DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                Using borderPen As New Pen(Color.Blue)
+                    .DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+                End Using
             End With
         End If
         GC.Collect()
