@@ -670,7 +670,9 @@ Partial Public Class frmEmpFrmDevice
         Dim ctrl As Control = CType(sender, Control)
         ' The border is drawn only when the form itself raised the paint.
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         System.GC.Collect()
     End Sub
