@@ -204,7 +204,9 @@ Public Class frmFTPMannual
     Private Sub BorderPaint(sender As Object, e As System.Windows.Forms.PaintEventArgs)
         Dim ctrl As Control = CType(sender, Control)
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
