@@ -29,7 +29,9 @@ Public Class frmFtpSetting
         If c.Name = Me.Name Then
             ' One pixel is taken from width and height because DrawRectangle's outline spans width
             ' + 1 pixels.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
