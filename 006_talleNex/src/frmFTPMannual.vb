@@ -190,8 +190,8 @@ Public Class frmFTPMannual
                 Dim c As New SqlCommand(strInsert)
                 ' StatusDate carries only the date part; MaxPunchDate keeps the time to the
                 ' second.
-                c.Parameters.AddWithValue("@StatusDate", Now.Date.ToString("MM/dd/yyyy"))
-                c.Parameters.AddWithValue("@MaxPunchDate", dateMaxPunch.ToString("MM/dd/yyyy HH:mm:ss"))
+                c.Parameters.AddWithValue("@StatusDate", Now.Date.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture))
+                c.Parameters.AddWithValue("@MaxPunchDate", dateMaxPunch.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture))
                 sqlCBottom.Open()
                 c.Connection = sqlCBottom
                 c.ExecuteNonQuery()
