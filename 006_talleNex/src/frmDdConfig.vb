@@ -666,6 +666,7 @@ Public Class frmDdConfig
                         Catch ex As Exception
                             df.Dispose()
                             MessageBox.Show(ex.Message.ToString)
+                            Exit Sub
                         End Try
                     End Using
 
