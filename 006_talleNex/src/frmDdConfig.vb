@@ -508,11 +508,7 @@ Public Class frmDdConfig
                     strServerInfo += "^" & blnIsPayroll
                     strServerInfo += "^" & blnIsAccessCtrl
 
-                    ' The old file is deleted before the new one is written. If the save then
-                    ' fails, no start-up file remains, and Exit ends the application.
-                    If (System.IO.File.Exists(G_AplPath + "\start_up.ini")) Then
-                        System.IO.File.Delete(G_AplPath + "\start_up.ini")
-                    End If
+                    ' The save replaces the old file. If it fails, the old start-up file stays.
                     ' The progress window is closed before any message box, so it does not stay
                     ' over the dialogs.
                     df.Dispose()
@@ -620,9 +616,6 @@ Public Class frmDdConfig
                         strServerInfo += "^" & blnIsAttendance
                         strServerInfo += "^" & blnIsPayroll
                         strServerInfo += "^" & blnIsAccessCtrl
-                        If (System.IO.File.Exists(G_AplPath + "\start_up.ini")) Then
-                            System.IO.File.Delete(G_AplPath + "\start_up.ini")
-                        End If
 
                         df.Dispose()
                         If (IOFunction.SaveEncriptFile(G_AplPath + "\start_up.ini", strServerInfo)) Then
@@ -695,9 +688,6 @@ Public Class frmDdConfig
                     End If
                     strServerInfo += G_strAppMode
 
-                    If (System.IO.File.Exists(G_AplPath + "\start_up.ini")) Then
-                        System.IO.File.Delete(G_AplPath + "\start_up.ini")
-                    End If
 
                     df.Dispose()
                     If (IOFunction.SaveEncriptFile(G_AplPath + "\start_up.ini", strServerInfo)) Then
