@@ -762,8 +762,8 @@ Public Class frm_EmpReimbursement
 
     Private Sub ddl_ApprovedBy_Leave(sender As Object, e As EventArgs) Handles ddl_ApprovedBy.Leave
         Try
-            ' Single quotes are replaced so the typed name can sit inside the quoted filter value.
-            Dim dr() As DataRow = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim.Replace("'", " ") & "'")
+            ' Single quotes are doubled so the typed name can sit inside the quoted filter value.
+            Dim dr() As DataRow = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim.Replace("'", "''") & "'")
 
             If dr.Length = 0 And ddl_ApprovedBy.Text.Trim <> "" Then
                 Dim intSno As Integer = 7
