@@ -42,9 +42,9 @@ Partial Public Class frm_GratuityCalculation
         ' With empty combo text, the previously chosen ID and eligible years stay as they were.
         If (ddl_Gratuity.Text.Length > 0) Then
             Dim Dr As DataRow()
-            ' Apostrophes are replaced with spaces so the text cannot break the quoted filter
-            ' expression.
-            Dr = Dt_GratuityMaster.Select("name='" & ddl_Gratuity.Text.Trim.Replace("'", " ") & "'")
+            ' Apostrophes are doubled so the text cannot break the quoted filter expression and
+            ' still matches the name.
+            Dr = Dt_GratuityMaster.Select("name='" & ddl_Gratuity.Text.Trim.Replace("'", "''") & "'")
             If Dr.Length > 0 Then
                 ' If several rows share the same name, the first match supplies the ID and minimum
                 ' years.
