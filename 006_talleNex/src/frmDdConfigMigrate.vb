@@ -539,6 +539,7 @@ ErrPart:
             sqlConn.Close()
             Return dtSchema
         Catch ex As Exception
+            sqlConn.Close()
             ShowErrorMessage(ex)
         End Try
     End Function
