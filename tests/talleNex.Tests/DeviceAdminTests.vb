@@ -108,6 +108,44 @@ Public Class DeviceAdminTests
         End Using
     End Sub
 
+    ' Employee From Device (frmEmpFrmDevice) on an SBXPC terminal: the first download counts its
+    ' one employee and the save is declined; after the terminal's user is removed, a second
+    ' download counts none, so it says so and asks no save.
+    <Fact>
+    Public Sub EmployeeDownloadCountsOnlyItsOwnEmployees()
+        Dim deviceFile As String = Setup("device|3|127.0.0.1|5005|SB0003|", "user|201|Ravi||0|1|")
+        Using form As New frmEmpFrmDevice("ACCESS")
+            Dim seen As New List(Of String)
+            ' The grid's image cell meets the blank photo of a terminal without a camera on each
+            ' paint; the window's message loop notes that error and goes on.
+            Dim onError As Threading.ThreadExceptionEventHandler = Sub(sender, e) Return
+            AddHandler Application.ThreadException, onError
+            Dim download As Action =
+                Sub()
+                    ProgramForms.Answering("MessageBoxForm",
+                        Sub(box)
+                            Dim text As String = CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box))
+                            seen.Add(text)
+                            box.DialogResult = If(text.StartsWith("Do you want to save"), DialogResult.No, DialogResult.OK)
+                        End Sub,
+                        Sub() form.btnDownload.PerformClick())
+                End Sub
+            Try
+                form.Show()
+                Dim devices As DataTable = GetType(frmEmpFrmDevice).GetField("Dt_Device", Hidden).GetValue(form)
+                devices.Select("Dev_Name='Store'")(0)("chk") = 1
+                download()
+                Assert.Equal({"Total 1 Employee Downloaded successfully", "Do you want to save Employee..!"}, seen.ToArray())
+                seen.Clear()
+                File.WriteAllLines(deviceFile, {"device|3|127.0.0.1|5005|SB0003|"})
+                download()
+                Assert.Equal({"Sorry no records for download"}, seen.ToArray())
+            Finally
+                RemoveHandler Application.ThreadException, onError
+            End Try
+        End Using
+    End Sub
+
     ' The restore screen's Access rows (GetEmployee4Restore) written back by mZKteco.Restore_ZKteco:
     ' the user comes back with the name, card and template of the backup row.
     <Fact>
