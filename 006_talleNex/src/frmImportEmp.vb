@@ -26,7 +26,7 @@ Public Class frmImportEmp
     Public Const WM_NCLBUTTONDOWN As Int32 = &HA1
     Public Const HT_CAPTION As Int32 = &H2
 
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" _
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" _
        (ByVal hWnd As IntPtr, ByVal Msg As Int32, _
         ByVal wParam As Int32, ByVal lParam As Int32) As Int32
 

@@ -15,7 +15,7 @@ Public Class frmImportSalaryEmp
     Dim strDatabaseType As String
     Dim vCurCelId As Int32
     Dim intTotImport As Int32
-    Public Declare Function SendMessage Lib "user32.dll" _
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" _
     (ByVal hWnd As IntPtr, _
     ByVal Msg As Integer, _
     ByVal wParam As Integer, _

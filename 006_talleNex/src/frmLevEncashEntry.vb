@@ -22,7 +22,7 @@ Public Class frmLevEncashEntry
     Public Const WM_NCLBUTTONDOWN As Int32 = 161
     Public Const HT_CAPTION As Int32 = 2
     Declare Function SendMessage Lib "user32.dll" _
-                   Alias "SendMessage" (ByVal hWnd As IntPtr, _
+                   Alias "SendMessageA" (ByVal hWnd As IntPtr, _
                     ByVal Msg As Int32, _
                     ByVal wParam As Int32, _
                     ByVal lParam As Int32) As Int32
