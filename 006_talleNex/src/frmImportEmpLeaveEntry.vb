@@ -16,8 +16,9 @@ Public Class frmImportEmpLeaveEntry
         ' Only paints for the form itself, in case the handler is attached to other controls.
         If ctrl.Name = Me.Name Then
             Dim rectBorder As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-            Dim penBorder As New Pen(Color.Blue)
-            e.Graphics.DrawRectangle(penBorder, rectBorder)
+            Using penBorder As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(penBorder, rectBorder)
+            End Using
 
         End If
         GC.Collect()
@@ -121,7 +122,7 @@ Public Class frmImportEmpLeaveEntry
                                     gvFailedRecords2.Rows(index).Cells(Convert.ToInt32(arr(colno))).Style.BackColor = Color.Red
                                 Next
                             Else
-                                If (Convert.ToInt32(dr.Item(10).ToString()) <> -1) Or (Not String.IsNullOrEmpty(dr.Item(10).ToString())) Then
+                                If (Convert.ToInt32(dr.Item(10).ToString()) <> -1) Then
                                     gvFailedRecords2.Rows(index).Cells(Convert.ToInt32(dr.Item(10).ToString())).Style.BackColor = Color.Red
                                 End If
                             End If
@@ -198,14 +199,15 @@ Public Class frmImportEmpLeaveEntry
             ' Only the first 10 characters of the date cell are compared, so a time part is
             ' ignored. A cell shorter than ten characters is kept whole.
             strDoj = Microsoft.VisualBasic.Left(dr.Item(Doj_Col).ToString(), 10)
-            Date.TryParseExact(strDoj, SYS_DATE, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.None, date1)
+            Dim blnDate1 As Boolean = Date.TryParseExact(strDoj, SYS_DATE, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.None, date1)
 
             For i = index_Rows + 1 To (ds_ExlData.Tables(0).Rows.Count - 1)
 
                 Dim strtempEmpno = ds_ExlData.Tables(0).Rows(i).Item(EmpNo_Col).ToString()
                 Dim strtempDoj = Microsoft.VisualBasic.Left(ds_ExlData.Tables(0).Rows(i).Item(Doj_Col).ToString(), 10)
-                Date.TryParseExact(strtempDoj, SYS_DATE, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.None, date2)
-                If (strtempEmpno = strEmpno And Date.Compare(date2, date1) = 0) Then
+                Dim blnDate2 As Boolean = Date.TryParseExact(strtempDoj, SYS_DATE, System.Globalization.DateTimeFormatInfo.InvariantInfo, Globalization.DateTimeStyles.None, date2)
+                ' Dates that fail to parse are compared by their text, not as two equal minimum dates.
+                If (strtempEmpno = strEmpno And If(blnDate1 And blnDate2, Date.Compare(date2, date1) = 0, strtempDoj = strDoj)) Then
                     mb_CorrectAppNoExist = False
                     Dim mymsg As String = "Repeated Leave entry for this employee "
                     If dt_IncorrectRecords.Rows(i).Item("Errors").ToString = "" Then
