@@ -81,6 +81,8 @@ Public Class frmImportSalaryEmp
                 Dt_Record.Columns.Remove("UploadStatus")
             End If
 
+            RemoveHandler Me.Paint, AddressOf BorderPaint
+            RemoveHandler Me.Resize, AddressOf Invalidate
             AddHandler Me.Paint, AddressOf BorderPaint
             AddHandler Me.Resize, AddressOf Invalidate
         Catch ex As Exception
