@@ -273,13 +273,15 @@ Public Class frmImportEmp
                     btnOperation.Text = "&Import"
                     strFileNm = OFile.FileName
                     txtPath.Text = strFileNm
-                    ' The file is worked on as a copy in the startup folder. File.Copy without
-                    ' overwrite throws if the target exists, so an earlier copy with the same name
-                    ' is deleted first.
+                    ' The file is worked on as a copy in the startup folder, unless it is already
+                    ' there. File.Copy without overwrite throws if the target exists, so an earlier
+                    ' copy with the same name is deleted first.
+                    If Not String.Equals(Path.GetFullPath(strFileNm), Path.GetFullPath(strFilepath & Path.GetFileName(strFileNm)), StringComparison.OrdinalIgnoreCase) Then
                     If File.Exists(strFilepath & Path.GetFileName(strFileNm)) Then
                         File.Delete(strFilepath & Path.GetFileName(strFileNm))
                     End If
                     File.Copy(strFileNm, strFilepath & Path.GetFileName(strFileNm))
+                    End If
 
                     ' Fill_Grid runs even when Get_Record found no rows, and then binds an empty
                     ' table.

@@ -271,9 +271,12 @@ Public Class frmImportTxtNew
                 End If
 
                 ' The Face path reads this copy in the startup folder, replacing any file there
-                ' with the same name. The tab-separated path reads the file where it was chosen.
+                ' with the same name unless the chosen file is that one. The tab-separated path
+                ' reads the file where it was chosen.
+                If Not String.Equals(Path.GetFullPath(strFileNm), Path.GetFullPath(strFilepath & Path.GetFileName(strFileNm)), StringComparison.OrdinalIgnoreCase) Then
                 If File.Exists(strFilepath & Path.GetFileName(strFileNm)) Then File.Delete(strFilepath & Path.GetFileName(strFileNm))
                 File.Copy(strFileNm, strFilepath & Path.GetFileName(strFileNm))
+                End If
 
                 ' Dev_Type must match one of these texts exactly; other types load nothing.
                 Select Case strBrand
