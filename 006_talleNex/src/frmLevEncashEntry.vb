@@ -135,8 +135,8 @@ Public Class frmLevEncashEntry
         End Using
     End Function
     ''' <summary>
-    ''' Supplies the next tran_id. After an exception, the message is shown and the function returns
-    ''' 0.
+    ''' Supplies the next tran_id. After an exception, the message is shown and the exception is
+    ''' passed on to the caller.
     ''' </summary>
     Function GetMaxTranId() As Integer
         Using ObjCommon As New BCLCommonMaster(m_Variable.G_ConString, "LEAVE_ENCASHMENT_TRANID", _strDbType, 1)
@@ -144,6 +144,7 @@ Public Class frmLevEncashEntry
                 Return ObjCommon.GetMaxMasterID(_strDbType)
             Catch ex As Exception
                 MessageBox.Show(ex.Message.ToString)
+                Throw
             End Try
         End Using
     End Function
