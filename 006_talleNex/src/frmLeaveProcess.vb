@@ -1006,7 +1006,7 @@ Public Class frmLeaveProcess
             Dim drarr() As DataRow
             Dim tmpDate_Y As Date
             ' The id of the selected leave group is kept in intpaygrp.
-            drarr = Dt_LeaveGroup.Select("group_name='" & (ddl_LeaveGroup.Text.Trim() & "'"))
+            drarr = Dt_LeaveGroup.Select("group_name='" & (ddl_LeaveGroup.Text.Trim().Replace("'", "''") & "'"))
             If drarr.Length > 0 Then
                 intpaygrp = drarr(0).Item("id")
             Else

@@ -392,7 +392,7 @@ Public Class frmLevEncashEntry
             Dim dt_filterLev As DataTable
             Dim datViewSrchf1 As DataView
             datViewSrchf1 = Dt_EmpLeave_Dtl.Copy.DefaultView
-            datViewSrchf1.RowFilter = "leave_type ='" & ddl_LeaveType.Text.Trim & "'"
+            datViewSrchf1.RowFilter = "leave_type ='" & ddl_LeaveType.Text.Trim.Replace("'", "''") & "'"
             dt_filterLev = datViewSrchf1.ToTable
             ' This must run before the stored procedure calls below, because it sets intLeave_Id
             ' and intApproval_Id from the combo texts.
