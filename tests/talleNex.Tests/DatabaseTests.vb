@@ -294,4 +294,28 @@ Public Class DatabaseTests
         Assert.Equal({"05/03/2024", "Half Day"}, {t.Rows(0)("Leave From"), t.Rows(1)("Duration")})
         IO.File.Delete(path)
     End Sub
+
+    ' frmImportEmpLeaveEntry's check for a leave entered twice: two days of one employee whose date
+    ' cells also carry a time are told apart, and a day entered twice is still caught.
+    <Fact>
+    Public Sub LeaveEntryWorkbook_RepeatsOnlyTheSameDayOfTheSameEmployee()
+        Dim sheet As New DataTable()
+        For Each name In {"Employee Name", "Employee Code", "Leave Type", "Leave From", "Leave Till", "Duration", "Approved By", "Reason", "Remarks"}
+            sheet.Columns.Add(name)
+        Next
+        sheet.Rows.Add("Asha", "7", "CL", "5/3/2024 09:30", "5/3/2024 18:00", "Full Day", "Admin", "Fever", "")
+        sheet.Rows.Add("Asha", "7", "CL", "6/3/2024 09:30", "6/3/2024 18:00", "Full Day", "Admin", "Fever", "")
+        sheet.Rows.Add("Ravi", "12", "EL", "11/03/2024", "11/03/2024", "Half Day", "Admin", "Trip", "")
+        sheet.Rows.Add("Ravi", "12", "EL", "11/03/2024", "11/03/2024", "Half Day", "Admin", "Trip", "")
+        Dim ds As New DataSet()
+        ds.Tables.Add(sheet)
+        ' As func_Process builds the error table before the check.
+        Dim errors As DataTable = sheet.Copy()
+        errors.Columns.Add("Errors")
+        errors.Columns.Add("Error In Column")
+        Using form As New frmImportEmpLeaveEntry("ACCESS")
+            Assert.False(form.func_CheckRepeatedLeaveEntries(ds, errors))
+        End Using
+        Assert.Equal({"", "", "", "3"}, errors.Rows.Cast(Of DataRow)().Select(Function(r) r("Error In Column").ToString()).ToArray())
+    End Sub
 End Class
