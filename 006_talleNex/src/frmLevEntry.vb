@@ -897,7 +897,7 @@ Public Class frmLevEntry
                 If CheckControl() = False Then Exit Sub
                 'check approval id value
                 Dim dr() As DataRow
-                dr = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim() & "'")
+                dr = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim().Replace("'", "''") & "'")
                 If dr.Length > 0 Then intApproval_Id = Integer.Parse(dr(0).Item("id"))
                 'Check backup employee id value
                 Dim blnResult As Boolean
@@ -1295,9 +1295,9 @@ Public Class frmLevEntry
             Dim NewTable() As DataRow 'Data Row To Filter The Table
             Dim intUserAccess As Integer
             Dim frm As frm_CommonMaster
-            ' Apostrophes become spaces for this lookup so the filter expression stays
-            ' well-formed.
-            NewTable = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim.Replace("'", " ") & "'") 'Filter
+            ' Apostrophes are doubled for this lookup so the filter expression stays well-formed
+            ' and an approver such as D'Souza is found.
+            NewTable = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim.Replace("'", "''") & "'") 'Filter
             If NewTable.Length = 0 And ddl_ApprovedBy.Text.Trim <> "" Then 'Check If The Combo Name Exists
                 'Check If The User Has The Access Rights To Create A New Entry From Here
                 intUserAccess = 7
