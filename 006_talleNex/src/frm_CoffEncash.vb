@@ -621,7 +621,7 @@ Public Class frm_CoffEncash
     Private Sub Get_Master_Id()
         Try
             Dim drRow() As DataRow
-            drRow = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim & "'")
+            drRow = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim.Replace("'", "''") & "'")
             If drRow.Length > 0 Then
                 intApproval_Id = Integer.Parse(drRow(0).Item("id"))
             End If
