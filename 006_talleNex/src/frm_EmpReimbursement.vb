@@ -514,7 +514,7 @@ Public Class frm_EmpReimbursement
 
     Private Sub Get_Approver_Id()
         Try
-            Dim dr() As DataRow = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim & "'")
+            Dim dr() As DataRow = Dt_ApprovalCombo.Select("name='" & ddl_ApprovedBy.Text.Trim.Replace("'", "''") & "'")
             If dr.Length > 0 Then
                 intApproval_Id = Integer.Parse(dr(0)("id"))
             End If
