@@ -44,7 +44,7 @@ Partial Public Class frm_AllowanceMaster
         ' special: leading zeros check ~~~~~~
         If obj.Text.Length = 2 Then
             If intIdxPos = 1 Then
-                e.Handled = False ' let "." or numeric through
+                e.Handled = Not IsNumeric(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar) ' let a digit or control key through
             ElseIf IsNumeric(e.KeyChar) Then
                 ' With two characters and no dot at index 1, a third digit is refused. For
                 ' example, "12" followed by "3".
@@ -52,7 +52,7 @@ Partial Public Class frm_AllowanceMaster
             End If
 
         ElseIf obj.Text.Length >= 3 Then
-            If IsNumeric(e.KeyChar) Then
+            If IsNumeric(e.KeyChar) AndAlso obj.SelectionLength > 0 Then
                 e.Handled = False
             End If
         End If
