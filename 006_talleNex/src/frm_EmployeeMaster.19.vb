@@ -249,14 +249,14 @@ Partial Public Class frm_EmployeeMaster
         ' cannot become "123". A dot is still accepted, giving "12.".
         If CurrTextBox.Text.Length = 2 Then
             If Dotindex = 1 Then
-                e.Handled = False
+                e.Handled = Not IsNumeric(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
             Else
                 If IsNumeric(e.KeyChar) Then
                     e.Handled = True
                 End If
             End If
         ElseIf CurrTextBox.Text.Length >= 3 Then
-            If IsNumeric(e.KeyChar) Then
+            If IsNumeric(e.KeyChar) AndAlso CurrTextBox.SelectionLength > 0 Then
                 e.Handled = False
             End If
         End If
