@@ -362,11 +362,11 @@ Public Class frm_EsicSetting
 
         If tbiCurblnk.Text.Length = 2 Then
             If intNegSignPos = 1 Then
-                e.Handled = False
+                e.Handled = Not IsNumeric(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
             ElseIf IsNumeric(e.KeyChar) Then
                 e.Handled = True
             End If
-        ElseIf tbiCurblnk.Text.Length >= 3 AndAlso IsNumeric(e.KeyChar) Then
+        ElseIf tbiCurblnk.Text.Length >= 3 AndAlso IsNumeric(e.KeyChar) AndAlso tbiCurblnk.SelectionLength > 0 Then
             e.Handled = False
         End If
 
