@@ -790,14 +790,14 @@ Public Class frm_LoanAdvancePayment
          ' but a point is still accepted.
          If txt_InterestRate.Text.Length = 2 Then
             If intPointIndex = 1 Then
-               e.Handled = False
+               e.Handled = Not IsNumeric(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
             Else
                If IsNumeric(e.KeyChar) Then
                   e.Handled = True
                End If
             End If
          ElseIf txt_InterestRate.Text.Length >= 3 Then
-            If IsNumeric(e.KeyChar) Then
+            If IsNumeric(e.KeyChar) AndAlso txt_InterestRate.SelectionLength > 0 Then
                e.Handled = False
             End If
          Else
