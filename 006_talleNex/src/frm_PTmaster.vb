@@ -983,12 +983,12 @@ Public Class frm_PTmaster
             ' blocked. After "1." the next digit is let through.
             If txtentervalue.Text.Length = 2 Then
                 If intDec = 1 Then
-                    e.Handled = False
+                    e.Handled = Not IsNumeric(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
                 ElseIf IsNumeric(e.KeyChar) = True Then
                     e.Handled = True
                 End If
             ElseIf txtentervalue.Text.Length >= 3 Then
-                If IsNumeric(e.KeyChar) = True Then
+                If IsNumeric(e.KeyChar) = True AndAlso txtentervalue.SelectionLength > 0 Then
                     e.Handled = False
                 End If
             End If
