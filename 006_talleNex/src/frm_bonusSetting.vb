@@ -519,7 +519,7 @@ Public Class frm_bonusSetting
             If txt_enterval.Text.Length = 2 Then
 
                 If decimalplace = 1 Then
-                    e.Handled = False
+                    e.Handled = Not IsNumeric(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
                 Else
 
                     If IsNumeric(e.KeyChar) Then
@@ -528,7 +528,7 @@ Public Class frm_bonusSetting
                 End If
             ElseIf txt_enterval.Text.Length > 2 Then
 
-                If IsNumeric(e.KeyChar) Then
+                If IsNumeric(e.KeyChar) AndAlso txt_enterval.SelectionLength > 0 Then
                     e.Handled = False
                 End If
             End If
