@@ -202,7 +202,7 @@ Public Class frm_EsicSetting
                 Dim dr As DataRow = objDataset.Tables("Master_info").NewRow
                 ' The ID is fetched again just before the insert, so it reflects records added
                 ' since the form loaded.
-                intESICId = LoadMaxAllowId()
+                intESICId = AddESIC.GetMaxMasterID(strDatabaseType)
                 dr("esic_id") = intESICId
                 dr("esic_name") = Trim(txt_esicname.Text.Trim)
                 dr("app_date") = Convert.ToDateTime(dpl_ApplDate.Text.Trim)
