@@ -202,7 +202,7 @@ Public Class frm_GratuityMaster
                     Dim row As DataRow = .Tables("Master_info").NewRow()
                     ' The id is read again just before the insert, so the row gets the highest id
                     ' at save time. The id read on load is only used for the duplicate-name check.
-                    intGratId = LoadMaxAllowId()
+                    intGratId = bclMst_ObjLoc.GetMaxMasterID(strDatabaseType)
                     row.Item("id") = intGratId
                     row.Item("name") = txt_gratname.Text.Trim
                     ' The stored value is the picker's displayed text in the "MMM/yyyy" format, so
