@@ -293,7 +293,7 @@ Public Class frm_bonusSetting
 
                 ' The id is read again just before the insert, not taken from the value loaded
                 ' with the form.
-                intBONId = LoadMaxAllowId()
+                intBONId = BCLCommonMaster.GetMaxMasterID(strDatabaseType)
                 objnewdr("bon_id") = intBONId
                 objnewdr("bon_name") = txt_bonname.Text.Trim
                 ' Empty numeric boxes are stored as 0.
