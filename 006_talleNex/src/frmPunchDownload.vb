@@ -650,7 +650,9 @@ Public Class frmPunchDownload
         If ctl.Name = Me.Name Then
             ' With FormBorderStyle None, this is the only border. Width - 1 keeps the right and
             ' bottom edges inside the client area; a width of 1031 draws x from 0 to 1030.
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            Using borderPen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(borderPen, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            End Using
         End If
         GC.Collect()
     End Sub
