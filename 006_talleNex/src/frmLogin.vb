@@ -233,8 +233,9 @@ Public Class frmLogin
                     Dim Result As DialogResult = MessageBox.Show("Do you want replace dataBase..!", "Please Confirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                     If Result = DialogResult.Yes Then
                         ' This runs only after the user confirms. Wait is False, and no message
-                        ' follows.
-                        Shell("imp " & G_strDbUserNm.Trim() & "/" & G_strDbPassword & "@" & G_strServerNm & " buffer=4096 grants=Y file=" & strBackupPath, AppWinStyle.NormalFocus, False)
+                        ' follows. The file= argument names the dump file the backup writes in the
+                        ' chosen folder.
+                        Shell("imp " & G_strDbUserNm.Trim() & "/" & G_strDbPassword & "@" & G_strServerNm & " buffer=4096 grants=Y file=""" & strBackupPath & "\" & strGlobalDbName & ".dmp""", AppWinStyle.NormalFocus, False)
                     End If
                 End If
             End If
