@@ -37,14 +37,15 @@ Public Class MonoHostTests
         Assert.Contains("Application Error Exception Message : " & fault.Message, shown)
     End Sub
 
-    ' The user32 calls that the forms make: frmQueryLogin drags itself on every mouse move, and
-    ' frm_TemplateConfiq asks for the caret's line when its text loses the focus (on Save).
+    ' The user32 calls that the forms make: frmQueryLogin drags itself on a mouse move with the left
+    ' button held, and frm_TemplateConfiq asks for the caret's line when its text loses the focus
+    ' (on Save).
     <Fact>
     Public Sub FormsUser32CallsReturn()
         Theme()
         Using login As New frmQueryLogin(""), template As New frm_TemplateConfiq()
             login.Show()
-            GetType(Control).GetMethod("OnMouseMove", Hidden).Invoke(login, {New MouseEventArgs(MouseButtons.None, 0, 20, 20, 0)})
+            GetType(Control).GetMethod("OnMouseMove", Hidden).Invoke(login, {New MouseEventArgs(MouseButtons.Left, 0, 20, 20, 0)})
             template.rtxtTemplate.Text = "Dear <<Name>>," & vbLf & "Welcome"
             template.rtxtTemplate.SelectionStart = 15
             GetType(Control).GetMethod("OnLostFocus", Hidden).Invoke(template.rtxtTemplate, {EventArgs.Empty})
