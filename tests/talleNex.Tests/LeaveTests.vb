@@ -50,6 +50,20 @@ Public Class LeaveTests
         End Using
     End Sub
 
+    ' Leave Entry > New for an employee with no join date: the form loads as for any other, with no
+    ' error shown and the employee's leave balances listed.
+    <Fact>
+    Public Sub LeaveEntry_New_OpensForAnEmployeeWithoutAJoinDate()
+        Dim cs As String = LeaveSession(New Date(Today.Year, 1, 1), 10)
+        Execute(cs, "update employees set join_date=null where employee_id=1")
+        Dim shown As New List(Of String)
+        Using form As New frmLevEntry("NEW", "Employee Leave Entry", 1, Nothing, "LEAVEFROM_EMP", Today, Today, "Asha", 1, "ACCESS")
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf form.Show)
+            Assert.Empty(shown)
+            Assert.Equal(1, Find(Of DataGridView)(form, "dgv_LeaveBalance").Rows.Count)
+        End Using
+    End Sub
+
     ' Leave Entry > Save on Access: the clash checks bound their values one place out. A leave that
     ' ends inside another was checked by its start date, and the closed-month check took the
     ' entry's id for the employee's.
