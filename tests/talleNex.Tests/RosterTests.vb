@@ -51,4 +51,19 @@ Public Class RosterTests
         Dim week As DataTable = Query(cs, "select month_date, shift_id from emp_shift_schedule where employee_id=1 order by month_date")
         Assert.Equal({1, 1, 1, 1001, 1, 1, 1}, week.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("shift_id"))).ToArray())
     End Sub
+
+    ' Employee Master's Manual Shift > Save when the employee's shift group holds no shift: no
+    ' schedule is saved, so the error is shown without a success message and the screen stays open.
+    <Fact>
+    Public Sub ManualShift_Save_WithNoShiftInTheGroupShowsNoSuccess()
+        NewSession()
+        Dim shown As New List(Of String)
+        Using form As New frmManual_Shift(0, 999, 1, Today, Today, "ACCESS")
+            form.Show()
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf form.btn_Save.PerformClick)
+            Assert.Equal(2, shown.Count)
+            Assert.True(form.Visible)
+            form.Close()
+        End Using
+    End Sub
 End Class
