@@ -47,4 +47,29 @@ Public Class ReportSchedulerTests
         Assert.Equal(Enumerable.Range(1, 12).ToArray(), months.Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).Month).ToArray())
         Assert.Equal(1, Query(cs, "select count(*) from ReportGroupEmpTra where tag='yearly'").Rows(0)(0))
     End Sub
+
+    ' Report Scheduler > Employee Configuration (frmReportGroupApplied): a new group keeps the ticked
+    ' employees of the ticked departments, those that a search hides from the list too.
+    <Fact>
+    Public Sub EmployeeGroup_KeepsTheTickedDepartmentsEmployees_ThoseHiddenByASearchToo()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into emp_common_master (id,name,tag_type,disp_name,remarks) values (50,'Stores','DEPARTMENT','','')")
+        For Each emp As Integer() In {New Integer() {1, 1}, New Integer() {2, 1}, New Integer() {3, 50}}
+            Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (" & emp(0) & ",'E" & emp(0) & "','Emp" & emp(0) & "',1,1," & emp(1) & ",2,3,1,'10" & emp(0) & "',1,25,#2020-01-01#,#1900-01-01#)")
+        Next
+        Using group As New frmReportGroupApplied("NEW", 0, Nothing, "ACCESS")
+            group.Show()
+            Dim departments As DataGridView = Find(Of DataGridView)(group, "dgv_Department")
+            Dim stores As DataGridViewRow = departments.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("id").Value) = 50)
+            departments.CurrentCell = stores.Cells("chk")
+            stores.Cells("chk").Value = 0
+            Dim employees As DataGridView = Find(Of DataGridView)(group, "dgv_EmpList")
+            employees.CurrentCell = employees.Rows(0).Cells("Employee Code")
+            Find(Of Control)(group, "txt_Search").Text = "E2"
+            Find(Of Control)(group, "txtName").Text = "Stores out"
+            Find(Of Control)(group, "txtShortName").Text = "SO"
+            Answering("MessageBoxForm", Sub(box) AnswerMessage(box), AddressOf Find(Of Button)(group, "btn_Save").PerformClick)
+        End Using
+        Assert.Equal({1, 2}, Query(cs, "select emp_id from ReportGroupEmpRelation order by emp_id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
+    End Sub
 End Class
