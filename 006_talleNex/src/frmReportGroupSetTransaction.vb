@@ -351,7 +351,7 @@ Public Class frmReportGroupSetTransaction
     Private Sub dgvEmpTransaction_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvEmpTransaction.CellClick
         Try
 
-            If dgvEmpTransaction.Columns(e.ColumnIndex).Name = "chk" Then
+            If e.RowIndex >= 0 AndAlso dgvEmpTransaction.Columns(e.ColumnIndex).Name = "chk" Then
                 For i As Integer = 0 To dgvEmpTransaction.Rows.Count - 1
                     dgvEmpTransaction.Item("chk", i).Value = 0
                 Next
