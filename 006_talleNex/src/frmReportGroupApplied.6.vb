@@ -415,12 +415,14 @@ Partial Public Class frmReportGroupApplied
                         MessageBox.Show("Employee Transaction Successfully Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         MessageBox.Show("Employee Transaction Successfully not Saved", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 ElseIf strDatabaseType.ToUpper = "ACCESS" Then
                     If ObjDataLayer.BulkInsert_tran(Dt_Emp, "ReportGroupEmpRelation", strTranDelete, strDatabaseType) = True Then
                         MessageBox.Show("Employee Transaction Successfully Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         MessageBox.Show("Employee Transaction Successfully not Saved", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
                 Else
                     Dim lngSno As Int64
@@ -448,6 +450,7 @@ Partial Public Class frmReportGroupApplied
                         MessageBox.Show("Employee Transaction Successfully Saved", "Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Else
                         MessageBox.Show("Employee Transaction Successfully not Saved", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     End If
 
                 End If
