@@ -465,6 +465,7 @@ Public Class frmReportGroupSetTransaction
                         MsgBox("Report Group Successfully Saved !")
                     Else
                         MsgBox("Report Group Successfully not Saved !")
+                        Exit Sub
                     End If
 
                 ElseIf strDatabaseType.ToUpper = "ACCESS" Then
@@ -481,6 +482,7 @@ Public Class frmReportGroupSetTransaction
                         MsgBox("Report Group Successfully Saved !")
                     Else
                         MsgBox("Report Group Successfully not Saved !")
+                        Exit Sub
 
                     End If
 
@@ -498,11 +500,11 @@ Public Class frmReportGroupSetTransaction
                         MsgBox("Report Group Successfully Saved !")
                     Else
                         MsgBox("Report Group Successfully not Saved !")
+                        Exit Sub
                     End If
                 End If
 
-                ' Reached after either the success or the failure message, so the form closes both
-                ' ways.
+                ' Reached only after a successful save; a failed save keeps the form open.
                 Me.Close()
             End Using
         Catch ex As Exception
