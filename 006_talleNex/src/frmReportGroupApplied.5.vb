@@ -221,10 +221,7 @@ Partial Public Class frmReportGroupApplied
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Resizing a grade column refilters only when the current cell is a checkbox cell.
-    ''' </summary>
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell Then
