@@ -78,8 +78,8 @@ Partial Public Class frm_EsicReportCaller
             ' quotes, then unpivots the chosen fields into one row per employee and field. Every
             ' column is converted to NVARCHAR(500) because UNPIVOT needs all listed columns to
             ' share one type. The unpivot runs inside exec, and a temp table made there is dropped
-            ' when exec ends. So the result goes into the real table EmpInfoFinal, which is
-            ' dropped after the final select. The last loop renumbers sno in the order the fields
+            ' when exec ends. So the result goes into #EmpInfoResult, made before the exec and
+            ' private to the caller's session, which is dropped after the final select. The last loop renumbers sno in the order the fields
             ' were given, so Branch gets 1 and Department gets 2.
             strSql = "create procedure MySP_EmployeeInfoList @EmpList varchar(8000),@DispFields varchar(8000) as" & _
                     " declare @Fields varchar(8000),@position int,@Fldlist varchar(8000),@FldName varchar(100),@sno int,@Rest varchar(8000),@QFields nvarchar(4000)" & _
@@ -118,17 +118,17 @@ Partial Public Class frm_EsicReportCaller
                     "CONVERT(NVARCHAR(500),[Mobile No]) as [Mobile No],CONVERT(NVARCHAR(500),[Email ID]) as [Email ID],CONVERT(NVARCHAR(500),[Extension No]) as [Extension No],CONVERT(NVARCHAR(500),[Marital Status]) as [Marital Status],CONVERT(NVARCHAR(500),[Blood Group]) as [Blood Group],CONVERT(NVARCHAR(500),[Machine No]) as [Machine No],CONVERT(NVARCHAR(500),[Bank A/C No]) as [Bank A/C No],CONVERT(NVARCHAR(500),[Bank Name]) as [Bank Name],CONVERT(NVARCHAR(500),[Branch Name]) as [Branch Name],CONVERT(NVARCHAR(500),[IFSC Code]) as [IFSC Code]," & _
                     "CONVERT(NVARCHAR(500),[Emergency No]) as [Emergency No],CONVERT(NVARCHAR(500),[Spouse Name]) as [Spouse Name],CONVERT(NVARCHAR(500),[Shift Name]) as [Shift Name],CONVERT(NVARCHAR(500),[VBranch]) as [VBranch],CONVERT(NVARCHAR(500),[VDepartment]) as [VDepartment],CONVERT(NVARCHAR(500),[VDesignation]) as [VDesignation]," & _
                     "CONVERT(NVARCHAR(500),[employee_id]) as [employee_id],CONVERT(NVARCHAR(500),[VMachine No]) as [VMachine No] into #EmpInfo FROM #TempEmp" & _
-                    " exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY " & _
+                    " create table #EmpInfoResult (sno bigint, Field_Name nvarchar(128), Field_Value nvarchar(500), [employee_id] nvarchar(500), [Employee Code] nvarchar(500), VBranch nvarchar(500), VDepartment nvarchar(500), VDesignation nvarchar(500), [VMachine No] nvarchar(500)); exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY " & _
                     " Field_Name ) AS sno,Field_Name,Field_Value,[employee_id],[Employee Code],VBranch,VDepartment,VDesignation,[VMachine No] into #EmpInfoFinal from #EmpInfo unpivot (Field_Value FOR" & _
-                    " Field_Name IN ('+ @QFields +')) AS unpvt select * into EmpInfoFinal from #EmpInfoFinal where employee_id in (" & _
+                    " Field_Name IN ('+ @QFields +')) AS unpvt insert into #EmpInfoResult select * from #EmpInfoFinal where employee_id in (" & _
                     " select employee_id from #EmpIds)')" & _
                     " if (right(@Fldlist,1)<>',') SET @Fldlist=@Fldlist+',';" & _
                     " WHILE charindex(',',@Fldlist)>0" & _
                     " BEGIN" & _
                     " SET @FldName = cast(substring(@Fldlist,0, charindex(',',@Fldlist)) as varchar(100))" & _
-                    " update EmpInfoFinal set sno=@sno where Field_Name = @FldName" & _
+                    " update #EmpInfoResult set sno=@sno where Field_Name = @FldName" & _
                     " SET @Fldlist = substring(@Fldlist, charindex(',',@Fldlist)+1, LEN(@Fldlist) - @position);" & _
-                    " set @sno=@sno+1; End select * from EmpInfoFinal drop table EmpInfoFinal "
+                    " set @sno=@sno+1; End select * from #EmpInfoResult drop table #EmpInfoResult "
 
             Using objData As New BCLCreateDatabase(G_ConString, strDbType)
                 Try

@@ -174,17 +174,17 @@ Partial Public Class frm_ReportCaller
                      "CONVERT(NVARCHAR(500),[Shift Name]) as [Shift Name],CONVERT(NVARCHAR(500),[VBranch]) as [VBranch]," & _
                      "CONVERT(NVARCHAR(500),[VDepartment]) as [VDepartment],CONVERT(NVARCHAR(500),[VDesignation]) as [VDesignation]," & _
                      "CONVERT(NVARCHAR(500),[employee_id]) as [employee_id],CONVERT(NVARCHAR(500),[VMachine No]) as [VMachine No] into #EmpInfo FROM #TempEmp" & _
-                     " exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY  Field_Name ) AS sno,Field_Name,Field_Value,[employee_id],[Employee Code],VBranch,VDepartment,VDesignation," & _
+                     " create table #EmpInfoResult (sno bigint, Field_Name nvarchar(128), Field_Value nvarchar(500), [employee_id] nvarchar(500), [Employee Code] nvarchar(500), VBranch nvarchar(500), VDepartment nvarchar(500), VDesignation nvarchar(500), [VMachine No] nvarchar(500)); exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY  Field_Name ) AS sno,Field_Name,Field_Value,[employee_id],[Employee Code],VBranch,VDepartment,VDesignation," & _
                      "[VMachine No] into #EmpInfoFinal from #EmpInfo " & _
                      "unpivot (Field_Value FOR Field_Name IN ('+ @Fields +')) AS unpvt" & _
-                     " select * into EmpInfoFinal from #EmpInfoFinal where employee_id in ('+  @EmpList +')')" & _
+                     " insert into #EmpInfoResult select * from #EmpInfoFinal where employee_id in ('+  @EmpList +')')" & _
                      " if (right(@Fldlist,1)<>',') SET @Fldlist=@Fldlist+',';" & _
                      " WHILE charindex(',',@Fldlist)>0" & _
                      " BEGIN" & _
                      " SET @FldName = cast(substring(@Fldlist,0, charindex(',',@Fldlist)) as varchar(100))" & _
-                     " update EmpInfoFinal set sno=@sno where Field_Name = @FldName" & _
+                     " update #EmpInfoResult set sno=@sno where Field_Name = @FldName" & _
                      " SET @Fldlist = substring(@Fldlist, charindex(',',@Fldlist)+1, LEN(@Fldlist) - @position); set @sno=@sno+1; End" & _
-                     " select * from EmpInfoFinal drop table EmpInfoFinal "
+                     " select * from #EmpInfoResult drop table #EmpInfoResult "
             Using objData As New BCLCreateDatabase(G_ConString, strDbType)
                 Try
                     objData.ExecuteQry(strSql, strDbType)

@@ -110,13 +110,13 @@ Partial Public Class frm_ReportCallerGraph
 
             ' Everything runs in one dynamic batch because the UNPIVOT column list comes from
             ' @Fields. A #temp table made inside EXEC is dropped when the EXEC returns, so the
-            ' rows are copied into the permanent table EmpInfoFinal, which the outer batch can
-            ' still update, select and drop.
-            strSql = strSql & "exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY  Field_Name ) AS sno,Field_Name,Field_Value,[employee_id],[Employee Code],VBranch,VDepartment,VDesignation,[VMachine No] into #EmpInfoFinal from #EmpInfo " & _
-                  "unpivot (Field_Value FOR Field_Name IN ('+ @Fields +')) AS unpvt select * into EmpInfoFinal from #EmpInfoFinal " & _
+            ' rows are copied into #EmpInfoResult, made before the EXEC and private to the
+            ' caller's session, which the outer batch can still update, select and drop.
+            strSql = strSql & "create table #EmpInfoResult (sno bigint, Field_Name nvarchar(128), Field_Value nvarchar(500), [employee_id] nvarchar(500), [Employee Code] nvarchar(500), VBranch nvarchar(500), VDepartment nvarchar(500), VDesignation nvarchar(500), [VMachine No] nvarchar(500)); exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY  Field_Name ) AS sno,Field_Name,Field_Value,[employee_id],[Employee Code],VBranch,VDepartment,VDesignation,[VMachine No] into #EmpInfoFinal from #EmpInfo " & _
+                  "unpivot (Field_Value FOR Field_Name IN ('+ @Fields +')) AS unpvt insert into #EmpInfoResult select * from #EmpInfoFinal " & _
                   "where employee_id in ('+  @EmpList +')') if (right(@Fldlist,1)<>',') SET @Fldlist=@Fldlist+','; " & _
-                  "WHILE charindex(',',@Fldlist)>0 BEGIN SET @FldName = cast(substring(@Fldlist,0, charindex(',',@Fldlist)) as varchar(100)) update EmpInfoFinal set sno=@sno where Field_Name = @FldName SET @Fldlist = " & _
-                  "substring(@Fldlist, charindex(',',@Fldlist)+1, LEN(@Fldlist) - @position); set @sno=@sno+1; End select * from EmpInfoFinal drop table EmpInfoFinal "
+                  "WHILE charindex(',',@Fldlist)>0 BEGIN SET @FldName = cast(substring(@Fldlist,0, charindex(',',@Fldlist)) as varchar(100)) update #EmpInfoResult set sno=@sno where Field_Name = @FldName SET @Fldlist = " & _
+                  "substring(@Fldlist, charindex(',',@Fldlist)+1, LEN(@Fldlist) - @position); set @sno=@sno+1; End select * from #EmpInfoResult drop table #EmpInfoResult "
             Using DB As New BCLCreateDatabase(G_ConString, "SQL")
                 Try
                     DB.ExecuteQry(strSql, "SQL")

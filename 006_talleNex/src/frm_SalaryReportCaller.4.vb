@@ -35,21 +35,21 @@ Partial Public Class frm_SalaryReportCaller
                      "CONVERT(NVARCHAR(500),[Mother Name]) as [Mother Name],CONVERT(NVARCHAR(500),[Residencial Address]) as [Residencial Address],CONVERT(NVARCHAR(500),[Permanent Address]) as [Permanent Address],CONVERT(NVARCHAR(500),[Phone No]) as [Phone No],CONVERT(NVARCHAR(500),[Mobile No]) as [Mobile No],CONVERT(NVARCHAR(500),[Email ID]) as [Email ID],CONVERT(NVARCHAR(500),[Extension No]) as [Extension No],CONVERT(NVARCHAR(500),[Marital Status]) as [Marital Status],CONVERT(NVARCHAR(500),[Blood Group]) as [Blood Group]," & _
                      "CONVERT(NVARCHAR(500),[Machine No]) as [Machine No],CONVERT(NVARCHAR(500),[Bank A/C No]) as [Bank A/C No],CONVERT(NVARCHAR(500),[Bank Name]) as [Bank Name],CONVERT(NVARCHAR(500),[Branch Name]) as [Branch Name],CONVERT(NVARCHAR(500),[IFSC Code]) as [IFSC Code],CONVERT(NVARCHAR(500),[Emergency No]) as [Emergency No],CONVERT(NVARCHAR(500),[Spouse Name]) as [Spouse Name],CONVERT(NVARCHAR(500),[Shift Name]) as [Shift Name],CONVERT(NVARCHAR(500),[VBranch]) as [VBranch],CONVERT(NVARCHAR(500),[VDepartment]) as [VDepartment],CONVERT(NVARCHAR(500),[VDesignation]) as [VDesignation],CONVERT(NVARCHAR(500),[employee_id]) as [employee_id],CONVERT(NVARCHAR(500),[VMachine No]) as [VMachine No] into #EmpInfo" & _
                      " FROM #TempEmp" & _
-                     " exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY  Field_Name ) AS sno,Field_Name,Field_Value,[employee_id],[Employee Code],VBranch,VDepartment,VDesignation,[VMachine No] into #EmpInfoFinal" & _
+                     " create table #EmpInfoResult (sno bigint, Field_Name nvarchar(128), Field_Value nvarchar(500), [employee_id] nvarchar(500), [Employee Code] nvarchar(500), VBranch nvarchar(500), VDepartment nvarchar(500), VDesignation nvarchar(500), [VMachine No] nvarchar(500)); exec ('select ROW_NUMBER() OVER (partition by [Employee Code] ORDER BY  Field_Name ) AS sno,Field_Name,Field_Value,[employee_id],[Employee Code],VBranch,VDepartment,VDesignation,[VMachine No] into #EmpInfoFinal" & _
                      " from #EmpInfo unpivot (Field_Value FOR Field_Name" & _
                      " IN ('+ @Fields +')) AS unpvt" & _
-                     " select * into EmpInfoFinal from #EmpInfoFinal where employee_id in ('+  @EmpList +')')" & _
+                     " insert into #EmpInfoResult select * from #EmpInfoFinal where employee_id in ('+  @EmpList +')')" & _
                      " if (right(@Fldlist,1)<>',')" & _
                      " SET @Fldlist=@Fldlist+',';" & _
                      " WHILE charindex(',',@Fldlist)>0" & _
                      " BEGIN" & _
                      " SET @FldName = cast(substring(@Fldlist,0, charindex(',',@Fldlist)) as varchar(100))" & _
-                     " update EmpInfoFinal set sno=@sno where Field_Name = @FldName" & _
+                     " update #EmpInfoResult set sno=@sno where Field_Name = @FldName" & _
                      " SET @Fldlist = substring(@Fldlist, charindex(',',@Fldlist)+1, LEN(@Fldlist) - @position);" & _
                      " set @sno=@sno+1;" & _
                      " End" & _
-                     " select * from EmpInfoFinal" & _
-                     " drop table EmpInfoFinal "
+                     " select * from #EmpInfoResult" & _
+                     " drop table #EmpInfoResult "
 
             Using Cre As New BCLCreateDatabase(G_ConString, strDbType)
                 Try
