@@ -116,6 +116,7 @@ Public Class frmWizard
                     strText = "Department Master"
                     strCaption = "Name"
                     strColumnName = "DEPARTMENT"
+                    If frmDepartment IsNot Nothing Then frmDepartment.Dispose()
                     frmDepartment = New frm_CommonMaster("MODIFY", strText, strCaption, strColumnName, 1, objMasterDataSet.Tables(0), "", strDatabaseType)
                     frmDepartment.TopLevel = False
                     frmDepartment.Dock = DockStyle.Fill
@@ -144,6 +145,7 @@ Public Class frmWizard
                     strColumnName = "DESIGNATION"
                     ' The number argument differs per master (department 1, designation 2, grade
                     ' 3). It travels with the matching column name.
+                    If frmDesignation IsNot Nothing Then frmDesignation.Dispose()
                     frmDesignation = New frm_CommonMaster("MODIFY", strText, strCaption, strColumnName, 2, objMasterDataSet.Tables(0), "", strDatabaseType)
                     frmDesignation.TopLevel = False
                     frmDesignation.Dock = DockStyle.Fill
@@ -170,6 +172,7 @@ Public Class frmWizard
                     strText = "Grade Master"
                     strCaption = "Name"
                     strColumnName = "GRADE"
+                    If frmGrade IsNot Nothing Then frmGrade.Dispose()
                     frmGrade = New frm_CommonMaster("MODIFY", strText, strCaption, strColumnName, 3, objMasterDataSet.Tables(0), "", strDatabaseType)
                     frmGrade.TopLevel = False
                     frmGrade.Dock = DockStyle.Fill
@@ -191,6 +194,7 @@ Public Class frmWizard
                     Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "SHIFTMASTER", strDatabaseType, 1)
                         objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                     End Using
+                    If frmShift IsNot Nothing Then frmShift.Dispose()
                     frmShift = New frmShift_Master("MODIFY", objMasterDataSet.Tables(0), 1, strDatabaseType)
                     frmShift.TopLevel = False
                     frmShift.Dock = DockStyle.Fill
@@ -211,6 +215,7 @@ Public Class frmWizard
                     Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "SHIFTGROUP", strDatabaseType, 1)
                         objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                     End Using
+                    If frmShiftGrp IsNot Nothing Then frmShiftGrp.Dispose()
                     frmShiftGrp = New frmGroup_Assignment("MODIFY", objMasterDataSet.Tables(0), 0, "Group Details", strDatabaseType)
                     frmShiftGrp.TopLevel = False
                     frmShiftGrp.Dock = DockStyle.Fill
@@ -230,6 +235,7 @@ Public Class frmWizard
                     Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "CATEGORY", strDatabaseType, 1)
                         objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                     End Using
+                    If frmEmpGroup IsNot Nothing Then frmEmpGroup.Dispose()
                     frmEmpGroup = New frm_CategoryMaster("MODIFY", "", 1, objMasterDataSet.Tables(0), "", strDatabaseType)
                     frmEmpGroup.TopLevel = False
                     frmEmpGroup.Dock = DockStyle.Fill
@@ -248,6 +254,7 @@ Public Class frmWizard
                     Using objMasterBL As New BCLWorkforce.BCLDevice(G_ConString, 0, strDatabaseType)
                         objMasterDataSet = objMasterBL.GetDevice(strDatabaseType)
                     End Using
+                    If frmDevice IsNot Nothing Then frmDevice.Dispose()
                     frmDevice = New frmDevice("MODIFY", 1, objMasterDataSet.Tables(0), strDatabaseType)
                     frmDevice.TopLevel = False
                     frmDevice.Dock = DockStyle.Fill
@@ -339,6 +346,7 @@ Public Class frmWizard
                 Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "COMPMST", strDatabaseType, 1)
                     objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                 End Using
+                If frmComapany IsNot Nothing Then frmComapany.Dispose()
                 frmComapany = New frm_Company("MODIFY", "", 1, objMasterDataSet.Tables(0), "", strDatabaseType)
                 frmComapany.TopLevel = False
                 frmComapany.Dock = DockStyle.Fill
@@ -355,6 +363,7 @@ Public Class frmWizard
                 Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "BRANCH", strDatabaseType, 1)
                     objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                 End Using
+                If frmBranch IsNot Nothing Then frmBranch.Dispose()
                 frmBranch = New frm_BranchMaster("MODIFY", "", 1, objMasterDataSet.Tables(0), "", strDatabaseType)
                 frmBranch.TopLevel = False
                 frmBranch.Dock = DockStyle.Fill
@@ -377,6 +386,7 @@ Public Class frmWizard
                 strText = "Department Master"
                 strCaption = "Name"
                 strColumnName = "DEPARTMENT"
+                If frmDepartment IsNot Nothing Then frmDepartment.Dispose()
                 frmDepartment = New frm_CommonMaster("MODIFY", strText, strCaption, strColumnName, 1, objMasterDataSet.Tables(0), "", strDatabaseType)
                 frmDepartment.TopLevel = False
                 frmDepartment.Dock = DockStyle.Fill
@@ -396,6 +406,7 @@ Public Class frmWizard
                 strText = "Designation Master"
                 strCaption = "Name"
                 strColumnName = "DESIGNATION"
+                If frmDesignation IsNot Nothing Then frmDesignation.Dispose()
                 frmDesignation = New frm_CommonMaster("MODIFY", strText, strCaption, strColumnName, 2, objMasterDataSet.Tables(0), "", strDatabaseType)
                 frmDesignation.TopLevel = False
                 frmDesignation.Dock = DockStyle.Fill
@@ -415,6 +426,7 @@ Public Class frmWizard
                 strText = "Grade Master"
                 strCaption = "Name"
                 strColumnName = "GRADE"
+                If frmGrade IsNot Nothing Then frmGrade.Dispose()
                 frmGrade = New frm_CommonMaster("MODIFY", strText, strCaption, strColumnName, 3, objMasterDataSet.Tables(0), "", strDatabaseType)
                 frmGrade.TopLevel = False
                 frmGrade.Dock = DockStyle.Fill
@@ -429,6 +441,7 @@ Public Class frmWizard
                 Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "SHIFTMASTER", strDatabaseType, 1)
                     objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                 End Using
+                If frmShift IsNot Nothing Then frmShift.Dispose()
                 frmShift = New frmShift_Master("MODIFY", objMasterDataSet.Tables(0), 1, strDatabaseType)
                 frmShift.TopLevel = False
                 frmShift.Dock = DockStyle.Fill
@@ -443,6 +456,7 @@ Public Class frmWizard
                 Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "SHIFTGROUP", strDatabaseType, 1)
                     objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                 End Using
+                If frmShiftGrp IsNot Nothing Then frmShiftGrp.Dispose()
                 frmShiftGrp = New frmGroup_Assignment("MODIFY", objMasterDataSet.Tables(0), 0, "Group Detail", strDatabaseType)
                 frmShiftGrp.TopLevel = False
                 frmShiftGrp.Dock = DockStyle.Fill
@@ -457,6 +471,7 @@ Public Class frmWizard
                 Using objMasterBL As New BCLWorkforce.BCLCommonMaster(G_ConString, "CATEGORY", strDatabaseType, 1)
                     objMasterDataSet = objMasterBL.GetMaster(0, strDatabaseType)
                 End Using
+                If frmEmpGroup IsNot Nothing Then frmEmpGroup.Dispose()
                 frmEmpGroup = New frm_CategoryMaster("MODIFY", "", 1, objMasterDataSet.Tables(0), "", strDatabaseType)
                 frmEmpGroup.TopLevel = False
                 frmEmpGroup.Dock = DockStyle.Fill
