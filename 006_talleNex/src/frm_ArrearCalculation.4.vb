@@ -260,9 +260,9 @@ Partial Public Class frm_ArrearCalculation
 #Region "Employee Grousp Search"
     Private Sub txt_SearchEmpGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            ' strFieldNm may have been set by another grid's CellEnter, so this search can run
-            ' against a column name taken from a different grid.
-            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            ' The search runs on the current column of this grid, not on strFieldNm, which another
+            ' grid's CellEnter may have set.
+            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -286,7 +286,7 @@ Partial Public Class frm_ArrearCalculation
     ''' </summary>
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchGrade.TextChanged, btn_ClearGrade.TextChanged
         Try
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -305,7 +305,7 @@ Partial Public Class frm_ArrearCalculation
                 End If
             End If
             ' Dt_EmpList is passed both as the source table and as the search table.
-            Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, strFieldNm, txt_Search, Dt_EmpList)
+            Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_EmpList)
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -330,8 +330,8 @@ Partial Public Class frm_ArrearCalculation
         Try
 
             If blnLoad = True Then Exit Sub
-            ' strFieldNm is shared by every grid's search. The grid whose cell was entered last
-            ' decides which column each search box matches against.
+            ' strFieldNm is shared by every grid's search; each search box matches against the
+            ' current column of its own grid.
             strFieldNm = dgv_EmpList.Columns(e.ColumnIndex).Name
             lbl_Search.Text = "Search " + dgv_EmpList.Columns(e.ColumnIndex).HeaderText
             ' Entering any cell updates intEmpID with the id of that cell's row.
