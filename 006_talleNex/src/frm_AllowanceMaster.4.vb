@@ -511,6 +511,7 @@ Partial Public Class frm_AllowanceMaster
             ' columns are then dropped, so only the remaining columns are sent for insert into
             ' mstformula_tra.
             Dt_Filter = Dt_Allowance.DefaultView.ToTable()
+            Dt_Allowance.DefaultView.RowFilter = String.Empty
             Dt_Filter.Columns.Remove("status")
             Dt_Filter.Columns.Remove("alw_name")
             Dt_Filter.AcceptChanges()
