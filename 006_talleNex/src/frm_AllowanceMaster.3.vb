@@ -122,7 +122,7 @@ Partial Public Class frm_AllowanceMaster
             ' In wizard mode the update skips both the confirmation prompt and the success
             ' message.
             If blnWizardOn OrElse MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
-                If UpdateAllowanceMaster() And AddFormulaMaster() Then
+                If UpdateAllowanceMaster() AndAlso AddFormulaMaster() Then
                     If blnWizardOn = False Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
