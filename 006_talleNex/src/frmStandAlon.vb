@@ -38,7 +38,9 @@ Public Class frmStandAlon
         Dim c As Control = CType(sender, Control)
         If c.Name = Me.Name Then
             Dim rc As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), rc)
+            Using bluePen As New Pen(Color.Blue)
+                e.Graphics.DrawRectangle(bluePen, rc)
+            End Using
         End If
         GC.Collect()
     End Sub
