@@ -33,4 +33,24 @@ Public Class ShiftMasterTests
         End Try
         Assert.Empty(errors)
     End Sub
+
+    ' Shift Setting > Shift Master > New: two breaks added, the first deleted, one more added. The
+    ' new break took the remaining break's number and name (BRK-2 twice).
+    <Fact>
+    Public Sub ShiftMasterNew_ABreakAddedAfterTheFirstIsDeletedGetsItsOwnName()
+        NewSession()
+        Using form As New frmShift_Master("NEW", New DataTable(), 0, "ACCESS")
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgvBreak")
+            Dim add As Button = Find(Of Button)(form, "btnAdd")
+            add.PerformClick()
+            add.PerformClick()
+            grid.CurrentCell = grid.Rows(0).Cells("name")
+            ProgramForms.Answering("MessageBoxForm", Sub(box) AnswerMessage(box), Sub() Find(Of Button)(form, "btnDelete").PerformClick())
+            add.PerformClick()
+            Dim names As String() = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("name").Value)).ToArray()
+            Assert.Equal({"BRK-2", "BRK-3"}, names)
+            form.Close()
+        End Using
+    End Sub
 End Class
