@@ -5,7 +5,7 @@ Public Class FrmCompOffEntry
     ''' <summary>
     ''' SendMessage and ReleaseCapture let the borderless form be dragged by its header.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Int32, ByVal lParam As Int32) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Int32, ByVal lParam As Int32) As Integer
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
     Public Const WM_NCLBUTTONDOWN As Integer = &HA1
     Public Const HT_CAPTION As Integer = &H2

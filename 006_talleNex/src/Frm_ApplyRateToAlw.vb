@@ -84,7 +84,7 @@ Partial Public Class Frm_ApplyRateToAlw
     ''' title bar was pressed and start a window move. This lets a borderless form be dragged by a
     ''' client-area control such as a header panel.
     ''' </summary>
-    Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Mouse capture must be released before the SendMessage call. Otherwise the control that
     ''' received the press keeps the mouse, and Windows does not begin the move loop.

@@ -62,7 +62,7 @@ Partial Public Class Frm_EmpTransfer
     ''' press as a press on the window's title bar.
     ''' </summary>
     Declare Function SendMessage Lib "user32.dll" _
-Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
     ''' <summary>
     ''' Win32 message number for a mouse-button press in a window's non-client area. The value must

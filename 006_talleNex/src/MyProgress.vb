@@ -7,7 +7,7 @@ Public Class MyProgress
     '<summary>
     ' Used for the SendMessage and ReleaseCapture functions.
     '</summary>
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
 
     '<summary>

@@ -33,7 +33,7 @@ Public Class frmDevAdmin
     Private intBindex, intIsCloud As Integer
 
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     ''' <summary>
     ''' Win32 message and hit-test codes used by lbl_Header_MouseDown.
     ''' </summary>

@@ -6,7 +6,7 @@ Imports System.Runtime.InteropServices
 
 
 Public Class frmERPMannual
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Const WM_NCLBUTTONDOWN As Integer = &HA1 'used to move the window
     Public Const HT_CAPTION As Integer = &H2
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean

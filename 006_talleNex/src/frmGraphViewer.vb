@@ -35,7 +35,7 @@ Public Class frmGraphViewer
     ''' A WM_NCLBUTTONDOWN with HT_CAPTION makes Windows treat a click on the header panel as a
     ''' click on a title bar, so the borderless form can be dragged.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
 
     Public Const WM_NCLBUTTONDOWN As Integer = &HA1

@@ -13,7 +13,7 @@ Public Class frmQueryLogin
     End Sub
 
 #Region "For Moving Form"
-    Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
+    Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
     Public Const WM_NCLBUTTONDOWN As Int32 = &HA1
     Public Const HT_CAPTION As Int32 = &H2

@@ -154,7 +154,7 @@ Partial Public Class frmReportScheduler
     ''' Win32 SendMessage. With the two constants below, it makes a mouse press on a control move
     ''' the whole window as if the title bar had been pressed.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Call ReleaseCapture before sending WM_NCLBUTTONDOWN. While the pressed control still holds
     ''' the mouse capture, it keeps getting the mouse messages and the window move does not start.

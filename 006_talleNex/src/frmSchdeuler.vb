@@ -34,7 +34,7 @@ Public Class frmSchdeuler
     ''' </summary>
     Public Const WM_NCLBUTTONDOWN = &HA1
     Public Const HT_CAPTION = &H2
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" _
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" _
     (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, _
     ByVal lParam As Integer) As Integer
 

@@ -9,7 +9,7 @@ Partial Public Class frm_ArrearCalculation
     ''' Win32 calls for moving the form from its header. Sending WM_NCLBUTTONDOWN with HT_CAPTION
     ''' makes Windows treat a mouse press as a press on the title bar and run its own move loop.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Capture must be released before that message is sent; while the pressed control still holds
     ''' the mouse capture, the caption press does not start a move.

@@ -24,7 +24,7 @@ Public Class frm_ArrearSetUp
 
 
     '============ MENU TITLE DRAG n DROP ======================================
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
     ''' <summary>
     ''' Sending a non-client button-down with HT_CAPTION makes Windows treat a drag on the header

@@ -59,7 +59,7 @@ Public Class frm_CategoryMaster
     'WM_NCLBUTTONDOWN the message recognized by Windows for mouse down event on the titlebar
     'HT_CAPTION the wParam to notify our intention.   
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" _
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" _
     (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As _
      Int32) As Int32
     ''' <summary>

@@ -7,7 +7,7 @@ Public Class frm_CoffEncash
     ''' SendMessage and ReleaseCapture let the borderless form be dragged by its header; see
     ''' lbl_Header_MouseDown.
     ''' </summary>
-    Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
+    Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
 
 

@@ -55,7 +55,7 @@ Public Class frm_EmpAttendanceDaily
     'For Draging of the Form without border
 
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
     ''' <summary>
     ''' WM_NCLBUTTONDOWN with HT_CAPTION makes Windows treat the press as one on a title bar.

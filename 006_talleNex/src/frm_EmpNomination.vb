@@ -49,7 +49,7 @@ Partial Public Class frm_EmpNomination
     ''' the system move loop started by the caption message does not take over the drag.
     ''' </summary>
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     ''' <summary>
     ''' Win32 message for a mouse button press in the non-client area. The value is fixed by the
     ''' Windows API.

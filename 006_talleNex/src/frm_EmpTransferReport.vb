@@ -18,7 +18,7 @@ Partial Public Class frm_EmpTransferReport
     ''' without a caption can be dragged. The Integer parameters carry those two constants and zero.
     ''' </summary>
     Public Declare Function SendMessage Lib "User32.dll" Alias _
-     "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, _
+     "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, _
      ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Call this before that SendMessage. The control that got MouseDown holds the mouse capture,

@@ -114,7 +114,7 @@ Partial Public Class frm_GratuityCalculation
     ''' wParam and lParam are declared as 32-bit Integer, so only values that fit in 32 bits can be
     ''' passed through this declaration.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' ReleaseCapture has to come before the WM_NCLBUTTONDOWN message; while a control still holds
     ''' the mouse capture, it keeps getting the mouse input instead of the window frame.

@@ -7,7 +7,7 @@ Public Class frm_HolidayMaster
     Dim Dt_SelectedMaster As New DataTable
     Private strQuery As String
     Private strDatabaseType As String
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Int32, ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
 
     Public Const WM_NCLBUTTONDOWN As Int32 = &HA1

@@ -93,7 +93,7 @@ Partial Public Class frm_LeaveGroup
     ''' because every parameter is numeric. What SendMessage returns depends on the message that is
     ''' sent.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, _
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, _
                                                           ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' The control under the cursor holds mouse capture from its own mouse-down. Capture has to be

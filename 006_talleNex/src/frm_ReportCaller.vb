@@ -112,7 +112,7 @@ Partial Public Class frm_ReportCaller
     ''' area. Capture has to be released first, because a control that still holds the mouse keeps
     ''' receiving the input and the move loop does not start.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, _
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, _
                  ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean

@@ -142,7 +142,7 @@ Partial Public Class frm_ReportCallerGraph
     ''' lParam and the return are Integer, not IntPtr, so only 32-bit values pass through unchanged.
     ''' hWnd is IntPtr and so holds a full window handle.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Mouse capture has to be released before the synthetic caption message is sent. Otherwise the
     ''' control still holding capture keeps receiving the mouse input.

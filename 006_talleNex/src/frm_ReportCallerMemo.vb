@@ -146,6 +146,6 @@ Partial Public Class frm_ReportCallerMemo
     ''' All parameters are marshalled as 32-bit integers, which is enough for these two constants;
     ''' wider lParam values would need a different declaration.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
 End Class

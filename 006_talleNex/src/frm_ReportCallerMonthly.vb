@@ -22,7 +22,7 @@ Partial Public Class frm_ReportCallerMonthly
     ''' on the title bar, so the system itself moves the window. wParam and lParam are declared as
     ''' Integer, so only 32-bit values can pass through this signature.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Call this before SendMessage in a drag. While a control still holds mouse capture, Windows
     ''' keeps sending mouse input to it and the caption drag does not start.

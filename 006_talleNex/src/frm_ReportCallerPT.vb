@@ -116,7 +116,7 @@ Partial Public Class frm_ReportCallerPT
     ''' mouse keeps the capture and goes on receiving the mouse messages.
     ''' </summary>
     Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
-    Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' Sending WM_NCLBUTTONDOWN with HT_CAPTION makes Windows treat a press on a panel as a press
     ''' on the title bar. Windows then moves the form with the mouse until the button is released.

@@ -134,7 +134,7 @@ Partial Public Class frm_ReportCallerPf
     ''' Declare maps this to the user32 SendMessage function. The call returns only after the drag
     ''' loop ends, so code after it runs once the mouse is released.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" _
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" _
     (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, _
     ByVal lParam As Integer) As Integer
 

@@ -88,7 +88,7 @@ Partial Public Class frm_ReportCaller_Daily
     ''' The Declare has no Ansi or Unicode modifier, so it uses Ansi and binds SendMessageA. Every
     ''' argument here is an integer or handle, so the character set does not affect this call.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' ReleaseCapture has to run before SendMessage. Otherwise the control that holds mouse capture
     ''' keeps receiving the mouse and the caption press has no effect.

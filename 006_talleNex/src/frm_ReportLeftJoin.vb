@@ -107,7 +107,7 @@ Partial Public Class frm_ReportLeftJoin
     ''' Sending WM_NCLBUTTONDOWN with HT_CAPTION makes Windows treat a mouse press as a press on the
     ''' title bar, so the form follows the mouse as if dragged by its caption.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' The control under the mouse holds mouse capture after a press, so capture has to be released
     ''' before the caption message is sent, or the drag does not start.

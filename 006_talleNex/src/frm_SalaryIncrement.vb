@@ -64,7 +64,7 @@ Partial Public Class frm_SalaryIncrement
     ''' The return value depends on the message sent. For the caption-drag message it carries no
     ''' useful result and need not be checked.
     ''' </summary>
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     ''' <summary>
     ''' A mouse press on a control captures the mouse to that control. Capture has to be released
     ''' before the caption message is sent, or the control keeps the mouse input and the window does

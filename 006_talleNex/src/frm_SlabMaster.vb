@@ -54,7 +54,7 @@ Public Class frm_SlabMaster
 
 #Region "Bordersession-Resizesession"
     Public Declare Function SendMessage Lib "user32.dll" Alias _
-"SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Int32, _
+"SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Int32, _
 ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias _
 "ReleaseCapture" () As Boolean

@@ -9,7 +9,7 @@ Public Class frm_TemplateConfiq
     Dim DtSelectedRecord, Dt_TempType, Dt_Process, Dt_tag, Dt_Mformat, Dt_sample As DataTable, _frmHeadder As String
     Dim intTemplateID, ColIndex, RowIndex, RowStartIndex, intSmtpPort As Integer
 
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Declare Function ReleaseCapture Lib "user32.dll" () As Boolean
     Public Const EM_LINEINDEX As Integer = &HBB
     Public Const WM_NCLBUTTONDOWN As Integer = &HA1

@@ -43,7 +43,7 @@ Partial Public Class frm_logReport
     ''' be released first, or the control that took the click keeps the mouse and no move begins.
     ''' </summary>
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
     ''' <summary>
     ''' These are the Win32 message and hit-test codes, so they must not be renumbered.

@@ -29,7 +29,7 @@ Public Class frmuseremployee
     Dim Dt_Comapny As New DataTable
     Dim Dt_EmpGroup As New DataTable
 
-    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessage" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
+    Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
     ''' <summary>
     ''' Sending WM_NCLBUTTONDOWN with HT_CAPTION makes Windows treat a press on the header panel as
