@@ -212,7 +212,7 @@ Public Class frmFTPMannual
     End Sub
 
     Private Sub Invalidate(sender As System.Object, e As System.EventArgs)
-        Me.Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
     ''' <summary>

@@ -417,7 +417,7 @@ Public Class frmImportTxtNew
     End Sub
 
     Private Sub Invalidate(ByVal sender As Object, ByVal e As System.EventArgs)
-        Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
 
     Public Const WM_NCLBUTTONDOWN As Integer = &HA1

@@ -247,7 +247,7 @@ Public Class frm_Adjustment
         GC.Collect()
     End Sub
     Private Sub Invalidate(ByVal sender As Object, ByVal e As EventArgs)
-        Me.Invalidate(sender, e)
+        MyBase.Invalidate()
     End Sub
     Public Declare Function ReleaseCapture Lib "user32.dll" Alias "ReleaseCapture" () As Boolean
     Public Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
