@@ -137,7 +137,7 @@ Public Class frmERPMannual
         Dim p As Control = sender
         If p.Name = Me.Name Then
             Dim g As Graphics = e.Graphics
-            Dim myPen As New Pen(Color.Blue)
+            Dim myPen As Pen = Pens.Blue
             ' The rectangle uses Width - 1 and Height - 1 so the right and bottom edges fall
             ' inside the form.
             g.DrawRectangle(myPen, New Rectangle(0, 0, Width - 1, Height - 1))

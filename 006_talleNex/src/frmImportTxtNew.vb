@@ -410,7 +410,7 @@ Public Class frmImportTxtNew
         Dim ctrl_para As Control = CType(sender, Control)
 
         If ctrl_para.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
 
         GC.Collect()

@@ -851,7 +851,7 @@ Public Class frmLevEncashEntry
         Dim ctrl As Control = DirectCast(sender, Control)
         ' Draws the blue border only for the form itself.
         If ctrl.Name = Me.Name Then
-            e.Graphics.DrawRectangle(New Pen(Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         GC.Collect()
     End Sub

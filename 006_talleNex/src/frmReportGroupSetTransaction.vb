@@ -201,7 +201,7 @@ Public Class frmReportGroupSetTransaction
         Dim form As System.Windows.Forms.Control = DirectCast(sender, System.Windows.Forms.Control)
         If form.Name = Me.Name Then
             Dim g As Graphics = e.Graphics
-            Dim pen As New Pen(Color.Blue)
+            Dim pen As Pen = Pens.Blue
             Dim rect As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
             g.DrawRectangle(pen, rect)
         End If

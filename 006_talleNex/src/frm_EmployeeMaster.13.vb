@@ -491,7 +491,7 @@ Partial Public Class frm_EmployeeMaster
         ' Draws only when the form itself is painting, not its child controls.
         If Ctrl.Name = Me.Name Then
             Dim Pa As Graphics = e.Graphics
-            Dim Pp As New Pen(Color.Blue)
+            Dim Pp As Pen = Pens.Blue
             ' DrawRectangle covers width + 1 by height + 1 pixels, so one is subtracted to keep
             ' the right and bottom edges visible. A 400×300 form gets corners at (0,0) and
             ' (399,299).

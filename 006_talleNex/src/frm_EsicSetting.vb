@@ -24,7 +24,7 @@ Public Class frm_EsicSetting
         Dim aControl As Control = CType(sender, Control)
         If aControl.Name = Me.Name Then
             Dim g As Graphics = e.Graphics
-            Dim myPen As Pen = New Pen(Drawing.Color.Blue) 'border color
+            Dim myPen As Pen = Pens.Blue 'border color
             Dim r As Rectangle = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
             g.DrawRectangle(myPen, r)
         End If

@@ -83,7 +83,7 @@ Partial Public Class frm_FinYear
         tempControl = CType(sender, Control)
         If tempControl.Name = Me.Name Then
             Dim g As Graphics = e.Graphics
-            Dim p As Pen = New Pen(Drawing.Color.Blue)
+            Dim p As Pen = Pens.Blue
             ' The rectangle is one pixel smaller than the form because DrawRectangle draws width+1
             ' pixels. At 570x260 the edges fall on x=569 and y=259.
             Dim r As Rectangle = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)

@@ -340,7 +340,7 @@ Partial Public Class frm_GratuityCalculation
         Dim c As Control = CType(sender, Control)
         If c.Name = Me.Name Then
             Dim g As Graphics = e.Graphics
-            Dim p As New Pen(System.Drawing.Color.Blue)
+            Dim p As Pen = Pens.Blue
             ' One is subtracted because DrawRectangle covers width+1 and height+1 pixels. For an
             ' 800 x 600 form the border runs from 0,0 to 799,599.
             Dim r As New System.Drawing.Rectangle(0, 0, Me.Width - 1, _

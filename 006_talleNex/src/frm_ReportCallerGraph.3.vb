@@ -42,7 +42,7 @@ Partial Public Class frm_ReportCallerGraph
         If ctl.Name = Me.Name Then
             Dim rect As Rectangle
             Dim grph As Graphics = e.Graphics
-            Dim thick_pen As New Pen(Color.Blue)
+            Dim thick_pen As Pen = Pens.Blue
             ' Width - 1 and Height - 1 because DrawRectangle covers width + 1 pixels; on a 400 x
             ' 300 form the edges land on pixels 0 and 399, inside the form.
             rect = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)

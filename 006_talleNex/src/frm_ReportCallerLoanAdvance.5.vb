@@ -366,7 +366,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
         If ctrl.Name = Me.Name Then
             Dim grfx As Graphics = e.Graphics
-            Dim pen As New Pen(Color.Blue)
+            Dim pen As Pen = Pens.Blue
             Dim rectBorder As Rectangle
 
             'Create Rectangle surrounding the control

@@ -76,7 +76,7 @@ Partial Public Class frm_ReportCallerMemo
         ' The handler draws only when the sender is the form itself, not a child control.
         If objScreen.Name = Me.Name Then
             Dim objGraphic As Graphics = e.Graphics 'Graphic Class
-            Dim objBorder As New Pen(Color.Blue) 'Border Pen
+            Dim objBorder As Pen = Pens.Blue 'Border Pen
             ' Width and height are reduced by one so the right and bottom edges of the border fall
             ' inside the form.
             Dim objRectangle As New Rectangle(0, 0, Me.Width - 1, Me.Height - 1) 'Screen Size(Full Screen)

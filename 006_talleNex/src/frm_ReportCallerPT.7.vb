@@ -57,7 +57,7 @@ Partial Public Class frm_ReportCallerPT
         ' draws the border.
         If ctl.Name = Me.Name Then
             Dim gr As Graphics = e.Graphics
-            Dim bluePen As New Pen(Color.Blue)
+            Dim bluePen As Pen = Pens.Blue
             ' DrawRectangle draws one pixel past its width and height, so the size is reduced by
             ' one to keep the right and bottom edges visible. For example, a 400 x 300 form gets a
             ' border from (0,0) to (399,299).

@@ -93,7 +93,7 @@ Public Class frm_UserPemission
         ' Only the form's own paint draws the border; the name check skips any other sender.
         If objControl.Name = Me.Name Then
             Dim aGraphics As Graphics = e.Graphics
-            Dim aPen As New Pen(Color.Blue)
+            Dim aPen As Pen = Pens.Blue
             ' DrawRectangle covers width+1 by height+1 pixels, so Width-1 and Height-1 keep the
             ' right and bottom edges inside the form. Example: a form 811 wide gives a border from
             ' x=0 to x=810.

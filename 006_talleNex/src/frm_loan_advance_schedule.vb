@@ -495,7 +495,7 @@ Public Class frm_loan_advance_schedule
         Dim ctrl As Control = CType(sender, Control)
         If ctrl.Name = Me.Name Then
             Dim Graph As Graphics = e.Graphics
-            Dim RectColor As Pen = New Pen(Color.Blue)
+            Dim RectColor As Pen = Pens.Blue
             Dim Rectbounds As Rectangle = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
             Graph.DrawRectangle(RectColor, Rectbounds)
         End If

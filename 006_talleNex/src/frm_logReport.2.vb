@@ -6,7 +6,7 @@ Partial Public Class frm_logReport
         Dim HostControl As Control = DirectCast(sender, Control)
         If HostControl.Name = Me.Name Then
             Dim g As Graphics = e.Graphics
-            Dim p As Pen = New Pen(Color.Blue)
+            Dim p As Pen = Pens.Blue
             ' A one-pixel rectangle covers Width+1 by Height+1 pixels, so subtracting 1 keeps the
             ' right and bottom edges on the form.
             Dim r As Rectangle = New Rectangle(0, 0, Me.Width - 1, Me.Height - 1)
