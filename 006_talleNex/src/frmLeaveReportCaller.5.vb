@@ -150,16 +150,16 @@ Partial Public Class frmLeaveReportCaller
                 Case "SQL"
                     ' In a DataView row filter, # encloses a date literal. The date is written
                     ' month first.
-                    strJoin = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strJoin = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strJoin = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strJoin = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strJoin = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strJoin = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' strEmp holds the joining-date condition first. The lines below overwrite strEmp, and
             ' they read this value to append it at the end, so this line must run before them.
-            strEmp = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strEmp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
             If intBranchID > 0 Then
                 ' Mid with length minus one removes the trailing comma, so "2,5," becomes "2,5".
                 ' This branch adds the branch_id condition only when a known branch was chosen.

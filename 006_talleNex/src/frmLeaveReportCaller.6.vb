@@ -104,16 +104,16 @@ Partial Public Class frmLeaveReportCaller
                     Case "SQL"
                         ' A left_date of 1 Jan 1900 marks someone still employed, so this keeps
                         ' current staff and those who left on or after the From date.
-                        StartDtStr = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        StartDtStr = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     Case "ACCESS"
-                        StartDtStr = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        StartDtStr = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     Case "ORACLE"
-                        StartDtStr = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        StartDtStr = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 End Select
                 ' Paired with the left_date test, this keeps anyone whose employment overlaps the
                 ' From–Till range. The MM/dd/yyyy format inside # is the literal form a DataView
                 ' filter expects, whatever the user's culture.
-                EndDateStr = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+                EndDateStr = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
                 ' A branch ID of 0 means all branches, so only a positive ID adds the branch
                 ' condition.
                 If intBranchID > 0 Then

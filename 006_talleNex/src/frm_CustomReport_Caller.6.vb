@@ -110,18 +110,18 @@ Partial Public Class frm_CustomReport_Caller
             ' call below raises into the Catch and the previous filter stays in place.
             Select Case strDatabaseType.ToUpper
                 Case "SQL"
-                    stremp = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    stremp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    stremp = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    stremp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    stremp = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    stremp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' DataView filters read #...# date literals as month/day/year, hence the MM/dd/yyyy
             ' format. Together with stremp, this keeps rows that joined by the end date and left
             ' on or after the start date. Rows whose left_date is 1 Jan 1900 pass whatever the
             ' start date.
-            strtill = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strtill = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
             If Me.intBranchID > 0 Then
                 ' Mid(s, 1, Length - 1) drops the trailing comma, so "3,7," becomes "3,7".
                 strfilter = "comp_id in (" & Mid(strCompID.ToString, 1, strCompID.Length - 1) & ") and " & _
@@ -246,14 +246,14 @@ Partial Public Class frm_CustomReport_Caller
 
             Select Case strDatabaseType.ToUpper
                 Case "SQL"
-                    stremp = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    stremp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    stremp = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    stremp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    stremp = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    stremp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
-            strtill = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strtill = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
             If intBranchID > 0 Then
                 strfilter = "comp_id in (" & Mid(strCompID.ToString, 1, strCompID.Length - 1) & ") and " & _
                          "branch_id =" & intBranchID.ToString & " and " & _

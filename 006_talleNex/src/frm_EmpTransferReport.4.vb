@@ -162,15 +162,15 @@ Partial Public Class frm_EmpTransferReport
             ' that date differs per database type.
             Select Case strDbType.ToUpper
                 Case "SQL"
-                    strDate1 = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strDate1 = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strDate1 = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strDate1 = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strDate1 = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strDate1 = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' Only employees who joined on or before the Till date are kept.
-            strDate2 = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strDate2 = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             ' These report types filter by the date range. Every other type filters by the working
             ' status chosen in ddl_Status.

@@ -150,12 +150,12 @@ Partial Public Class frm_EsicReportCaller
             ' fall on or after the From date.
             Select Case strDbType.ToUpper
                 Case "SQL"
-                    strDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
-                    strDateCHK = String.Format("(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strDateCHK = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strDate = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value) ''String variable created for emp left date filter
+                    strDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value) ''String variable created for emp left date filter
                 Case "ORACLE"
-                    strDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
             ' This starts from the first day of the Till month, for example 17 March gives 1
             ' March. Custom_Date then derives the join-date cutoff from it.
@@ -163,7 +163,7 @@ Partial Public Class frm_EsicReportCaller
             dt_Endval = Custom_Date(strDate1, "M", "F")
 
             ' Only employees who joined on or before the cutoff are listed.
-            strSelect_SalEmp = String.Format("join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
+            strSelect_SalEmp = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
 
             ' A branch id above 0 adds the branch_id condition; otherwise only company and the
             ' other lists restrict.

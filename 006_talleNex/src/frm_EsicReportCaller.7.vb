@@ -124,20 +124,20 @@ Partial Public Class frm_EsicReportCaller
             ' or after the From date.
             Select Case strDbType.ToUpper
                 Case "SQL"
-                    strLeft = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeft = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     ' Insurance validity follows the same rule: it is either unset or still valid
                     ' on the From date.
-                    strValidity = String.Format("(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strValidity = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strLeft = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeft = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strLeft = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeft = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
             ' The join cutoff is derived from the first day of the Till month by Custom_Date. Only
             ' employees who joined on or before dt_Endval are kept.
             strDate = New Date(dtp_Till.Value.Year, dtp_Till.Value.Month, 1)
             dt_Endval = Custom_Date(strDate, "M", "F")
-            Dim strJoinDate As String = String.Format("join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
+            Dim strJoinDate As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
             ' The branch condition is added only when a branch name matched. Otherwise employees
             ' from every branch pass.
             If intBranchID > 0 Then

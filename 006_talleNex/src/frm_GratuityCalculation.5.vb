@@ -357,9 +357,9 @@ Partial Public Class frm_GratuityCalculation
             ' Row filter date literals go between # signs in month/day/year order, whatever the
             ' machine culture is. Only the date part of the picker is written, so its time of day
             ' plays no part.
-            strLastDate = String.Format("(left_date> '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_Paid_Month.Value)
+            strLastDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date> '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_Paid_Month.Value)
             ' This keeps an employee who joined on any day up to and including the chosen date.
-            strDOJ = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Paid_Month.Value) '// Which is Showing only that employees who v joining befor of from date
+            strDOJ = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Paid_Month.Value) '// Which is Showing only that employees who v joining befor of from date
             ' Each Mid call drops the trailing comma, e.g. "3,7," becomes "3,7". The clauses are
             ' joined with "and", so an employee must match a checked entry in every grid plus both
             ' date conditions.

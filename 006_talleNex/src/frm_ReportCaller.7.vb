@@ -155,17 +155,17 @@ Partial Public Class frm_ReportCaller
                 Case "SQL"
                     ' DataView expressions read #...# literals in month/day/year order, hence the
                     ' fixed MM/dd/yyyy format whatever the machine culture.
-                    leftdate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    leftdate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    leftdate = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    leftdate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    leftdate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    leftdate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
             Dim joindate As String
             ' Together with leftdate, this keeps anyone employed at some point in the range. For
             ' From 1 March and Till 31 March, someone who joined on 15 March passes, and someone
             ' who left on 10 March fails.
-            joindate = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            joindate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
             Dim strFilter As String
             If intBranchID > 0 Then
                 ' Mid(..., 1, Length - 1) drops the trailing comma, so "3,7," becomes "3,7". The

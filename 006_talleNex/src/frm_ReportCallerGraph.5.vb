@@ -361,15 +361,15 @@ Partial Public Class frm_ReportCallerGraph
                 Case "SQL"
                     ' Rows are kept if left_date equals 01-01-1900 or falls on or after the From
                     ' date.
-                    strLFDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLFDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strLFDate = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLFDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strLFDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLFDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
             ' Only rows with a join date on or before the Till date are kept, so the count covers
             ' people employed at some point in the period.
-            Dim strJNDate As String = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            Dim strJNDate As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
 
             Dim strFilter As String

@@ -135,15 +135,15 @@ Partial Public Class frm_ReportCallerGraph
             Select Case strDbType.ToUpper
                 ' RowFilter reads #...# date literals in month/day/year order regardless of the
                 ' machine's culture, so the MM/dd/yyyy format must stay.
-                Case "SQL" : leftdateFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
-                Case "ACCESS" : leftdateFilter = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
-                Case "ORACLE" : leftdateFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                Case "SQL" : leftdateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                Case "ACCESS" : leftdateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                Case "ORACLE" : leftdateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' Together with leftdateFilter, this keeps staff who joined on or before the Till date
             ' and either never left or left on or after the From date. For example, with From 1
             ' Mar and Till 31 Mar, someone who joined 15 Mar or left 2 Mar is kept.
-            dateFilter = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            dateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             ' Branch is filtered only when the combo text matched a row in Dt_Branch.
             If intBranchID > 0 Then

@@ -260,15 +260,15 @@ Partial Public Class frm_ReportCallerLoanAdvance
                 Case "SQL"
                     ' A left_date of 1 Jan 1900 counts as still employed. Otherwise the employee
                     ' must leave on or after From.
-                    str_LeftDateSatCriteria = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    str_LeftDateSatCriteria = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    str_LeftDateSatCriteria = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    str_LeftDateSatCriteria = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    str_LeftDateSatCriteria = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    str_LeftDateSatCriteria = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             'For joining criteria
-            str_JoinDateSatCriteria = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            str_JoinDateSatCriteria = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             If intBranchID > 0 Then
                 ' Mid drops the trailing comma, so "3,7," becomes "3,7". A positive branch ID

@@ -286,13 +286,13 @@ Partial Public Class frm_ReportCallerMemo
                     ' An employee passes if left_date holds the 1900-01-01 value, or if they left
                     ' on or after the From date. Together with join_date on or before the Till
                     ' date, this keeps anyone employed at some point in the range.
-                    StrLeftDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    StrLeftDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case Is = "ACCESS"
-                    StrLeftDate = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    StrLeftDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case Is = "ORACLE"
-                    StrLeftDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    StrLeftDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
-            strDateFilter = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
             ' A branch id of 0 means any branch, so the only difference between the two filters is
             ' the branch_id term.
             If intBranchID > 0 Then

@@ -152,14 +152,14 @@ Partial Public Class frm_ReportCallerMemo
                 Case "SQL"
                     ' DataView expressions read #...# literals as month/day/year, so the format is
                     ' fixed to MM/dd/yyyy rather than following the user's culture.
-                    Date_Filter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    Date_Filter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    Date_Filter = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    Date_Filter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    Date_Filter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    Date_Filter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
-            Join_Filter = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            Join_Filter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             ' The branch clause is added only when the combo text matched a branch. Otherwise rows
             ' from every branch loaded into Dt_EmpList can pass.

@@ -162,11 +162,11 @@ Partial Public Class frm_ReportCallerMonthly
                     ' have left on or after the start date. The date is written as MM/dd/yyyy
                     ' inside # marks, the form the row filter reads whatever the machine's culture
                     ' is.
-                    strActiveFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strActiveFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"   'Access
-                    strActiveFilter = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strActiveFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"  'Oracle
-                    strActiveFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strActiveFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
 
@@ -174,7 +174,7 @@ Partial Public Class frm_ReportCallerMonthly
             ' The time part is dropped, so someone who joined on the end date itself is kept. For
             ' example, with an end date of 31 Mar, a join date of 31 Mar passes and 1 Apr does
             ' not.
-            strTill = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strTill = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
 
             ' intBranchID is 0 when the branch box text matches no branch name. In that case the

@@ -115,13 +115,13 @@ Partial Public Class frm_ReportCallerPT
             Select Case strDbType.ToUpper
                 ' DataView filters read #...# as dates in month/day/year order. Rows whose
                 ' left_date equals 1900-01-01 pass whatever from date is chosen.
-                Case "SQL" : strFromDateConstraint = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
-                Case "ACCESS" : strFromDateConstraint = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
-                Case "ORACLE" : strFromDateConstraint = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                Case "SQL" : strFromDateConstraint = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                Case "ACCESS" : strFromDateConstraint = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                Case "ORACLE" : strFromDateConstraint = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
             ' The format keeps only the date part of the till picker, so the bound is midnight of
             ' that day.
-            strTillDateConstraint = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strTillDateConstraint = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
             ' The branch condition is added only when the branch name was found with an id above
             ' 0. Otherwise employees of every branch are kept.
             If intBranchID > 0 Then

@@ -159,15 +159,15 @@ NextPayGrp:
                         ' Rows whose left_date equals 1 Jan 1900 are kept whatever the From date
                         ' is. Other rows are kept only if they left on or after the From date.
                         ' DataView filters need dates in # delimiters, written month first.
-                        strCondition = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        strCondition = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     Case "ACCESS"
-                        strCondition = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        strCondition = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     Case "ORACLE"
-                        strCondition = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        strCondition = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 End Select
                 ' Only the date part of Till is written, so the comparison is against midnight at
                 ' the start of that day.
-                Dim strjoindate As String = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+                Dim strjoindate As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
 
                 Dim strFilter As String

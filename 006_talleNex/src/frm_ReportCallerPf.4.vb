@@ -266,15 +266,15 @@ Partial Public Class frm_ReportCallerPf
                 Case "SQL"
                     ' A left_date or PfValidity equal to 1 January 1900 is treated as having no
                     ' end. Such rows pass, as do rows whose date is on or after the From date.
-                    blnDateFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
-                    blnDateFilterPfValidity = String.Format("(PfValidity= '01-01-1900 00:00:00' or PfValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    blnDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    blnDateFilterPfValidity = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(PfValidity= '01-01-1900 00:00:00' or PfValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
 
                 ' Only the SQL branch sets the PF validity clause. The Access branch writes its
                 ' 1900 value as a # date literal instead of a quoted string.
                 Case "ACCESS"
-                    blnDateFilter = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    blnDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    blnDateFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    blnDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
 
             End Select
 
@@ -283,7 +283,7 @@ Partial Public Class frm_ReportCallerPf
             ' picker.
             Dim d_Endval As New Date(dtp_Till.Value.Year, dtp_Till.Value.Month, 1)
             dt_Endval = Custom_Date(d_Endval, "M", "F")
-            Dim dt_Datefilter As String = String.Format("join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
+            Dim dt_Datefilter As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
             ' A branch id of 0 means the combo text matched no row in dt_Branch. In that case the
             ' branch clause is left out, so every branch is listed.
             If intBranchID > 0 Then

@@ -150,14 +150,14 @@ Partial Public Class frm_ReportCallerPf
                         ' The filter keeps rows whose left_date is exactly 1900-01-01, plus rows
                         ' leaving on or after dtp_From. The #MM/dd/yyyy# form is the date literal
                         ' that DataView expressions accept.
-                        Filter_year = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
-                        FIlter_parameters = String.Format("(PfValidity= '01-01-1900 00:00:00' or PfValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        Filter_year = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        FIlter_parameters = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(PfValidity= '01-01-1900 00:00:00' or PfValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
 
                     Case "ACCESS"
-                        Filter_year = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        Filter_year = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
 
                     Case "ORACLE"
-                        Filter_year = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        Filter_year = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 End Select
 
                 ' The day is always moved to the 1st of dtp_Till's month before Custom_Date runs.
@@ -165,7 +165,7 @@ Partial Public Class frm_ReportCallerPf
                 ' must then be on or before the value that comes back.
                 dtEnd = New DateTime(dtp_Till.Value.Year, dtp_Till.Value.Month, 1)
                 dt_Endval = Custom_Date(dtEnd, "M", "F")
-                Dim filterdate As String = String.Format("join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
+                Dim filterdate As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dt_Endval)
 
                 ' Only a real branch id adds "branch_id =". Otherwise every branch is included.
                 If intBranchID > 0 Then

@@ -153,15 +153,15 @@ Partial Public Class frm_ReportCaller_Daily
                     ' Keeps rows whose left_date is the 01-01-1900 value or falls on or after the
                     ' From date. Dates go inside # in MM/dd/yyyy form, so 5 March 2024 becomes
                     ' #03/05/2024#.
-                    strLeftDateFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strLeftDateFilter = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strLeftDateFilter = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' Keeps only rows whose join_date is on or before the Till date.
-            strJoinDateFilter = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strJoinDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
 
             '---------- Company,Deparment,Designation,Grade,ShiftGroup,ShiftID,CategoryID,Paygroup,Left Date Filteration

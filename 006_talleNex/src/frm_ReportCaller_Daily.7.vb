@@ -156,16 +156,16 @@ Partial Public Class frm_ReportCaller_Daily
             ' call while building the filter throws and the error is shown.
             Select Case strDbType.ToUpper
                 Case "SQL"
-                    strLeftDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strLeftDate = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strLeftDate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' Together with the left_date test, this keeps staff who joined by the Till date and
             ' had not left before the From date.
-            strJoinDate = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strJoinDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             ' The branch condition is added only when a branch matched. A 0 lets every branch
             ' through.

@@ -230,17 +230,17 @@ Partial Public Class frm_ReportLeftJoin
             ' the Catch reports.
             Select Case strDbType.ToUpper
                 Case "SQL"
-                    strFromCondition = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strFromCondition = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strFromCondition = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strFromCondition = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strFromCondition = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strFromCondition = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' Together with the From condition, this keeps anyone employed at any point in the
             ' range. For example, with a range of 04/01 to 04/30, someone who joined 03/15 and
             ' left 04/10 is included.
-            strToCondition = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strToCondition = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             If intBranchID > 0 Then
                 ' Mid(s, 1, Length - 1) drops the trailing comma. For example, "3,7," becomes

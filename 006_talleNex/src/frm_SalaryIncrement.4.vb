@@ -156,10 +156,10 @@ Partial Public Class frm_SalaryIncrement
             ' Keeps rows whose left_date equals the fixed 1900 value, or is on or after the
             ' application-month date. The #MM/dd/yyyy# form is the date literal that
             ' DataView.RowFilter parses. 5 March 2024 becomes #03/05/2024#.
-            lefteestr = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_Appl_Month.Value)
+            lefteestr = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_Appl_Month.Value)
             ' Keeps only employees who joined on or before the paid-month date. This uses the same
             ' literal format as the left_date test.
-            dterestr = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Paid_Month.Value)
+            dterestr = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Paid_Month.Value)
 
             ' Mid(s, 1, Length - 1) drops the last trailing comma, so "3,7," becomes "3,7" and
             ' "0," becomes "0". Every builder is non-empty at this point, so Length - 1 is never

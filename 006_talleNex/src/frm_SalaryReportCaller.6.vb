@@ -142,16 +142,16 @@ Partial Public Class frm_SalaryReportCaller
                         ' A left_date of exactly 01-01-1900 is kept whatever the From date is, so
                         ' that value stands for staff who have not left. Anyone else must have
                         ' left on or after the From date.
-                        StrLefDt = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        StrLefDt = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     End If
                 Case "ACCESS"
-                    StrLefDt = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    StrLefDt = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    StrLefDt = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    StrLefDt = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' The Till date is inclusive: staff who joined on that day are kept.
-            Dim StrJoin As String = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            Dim StrJoin As String = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
             ' A branch ID of 0 means the branch name was not found, and the branch condition is
             ' then left out entirely.
             If intBranchID > 0 Then

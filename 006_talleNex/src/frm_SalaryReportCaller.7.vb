@@ -153,18 +153,18 @@ Partial Public Class frm_SalaryReportCaller
                     Else
                         ' Otherwise an employee is kept if still employed or if they left on or
                         ' after the From date.
-                        strLeftdate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        strLeftdate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     End If
                 Case "ACCESS"
-                    strLeftdate = String.Format("(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftdate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strLeftdate = String.Format("(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strLeftdate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             Dim strTill As String
             ' Only employees who joined on or before the Till date are kept. Together with the
             ' leaving-date test this selects people employed at some point in the range.
-            strTill = String.Format("join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
+            strTill = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             ' The two filters differ only in the branch_id test.
             If intBranchID > 0 Then
