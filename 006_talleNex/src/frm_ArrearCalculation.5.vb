@@ -116,7 +116,7 @@ Partial Public Class frm_ArrearCalculation
         End Try
     End Sub
 
-    Private Sub dgv_EmpGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_EmpGrp.ColumnWidthChanged
+    Private Sub dgv_EmpGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_EmpGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then Exit Sub
             If TypeOf dgv_EmpGrp.CurrentCell Is DataGridViewCheckBoxCell Then
@@ -140,7 +140,7 @@ Partial Public Class frm_ArrearCalculation
         End Try
     End Sub
 
-    Private Sub dgv_PayGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged
+    Private Sub dgv_PayGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_PayGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then Exit Sub
             If TypeOf dgv_PayGrp.CurrentCell Is DataGridViewCheckBoxCell Then
@@ -164,7 +164,7 @@ Partial Public Class frm_ArrearCalculation
         End Try
     End Sub
 
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then Exit Sub
             If TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell Then

@@ -107,10 +107,9 @@ Partial Public Class frm_CustomReport_Caller
     End Sub
 
     ''' <summary>
-    ''' Resizing any Grade column also commits and refilters whenever the current cell is a check
-    ''' box.
+    ''' A tick in the Grade grid is committed at once and the list refiltered.
     ''' </summary>
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell Then

@@ -316,10 +316,9 @@ Partial Public Class frm_EmpTransferReport
 
 
     ''' <summary>
-    ''' When a column width changes while a checkbox cell is current, this commits any pending edit
-    ''' and refilters, the same as a tick change.
+    ''' A tick is committed at once and the list refiltered.
     ''' </summary>
-    Private Sub dgv_EmpGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_EmpGrp.ColumnWidthChanged
+    Private Sub dgv_EmpGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_EmpGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf (dgv_EmpGrp.CurrentCell) Is DataGridViewCheckBoxCell Then
@@ -344,10 +343,9 @@ Partial Public Class frm_EmpTransferReport
     End Sub
 
     ''' <summary>
-    ''' When a column width changes while a checkbox cell is current, this commits any pending edit
-    ''' and refilters, the same as a tick change.
+    ''' A tick is committed at once and the list refiltered.
     ''' </summary>
-    Private Sub dgv_PayGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged
+    Private Sub dgv_PayGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_PayGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf (dgv_PayGrp.CurrentCell) Is DataGridViewCheckBoxCell Then
@@ -372,10 +370,9 @@ Partial Public Class frm_EmpTransferReport
     End Sub
 
     ''' <summary>
-    ''' When a column width changes while a checkbox cell is current, this commits any pending edit
-    ''' and refilters, the same as a tick change.
+    ''' A tick is committed at once and the list refiltered.
     ''' </summary>
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf (dgv_Grade.CurrentCell) Is DataGridViewCheckBoxCell Then

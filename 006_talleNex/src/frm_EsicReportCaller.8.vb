@@ -19,7 +19,7 @@ Partial Public Class frm_EsicReportCaller
             ShowErrorMessage(ex)
         End Try
     End Sub
-    Private Sub dgv_PayGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged
+    Private Sub dgv_PayGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_PayGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then Exit Sub
             If TypeOf CType(dgv_PayGrp, DataGridView).CurrentCell Is DataGridViewCheckBoxCell Then

@@ -103,7 +103,7 @@ Partial Public Class frm_GratuityCalculation
         End Try
     End Sub
 
-    Private Sub dgv_EmpGrp_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles dgv_EmpGrp.ColumnWidthChanged
+    Private Sub dgv_EmpGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_EmpGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If (TypeOf dgv_EmpGrp.CurrentCell Is DataGridViewCheckBoxCell) Then
@@ -129,7 +129,7 @@ Partial Public Class frm_GratuityCalculation
         End Try
     End Sub
 
-    Private Sub dgv_PayGrp_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged
+    Private Sub dgv_PayGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_PayGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If (TypeOf dgv_PayGrp.CurrentCell Is DataGridViewCheckBoxCell) Then
@@ -155,7 +155,7 @@ Partial Public Class frm_GratuityCalculation
         End Try
     End Sub
 
-    Private Sub dgv_Grade_ColumnWidthChanged(sender As Object, e As DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If (TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell) Then

@@ -275,7 +275,7 @@ Visible:
         End Try
     End Sub
 
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then Exit Sub
             If TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell Then

@@ -236,9 +236,9 @@ Partial Public Class frm_ReportCallerMemo
     End Sub
 
     ''' <summary>
-    ''' Unlike its neighbours, this handler is wired to ColumnWidthChanged on the grade grid.
+    ''' A tick in the grade grid is committed at once and the list refiltered.
     ''' </summary>
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell Then

@@ -327,7 +327,7 @@ Partial Public Class frm_ReportCallerMonthly
 
     End Sub
 
-    Private Sub dgv_Grade_ColumnWidthChanged(sender As Object, e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
 
         Try
             If blnLoad = True Then

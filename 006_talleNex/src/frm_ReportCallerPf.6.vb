@@ -221,10 +221,9 @@ Partial Public Class frm_ReportCallerPf
     End Sub
 
     ''' <summary>
-    ''' This also runs when a column is resized. If the current cell is a check box, any pending
-    ''' edit is committed and the list is refiltered.
+    ''' A tick is committed at once and the list refiltered.
     ''' </summary>
-    Private Sub dgv_EmpGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_EmpGrp.ColumnWidthChanged
+    Private Sub dgv_EmpGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_EmpGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then
                 Exit Sub
@@ -253,10 +252,9 @@ Partial Public Class frm_ReportCallerPf
     End Sub
 
     ''' <summary>
-    ''' Like the employee group grid, a column resize with a check box current cell commits and
-    ''' refilters.
+    ''' Like the employee group grid, a tick is committed at once and the list refiltered.
     ''' </summary>
-    Private Sub dgv_PayGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged
+    Private Sub dgv_PayGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_PayGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then
                 Exit Sub
@@ -285,9 +283,9 @@ Partial Public Class frm_ReportCallerPf
     End Sub
 
     ''' <summary>
-    ''' A column resize with a check box current cell commits and refilters here too.
+    ''' A tick is committed at once and the list refiltered here too.
     ''' </summary>
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then
                 Exit Sub

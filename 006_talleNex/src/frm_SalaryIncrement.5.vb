@@ -701,9 +701,9 @@ Partial Public Class frm_SalaryIncrement
         End Try
     End Sub
 
-    Private Sub dgv_EmpGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_EmpGrp.ColumnWidthChanged
+    Private Sub dgv_EmpGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_EmpGrp.CurrentCellDirtyStateChanged
         '----------------------------
-        'Type                   :   gridview ColumnWidthChanged Event. 
+        'Type                   :   gridview CurrentCellDirtyStateChanged Event. 
         'Created Date           :   28 Jun 2012
         'Last Modify Date       :   04-Jan-2014
         '----------------------------

@@ -44,7 +44,7 @@ Partial Public Class frm_SalaryIncrement
 
 #Region "DataGrid Events"
 
-    Private Sub dgv_PayGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged
+    Private Sub dgv_PayGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_PayGrp.CurrentCellDirtyStateChanged
         Try
             ' Grid events fire while data is being loaded; blnLoad stops filtering until loading
             ' is finished.
@@ -77,7 +77,7 @@ Partial Public Class frm_SalaryIncrement
         End Try
     End Sub
 
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then
                 Exit Sub

@@ -296,7 +296,7 @@ Partial Public Class frm_SalaryReportCaller
             ShowErrorMessage(ex)
         End Try
     End Sub
-    Private Sub dgv_Grade_ColumnWidthChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles dgv_Grade.ColumnWidthChanged
+    Private Sub dgv_Grade_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Grade.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf (dgv_Grade.CurrentCell) Is DataGridViewCheckBoxCell Then
@@ -376,7 +376,7 @@ Partial Public Class frm_SalaryReportCaller
             ShowErrorMessage(ex)
         End Try
     End Sub
-    Private Sub dgv_EmpGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As DataGridViewColumnEventArgs) Handles dgv_EmpGrp.ColumnWidthChanged
+    Private Sub dgv_EmpGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_EmpGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
             If TypeOf (dgv_EmpGrp.CurrentCell) Is DataGridViewCheckBoxCell Then

@@ -11,7 +11,7 @@ Partial Public Class frm_SalaryReportCaller
     ''' so the grids can be filled without refiltering on every change. TypeOf on a missing current
     ''' cell gives False, so having no current cell is harmless.
     ''' </summary>
-    Private Sub dgv_PayGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_PayGrp.ColumnWidthChanged
+    Private Sub dgv_PayGrp_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_PayGrp.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
 
@@ -39,7 +39,7 @@ Partial Public Class frm_SalaryReportCaller
             ShowErrorMessage(ex)
         End Try
     End Sub
-    Private Sub dgv_Alw_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_Alw.ColumnWidthChanged
+    Private Sub dgv_Alw_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_Alw.CurrentCellDirtyStateChanged
         Try
             If blnLoad = True Then Exit Sub
 
