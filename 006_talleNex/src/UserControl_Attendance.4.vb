@@ -122,6 +122,8 @@ Partial Public Class UserControl_Attendance
 
         Catch ex As Exception
             ShowErrorMessage(ex)
+        Finally
+            blnLoad = False
         End Try
     End Sub
 
@@ -143,7 +145,7 @@ Partial Public Class UserControl_Attendance
             ' Category is matched on the combo text, not the id. Quotes become spaces here, as in
             ' Get_Master_Id, so both sides of the match stay aligned and the filter literal stays
             ' valid.
-            If intEmp_category_Id = 0 And ddl_EmpGroup.Text.ToUpper = "ALL" Then strEmp_category_Filter = "" Else strEmp_category_Filter = " and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "'"
+            If intEmp_category_Id = 0 And ddl_EmpGroup.Text.ToUpper = "ALL" Then strEmp_category_Filter = "" Else strEmp_category_Filter = " and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'"
 
             ' The base clause keeps every row with a positive employee id and lets each optional
             ' clause start with " and ".
@@ -241,7 +243,7 @@ Partial Public Class UserControl_Attendance
                 End If
             End If
             If Me.ddl_punchType.Text.Length > 0 Then
-                R = dt_SHoli.Select("name='" & Me.ddl_punchType.Text.Trim & "'")
+                R = dt_SHoli.Select("name='" & Me.ddl_punchType.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intHolidayId = R(0).Item("id")
                 Else
@@ -325,9 +327,9 @@ Partial Public Class UserControl_Attendance
                         ' The search matches values that start with the typed text, compared as
                         ' strings. Typing "10" therefore matches codes such as 10, 101 and 1005.
                         ' The id clauses added depend on which filter ids are non-zero.
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and department_id=" & intMaster_Filter2_Id.ToString & " and comp_id=" & intCompany_Id.ToString & " and Category='" & ddl_EmpGroup.Text.Trim & "' "
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and department_id=" & intMaster_Filter2_Id.ToString & " and comp_id=" & intCompany_Id.ToString & " and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "' "
                     ElseIf intMaster_Filter1_Id <> 0 And intMaster_Filter2_Id = 0 And intCompany_Id <> 0 And intEmp_category_Id <> 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and branch_id=" & intMaster_Filter1_Id.ToString & " and comp_id=" & intCompany_Id.ToString & "   and Category='" & ddl_EmpGroup.Text.Trim & "' "
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and branch_id=" & intMaster_Filter1_Id.ToString & " and comp_id=" & intCompany_Id.ToString & "   and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "' "
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 And intCompany_Id = 0 And intEmp_category_Id = 0 Then
                         Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'"
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 And intEmp_category_Id = 0 And intCompany_Id <> 0 Then
@@ -337,11 +339,11 @@ Partial Public Class UserControl_Attendance
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id <> 0 And intCompany_Id = 0 And intEmp_category_Id = 0 Then
                         Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and department_id=" & intMaster_Filter2_Id.ToString & ""
                     ElseIf intMaster_Filter1_Id = 0 And intMaster_Filter2_Id = 0 And intCompany_Id = 0 And intEmp_category_Id <> 0 Then
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and Category='" & ddl_EmpGroup.Text.Trim & "'"
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "'"
                     Else
-                        ' Any combination of ids not matched above ends here, and all four id
-                        ' clauses are added, including those whose id is 0.
-                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  and branch_id=" & intMaster_Filter1_Id.ToString & " and department_id=" & intMaster_Filter2_Id.ToString & " and comp_id=" & intCompany_Id.ToString & "   and Category='" & ddl_EmpGroup.Text.Trim & "'"
+                        ' Any combination of ids not matched above ends here, and a clause is
+                        ' added for each id that is not 0.
+                        Dt_FilterEmployee.DefaultView.RowFilter = "Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'" & If(intMaster_Filter1_Id = 0, "", " and branch_id=" & intMaster_Filter1_Id.ToString) & If(intMaster_Filter2_Id = 0, "", " and department_id=" & intMaster_Filter2_Id.ToString) & If(intCompany_Id = 0, "", " and comp_id=" & intCompany_Id.ToString) & If(intEmp_category_Id = 0, "", " and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "'")
                     End If
                     Dt_Record = Dt_FilterEmployee.DefaultView.ToTable.Copy
                 Else
@@ -355,9 +357,8 @@ Partial Public Class UserControl_Attendance
             End If
 
             If (dgvMain.RowCount - 1) < 0 Then Return
-            ' Dt_FilterEmployee is a copy of this table, so a RowFilter set on Dt_FilterEmployee
-            ' is not applied to this view.
-            Dt_Record = objMasterDataSet.Tables("Attendance_info").DefaultView.ToTable.Copy
+            ' The grid is bound to Dt_FilterEmployee, so its filtered view holds the rows shown.
+            Dt_Record = Dt_FilterEmployee.DefaultView.ToTable.Copy
             ' The current cell is put back on the first row of the remembered column, so the next
             ' keystroke searches the same column.
             dgvMain.CurrentCell = dgvMain(vCurCelId, 0)
