@@ -2,6 +2,7 @@
 ' hands the downloaded employees to DalModuleFunction.Attendance_Process_All, which turns the
 ' punches of Tran_DeviceAttRec into the daily rows of FinalDay_Attendance.
 Imports System.Reflection
+Imports System.Windows.Forms
 Imports talleNex
 
 Public Class AttendanceTests
@@ -62,5 +63,36 @@ Public Class AttendanceTests
         Dim night As DataRow = Query(cs, "select in_time, out_time, tot_min from finalday_attendance where emp_id=1 and att_month=#03/04/2024#").Rows(0)
         Assert.Equal({#3/4/2024 9:30:00 PM#, #3/5/2024 10:30:00 AM#}, {CDate(night("in_time")), CDate(night("out_time"))})
         Assert.Equal(780, CInt(night("tot_min")))
+    End Sub
+
+    ''' <summary>The manual punch screens (UserControl_Attendance) in the main window's panel: Daily
+    ''' Punch on a database whose attendance month is not set opens on today with its employees, and
+    ''' Employee Wise Punch's search with a branch and a department chosen, company and category left
+    ''' on All, finds the employees of that branch and department.</summary>
+    <Fact>
+    Public Sub PunchScreens_OpenWithNoAttendanceMonthAndSearchWithinTheChosenBranchAndDepartment()
+        Dim cs As String = NewSession()
+        Dim emp As String = "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values ({0},'{1}','Emp{0}','K',1,1,1,2,1,'10{0}',1,25,#2024-01-01#,#1900-01-01#)"
+        Execute(cs, String.Format(emp, 1, "E1"), String.Format(emp, 2, "X2"))
+        m_Variable.blnIsPayroll = False
+        Using main As New Form()
+            main.Show()
+            Execute(cs, "delete from calc_month")
+            Dim daily As New UserControl_Attendance("PUNCH_DAILY", "Daily Punch Details", "menuDailyPunch")
+            main.Controls.Add(daily)
+            Assert.Equal(Today, Find(Of DateTimePicker)(daily, "dtp_To").Value.Date)
+            Assert.Equal(2, Find(Of DataGridView)(daily, "dgvMain").RowCount)
+            main.Controls.Remove(daily)
+            daily.Dispose()
+
+            Dim screen As New UserControl_Attendance("PUNCH", "Employee Wise Punch Details", "menuEmpWisePunch")
+            main.Controls.Add(screen)
+            Find(Of talleNex.CustomComboBox)(screen, "ddl_Branch").SelectedIndex = 1
+            Find(Of talleNex.CustomComboBox)(screen, "ddl_Department").SelectedIndex = 1
+            Dim grid As DataGridView = Find(Of DataGridView)(screen, "dgvMain")
+            grid.CurrentCell = grid.Rows(0).Cells("Employee Code")
+            Find(Of TextBox)(screen, "txt_Search").Text = "E"
+            Assert.Equal({"E1"}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Employee Code").Value)).ToArray())
+        End Using
     End Sub
 End Class
