@@ -142,9 +142,8 @@ Partial Public Class UserControl_Attendance
             If intCompany_Id = 0 And ddl_Company.Text.ToUpper = "ALL" Then strCompFilter = "" Else strCompFilter = " and comp_id=" & intCompany_Id.ToString & ""
             If intMaster_Filter1_Id = 0 And ddl_Branch.Text.ToUpper = "ALL" Then strBranchFilter = "" Else strBranchFilter = " and branch_id=" & intMaster_Filter1_Id.ToString & ""
             If intMaster_Filter2_Id = 0 And ddl_Department.Text.ToUpper = "ALL" Then strDeptFilter = "" Else strDeptFilter = " and department_id=" & intMaster_Filter2_Id.ToString & ""
-            ' Category is matched on the combo text, not the id. Quotes become spaces here, as in
-            ' Get_Master_Id, so both sides of the match stay aligned and the filter literal stays
-            ' valid.
+            ' Category is matched on the combo text, not the id. Quotes are doubled here, as in
+            ' Get_Master_Id, so the stored name matches and the filter literal stays valid.
             If intEmp_category_Id = 0 And ddl_EmpGroup.Text.ToUpper = "ALL" Then strEmp_category_Filter = "" Else strEmp_category_Filter = " and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'"
 
             ' The base clause keeps every row with a positive employee id and lets each optional
@@ -209,7 +208,7 @@ Partial Public Class UserControl_Attendance
         Dim R() As DataRow
         Try
             If ddl_Branch.Text.Length > 0 Then
-                R = Dt_Branch.Select("name='" & Me.ddl_Branch.Text.Trim.Replace("'", " ") & "'")
+                R = Dt_Branch.Select("name='" & Me.ddl_Branch.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intMaster_Filter1_Id = R(0).Item("id")
                 Else
@@ -218,7 +217,7 @@ Partial Public Class UserControl_Attendance
             End If
 
             If ddl_Department.Text.Length > 0 Then
-                R = Dt_Department.Select("name='" & ddl_Department.Text.Trim.Replace("'", " ") & "'")
+                R = Dt_Department.Select("name='" & ddl_Department.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intMaster_Filter2_Id = R(0).Item("id")
                 Else
@@ -227,7 +226,7 @@ Partial Public Class UserControl_Attendance
             End If
             If Me.ddl_Company.Text.Length > 0 Then
                 ' Companies are matched on company_nm, and the other lists are matched on name.
-                R = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", " ") & "'")
+                R = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intCompany_Id = R(0).Item("id")
                 Else
@@ -235,7 +234,7 @@ Partial Public Class UserControl_Attendance
                 End If
             End If
             If Me.ddl_EmpGroup.Text.Length > 0 Then
-                R = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "'")
+                R = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intEmp_category_Id = R(0).Item("id")
                 Else

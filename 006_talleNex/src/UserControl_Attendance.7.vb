@@ -118,9 +118,9 @@ Partial Public Class UserControl_Attendance
             If strFrmTag.ToUpper = "CALCULATE_DAYS" Or strFrmTag.ToUpper = "CALCULATE_SALARY" Or strFrmTag.ToUpper = "MONTH_WISE_EMP_ATT" Or strFrmTag.ToUpper = "EMP_DATE_WISE_PA" Then
                 ' A year of 1900 is treated as an unset picker, so From is left untouched.
                 If dtp_From.Value.Year = 1900 Or dtp_To.Value.Year = 1900 Then Exit Sub
-                ' Apostrophes become spaces so the filter expression stays well formed. A group
-                ' name containing one then matches only a name with a space there.
-                Dim AttStartDate() As DataRow = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", " ") & "'")
+                ' Apostrophes are doubled so the filter expression stays well formed and the
+                ' stored group name is found.
+                Dim AttStartDate() As DataRow = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'")
                 If AttStartDate.Length > 0 Then
                     Dim AttDate As Integer
                     ' An id of 0 or less falls back to the second row's start day. That needs at
