@@ -201,7 +201,7 @@ Public Class frmuseremployee
             If intEmp_category_Id = 0 Then
                 stremg = ""
             Else
-                stremg = " and Category='" & ddl_EmpGroup.Text.Trim & "'"
+                stremg = " and Category='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'"
             End If
             ' This base condition lets every optional clause start with " and ".
             strfilter = "employee_id>0"
@@ -222,7 +222,7 @@ Public Class frmuseremployee
         Try
             Dim row() As DataRow
             If ddl_Master_2.Text.Length > 0 Then
-                row = Dt_Master_1.Select("name='" & ddl_Master_1.Text.Trim & "'")
+                row = Dt_Master_1.Select("name='" & ddl_Master_1.Text.Trim.Replace("'", "''") & "'")
                 If row.Length > 0 Then
                     intMaster_Filter1_Id = row(0)("id")
                 Else
@@ -231,7 +231,7 @@ Public Class frmuseremployee
             End If
             If ddl_Master_2.Text.Length > 0 Then
 
-                row = Dt_Master_2.Select("name='" & ddl_Master_2.Text.Trim & "'")
+                row = Dt_Master_2.Select("name='" & ddl_Master_2.Text.Trim.Replace("'", "''") & "'")
                 If row.Length > 0 Then
                     intMaster_Filter2_Id = row(0)("id")
                 Else
@@ -250,7 +250,7 @@ Public Class frmuseremployee
             End If
             If ddl_EmpGroup.Text.Length > 0 Then
 
-                row = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim & "'")
+                row = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'")
                 If row.Length > 0 Then
                     intEmp_category_Id = row(0)("id")
                 Else
