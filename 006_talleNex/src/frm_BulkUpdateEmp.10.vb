@@ -39,7 +39,7 @@ Partial Public Class frm_BulkUpdateEmp
 
                         ''GET COMBO ID
                         If strGroupFieldDetail.ToUpper = "COMPANY" Then
-                            FillDatarow = Dt_Company.Select("company_nm='" & ddl_FieldNameOfGroup.Text.Trim & "'")
+                            FillDatarow = Dt_Company.Select("company_nm='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                             If FillDatarow.Length > 0 Then
                                 intGrdComboId = FillDatarow(0)("id")
                             Else
@@ -51,18 +51,18 @@ Partial Public Class frm_BulkUpdateEmp
 
                         ElseIf strGroupFieldDetail.ToUpper = "DESIGNATION" Or strGroupFieldDetail.ToUpper = "BRANCH / LOCATION" Or strGroupFieldDetail.ToUpper = "DEPARTMENT" Or strGroupFieldDetail.ToUpper = "GRADE" Or strGroupFieldDetail.ToUpper = "BLOOD GROUP" Or strGroupFieldDetail.ToUpper = "RELIGION" Or strGroupFieldDetail.ToUpper = "SOCIAL STATUS" Or strGroupFieldDetail.ToUpper = "NATIONALITY" Then
                             If strGroupFieldDetail.ToUpper = "DESIGNATION" Then
-                                FillDatarow = Dt_Designation.Select("name='" & ddl_FieldNameOfGroup.Text.Trim & "'")
+                                FillDatarow = Dt_Designation.Select("name='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                             ElseIf strGroupFieldDetail.ToUpper = "BRANCH / LOCATION" Then
-                                FillDatarow = Dt_Branch.Select("name='" & ddl_FieldNameOfGroup.Text.Trim & "'")
+                                FillDatarow = Dt_Branch.Select("name='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                             ElseIf strGroupFieldDetail.ToUpper = "DEPARTMENT" Then
-                                FillDatarow = Dt_Department.Select("name='" & ddl_FieldNameOfGroup.Text.Trim & "'")
+                                FillDatarow = Dt_Department.Select("name='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                             ElseIf strGroupFieldDetail.ToUpper = "GRADE" Then
-                                FillDatarow = Dt_Grade.Select("name='" & ddl_FieldNameOfGroup.Text.Trim & "'")
+                                FillDatarow = Dt_Grade.Select("name='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                             Else
                                 ' Blood group, religion, social status and nationality all look up
                                 ' in Dt_FillCombo. That table must already hold the list for the
                                 ' field currently selected.
-                                FillDatarow = Dt_FillCombo.Select("name='" & ddl_FieldNameOfGroup.Text.Trim & "'")
+                                FillDatarow = Dt_FillCombo.Select("name='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                             End If
                             If FillDatarow.Length > 0 Then
                                 intGrdComboId = FillDatarow(0)("id")
@@ -98,7 +98,7 @@ Partial Public Class frm_BulkUpdateEmp
                         For i As Integer = 0 To dgv_EmpListGroup.Rows.Count - 1
                             ' The filter depends only on the combo text, so each pass finds the
                             ' same row and every employee gets the same id.
-                            FillDatarow = Dt_FillCombo.Select("name='" & ddl_GroupFieldDetail.Text.Trim & "'")
+                            FillDatarow = Dt_FillCombo.Select("name='" & ddl_GroupFieldDetail.Text.Trim.Replace("'", "''") & "'")
                             If FillDatarow.Length > 0 Then
                                 intGrdComboId = FillDatarow(0)("id")
                             Else
@@ -121,7 +121,7 @@ Partial Public Class frm_BulkUpdateEmp
 
                         For i As Integer = 0 To dgv_EmpListGroup.Rows.Count - 1
                             dgv_EmpListGroup.Item(strSecFldNm, i).Value = ddl_FieldNameOfGroup.Text
-                            FillDatarowNew = Dt_ShiftMst.Select("name='" & ddl_FieldNameOfGroup.Text.Trim & "'")
+                            FillDatarowNew = Dt_ShiftMst.Select("name='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                         Next
                     End If
                     dgv_EmpListGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)

@@ -11,7 +11,7 @@ Partial Public Class frm_EmpNomination
     Private Sub Get_MasterId_CSC_G()
         Dim R() As DataRow
         Try
-            R = Dt_Country.Select("name='" & ddl_Country_G.Text.Trim & "'")
+            R = Dt_Country.Select("name='" & ddl_Country_G.Text.Trim.Replace("'", "''") & "'")
             If R.Length > 0 Then
                 ' The id text is converted to Integer on assignment. A non-numeric id raises an
                 ' exception and is reported by the Catch.
@@ -21,7 +21,7 @@ Partial Public Class frm_EmpNomination
                 Exit Sub
             End If
             If Dt_State.Rows.Count > 0 Then
-                R = Dt_State.Select("name='" & ddl_State_G.Text.Trim & "'")
+                R = Dt_State.Select("name='" & ddl_State_G.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intStateId_g = R(0)("id").ToString
                 End If
@@ -30,7 +30,7 @@ Partial Public Class frm_EmpNomination
                 Exit Sub
             End If
             If Dt_City.Rows.Count > 0 Then
-                R = Dt_City.Select("name='" & ddl_City_G.Text.Trim & "'")
+                R = Dt_City.Select("name='" & ddl_City_G.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intCityId_g = R(0)("id").ToString
                 End If
@@ -52,7 +52,7 @@ Partial Public Class frm_EmpNomination
             ' blnLoad skips these lookups while the form is being filled, because filling the
             ' combos raises SelectedIndexChanged.
             If blnLoad Then Exit Sub
-            R = Dt_Relationship.Select("name='" & ddl_Relationship_N.Text.Trim & "'")
+            R = Dt_Relationship.Select("name='" & ddl_Relationship_N.Text.Trim.Replace("'", "''") & "'")
 
             If R.Length > 0 Then
                 intRelationship = R(0)("id").ToString
@@ -69,7 +69,7 @@ Partial Public Class frm_EmpNomination
         Dim R() As DataRow
         Try
             If blnLoad Then Exit Sub
-            R = Dt_Country.Select("name='" & ddl_Country_N.Text.Trim & "'")
+            R = Dt_Country.Select("name='" & ddl_Country_N.Text.Trim.Replace("'", "''") & "'")
 
             If R.Length > 0 Then
                 intCountryId_n = R(0)("id").ToString
@@ -99,7 +99,7 @@ Partial Public Class frm_EmpNomination
         Dim R1() As DataRow
         Try
             If blnLoad Then Exit Sub
-            R1 = Dt_State.Select("name='" & ddl_State_N.Text.Trim & "'")
+            R1 = Dt_State.Select("name='" & ddl_State_N.Text.Trim.Replace("'", "''") & "'")
 
             If R1.Length > 0 Then
                 intStateId_n = R1(0)("id").ToString
@@ -127,7 +127,7 @@ Partial Public Class frm_EmpNomination
         Dim R() As DataRow
         Try
             If blnLoad Then Exit Sub
-            R = Dt_Country.Select("name='" & ddl_Country_G.Text.Trim & "'")
+            R = Dt_Country.Select("name='" & ddl_Country_G.Text.Trim.Replace("'", "''") & "'")
             If R.Length > 0 Then
                 intCountryId_g = R(0)("id").ToString
             Else
@@ -150,7 +150,7 @@ Partial Public Class frm_EmpNomination
         Dim R1() As DataRow
         Try
             If blnLoad Then Exit Sub
-            R1 = Dt_State.Select("name='" & ddl_State_G.Text.Trim & "'")
+            R1 = Dt_State.Select("name='" & ddl_State_G.Text.Trim.Replace("'", "''") & "'")
             If R1.Length > 0 Then
                 intStateId_g = R1(0)("id").ToString
             Else

@@ -17,7 +17,7 @@ Partial Public Class frm_EmpTransferReport
             Dim DR() As DataRow
             ' Matches the branch by its trimmed display text. If no row has that name, intBranchID
             ' is set to 0.
-            DR = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim & "'")
+            DR = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim.Replace("'", "''") & "'")
             If DR.Length > 0 Then
                 intBranchID = DR(0).Item("id")
             Else

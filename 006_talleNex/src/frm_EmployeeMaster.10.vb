@@ -224,7 +224,7 @@ Partial Public Class frm_EmployeeMaster
         Try
             ' This handler runs when the employee group changes. It reloads weekly offs, rosters
             ' and shifts for the new group and the current shift group.
-            Dim rowGroup() As DataRow = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim & "'")
+            Dim rowGroup() As DataRow = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'")
             ' The probation period is filled only for the "Probation" employment type when the
             ' group name is found; in every other case it is blanked.
             If ddl_EmploymentType.Text = "Probation" AndAlso rowGroup.Length > 0 Then
@@ -268,7 +268,7 @@ Partial Public Class frm_EmployeeMaster
                 ddl_WeeklyOff_II.SelectedIndex = 0
             End If
 
-            Dim rowGroup1() As DataRow = Dt_ShiftGroup.Select("name='" & ddl_ShiftGroup.Text.Trim & "'")
+            Dim rowGroup1() As DataRow = Dt_ShiftGroup.Select("name='" & ddl_ShiftGroup.Text.Trim.Replace("'", "''") & "'")
             If rowGroup1.Length > 0 Then
                 intShiftGroup = Val(rowGroup1(0).Item("id"))
             Else
@@ -352,7 +352,7 @@ Partial Public Class frm_EmployeeMaster
     End Sub
     Private Sub Fill_LeaveGrid()
         Try
-            Dim rowGroup() As DataRow = Dt_LeaveGroup.Select("group_name='" & ddl_LeaveGroup.Text.Trim & "'")
+            Dim rowGroup() As DataRow = Dt_LeaveGroup.Select("group_name='" & ddl_LeaveGroup.Text.Trim.Replace("'", "''") & "'")
             If rowGroup.Length > 0 Then
                 intLeaveGroup = Val(rowGroup(0).Item("id"))
             Else

@@ -68,7 +68,7 @@ Partial Public Class frm_EmployeeMaster
     Public Sub Get_OtId()
         Try
             Dim dr() As DataRow
-            dr = Dt_Ot.Select("ot_name='" & ddl_otname.Text.Trim & "'")
+            dr = Dt_Ot.Select("ot_name='" & ddl_otname.Text.Trim.Replace("'", "''") & "'")
             If dr.Length > 0 Then
                 ' When no name matches, intOtId keeps its previous value, so the filter that
                 ' follows uses the last matched id.
@@ -155,7 +155,7 @@ Partial Public Class frm_EmployeeMaster
     Public Sub Get_OT_Setting()
         Try
             Dim dr() As DataRow
-            dr = Dt_Ot.Select("ot_name='" & ddl_otname.Text.Trim & "'")
+            dr = Dt_Ot.Select("ot_name='" & ddl_otname.Text.Trim.Replace("'", "''") & "'")
             ' An unknown name leaves every field unchanged.
             If dr.Length = 0 Then Exit Sub
             ' A null date is shown as 1900-01-01.

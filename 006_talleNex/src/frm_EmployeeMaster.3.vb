@@ -191,9 +191,8 @@ Partial Public Class frm_EmployeeMaster
             ' The company is looked up only when text is present. An empty box leaves intCompId at
             ' whatever it held before.
             If ddl_Company.Text.Length > 0 Then
-                ' The text is placed inside quotes in the filter. A name that contains an
-                ' apostrophe makes Select throw, and the catch stops the remaining lookups.
-                SelRow = Dt_Company.Select("company_nm='" & ddl_Company.Text.Trim & "'")
+                ' The text is placed inside quotes in the filter, its apostrophes doubled.
+                SelRow = Dt_Company.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", "''") & "'")
                 If SelRow.Length > 0 Then
                     intCompId = Val(SelRow(0)("id"))
                 Else
@@ -201,7 +200,7 @@ Partial Public Class frm_EmployeeMaster
                 End If
             End If
 
-            SelRow = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim & "'")
+            SelRow = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intBranchId = Val(SelRow(0)("id"))
             Else
@@ -210,21 +209,21 @@ Partial Public Class frm_EmployeeMaster
                 intBranchId = 1
             End If
 
-            SelRow = Dt_Department.Select("name='" & ddl_Department.Text.Trim & "'")
+            SelRow = Dt_Department.Select("name='" & ddl_Department.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intDepartmentId = Val(SelRow(0)("id"))
             Else
                 intDepartmentId = 1
             End If
 
-            SelRow = Dt_Desig.Select("name='" & ddl_Designation.Text.Trim & "'")
+            SelRow = Dt_Desig.Select("name='" & ddl_Designation.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intDesignationId = Val(SelRow(0)("id"))
             Else
                 intDesignationId = 1
             End If
 
-            SelRow = Dt_Grade.Select("name='" & ddl_Grade.Text.Trim & "'")
+            SelRow = Dt_Grade.Select("name='" & ddl_Grade.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intGradeId = Val(SelRow(0)("id"))
             Else
@@ -233,27 +232,27 @@ Partial Public Class frm_EmployeeMaster
 
             ' This lookup and those after it have no Else. An unmatched name keeps the id from the
             ' previous call, or 0 on the first call.
-            SelRow = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim & "'")
+            SelRow = Dt_EmpGroup.Select("name='" & ddl_EmpGroup.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intCategoryId = Val(SelRow(0)("id"))
             End If
 
-            SelRow = Dt_Religion.Select("name='" & ddl_Religion.Text.Trim & "'")
+            SelRow = Dt_Religion.Select("name='" & ddl_Religion.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intReligion_Id = Val(SelRow(0)("id"))
             End If
 
-            SelRow = Dt_Social_Status.Select("name='" & ddl_Social_Status.Text.Trim & "'")
+            SelRow = Dt_Social_Status.Select("name='" & ddl_Social_Status.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intSocStatus_Id = Val(SelRow(0)("id"))
             End If
 
-            SelRow = Dt_Nationality.Select("name='" & ddl_Natinality.Text.Trim & "'")
+            SelRow = Dt_Nationality.Select("name='" & ddl_Natinality.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intNationality_Id = Val(SelRow(0)("id"))
             End If
 
-            SelRow = Dt_BloodGrp.Select("name='" & ddl_Blood_Grp.Text.Trim & "'")
+            SelRow = Dt_BloodGrp.Select("name='" & ddl_Blood_Grp.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intBloodGrp_Id = Val(SelRow(0)("id"))
             End If
@@ -262,7 +261,7 @@ Partial Public Class frm_EmployeeMaster
             If ddl_ShiftRoster.SelectedIndex > 0 Then
                 ' SelectedIndex 0 counts as no roster chosen, so intRosterID keeps its earlier
                 ' value.
-                SelRow = Dt_ShiftRoster.Select("name='" & ddl_ShiftRoster.Text.Trim & "'")
+                SelRow = Dt_ShiftRoster.Select("name='" & ddl_ShiftRoster.Text.Trim.Replace("'", "''") & "'")
                 If SelRow.Length > 0 Then
                     intRosterID = Val(SelRow(0)("id"))
                 End If
@@ -270,21 +269,21 @@ Partial Public Class frm_EmployeeMaster
 
             ' Holiday and leave groups are matched on group_name. The other tables are matched on
             ' name.
-            SelRow = Dt_HolidayGroup.Select("group_name='" & ddl_HolidayGroup.Text.Trim & "'")
+            SelRow = Dt_HolidayGroup.Select("group_name='" & ddl_HolidayGroup.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intHolidayGroup = Val(SelRow(0)("id"))
             End If
 
-            SelRow = Dt_LeaveGroup.Select("group_name='" & ddl_LeaveGroup.Text.Trim & "'")
+            SelRow = Dt_LeaveGroup.Select("group_name='" & ddl_LeaveGroup.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intLeaveGroup = Val(SelRow(0)("id"))
             End If
 
-            SelRow = Dt_ShiftGroup.Select("name='" & ddl_ShiftGroup.Text.Trim & "'")
+            SelRow = Dt_ShiftGroup.Select("name='" & ddl_ShiftGroup.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intShiftGroup = Val(SelRow(0)("id"))
             End If
-            SelRow = Dt_ShiftMst.Select("name='" & ddl_ShiftEmp.Text.Trim & "'")
+            SelRow = Dt_ShiftMst.Select("name='" & ddl_ShiftEmp.Text.Trim.Replace("'", "''") & "'")
             If SelRow.Length > 0 Then
                 intShiftID = Val(SelRow(0)("id"))
             End If

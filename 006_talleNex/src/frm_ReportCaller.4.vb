@@ -15,7 +15,7 @@ Partial Public Class frm_ReportCaller
         Dim rowsBranch() As DataRow
         Try
             ' A branch name with no match leaves intBranchID at 0.
-            rowsBranch = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim & "'") '--- To Get the Selected Branch ID
+            rowsBranch = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim.Replace("'", "''") & "'") '--- To Get the Selected Branch ID
             If rowsBranch.Length > 0 Then
                 intBranchID = CInt(rowsBranch(0)("id"))
             Else

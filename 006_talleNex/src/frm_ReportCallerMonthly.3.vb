@@ -214,7 +214,7 @@ Partial Public Class frm_ReportCallerMonthly
         Try
             ' The branch id is found by the displayed name. If no row matches, 0 is used, the same
             ' id as the "All" row.
-            arrRow = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim & "'")
+            arrRow = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim.Replace("'", "''") & "'")
             If arrRow.Length > 0 Then
                 intBranchID = arrRow(0).Item("id")
             Else

@@ -37,7 +37,7 @@ Partial Public Class frm_ReportLeftJoin
             Next
             ' The branch is looked up by its displayed name. With no match, intBranchID is 0,
             ' which drops the branch_id clause and allows every branch.
-            dv = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim & "'")
+            dv = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim.Replace("'", "''") & "'")
             If dv.Length > 0 Then
                 intBranchID = dv(0).Item("id")
             Else

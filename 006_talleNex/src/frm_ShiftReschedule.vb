@@ -245,7 +245,7 @@ Public Class frm_ShiftReschedule
     Private Sub Get_Master_Id()
         Try
             If ddl_branch.Text.Length > 0 Then
-                Dim rows As DataRow() = dt_location.Select("name='" & ddl_branch.Text.Trim & "'")
+                Dim rows As DataRow() = dt_location.Select("name='" & ddl_branch.Text.Trim.Replace("'", "''") & "'")
                 If rows.Length > 0 Then
                     intMaster_Filter1_Id = CInt(rows(0)("id"))
                 Else
@@ -254,7 +254,7 @@ Public Class frm_ShiftReschedule
             End If
 
             If ddl_department.Text.Length > 0 Then
-                Dim rows As DataRow() = Dt_Department.Select("name='" & ddl_department.Text.Trim & "'")
+                Dim rows As DataRow() = Dt_Department.Select("name='" & ddl_department.Text.Trim.Replace("'", "''") & "'")
                 If rows.Length > 0 Then
                     intMaster_Filter2_Id = CInt(rows(0)("id"))
                 Else
@@ -263,7 +263,7 @@ Public Class frm_ShiftReschedule
             End If
 
             If ddl_company.Text.Length > 0 Then
-                Dim rows As DataRow() = dt_comapny.Select("company_nm='" & ddl_company.Text.Trim & "'")
+                Dim rows As DataRow() = dt_comapny.Select("company_nm='" & ddl_company.Text.Trim.Replace("'", "''") & "'")
                 If rows.Length > 0 Then
                     intCompany_Id = CInt(rows(0)("id"))
                 Else
@@ -272,7 +272,7 @@ Public Class frm_ShiftReschedule
             End If
 
             If ddl_Designation.Text.Length > 0 Then
-                Dim rows As DataRow() = dt_designation.Select("name='" & ddl_Designation.Text.Trim & "'")
+                Dim rows As DataRow() = dt_designation.Select("name='" & ddl_Designation.Text.Trim.Replace("'", "''") & "'")
                 If rows.Length > 0 Then
                     intMaster_Filter3_Id = CInt(rows(0)("id"))
                 Else
@@ -604,7 +604,7 @@ Public Class frm_ShiftReschedule
                 _to_date = dtp_End.Value.Date
                 ' The shift is found by its display text. With no match, shift_id is 0 and 0 is
                 ' written for every working day.
-                Dim dr_result() As DataRow = Dt_Shift.Select("disp_name='" & ddl_Shift.Text.Trim & "'")
+                Dim dr_result() As DataRow = Dt_Shift.Select("disp_name='" & ddl_Shift.Text.Trim.Replace("'", "''") & "'")
                 If dr_result.Length > 0 Then
                     shift_id = dr_result(0)("id")
                 Else
@@ -748,7 +748,7 @@ Public Class frm_ShiftReschedule
         Try
             Dim effective_date As Date
 
-            Dim dr_result() As DataRow = Dt_Shift_Grp.Select("name='" & ddl_ShiftGroup.Text.Trim & "'")
+            Dim dr_result() As DataRow = Dt_Shift_Grp.Select("name='" & ddl_ShiftGroup.Text.Trim.Replace("'", "''") & "'")
             If dr_result.Length > 0 Then
                 intShiftGrp_Id = dr_result(0)("id")
                 effective_date = dr_result(0)("applicable_month")

@@ -620,7 +620,7 @@ Public Class frm_loan_advance_schedule
             Dim foundRows() As DataRow
 
             ' intagnstId becomes -1 when no row's tran_id matches the combo text.
-            foundRows = Dt_Agnst_Master.Select("tran_id='" & Me.ddl_against_tran.Text.Trim & "'")
+            foundRows = Dt_Agnst_Master.Select("tran_id='" & Me.ddl_against_tran.Text.Trim.Replace("'", "''") & "'")
             If foundRows.Length > 0 Then
                 intagnstId = foundRows(0).Item("tran_id")
             Else

@@ -241,7 +241,7 @@ Public Class frmuseremployee
             If ddl_Company.Text.Length > 0 Then
 
                 ' Company rows are keyed by company_nm, not name.
-                row = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim & "'")
+                row = Dt_Comapny.Select("company_nm='" & ddl_Company.Text.Trim.Replace("'", "''") & "'")
                 If row.Length > 0 Then
                     intCompany_Id = row(0)("id")
                 Else
