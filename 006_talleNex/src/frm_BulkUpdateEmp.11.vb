@@ -282,8 +282,8 @@ Partial Public Class frm_BulkUpdateEmp
             strFstFldNm = "shift_groupid"
             strSecFldNm = "shift_id"
 
-            dgv_EmpList.Columns(0).Frozen = True
-            dgv_EmpList.Columns(1).Frozen = True
+            dgv_EmpListGroup.Columns(0).Frozen = True
+            dgv_EmpListGroup.Columns(1).Frozen = True
             dgv_EmpListGroup.MultiSelect = False
             dgv_EmpListGroup.AllowUserToResizeRows = False
             Dt_SearchEmpListGrp = dtShftGrp.Copy
@@ -320,9 +320,9 @@ Partial Public Class frm_BulkUpdateEmp
             If strFldName.ToUpper = "JOINING DATE" Then
                 ' DateDiff with DateInterval.Year counts calendar-year boundaries, not full years.
                 ' A birth date of 31/12/2000 and a join date of 01/01/2018 give 18, although only
-                ' 17 years and one day have passed. This check reads the stored dates, not the
-                ' edited grid value, and rejects a difference of 18 or less.
-                Dim intDiff As Integer = DateDiff(DateInterval.Year, DOB, JoinDate)
+                ' 17 years and one day have passed. This check compares the stored birth date with
+                ' the edited grid value, and rejects a difference of 18 or less.
+                Dim intDiff As Integer = DateDiff(DateInterval.Year, DOB, dtDate)
                 If intDiff <= 18 Then
                     MessageBox.Show("Please check...Join Date should be greater than Date of Birth", "Invalid Join Date", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return False
@@ -331,8 +331,8 @@ Partial Public Class frm_BulkUpdateEmp
 
             If strFldName.ToUpper = "BIRTH DATE" Then
                 ' When the stored join date is 01/01/1900, the birth-date check is skipped and
-                ' False is returned.
-                If JoinDate = "01/01/1900" Then Exit Function
+                ' True is returned.
+                If JoinDate = "01/01/1900" Then Return True
                 Dim intDiff As Integer = DateDiff(DateInterval.Year, DOB, JoinDate)
                 ' This uses the same year-boundary count as the joining check, but here a
                 ' difference of exactly 18 passes.
