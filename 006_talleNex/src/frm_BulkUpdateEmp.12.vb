@@ -69,7 +69,7 @@ Partial Public Class frm_BulkUpdateEmp
                                             ' acceptable for this employee and field. On False,
                                             ' nothing more is saved from this row onward.
                                             If ChkDateFrmGrid(intEmpId, value, strFstFldNm) = False Then
-                                                RowNo = Convert.ToInt32(dgv_EmpList.CurrentCell.RowIndex)
+                                                RowNo = intRowSelct
                                                 dgv_EmpList.Item(strFstFldNm, RowNo).Selected = True
                                                 Exit Sub
                                             Else
@@ -92,7 +92,7 @@ Partial Public Class frm_BulkUpdateEmp
                                                 ' the message, so the user has to retype it.
                                                 dgv_EmpList.Item(strFstFldNm, intRowSelct).Value = ""
                                                 MessageBox.Show("Please Enter Valid Email ID", "Incorrect Email ID ", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-                                                RowNo = Convert.ToInt32(dgv_EmpList.CurrentCell.RowIndex)
+                                                RowNo = intRowSelct
                                                 dgv_EmpList.CurrentCell = dgv_EmpList.Item(strFstFldNm, RowNo)
                                                 Exit Sub
                                             End If
@@ -132,7 +132,7 @@ Partial Public Class frm_BulkUpdateEmp
                                             UpdateBulkEmployee(intEmpId, strFstFldNm, strFldName, "", "")
                                         ElseIf (intRec = 1 Or intRec = -1) And strChkFld = False Then
                                             MessageBox.Show("Please Enter " & strFstFldNm, "Cannot be Empty ", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                                            RowNo = Convert.ToInt32(dgv_EmpList.CurrentCell.RowIndex)
+                                            RowNo = intRowSelct
                                             dgv_EmpList.CurrentCell = dgv_EmpList.Item(strFstFldNm, RowNo)
                                             Exit Sub
                                         End If
@@ -225,8 +225,8 @@ Partial Public Class frm_BulkUpdateEmp
     End Sub
 
     ''' <summary>
-    ''' On an exception the message is shown and the function falls through to return False. The
-    ''' caller then treats the value as not in use and goes on to save the row.
+    ''' On an exception the message is shown and the function returns True. The
+    ''' caller then treats the value as in use and does not save the row.
     ''' </summary>
     Public Function IsAlreadyExistEmpCardNo(ByVal cardNo As String, ByVal empid As String) As Boolean
         Try
@@ -237,12 +237,13 @@ Partial Public Class frm_BulkUpdateEmp
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return True
         End Try
     End Function
 
     ''' <summary>
-    ''' As with the card number check, an exception shows a message and returns False. That means
-    ''' "not a duplicate" to the caller.
+    ''' As with the card number check, an exception shows a message and returns True. That means
+    ''' "already in use" to the caller.
     ''' </summary>
     Public Function IsAlreadyExistEmpCode(ByVal empCode As String, ByVal empId As String) As Boolean
         Try
@@ -251,6 +252,7 @@ Partial Public Class frm_BulkUpdateEmp
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
+            Return True
         End Try
     End Function
 
