@@ -22,7 +22,7 @@ Partial Public Class frm_BulkUpdateEmp
 
         End If
         If IsHeaderCheckBoxClicked = False Then
-            RowCheckBoxClick(dgv_EmpList.Item(e.ColumnIndex, e.RowIndex))
+            RowCheckBoxClick(TryCast(dgv_EmpList.Item(e.ColumnIndex, e.RowIndex), DataGridViewCheckBoxCell))
         End If
     End Sub
     'Data Gridview current cell
