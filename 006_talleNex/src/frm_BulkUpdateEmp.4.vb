@@ -266,8 +266,8 @@ Partial Public Class frm_BulkUpdateEmp
             ' ToTable copies the filtered rows, so the single grid and Dt_SearchEmpList hold a
             ' snapshot that later filter changes do not alter.
             Dt = Dt_EmpList.DefaultView.ToTable()
-            lblNoOfEmp.Text = "No of Employees :  " & dgv_EmpList.RowCount
             dgv_EmpList.DataSource = Dt
+            lblNoOfEmp.Text = "No of Employees :  " & dgv_EmpList.RowCount
 
             Dt_SearchEmpList = Dt
 
