@@ -120,7 +120,7 @@ Partial Public Class frm_BulkUpdateEmp
                 ' belong to the table.
                 Row_BirthDate = Ds_FieldsInfo.Tables("fields").NewRow
                 Row_BirthDate("Disp_Name") = "Date Of Birth"
-                Row_BirthDate("Fields_Name") = "birth-date"
+                Row_BirthDate("Fields_Name") = "birth_date"
                 Ds_FieldsInfo.Tables("fields").Rows.Add(Row_BirthDate)
 
                 '_____Joining Date_____'
