@@ -189,14 +189,14 @@ Public Class frm_Company
         End Using
     End Function
     ''' <summary>
-    ''' If the call throws, the message is shown and the function returns 0, the Integer default.
+    ''' If the call throws, the exception is passed on to the caller.
     ''' </summary>
     Function LoadMaxCompanyID() As Integer
         Using objData As New BCLWorkforce.BCLCommonMaster(G_ConString, "COMPMST", strDatabaseType, 1)
             Try
                 Return (objData.GetMaxMasterID(strDatabaseType))
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                Throw
             End Try
         End Using
     End Function
@@ -307,10 +307,11 @@ Public Class frm_Company
     ''' <summary>
     ''' This replaces all rules for the company. Every COMP_RULES row for intMaxCompId is deleted
     ''' first and then the whole grid is re-inserted. Reversing the order would wipe the rows just
-    ''' added.
+    ''' added. An empty grid leaves the stored rules as they are.
     ''' </summary>
     Private Sub Update_CompRules()
         Try
+            If dgv_CompRules.Rows.Count = 0 Then Exit Sub
             Using objData As New BCLWorkforce.BCLCommonMaster(G_ConString, "COMP_RULES", strDatabaseType, 1)
                 objData.DeleteMaster(intMaxCompId.ToString, "01/01/1900", 0, strDatabaseType)
             End Using
@@ -425,11 +426,11 @@ Public Class frm_Company
                 ddl_UserId.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("user_name")) = True, "", Dt_SelectedMaster.Rows(0)("user_name").ToString.Trim)
                 ddl_PF.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("pf_alwd")) = True, "", Dt_SelectedMaster.Rows(0)("pf_alwd").ToString.Trim)
                 txt_PfNo.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("pf_no")) = True, "", Dt_SelectedMaster.Rows(0)("pf_no").ToString.Trim)
-                dtp_PfStartDate.Value = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("pf_startfrom")) = True, "", Dt_SelectedMaster.Rows(0)("pf_startfrom").ToString.Trim)
+                dtp_PfStartDate.Value = If(IsDBNull(Dt_SelectedMaster.Rows(0)("pf_startfrom")) = True, New Date(1900, 1, 1), CDate(Dt_SelectedMaster.Rows(0)("pf_startfrom")))
                 txt_PfOffice.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("pf_office")) = True, "", Dt_SelectedMaster.Rows(0)("pf_office").ToString.Trim)
                 ddl_ESI.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("esic_alwd")) = True, "", Dt_SelectedMaster.Rows(0)("esic_alwd").ToString.Trim)
                 txt_EsiNo.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("esic_no")) = True, "", Dt_SelectedMaster.Rows(0)("esic_no").ToString.Trim)
-                dtp_EsiStartDate.Value = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("esic_startfrom")) = True, "", Dt_SelectedMaster.Rows(0)("esic_startfrom").ToString.Trim)
+                dtp_EsiStartDate.Value = If(IsDBNull(Dt_SelectedMaster.Rows(0)("esic_startfrom")) = True, New Date(1900, 1, 1), CDate(Dt_SelectedMaster.Rows(0)("esic_startfrom")))
                 txt_EsiOffice.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("esic_office")) = True, "", Dt_SelectedMaster.Rows(0)("esic_office").ToString.Trim)
                 txt_EmplrNm.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("emplr_name")) = True, "", Dt_SelectedMaster.Rows(0)("emplr_name").ToString.Trim)
                 txt_EmplrDesig.Text = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("emplr_desig")) = True, "", Dt_SelectedMaster.Rows(0)("emplr_desig").ToString.Trim)
@@ -591,21 +592,22 @@ Public Class frm_Company
         Try
             OpenFileDialog1.Filter = "Image Files|*.gif;*.jpg;*.jpeg;*.bmp;*.wmf;*.png"
             If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If pic_CompLogo.Image IsNot Nothing Then pic_CompLogo.Image.Dispose()
                 pic_CompLogo.Image = Nothing
                 Dim df As System.IO.FileInfo
                 df = New System.IO.FileInfo(OpenFileDialog1.FileName)
-                ' Dividing by 1024 gives a Double, and assigning it to Long rounds it to the
-                ' nearest whole number, with halves going to the even number. So 10,700 bytes
-                ' gives 10.45, which becomes 10 and is accepted. 10,752 bytes gives exactly 10.5,
-                ' which also becomes 10. 11,264 bytes gives 11 and is rejected. The picture is
+                ' Dividing by 1024 gives the size in KB as a Double, and files of 10 KB or more
+                ' are rejected. The picture is
                 ' already cleared at this point, so a rejected file leaves the box empty while
                 ' strFile keeps its earlier value.
-                Dim result As Long = df.Length / 1024
-                If result > 10 Then
+                Dim result As Double = df.Length / 1024
+                If result >= 10 Then
                     MessageBox.Show("Image size should be less than 10 KB", "Size Is Too Large", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Exit Sub
                 End If
-                pic_CompLogo.Image = Bitmap.FromFile(OpenFileDialog1.FileName)
+                Using img As Image = Bitmap.FromFile(OpenFileDialog1.FileName)
+                    pic_CompLogo.Image = New Bitmap(img)
+                End Using
                 strFile = OpenFileDialog1.FileName
                 pic_CompLogo.BorderStyle = BorderStyle.Fixed3D
             End If
@@ -618,6 +620,7 @@ Public Class frm_Company
         Try
             If pic_CompLogo.Image Is Nothing Then Exit Sub
             If MessageBox.Show("Do you want to remove company logo ?", "Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                pic_CompLogo.Image.Dispose()
                 pic_CompLogo.Image = Nothing
                 strFile = ""
             End If
