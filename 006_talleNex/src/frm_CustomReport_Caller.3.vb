@@ -48,7 +48,7 @@ Partial Public Class frm_CustomReport_Caller
                 .LoadingType = 1
                 ' The first name is shown and the second is used as the value. Fill_ReportData
                 ' compares SelectedValue, so report_type must hold the names it tests.
-                .SourceDataString = New String() {"report_type", "id"}
+                .SourceDataString = New String() {"report_type", "report_type"}
                 .SourceDataTable = Dt_RepName
 
                 If Dt_RepName.Rows.Count > 0 Then
