@@ -18,7 +18,7 @@ Partial Public Class frm_CustomReport_Caller
 
             dgv_EmpList.Refresh()
             For intRecord As Integer = 0 To dgv_EmpList.Rows.Count - 1
-                EmpCode = IIf(IsDBNull(dgv_EmpList.Item("chk", intRecord).Value) = True, 0, dgv_EmpList.Item("chk", intRecord).Value).ToString
+                EmpCode = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", intRecord).Value) = True, 0, dgv_EmpList.Item("chk", intRecord).Value))
 
                 ' A ticked cell may convert to 1 or to -1, since True as a VB integer is -1. Both
                 ' count as selected, and DBNull counts as 0.
@@ -448,6 +448,7 @@ Partial Public Class frm_CustomReport_Caller
 
         Catch ex As Exception
             ShowErrorMessage(ex)
+            Throw
         End Try
     End Sub
 
