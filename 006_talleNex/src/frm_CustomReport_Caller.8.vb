@@ -97,7 +97,7 @@ Partial Public Class frm_CustomReport_Caller
         End Try
     End Sub
     Private Sub btn_Forward_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Forward.MouseEnter
-        Dim ToolTip1 As New System.Windows.Forms.ToolTip()
+        Static ToolTip1 As New System.Windows.Forms.ToolTip()
         ' Delays are in milliseconds: the tip shows after 1 second and stays for 5 seconds.
         ToolTip1.AutoPopDelay = 5000
         ToolTip1.InitialDelay = 1000
@@ -106,7 +106,7 @@ Partial Public Class frm_CustomReport_Caller
         ToolTip1.SetToolTip(Me.btn_Forward, "Move Selected Column To Next")
     End Sub
     Private Sub btn_Backward_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Backward.MouseEnter
-        Dim ToolTip1 As New System.Windows.Forms.ToolTip()
+        Static ToolTip1 As New System.Windows.Forms.ToolTip()
         ToolTip1.AutoPopDelay = 5000
         ToolTip1.InitialDelay = 1000
         ToolTip1.ReshowDelay = 500
@@ -114,7 +114,7 @@ Partial Public Class frm_CustomReport_Caller
         ToolTip1.SetToolTip(Me.btn_Backward, "Move Selected Column To Previous")
     End Sub
     Private Sub btn_Remove_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btn_Remove.MouseEnter
-        Dim ToolTip1 As New System.Windows.Forms.ToolTip()
+        Static ToolTip1 As New System.Windows.Forms.ToolTip()
         ToolTip1.AutoPopDelay = 5000
         ToolTip1.InitialDelay = 1000
         ToolTip1.ReshowDelay = 500
