@@ -23,13 +23,13 @@ Partial Public Class frm_EmpNomination
             Using objCommonMaster As New BCLCommonMaster(G_ConString, "NOMINATION_FILL_GRID", strDatabaseType, 1)
                 Dt_FillGrid = New DataTable()
                 Dt_FillGrid = objCommonMaster.GetMaster(intEmpId, strDatabaseType).Tables("Master_info")
+                ' Only the columns created below are shown; the table's own columns are not
+                ' generated.
+                dgv_Nominee.AutoGenerateColumns = False
                 ' The DataSource is detached before the new table is assigned, so the grid rebinds
                 ' to the fresh result.
                 dgv_Nominee.DataSource = Nothing
                 dgv_Nominee.DataSource = Dt_FillGrid
-                ' Only the columns created below are shown; the table's own columns are not
-                ' generated.
-                dgv_Nominee.AutoGenerateColumns = False
                 dgv_Nominee.CreateTextBox("sno", "sno", 0, True, False)
                 dgv_Nominee.CreateTextBox("emp_id", "emp_id", 0, True, False)
                 dgv_Nominee.CreateTextBox("app_date", "", 0, True, False)
@@ -73,6 +73,7 @@ Partial Public Class frm_EmpNomination
             blnLoad = False
             blnNew = False
         Catch ex As Exception
+            blnLoad = False
             ShowErrorMessage(ex)
         End Try
     End Sub
@@ -83,10 +84,10 @@ Partial Public Class frm_EmpNomination
             If blnLoad Then Exit Sub
             ' intSno holds the key of the row being edited.
             intSno = dgv_Nominee("sno", e.RowIndex).Value
-            dtp_ApplicableDate.Value = IIf(String.IsNullOrEmpty(dgv_Nominee("app_date", e.RowIndex).Value.ToString()), 0, dgv_Nominee("app_date", e.RowIndex).Value.ToString())
+            dtp_ApplicableDate.Value = IIf(String.IsNullOrEmpty(dgv_Nominee("app_date", e.RowIndex).Value.ToString()), dtp_ApplicableDate.MinDate, dgv_Nominee("app_date", e.RowIndex).Value.ToString())
             txt_Name_N.Text = IIf(String.IsNullOrEmpty(dgv_Nominee("name_n", e.RowIndex).Value.ToString()), Nothing, dgv_Nominee("name_n", e.RowIndex).Value.ToString())
             ddl_Gender_N.Text = IIf(String.IsNullOrEmpty(dgv_Nominee("gender_n", e.RowIndex).Value.ToString()), Nothing, dgv_Nominee("gender_n", e.RowIndex).Value.ToString())
-            dtp_DOB_N.Value = IIf(String.IsNullOrEmpty(dgv_Nominee("dob", e.RowIndex).Value.ToString()), Nothing, dgv_Nominee("dob", e.RowIndex).Value.ToString())
+            dtp_DOB_N.Value = IIf(String.IsNullOrEmpty(dgv_Nominee("dob", e.RowIndex).Value.ToString()), dtp_DOB_N.MinDate, dgv_Nominee("dob", e.RowIndex).Value.ToString())
             ' Relationship, country, state and city are shown as text in their combos, and the
             ' Get_* methods later map that text back to ids.
             ddl_Relationship_N.Text = IIf(String.IsNullOrEmpty(dgv_Nominee("relationship_id", e.RowIndex).Value.ToString()), "", dgv_Nominee("relationship_id", e.RowIndex).Value.ToString())
@@ -253,9 +254,10 @@ Partial Public Class frm_EmpNomination
         End Try
     End Sub
     ''' <summary>
-    ''' Resolves the nominee's country, state and city combo texts to ids, using the tables built by
-    ''' the Fill_*ComboBox_DataTable methods. An unknown country sets all three ids to -1 and stops,
-    ''' and an empty state table sets state and city to -1.
+    ''' Resolves the nominee's country, state and city combo texts to ids: the country from
+    ''' Dt_Country, the state among that country's states and the city among that state's cities in
+    ''' Dt_CountryStateCity. An unknown country sets all three ids to -1 and stops, and a country
+    ''' with no states sets state and city to -1.
     ''' </summary>
     Private Sub Get_MasterId_CSC_N()
         Try
@@ -271,25 +273,28 @@ Partial Public Class frm_EmpNomination
                 intCityId_n = -1
                 Exit Sub
             End If
-            ' State names are matched across every state row, not only those of the chosen
-            ' country, and the first matching row wins. If the table has rows but no name matches,
-            ' intStateId_n keeps whatever value it held before.
-            If Dt_State.Rows.Count > 0 Then
-                ar_Country = Dt_State.Select("name='" & ddl_State_N.Text.Trim().Replace("'", "''") & "'")
+            ' The state is looked up among the chosen country's states, not in Dt_State, which the
+            ' guardian's country also refills. If no name matches, intStateId_n is set to -1.
+            If Dt_CountryStateCity.Select("parent_id = " & intCountryId_n.ToString).Length > 0 Then
+                ar_Country = Dt_CountryStateCity.Select("parent_id = " & intCountryId_n.ToString & " AND name='" & ddl_State_N.Text.Trim().Replace("'", "''") & "'")
                 If ar_Country.Length > 0 Then
                     intStateId_n = ar_Country(0)("id").ToString()
+                Else
+                    intStateId_n = -1
                 End If
             Else
                 intStateId_n = -1
                 intCityId_n = -1
                 Exit Sub
             End If
-            ' If no city name matches, intCityId_n keeps its previous value; it is set to -1 only
-            ' when the city table is empty.
-            If Dt_City.Rows.Count > 0 Then
-                ar_Country = Dt_City.Select("name='" & ddl_City_N.Text.Trim().Replace("'", "''") & "'")
+            ' The city is looked up among the state's cities. If no city name matches, or the state
+            ' has none, intCityId_n is set to -1.
+            If Dt_CountryStateCity.Select("parent_id = " & intStateId_n.ToString).Length > 0 Then
+                ar_Country = Dt_CountryStateCity.Select("parent_id = " & intStateId_n.ToString & " AND name='" & ddl_City_N.Text.Trim().Replace("'", "''") & "'")
                 If ar_Country.Length > 0 Then
                     intCityId_n = ar_Country(0)("id").ToString()
+                Else
+                    intCityId_n = -1
                 End If
             Else
                 intCityId_n = -1
