@@ -355,6 +355,7 @@ Partial Public Class Frm_EmpTransfer
         End If
         ' Runs even when the branch above failed, because each branch catches its own
         ' exception, so the layout always follows the chosen type.
+        dtp_ApplicableFrom.Enabled = True
         If ddl_SelectText.Text = "LEAVE GROUP" Then
             ddl_text.Visible = False
             ddl_NewLeavegrp.Visible = True
