@@ -192,6 +192,7 @@ Partial Public Class frm_EmpTransferReport
             End If
             frmrptv = New frmReportsViewer(Caller, strBr, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, "", strDbType)
             frmrptv.ShowDialog()
+            frmrptv.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -394,9 +395,10 @@ Partial Public Class frm_EmpTransferReport
 
             Filter_EmployeeList()
 
-            ' This line is skipped when an earlier step throws, and then the flag stays True.
+            ' This line is skipped when an earlier step throws, and then the Catch clears the flag.
             blnDtp_To = False
         Catch ex As Exception
+            blnDtp_To = False
             ShowErrorMessage(ex)
         End Try
     End Sub
@@ -406,19 +408,23 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchComp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ' Each master grid searches its own table. The shared strFieldNm picks the column.
-            Call Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            ' Each master grid searches its own table. The grid's own current column picks the field.
+            Call Search_Master_TextChanged(Dt_Company, dgv_Company, GridFieldNm(dgv_Company), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
     End Sub
 
+    Private Function GridFieldNm(ByVal dgv As DataGridView) As String
+        If dgv.CurrentCell IsNot Nothing Then Return dgv.Columns(dgv.CurrentCell.ColumnIndex).Name
+        Return strFieldNm
+    End Function
+
     Private Sub dgv_Company_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Company.CellEnter
         Try
             If blnLoad = True Then Exit Sub
-            ' strFieldNm is one field shared by every master grid's CellEnter. The column last
-            ' entered in any grid is the field passed to the next search, in whichever grid it
-            ' happens.
+            ' strFieldNm is one field shared by every grid's CellEnter; a search takes its own
+            ' grid's current column (GridFieldNm) and this only when that grid has no current cell.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
@@ -440,7 +446,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchDept_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
+            Call Search_Master_TextChanged(Dt_Department, dgv_Department, GridFieldNm(dgv_Department), txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -470,7 +476,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
+            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, GridFieldNm(dgv_Designation), txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -500,7 +506,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, GridFieldNm(dgv_ShiftGroup), txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -529,7 +535,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
+            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, GridFieldNm(dgv_Shift), txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -558,7 +564,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchEmpGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, GridFieldNm(dgv_EmpGrp), txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -588,7 +594,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
+            Call Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, GridFieldNm(dgv_PayGrp), txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
