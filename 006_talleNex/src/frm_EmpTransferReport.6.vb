@@ -29,9 +29,9 @@ Partial Public Class frm_EmpTransferReport
     ''' </summary>
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_ClearGrade.TextChanged, txt_SearchGrade.TextChanged
         Try
-            ' The grade search uses strFieldNm, which is shared by every grid and holds the column
-            ' last entered in any of them, not only in the grade grid.
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
+            ' The grade search uses the grade grid's current column; strFieldNm, which is shared by
+            ' every grid, is used only when the grade grid has no current cell.
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, GridFieldNm(dgv_Grade), txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
