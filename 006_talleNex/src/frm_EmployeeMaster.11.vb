@@ -90,12 +90,13 @@ Partial Public Class frm_EmployeeMaster
             ' The edit flag is cleared before the grid is reloaded, the same order the Cancel path
             ' uses.
             If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                UpdateEmpLeave()
+                If Not UpdateEmpLeave() Then Exit Sub
                 blnEditLeaveBalance = False
                 Fill_LeaveGrid()
                 btn_ModifyLeave.Text = "&Modify"
                 btn_SaveLeave.Enabled = False
                 ddl_LeaveGroup.Enabled = False
+                dtp_ForYear.Enabled = False
                 dgv_LeaveDetail.Columns("opening").ReadOnly = True
                 dgv_LeaveDetail.Columns("Previous_Balance").ReadOnly = True
                 dgv_LeaveDetail.Columns("Already_Availed").ReadOnly = True
@@ -153,13 +154,14 @@ Partial Public Class frm_EmployeeMaster
             Dim dt_Gridview As DataTable = New DataTable
             Dim str_DeleteCondition As String
             ' The leave group update on employees runs on its own, before the leave rows. A
-            ' failure here is only shown, and the leave rows are still rewritten.
+            ' failure here is shown, and the leave rows are left as they are.
             Dim strqry As String = "update employees set leave_group=" + intLeaveGroup.ToString + " where  employee_id=" + intMaxEmpId.ToString + ""
             Using CommonMaster As New BCLWorkforce.BCLCreateDatabase(G_ConString, strDatabaseType)
                 Try
                     CommonMaster.ExecuteQry(strqry, strDatabaseType)
                 Catch ex As Exception
                     MessageBox.Show(ex.Message.ToString)
+                    Return False
                 End Try
             End Using
             Dt_EmpLeave.AcceptChanges()
@@ -289,7 +291,7 @@ Partial Public Class frm_EmployeeMaster
                 End If
                 ' This check runs after the first weekly off, so if both name the same day, the
                 ' blue style wins.
-                If col.HeaderText.ToUpper = ddl_WeeklyOff_II.Text.Trim.Substring(0, 3).ToUpper Then
+                If ddl_WeeklyOff_II.Text.Trim.Length >= 3 AndAlso col.HeaderText.ToUpper = ddl_WeeklyOff_II.Text.Trim.Substring(0, 3).ToUpper Then
                     col.DefaultCellStyle.BackColor = Color.Blue
                     col.DefaultCellStyle.ForeColor = Color.White
                 End If
