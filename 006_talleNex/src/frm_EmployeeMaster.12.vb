@@ -117,12 +117,12 @@ Partial Public Class frm_EmployeeMaster
 
 
     Private Sub dgv_Earning_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Earning.CellEndEdit
-        Dim intMaxAlwAmt As Integer
-        Dim intAlwAmt As Integer
+        Dim intMaxAlwAmt As Decimal
+        Dim intAlwAmt As Decimal
 
         ' A DBNull cell counts as 0, so a row with no maximum rejects any positive entry.
-        ' Assigning to Integer rounds, for example 100.4 becomes 100, so a max of 100 with an
-        ' entry of 120 shows the message and resets the entry to 0.
+        ' Both values are compared as Decimal, so a max of 100 with an entry of 100.4 shows
+        ' the message and resets the entry to 0.
         intMaxAlwAmt = IIf(IsDBNull(dgv_Earning("amount", dgv_Earning.CurrentRow.Index).Value), 0, dgv_Earning("amount", dgv_Earning.CurrentRow.Index).Value)
         intAlwAmt = IIf(IsDBNull(dgv_Earning("alw_amount", dgv_Earning.CurrentRow.Index).Value), 0, dgv_Earning("alw_amount", dgv_Earning.CurrentRow.Index).Value)
         If intAlwAmt > intMaxAlwAmt Then
@@ -277,6 +277,7 @@ Partial Public Class frm_EmployeeMaster
 
                 TxtBox = CType(e.Control, TextBox)
 
+                RemoveHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
 
                 TxtBox.MaxLength = 8
@@ -306,6 +307,7 @@ Partial Public Class frm_EmployeeMaster
                     TxtBox = CType(e.Control, TextBox)
                     TxtBox.ReadOnly = True
                     dgv_Deduction.CurrentRow.DefaultCellStyle.BackColor = Color.LightGray
+                    RemoveHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
                     AddHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
                     TxtBox.MaxLength = 8
 
@@ -315,6 +317,7 @@ Partial Public Class frm_EmployeeMaster
                 If dgv_Deduction.CurrentCell.ColumnIndex = 9 Then
                     TxtBox = CType(e.Control, TextBox)
                     TxtBox.ReadOnly = False
+                    RemoveHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
                     AddHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
                     TxtBox.MaxLength = 8
 
@@ -324,6 +327,7 @@ Partial Public Class frm_EmployeeMaster
                 If dgv_Deduction.CurrentCell.ColumnIndex = 9 Then
                     TxtBox = CType(e.Control, TextBox)
                     TxtBox.ReadOnly = False
+                    RemoveHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
                     AddHandler TxtBox.KeyPress, AddressOf Me.TextBox_KeyPress
                     TxtBox.MaxLength = 5
 
