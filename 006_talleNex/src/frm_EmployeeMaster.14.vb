@@ -394,8 +394,8 @@ Partial Public Class frm_EmployeeMaster
 
 #Region "Shift Scheduler"
     Private Sub TextBox_Leave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        ' Filters keys only while the current cell is in column 4.
-        If dgv_LeaveDetail.CurrentCell.ColumnIndex = 4 Then
+        ' Filters keys only while the current cell is in columns 5 to 7.
+        If dgv_LeaveDetail.CurrentCell.ColumnIndex >= 5 And dgv_LeaveDetail.CurrentCell.ColumnIndex <= 7 Then
             Dim txtOpening As String
             txtOpening = TxtBox.Text
             'handles first decimal
@@ -419,6 +419,7 @@ Partial Public Class frm_EmployeeMaster
                 ' holds for text columns.
                 TxtBox = e.Control
                 TxtBox.MaxLength = 6
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_Leave_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_Leave_KeyPress
             End If
         Catch ex As Exception
