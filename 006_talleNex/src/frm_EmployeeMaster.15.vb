@@ -51,9 +51,9 @@ Partial Public Class frm_EmployeeMaster
                     dgv_LeaveDetail.Item("already_availed", intRow).Value = decAlreadyAvld
                     decavailed = decAlreadyAvld
                 End If
-                ' Balance = (opening + previous balance) - (decTaken + decAlreadyAvld). For
+                ' Balance = (opening + previous balance) - (decTaken + decavailed). For
                 ' example, (12 + 3) - (5 + 2) = 8.
-                dgv_LeaveDetail.Item("balance", intRow).Value = (decopening + decpreviousbal) - (decTaken + decAlreadyAvld)
+                dgv_LeaveDetail.Item("balance", intRow).Value = (decopening + decpreviousbal) - (decTaken + decavailed)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -160,32 +160,32 @@ Partial Public Class frm_EmployeeMaster
 
                 rowMasterInfo = objDataSet.Tables("Master_info").NewRow()
                 rowMasterInfo("emp_id") = intMaxEmpId
-                rowMasterInfo("pf_id") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("pf_id")), 0, Dt_GetPf.Rows(0).Item("pf_id"))
+                rowMasterInfo("pf_id") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("pf_id"))), 0, Dt_GetPf.Rows(0).Item("pf_id"))
                 rowMasterInfo("pension_status") = IIf(String.IsNullOrEmpty(ddl_pensionApplicable.Text.Trim), "No", ddl_pensionApplicable.Text.Trim)
                 ' This stores the picker's displayed text, so the saved form follows the picker's
                 ' Format setting.
                 rowMasterInfo("app_date") = dtp_PfDate.Text.Trim
-                rowMasterInfo("pf_name") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("pf_name")), 0, Dt_GetPf.Rows(0).Item("pf_name"))
+                rowMasterInfo("pf_name") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("pf_name"))), 0, Dt_GetPf.Rows(0).Item("pf_name"))
                 rowMasterInfo("vpf") = IIf(String.IsNullOrEmpty(txt_vpf.Text), 0, txt_vpf.Text.Trim)
-                rowMasterInfo("pension_wages") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("pension_wages")), 0, Dt_GetPf.Rows(0).Item("pension_wages"))
+                rowMasterInfo("pension_wages") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("pension_wages"))), 0, Dt_GetPf.Rows(0).Item("pension_wages"))
                 rowMasterInfo("pf_emp_wages") = IIf(String.IsNullOrEmpty(txt_emplwages.Text), 0, txt_emplwages.Text.Trim)
                 rowMasterInfo("pf_employer_wages") = txt_emplrwages.Text.Trim
-                rowMasterInfo("pension_amount") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("pension_amount")), 0, Dt_GetPf.Rows(0).Item("pension_amount"))
+                rowMasterInfo("pension_amount") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("pension_amount"))), 0, Dt_GetPf.Rows(0).Item("pension_amount"))
                 rowMasterInfo("ac01") = txt_emplac1.Text.Trim
                 rowMasterInfo("ac10") = txt_pensac10.Text.Trim
-                rowMasterInfo("ac2") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("ac2")), 0, Dt_GetPf.Rows(0).Item("ac2"))
+                rowMasterInfo("ac2") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("ac2"))), 0, Dt_GetPf.Rows(0).Item("ac2"))
                 rowMasterInfo("emplr_contr_ac01") = txt_emplrac1.Text.Trim
-                rowMasterInfo("ac21") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("ac21")), 0, Dt_GetPf.Rows(0).Item("ac21"))
-                rowMasterInfo("ac22") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("ac22")), 0, Dt_GetPf.Rows(0).Item("ac22"))
-                rowMasterInfo("pf_roundoff") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("pf_roundoff")), 0, Dt_GetPf.Rows(0).Item("pf_roundoff"))
-                rowMasterInfo("wages_ac21") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("wages_ac21")), 0, Dt_GetPf.Rows(0).Item("wages_ac21"))
-                rowMasterInfo("ac2_amt_base") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("ac2_amt_base")), 0, Dt_GetPf.Rows(0).Item("ac2_amt_base"))
-                rowMasterInfo("ac22_amt_base") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("ac22_amt_base")), 0, Dt_GetPf.Rows(0).Item("ac22_amt_base"))
-                rowMasterInfo("PF_Form12A_Data") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("PF_Form12A_Data")), 0, Dt_GetPf.Rows(0).Item("PF_Form12A_Data"))
-                rowMasterInfo("MIN_AMT_AC2") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("MIN_AMT_AC2")), 0, Dt_GetPf.Rows(0).Item("MIN_AMT_AC2"))
-                rowMasterInfo("MIN_AMT_AC22") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("MIN_AMT_AC22")), 0, Dt_GetPf.Rows(0).Item("MIN_AMT_AC22"))
-                rowMasterInfo("epf_calc") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("epf_calc")), 0, Dt_GetPf.Rows(0).Item("epf_calc"))
-                rowMasterInfo("is_active") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0).Item("is_active")), 0, Dt_GetPf.Rows(0).Item("is_active"))
+                rowMasterInfo("ac21") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("ac21"))), 0, Dt_GetPf.Rows(0).Item("ac21"))
+                rowMasterInfo("ac22") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("ac22"))), 0, Dt_GetPf.Rows(0).Item("ac22"))
+                rowMasterInfo("pf_roundoff") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("pf_roundoff"))), 0, Dt_GetPf.Rows(0).Item("pf_roundoff"))
+                rowMasterInfo("wages_ac21") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("wages_ac21"))), 0, Dt_GetPf.Rows(0).Item("wages_ac21"))
+                rowMasterInfo("ac2_amt_base") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("ac2_amt_base"))), 0, Dt_GetPf.Rows(0).Item("ac2_amt_base"))
+                rowMasterInfo("ac22_amt_base") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("ac22_amt_base"))), 0, Dt_GetPf.Rows(0).Item("ac22_amt_base"))
+                rowMasterInfo("PF_Form12A_Data") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("PF_Form12A_Data"))), 0, Dt_GetPf.Rows(0).Item("PF_Form12A_Data"))
+                rowMasterInfo("MIN_AMT_AC2") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("MIN_AMT_AC2"))), 0, Dt_GetPf.Rows(0).Item("MIN_AMT_AC2"))
+                rowMasterInfo("MIN_AMT_AC22") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("MIN_AMT_AC22"))), 0, Dt_GetPf.Rows(0).Item("MIN_AMT_AC22"))
+                rowMasterInfo("epf_calc") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("epf_calc"))), 0, Dt_GetPf.Rows(0).Item("epf_calc"))
+                rowMasterInfo("is_active") = IIf(String.IsNullOrEmpty(Convert.ToString(Dt_GetPf.Rows(0).Item("is_active"))), 0, Dt_GetPf.Rows(0).Item("is_active"))
                 ' This is a new record, so only the creation fields are set and the modification
                 ' fields stay null.
                 rowMasterInfo("cdate") = Date.Now
