@@ -22,42 +22,42 @@ Partial Public Class frm_EmployeeMaster
                 Dim dtrRow As DataRow
                 dtrRow = objDataSet.Tables("Master_info").NewRow
                 dtrRow.Item("emp_id") = intMaxEmpId
-                dtrRow.Item("pf_id") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pf_id")), 0, Dt_GetPf.Rows(0)("pf_id"))
+                dtrRow.Item("pf_id") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pf_id").ToString), 0, Dt_GetPf.Rows(0)("pf_id"))
                 dtrRow.Item("pension_status") = IIf(String.IsNullOrEmpty(ddl_pensionApplicable.Text.Trim()), "No", ddl_pensionApplicable.Text.Trim)
 
                 dtrRow.Item("app_date") = dtp_PfDate.Text.Trim
-                dtrRow.Item("pf_name") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pf_name")), 0, Dt_GetPf.Rows(0)("pf_name"))
+                dtrRow.Item("pf_name") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pf_name").ToString), 0, Dt_GetPf.Rows(0)("pf_name"))
                 dtrRow.Item("vpf") = IIf(String.IsNullOrEmpty(txt_vpf.Text), 0, txt_vpf.Text.Trim)
 
-                dtrRow.Item("pension_wages") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pension_wages")), 0, Dt_GetPf.Rows(0)("pension_wages"))
+                dtrRow.Item("pension_wages") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pension_wages").ToString), 0, Dt_GetPf.Rows(0)("pension_wages"))
                 ' Val yields 0 for text that is not numeric and reads only the leading digits, so
                 ' "12abc" is stored as 12.
                 dtrRow.Item("pf_emp_wages") = Val(txt_emplwages.Text.Trim)
 
                 dtrRow.Item("pf_employer_wages") = Val(txt_emplrwages.Text.Trim)
 
-                dtrRow.Item("pension_amount") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pension_amount")), 0, Dt_GetPf.Rows(0)("pension_amount"))
+                dtrRow.Item("pension_amount") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pension_amount").ToString), 0, Dt_GetPf.Rows(0)("pension_amount"))
 
                 ' Convert.ToDecimal throws on text that is not numeric, which aborts the whole
                 ' insert through the Catch block.
-                dtrRow.Item("ac01") = IIf(String.IsNullOrEmpty(txt_emplac1.Text), 0, Convert.ToDecimal(txt_emplac1.Text.Trim))
-                dtrRow.Item("ac10") = IIf(String.IsNullOrEmpty(txt_pensac10.Text), 0, Convert.ToDecimal(txt_pensac10.Text.Trim))
-                dtrRow.Item("ac2") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac2")), 0, Dt_GetPf.Rows(0)("ac2"))
-                dtrRow.Item("emplr_contr_ac01") = IIf(String.IsNullOrEmpty(txt_emplrac1.Text), 0, Convert.ToDecimal(txt_emplrac1.Text.Trim))
-                dtrRow.Item("ac21") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac21")), 0, Dt_GetPf.Rows(0)("ac21"))
-                dtrRow.Item("ac22") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac22")), 0, Dt_GetPf.Rows(0)("ac22"))
-                dtrRow.Item("pf_roundoff") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pf_roundoff")), 0, Dt_GetPf.Rows(0)("pf_roundoff"))
+                dtrRow.Item("ac01") = If(String.IsNullOrEmpty(txt_emplac1.Text), 0D, Convert.ToDecimal(txt_emplac1.Text.Trim))
+                dtrRow.Item("ac10") = If(String.IsNullOrEmpty(txt_pensac10.Text), 0D, Convert.ToDecimal(txt_pensac10.Text.Trim))
+                dtrRow.Item("ac2") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac2").ToString), 0, Dt_GetPf.Rows(0)("ac2"))
+                dtrRow.Item("emplr_contr_ac01") = If(String.IsNullOrEmpty(txt_emplrac1.Text), 0D, Convert.ToDecimal(txt_emplrac1.Text.Trim))
+                dtrRow.Item("ac21") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac21").ToString), 0, Dt_GetPf.Rows(0)("ac21"))
+                dtrRow.Item("ac22") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac22").ToString), 0, Dt_GetPf.Rows(0)("ac22"))
+                dtrRow.Item("pf_roundoff") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("pf_roundoff").ToString), 0, Dt_GetPf.Rows(0)("pf_roundoff"))
 
-                dtrRow.Item("wages_ac21") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("wages_ac21")), 0, Dt_GetPf.Rows(0)("wages_ac21"))
+                dtrRow.Item("wages_ac21") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("wages_ac21").ToString), 0, Dt_GetPf.Rows(0)("wages_ac21"))
 
-                dtrRow.Item("ac2_amt_base") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac2_amt_base")), 0, Dt_GetPf.Rows(0)("ac2_amt_base"))
-                dtrRow.Item("ac22_amt_base") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac22_amt_base")), 0, Dt_GetPf.Rows(0)("ac22_amt_base"))
-                dtrRow.Item("PF_Form12A_Data") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("PF_Form12A_Data")), 0, Dt_GetPf.Rows(0)("PF_Form12A_Data"))
-                dtrRow.Item("MIN_AMT_AC2") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("MIN_AMT_AC2")), 0, Dt_GetPf.Rows(0)("MIN_AMT_AC2"))
-                dtrRow.Item("MIN_AMT_AC22") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("MIN_AMT_AC22")), 0, Dt_GetPf.Rows(0)("MIN_AMT_AC22"))
+                dtrRow.Item("ac2_amt_base") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac2_amt_base").ToString), 0, Dt_GetPf.Rows(0)("ac2_amt_base"))
+                dtrRow.Item("ac22_amt_base") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("ac22_amt_base").ToString), 0, Dt_GetPf.Rows(0)("ac22_amt_base"))
+                dtrRow.Item("PF_Form12A_Data") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("PF_Form12A_Data").ToString), 0, Dt_GetPf.Rows(0)("PF_Form12A_Data"))
+                dtrRow.Item("MIN_AMT_AC2") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("MIN_AMT_AC2").ToString), 0, Dt_GetPf.Rows(0)("MIN_AMT_AC2"))
+                dtrRow.Item("MIN_AMT_AC22") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("MIN_AMT_AC22").ToString), 0, Dt_GetPf.Rows(0)("MIN_AMT_AC22"))
 
-                dtrRow.Item("epf_calc") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("epf_calc")), 0, Dt_GetPf.Rows(0)("epf_calc"))
-                dtrRow.Item("is_active") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("is_active")), 0, Dt_GetPf.Rows(0)("is_active"))
+                dtrRow.Item("epf_calc") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("epf_calc").ToString), 0, Dt_GetPf.Rows(0)("epf_calc"))
+                dtrRow.Item("is_active") = IIf(String.IsNullOrEmpty(Dt_GetPf.Rows(0)("is_active").ToString), 0, Dt_GetPf.Rows(0)("is_active"))
                 dtrRow.Item("mdate") = DateTime.Now()
                 dtrRow.Item("muser") = intGlobalUserID
                 dtrRow.Item("pf_alwd") = ddl_pfapplicable.Text.Trim()
