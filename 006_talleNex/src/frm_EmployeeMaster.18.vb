@@ -99,9 +99,9 @@ Partial Public Class frm_EmployeeMaster
                 objrowMast.Item("max_bon_amnt") = IIf(String.IsNullOrEmpty(txt_bonamnt.Text.Trim), 0, txt_bonamnt.Text.Trim)
                 objrowMast.Item("bon_arrear") = IIf(chk_arrear.Checked = True, 1, 0)
                 objrowMast.Item("cross_arrear") = IIf(chk_crsarrear.Checked = True, 1, 0)
-                ' The active flag comes from the first row of Dt_Bonus, so that table must not be
-                ' empty here.
-                objrowMast.Item("is_active") = Dt_Bonus.Rows(0).Item("is_active")
+                ' The active flag comes from the employee being edited, as on insert, so
+                ' Dt_SelectedEmployee must hold at least one row.
+                objrowMast.Item("is_active") = Dt_SelectedEmployee.Rows(0).Item("is_active")
                 objrowMast.Item("mdate") = Date.Now.ToString()
                 objrowMast.Item("muser") = intGlobalUserID
                 objrowMast.Item("bonus_alwd") = ddl_bonusApplicable.Text.Trim
