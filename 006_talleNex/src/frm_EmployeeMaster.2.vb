@@ -12,8 +12,8 @@ Partial Public Class frm_EmployeeMaster
 #Region "FormSub"
     Private Sub frm_Employee_Master_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
-            ' This flag is True while the controls are filled and reset only at the end of the
-            ' Try.
+            ' This flag is True while the controls are filled and reset at the end of the Try or
+            ' in the catch.
             blnFormLoad = True
 
             Call Apply_theme(Me, gHeadColor, gBodyColor, gGridColor, Nothing, gGridRowColor, gGridRowAltColor)
@@ -304,6 +304,7 @@ Partial Public Class frm_EmployeeMaster
         Catch ex As Exception
             ' Any failure above stops the remaining load steps and is reported only by this
             ' message box.
+            blnFormLoad = False
             MsgBox(ex.Message)
         End Try
 
@@ -374,11 +375,11 @@ Partial Public Class frm_EmployeeMaster
         ' succeeds.
         Dim Objmaster As New BCLWorkforce.BCLCommonMaster(G_ConString, "EMPMST", strDatabaseType, 1)
         Try
-            ' If GetMaxMasterID throws, the message is shown and the function returns 0, so a new
-            ' employee code is then built from 0, such as "00000000" when the branch has no row.
+            ' If GetMaxMasterID throws, the error passes to the caller, so no employee code is
+            ' built from 0.
             LoadMaxEmpID = Objmaster.GetMaxMasterID(strDatabaseType)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            Throw
         Finally
             Objmaster.Dispose()
         End Try
