@@ -22,8 +22,8 @@ Partial Public Class frm_EmployeeMaster
                     MessageBox.Show("Image size should be less than 10 KB", "Size Is Too Large", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
-                ' Bitmap.FromFile keeps the file open while the image is in use.
-                pic_LoadDoc.Image = Bitmap.FromFile(OpenFileDialog1.FileName)
+                ' The file is read into memory, so it is not kept open while the image is in use.
+                pic_LoadDoc.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(OpenFileDialog1.FileName)))
                 strFile_Pf_Kyc = OpenFileDialog1.FileName
                 pic_LoadDoc.BorderStyle = BorderStyle.Fixed3D
             End If
@@ -189,10 +189,11 @@ Partial Public Class frm_EmployeeMaster
                 chk_Handicap.Checked = IIf(IsDBNull(Dt_EmpKyc.Rows(0)("is_handicap")) = True, 0, Dt_EmpKyc.Rows(0)("is_handicap"))
                 ddl_HandicapCategry.Text = IIf(IsDBNull(Dt_EmpKyc.Rows(0)("handicap_type")) = True, "", Dt_EmpKyc.Rows(0)("handicap_type"))
                 chk_IntlWrkr.Checked = IIf(IsDBNull(Dt_EmpKyc.Rows(0)("is_intl_wrkr")) = True, 0, Dt_EmpKyc.Rows(0)("is_intl_wrkr"))
-                arrImageArray = Dt_EmpKyc.Rows(0)("doc_image")
+                If IsDBNull(Dt_EmpKyc.Rows(0)("doc_image")) Then arrImageArray = New Byte() {} Else arrImageArray = Dt_EmpKyc.Rows(0)("doc_image")
                 If arrImageArray.Length > 0 Then
                     Using MyStream As New IO.MemoryStream(arrImageArray, 0, arrImageArray.Length)
                         MyStream.Write(arrImageArray, 0, arrImageArray.Length)
+                        MyStream.Position = 0
                         pic_LoadDoc.Image = Image.FromStream(MyStream, True)
                     End Using
                 End If
@@ -316,14 +317,16 @@ Partial Public Class frm_EmployeeMaster
 
     Private Sub GrandTotalAlwnace()
         Try
+            lbl_TotalEarning.Text = ""
             Dt_GrandTotal = New DataTable
             Using obj_clscommon As New BCLCommonMaster(G_ConString, "TOTALALW", strDatabaseType, intGlobalUserID)
                 Dt_GrandTotal = obj_clscommon.GetMaster(intMaxEmpId, strDatabaseType).Tables("Master_info")
             End Using
             ' Item(1) is the second column of the first returned row. If no row comes back the
-            ' error is swallowed and the label keeps its old text.
-            lbl_TotalEarning.Text = "Total Amount :  " & Dt_GrandTotal.Rows(0).Item(1).ToString & ""
+            ' label is left empty.
+            If Dt_GrandTotal.Rows.Count > 0 Then lbl_TotalEarning.Text = "Total Amount :  " & Dt_GrandTotal.Rows(0).Item(1).ToString & ""
         Catch ex As Exception
+            ShowErrorMessage(ex)
         End Try
     End Sub
 
