@@ -76,7 +76,7 @@ Partial Public Class frm_EmployeeMaster
             Dim row() As DataRow
             ' The country id is found by matching the shown name; when no row matches, the state
             ' list is left as it was. With duplicate names the first row wins.
-            row = Dt_CountryStateCity.Select("name='" & ddl_Country_Per.Text.Trim & "' and tag_type='COUNTRY'")
+            row = Dt_CountryStateCity.Select("name='" & ddl_Country_Per.Text.Trim.Replace("'", "''") & "' and tag_type='COUNTRY'")
             If row.Length > 0 Then
                 ' Val gives 0 for a missing or non-numeric id, which then matches no states.
                 intCountryId_Per = Val(row(0)("id"))
@@ -102,7 +102,7 @@ Partial Public Class frm_EmployeeMaster
     Private Sub Fill_stateRes_Combo()
         Try
             Dim row() As DataRow
-            row = Dt_CountryStateCity.Select("name='" & ddl_Country_Res.Text.Trim & "' and tag_type='COUNTRY'")
+            row = Dt_CountryStateCity.Select("name='" & ddl_Country_Res.Text.Trim.Replace("'", "''") & "' and tag_type='COUNTRY'")
             If row.Length > 0 Then
                 intCountryId_Res = Val(row(0)("id"))
                 Dt_CountryStateCity.DefaultView.RowFilter = "tag_type = 'STATE' and parent_id=" & intCountryId_Res.ToString & ""
@@ -130,7 +130,7 @@ Partial Public Class frm_EmployeeMaster
                 Dim row() As DataRow
                 ' The state is matched under intCountryId_Per, so Fill_statePer_Combo must run
                 ' first to set that id.
-                row = Dt_CountryStateCity.Select("name='" & ddl_State_Per.Text.Trim & "' and parent_id=" & intCountryId_Per.ToString & "")
+                row = Dt_CountryStateCity.Select("name='" & ddl_State_Per.Text.Trim.Replace("'", "''") & "' and parent_id=" & intCountryId_Per.ToString & "")
                 If row.Length > 0 Then
                     intStateId_Per = Val(row(0)("id"))
                     Dt_CountryStateCity.DefaultView.RowFilter = "tag_type = 'CITY' and parent_id=" & intStateId_Per.ToString & ""
@@ -158,7 +158,7 @@ Partial Public Class frm_EmployeeMaster
                 Dim row() As DataRow
                 ' The state is matched under intCountryId_Res, so Fill_stateRes_Combo must run
                 ' first to set that id.
-                row = Dt_CountryStateCity.Select("name='" & ddl_State_Res.Text.Trim & "' and parent_id=" & intCountryId_Res.ToString & "")
+                row = Dt_CountryStateCity.Select("name='" & ddl_State_Res.Text.Trim.Replace("'", "''") & "' and parent_id=" & intCountryId_Res.ToString & "")
                 If row.Length > 0 Then
                     intStateId_Res = Val(row(0)("id"))
                     Dt_CountryStateCity.DefaultView.RowFilter = "tag_type = 'CITY' and  parent_id=" & intStateId_Res.ToString & ""
