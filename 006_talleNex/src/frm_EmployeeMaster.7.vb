@@ -188,7 +188,7 @@ Partial Public Class frm_EmployeeMaster
                 intDef_Holiday = intDef_Holiday - 1
             End Using
 
-            If ddl_pfapplicable.SelectedText = "Yes" Then
+            If ddl_pfapplicable.Text.Trim = "Yes" Then
                 ' Only year and month are compared, and the day is ignored. With joining on 20 Mar
                 ' 2023, a PF date of 1 Mar 2023 passes, while any date in Feb 2023 or earlier is
                 ' rejected. The same rule is used for pension and ESIC below.
@@ -208,7 +208,7 @@ Partial Public Class frm_EmployeeMaster
 
                 ' The pension date is checked only when PF is also set to Yes. With PF off, any
                 ' pension date is accepted.
-                If ddl_pensionApplicable.SelectedText = "Yes" Then
+                If ddl_pensionApplicable.Text.Trim = "Yes" Then
                     If dtp_PensionAppl.Value.Year <= dtp_DOJ.Value.Year Then
                         If dtp_PensionAppl.Value.Year < dtp_DOJ.Value.Year Then
                             MessageBox.Show("Employee joining date is not greater than Pension applicable date", "Invalid joining date", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -225,7 +225,7 @@ Partial Public Class frm_EmployeeMaster
                 End If
             End If
 
-            If ddl_esicApplicable.SelectedText = "Yes" Then
+            If ddl_esicApplicable.Text.Trim = "Yes" Then
                 If dtpEsicApp.Value.Year <= dtp_DOJ.Value.Year Then
                     If dtpEsicApp.Value.Year < dtp_DOJ.Value.Year Then
                         MessageBox.Show("Employee joining date is not greater than ESIC applicable date", "Invalid joining date", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -261,10 +261,9 @@ Partial Public Class frm_EmployeeMaster
                 End If
             End If
 
-            ' The PT setup is required only for records that are not new. The selected item is
-            ' cast to ListViewItem, so with no selection the cast yields Nothing, the catch below
-            ' reports the error, and validation fails.
-            If blnNew = False And CType(ddl_PTApplicable.SelectedItem, ListViewItem).Text = "Yes" And ddl_PtSetUpName.Text = "" Then
+            ' The PT setup is required only for records that are not new and only when PT is set
+            ' to Yes.
+            If blnNew = False AndAlso ddl_PTApplicable.Text.Trim = "Yes" AndAlso ddl_PtSetUpName.Text = "" Then
                 MessageBox.Show("Please select PT setup", "Require", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 ddl_PtSetUpName.Focus()
                 Exit Function
