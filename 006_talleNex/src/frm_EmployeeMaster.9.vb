@@ -156,6 +156,7 @@ Partial Public Class frm_EmployeeMaster
                         Check_Duplicate = True
                     Else
                         Check_Duplicate = False
+                        Exit Function
                     End If
                 End If
             Next
@@ -200,6 +201,7 @@ Partial Public Class frm_EmployeeMaster
                 End If
             Next i
         Catch ex As Exception
+            AddQualification = False
             MsgBox(ex.Message)
         End Try
     End Function
@@ -310,6 +312,7 @@ Partial Public Class frm_EmployeeMaster
                 End Using
             Next i
         Catch ex As Exception
+            AddExperience = False
             MsgBox(ex.Message)
         End Try
     End Function
