@@ -220,7 +220,8 @@ Partial Public Class frm_GratuityCalculation
     ''' </summary>
     Private Sub FillEmployeeGrid()
         ' Set before the query so CellEnter events raised while dgv_EmpList is rebound are
-        ' ignored. It is cleared only after the count label and the search copy are in place.
+        ' ignored. It is cleared after the count label and the search copy are in place, or when
+        ' loading fails.
         blnLoad = True
         Try
             Using DA As New BCLCommonMaster(m_Variable.G_ConString, "REP_EMP_LIST", strDbType, 0)
@@ -281,6 +282,7 @@ Partial Public Class frm_GratuityCalculation
             Dt_SearchEmpData = Dt_EmpList.Copy
             blnLoad = False
         Catch ex As Exception
+            blnLoad = False
             ShowErrorMessage(ex)
         End Try
     End Sub
