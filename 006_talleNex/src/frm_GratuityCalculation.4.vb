@@ -114,7 +114,7 @@ Partial Public Class frm_GratuityCalculation
             ' Rebuilding the list moves the current cell, so it is put back on the first row in
             ' the column the user was searching. If the list was empty beforehand, column 0 is
             ' used.
-            dgv_EmpList.CurrentCell = dgv_EmpList(intColindex, 0)
+            If dgv_EmpList.RowCount > 0 Then dgv_EmpList.CurrentCell = dgv_EmpList(intColindex, 0)
             Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
         Catch ex As Exception
             ShowErrorMessage(ex)
