@@ -419,7 +419,6 @@ Partial Public Class frm_LeaveGroup
             Dt_LeaveCombo = New DataTable
             Dim DtCopy As New DataTable()
             DtCopy = Dt_LeaveList.Copy
-            DtCopy.Columns.Remove("id")
             DtCopy.Columns.Remove("sno")
             DtCopy.Columns.Remove("total_alwd")
             DtCopy.Columns.Remove("negative_alwd")
