@@ -416,7 +416,7 @@ Partial Public Class frm_LeaveGroup
                 If strDatabaseType.ToUpper = "ACCESS" Then
                     strDeleteQuery = "delete from leavegroup_master where id=" & intLeave_GrpID & " "
                 Else
-                    strDeleteQuery = "delete from leavegroup_master where id=" & intLeave_GrpID & " and start_month = '" & date_Applicable & " ' "
+                    strDeleteQuery = "delete from leavegroup_master where id=" & intLeave_GrpID & " and start_month = '" & date_Applicable.ToString("yyyy-MM-dd") & "' "
                 End If
 
                 If bclDevice.BulkInsert_tran(tempDt, "leavegroup_master", strDeleteQuery, strDatabaseType) Then
