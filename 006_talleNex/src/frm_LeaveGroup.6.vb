@@ -65,6 +65,7 @@ Partial Public Class frm_LeaveGroup
             m_LeaveProcess.ShowInTaskbar = False
             ' The dialog is modal, so this handler waits until the leave process closes.
             m_LeaveProcess.ShowDialog()
+            m_LeaveProcess.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -81,6 +82,7 @@ Partial Public Class frm_LeaveGroup
             m_LeaveProcess = New frmLeaveProcess("LEAVEGROUP_OVERRIDE", "All", "All", "All", "All", strLeaveGroupName, date_Applicable, dt_apply_from, strDatabaseType)
             m_LeaveProcess.ShowInTaskbar = False
             m_LeaveProcess.ShowDialog()
+            m_LeaveProcess.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -94,6 +96,7 @@ Partial Public Class frm_LeaveGroup
             m_LeaveProcess = New frmLeaveProcess("LEAVEGROUP_REMOVE", "All", "All", "All", "All", strLeaveGroupName, date_Applicable, dt_apply_from, strDatabaseType)
             m_LeaveProcess.ShowInTaskbar = False
             m_LeaveProcess.ShowDialog()
+            m_LeaveProcess.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -259,6 +262,7 @@ Partial Public Class frm_LeaveGroup
 
             If ValidateControl() = False Then Exit Sub
             Fetch_LeaveId()
+            If intLeaveId = 0 Then Exit Sub
             drleave = Dt_LeaveList.NewRow
             drleave("leave_type") = ddl_SelectLeaveType.Text
             drleave("id") = intLeave_GrpID
@@ -359,8 +363,7 @@ Partial Public Class frm_LeaveGroup
     End Sub
 
     Private Sub Fetch_LeaveId()
-        ' With no leave type selected, intLeaveId keeps the value from the last call and the check
-        ' below tests that value.
+        ' With no leave type selected, intLeaveId is reset to 0 and the check below reports it.
         If ddl_SelectLeaveType.Text.Length > 0 Then
             Dim foundRows() As System.Data.DataRow
             ' Single quotes are doubled so the Select filter stays valid, e.g. Sick's becomes
@@ -371,6 +374,8 @@ Partial Public Class frm_LeaveGroup
             Else
                 intLeaveId = 0
             End If
+        Else
+            intLeaveId = 0
         End If
         If intLeaveId = 0 Then
             MessageBox.Show("Invalid leave type selected", "Information", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
