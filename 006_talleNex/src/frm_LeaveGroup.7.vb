@@ -75,6 +75,7 @@ Partial Public Class frm_LeaveGroup
 
                     If Str_Result.Length > 0 Then
                         MessageBox.Show(Str_Result, "Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        blnEnterChanged = False
                         Exit Sub
                     End If
 
@@ -104,7 +105,9 @@ Partial Public Class frm_LeaveGroup
                         Fill_LeaveCombo()
                         Fill_Rule()
                     Catch ex As Exception
-
+                        Call ShowErrorMessage(ex)
+                        blnEnterChanged = False
+                        Exit Sub
                     End Try
                 End If
 
@@ -134,7 +137,7 @@ Partial Public Class frm_LeaveGroup
             Try
                 strResult = ObjComm.Validate_Deletion(intLeave_GrpID, strDbtype, strCode, dateApp)
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString())
+                strResult = ex.Message.ToString()
             End Try
         End Using
         Return strResult
@@ -197,7 +200,8 @@ Partial Public Class frm_LeaveGroup
             tbleavelapsedmonth.Text = 0
         Else
             ' The lapse month allows at most 11. A larger value raises a warning.
-            If CDbl(tbleavelapsedmonth.Text.Trim) > 11 Then
+            Dim dblLapseMonth As Double
+            If Double.TryParse(tbleavelapsedmonth.Text.Trim, dblLapseMonth) AndAlso dblLapseMonth > 11 Then
                 MessageBox.Show("Lapsed after month is invalid, Maximum allowed 11 ", "Validation", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
@@ -254,7 +258,7 @@ Partial Public Class frm_LeaveGroup
             If btn_DataSaveInGrid.Text = "&Add" Then
                 ' The duplicate leave-type count applies only in Add mode. In Update mode the row
                 ' being edited would otherwise count against itself.
-                intval = Dt_LeaveList.Compute("count(leave_type)", "leave_type='" & ddl_SelectLeaveType.Text & "'")
+                intval = Dt_LeaveList.Compute("count(leave_type)", "leave_type='" & ddl_SelectLeaveType.Text.Replace("'", "''") & "'")
             Else
                 intval = 0
             End If
