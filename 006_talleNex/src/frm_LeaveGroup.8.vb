@@ -106,9 +106,10 @@ Partial Public Class frm_LeaveGroup
                 ' AcceptChanges commits every pending change in the table, not only this removal,
                 ' so all rows end up Unchanged.
                 Dt_LeaveList.AcceptChanges()
-                blnEnterChanged = False
             Catch ex As Exception
                 ShowErrorMessage(ex)
+            Finally
+                blnEnterChanged = False
             End Try
         End If
     End Sub
