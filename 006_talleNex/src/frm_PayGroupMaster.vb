@@ -777,6 +777,7 @@ Public Class frm_PayGroupMaster
             ' limit.
             If dgv_PayGrp.CurrentCell.ColumnIndex = 11 Then
                 TxtBox = DirectCast(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 If strCalStyle.ToUpper = "PERCENT" Then
                     ' Percent values are held to three digits and amounts to eight. Other
@@ -798,7 +799,7 @@ Public Class frm_PayGroupMaster
 
         Try
             If blnLoad Or dgv_PayGrp.CurrentCell.ColumnIndex < 0 Then Exit Sub
-            If dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).HeaderText = "amount" Then
+            If dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name = "amount" Then
                 Dim str_cal_style As String = Nothing
                 Dim int_Amt As Integer
                 Dim strCal_Nature, strCal_base As String
@@ -813,7 +814,7 @@ Public Class frm_PayGroupMaster
                         Exit Sub
                     End If
                     If str_cal_style.ToUpper = "PERCENT" Then
-                        If int_Amt > 999 Then
+                        If int_Amt > 100 Then
                             dgv_PayGrp.Item("amount", dgv_PayGrp.CurrentRow.Index).Value = 0
                             MessageBox.Show("value must be equal and less than 100", "Require", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
                         End If
