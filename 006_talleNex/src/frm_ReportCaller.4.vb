@@ -232,9 +232,9 @@ Partial Public Class frm_ReportCaller
             'Fill the selected employees data to a table
             dgv_EmpList.Refresh()
             For intRow = 0 To dgv_EmpList.Rows.Count - 1
-                ' A checked box can convert to -1, since CInt("True") is -1 in VB, or to 1. Both
+                ' A checked box can convert to -1, since CInt(True) is -1 in VB, or to 1. Both
                 ' count as selected, and a null cell counts as 0.
-                intCnt = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", intRow).Value), 0, dgv_EmpList.Item("chk", intRow).Value).ToString)
+                intCnt = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", intRow).Value), 0, dgv_EmpList.Item("chk", intRow).Value))
                 If intCnt = 1 Or intCnt = -1 Then
                     rowEmpSelected = Dt_EmpSelected.NewRow
                     ' A null employee_id is stored as "0".
