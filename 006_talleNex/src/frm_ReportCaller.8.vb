@@ -259,24 +259,28 @@ Partial Public Class frm_ReportCaller
                     ' The EndsWith guard stops a field from being appended twice. One click runs
                     ' this method twice: once from CurrentCellDirtyStateChanged, and again from
                     ' the CellValueChanged raised by its CommitEdit.
-                    If Not txt_DispFields.Text.EndsWith(strFld) Then txt_DispFields.Text = txt_DispFields.Text & ", " & strFld
+                    If Not (strFld.Length = 0 OrElse txt_DispFields.Text = strFld OrElse txt_DispFields.Text.EndsWith(", " & strFld)) Then txt_DispFields.Text = txt_DispFields.Text & ", " & strFld
                 End If
             Else
                 If txt_DispFields.Text.Trim.Length = 0 Then
                     txt_DispFields.Text = txt_DispFields.Text.Replace(strFld, "")
                 Else
-                    If strFld.ToUpper = "BRANCH" And txt_DispFields.Text.EndsWith(strFld) = True Then
+                    If strFld.ToUpper = "BRANCH" And txt_DispFields.Text.EndsWith(", " & strFld) = True Then
                         ' Only the trailing ", BRANCH" is cut off: 2 separator chars + 6 letters =
                         ' 8. For example, "Name, BRANCH" (length 12) becomes Remove(4, 8) =
-                        ' "Name". Unlike the Replace calls below, this leaves any other entry that
-                        ' contains the same text untouched.
+                        ' "Name". Only the last entry is cut, so any other entry that contains the
+                        ' same text stays untouched.
                         txt_DispFields.Text = txt_DispFields.Text.Remove(txt_DispFields.Text.Trim.Length - 8, 8)
 
                     Else
-                        If txt_DispFields.Text.EndsWith(strFld) Then
+                        If txt_DispFields.Text = strFld Then
+                            txt_DispFields.Text = ""
+                        ElseIf txt_DispFields.Text.StartsWith(strFld & ", ") Then
+                            txt_DispFields.Text = txt_DispFields.Text.Substring((strFld & ", ").Length)
+                        ElseIf txt_DispFields.Text.EndsWith(", " & strFld) Then
                             ' This unticks the last field: "A, B" with B unticked becomes "A".
-                            ' Replace removes every ", B" in the text, not only the last one.
-                            txt_DispFields.Text = txt_DispFields.Text.Replace(", " & strFld, "")
+                            ' Only the trailing ", B" is removed, not other occurrences.
+                            txt_DispFields.Text = txt_DispFields.Text.Remove(txt_DispFields.Text.Length - (", " & strFld).Length)
                         Else
                             ' This unticks a field in the middle of the list: "A, B, C" with B
                             ' unticked becomes "A, C".
