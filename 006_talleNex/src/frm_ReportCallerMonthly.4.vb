@@ -238,6 +238,7 @@ Partial Public Class frm_ReportCallerMonthly
 
                         Catch ex As Exception
                             Call ShowErrorMessage(ex)
+                            Exit Sub
                         End Try
 
                     End If
