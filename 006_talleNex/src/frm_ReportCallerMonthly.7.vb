@@ -308,6 +308,7 @@ Partial Public Class frm_ReportCallerMonthly
             Select Case inttabNo
                 Case 2
                     rbtnform25.Checked = bool
+                    rbtnform12.Checked = bool
 
                 Case 3
                     rbtnEmpattper.Checked = bool
