@@ -63,11 +63,11 @@ Partial Public Class frm_ReportCallerPT
             If ddl_FilterBy.Text.Trim = "Period Wise" Then
                 dtp_Till.Enabled = True : Lbl_DateTill.Enabled = True : dtp_From.CustomFormat = "MMM/yyyy" : dtp_Till.CustomFormat = "MMM/yyyy" : dtp_From.Size = New System.Drawing.Size(104, 22) : dtp_Till.Size = New System.Drawing.Size(104, 22)
                 LblFeb.Visible = False
-                ' Both ends are moved to the 1st of their month, since the pickers only show month
-                ' and year.
+                ' The start is moved to the 1st of its month and the end to the last day of its
+                ' month, since the pickers only show month and year.
                 Dt_SearchFrom = New Date(dtp_From.Value.Year, dtp_From.Value.Month, 1)
                 dt_Startval = Dt_SearchFrom
-                Dt_SearchTill = New Date(dtp_Till.Value.Year, dtp_Till.Value.Month, 1)
+                Dt_SearchTill = New Date(dtp_Till.Value.Year, dtp_Till.Value.Month, 1).AddMonths(1).AddDays(-1)
                 dt_Endval = Dt_SearchTill
             ElseIf ddl_FilterBy.Text.Trim = "Month Wise" Then
                 ' A single month uses the same date for start and end, and the Till picker is
@@ -153,6 +153,7 @@ Partial Public Class frm_ReportCallerPT
                 strSubHeader = "Employee Wise Summary Report"
             ElseIf rbtnPTChallan.Checked = True Then
                 Parameter2 = "PT_CHALLAN"
+                strSubHeader = "PT Challan Report"
                 ' Parameter4 is read only after state_nm runs; for every other report type it
                 ' stays empty.
                 state_nm()
@@ -163,8 +164,8 @@ Partial Public Class frm_ReportCallerPT
                 dt_Startval = dtp_From.Value.Date : dt_Endval = dtp_From.Value.Date
                 Parameter3 = strSubHeader & vbCr & "On Dated  : " & dtp_From.Text.Trim
             ElseIf ddl_FilterBy.Text.Trim.ToUpper = "PERIOD WISE" Then
-                ' For Period Wise the pickers have already been moved to the 1st of their months
-                ' by the filter handler.
+                ' For Period Wise the pickers have already been moved to the start and end of their
+                ' months by the filter handler.
                 dt_Startval = dtp_From.Value.Date : dt_Endval = dtp_Till.Value.Date
                 Parameter3 = strSubHeader & vbCr & "For Period  : " & dtp_From.Text.Trim & " To " & dtp_Till.Text.Trim & " "
             Else
@@ -176,8 +177,9 @@ Partial Public Class frm_ReportCallerPT
                 Parameter3 = strSubHeader & vbCr & "For the Month of  : " & dtp_From.Text.Trim
             End If
             ' The viewer is modal, so this form waits until the report is closed.
-            Dim Ca_Emp As New frmReportsViewer(Caller, strXMLData.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, strFilterBy, strDbType)
-            Ca_Emp.ShowDialog()
+            Using Ca_Emp As New frmReportsViewer(Caller, strXMLData.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, strFilterBy, strDbType)
+                Ca_Emp.ShowDialog()
+            End Using
 
         Catch ex As Exception
             Call ShowErrorMessage(ex)
