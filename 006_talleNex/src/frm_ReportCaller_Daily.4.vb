@@ -549,6 +549,8 @@ Partial Public Class frm_ReportCaller_Daily
 
         Catch ex As Exception
             Call ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
 
     End Sub
