@@ -363,8 +363,8 @@ Partial Public Class frm_ReportCaller_Daily
         ShowContinueday(True)
     End Sub
     ''' <summary>
-    ''' rbtn_Time_Loss is handled only here, not in rbtTab2_CheckedChanged, so selecting it sets
-    ''' Caller 21 without unchecking the first set.
+    ''' rbtn_Time_Loss is also handled in rbtTab2_CheckedChanged, so selecting it sets Caller 21
+    ''' and unchecks the first set.
     ''' </summary>
     Private Sub RadioButton16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtn_OTDate.CheckedChanged, rbtn_Time_Loss.CheckedChanged, rbtn_OTDepartment.CheckedChanged
         Lbl_PunchType.Visible = False
@@ -407,7 +407,7 @@ Partial Public Class frm_ReportCaller_Daily
     ''' here unchecks the first set through SetRadio(False, 1). Unchecking raises CheckedChanged
     ''' again, but those calls fail the Checked test below, so the handlers do not loop.
     ''' </summary>
-    Private Sub rbtTab2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtn_OTDate.CheckedChanged, rbtn_OTDepartment.CheckedChanged, rbtn_RptEarlyDepartu.CheckedChanged, rbtn_RptConLate.CheckedChanged, rbtn_RptConAbsenti.CheckedChanged
+    Private Sub rbtTab2_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rbtn_OTDate.CheckedChanged, rbtn_OTDepartment.CheckedChanged, rbtn_RptEarlyDepartu.CheckedChanged, rbtn_RptConLate.CheckedChanged, rbtn_RptConAbsenti.CheckedChanged, rbtn_Time_Loss.CheckedChanged
         Try
             Dim rbtSender As RadioButton = TryCast(sender, RadioButton)
             If rbtSender.Checked Then SetRadio(False, 1)
@@ -550,12 +550,22 @@ Partial Public Class frm_ReportCaller_Daily
                     rbtn_PunchMatrixDateWise.Checked = bool
                     rbtn_PunchByDate.Checked = bool
                     rbtn_PunchWithDetails.Checked = bool
+                    rbtn_Wo_Holiday.Checked = bool
+                    rbtn_HalfStatus.Checked = bool
+                    rbtn_Onduty.Checked = bool
+                    rbtn_RawPunch.Checked = bool
+                    rbtn_DevicePunch.Checked = bool
+                    rbtn_PunchInOut.Checked = bool
+                    rbtnAllPunchWithImageTemp.Checked = bool
+                    rbtnInOutImageTemp.Checked = bool
+                    rbtnInOutTemp.Checked = bool
                 Case 2
                     rbtn_RptConAbsenti.Checked = bool
                     rbtn_RptConLate.Checked = bool
                     rbtn_RptEarlyDepartu.Checked = bool
                     rbtn_OTDate.Checked = bool
                     rbtn_OTDepartment.Checked = bool
+                    rbtn_Time_Loss.Checked = bool
                     ' With False this hides the consecutive-days input whenever a report in the
                     ' first set is chosen.
                     txt_ContinueDays.Visible = bool
