@@ -208,7 +208,7 @@ Partial Public Class frm_ReportLeftJoin
             dtTran.Columns.Add("employee_id", Type.GetType("System.String"))
             dgv_EmpList.Refresh()
             For i As Integer = 0 To dgv_EmpList.Rows.Count - 1
-                ichk = IIf(IsDBNull(dgv_EmpList.Item("chk", i).Value), 0, dgv_EmpList.Item("chk", i).Value).ToString
+                ichk = IIf(IsDBNull(dgv_EmpList.Item("chk", i).Value), 0, dgv_EmpList.Item("chk", i).Value)
 
                 ' A checked cell may hold 1 or a Boolean True, which converts to -1 in VB, so both
                 ' values count as selected.
@@ -282,6 +282,7 @@ Partial Public Class frm_ReportLeftJoin
                     End If
                     Dim frmReport As New frmReportsViewer(Caller, strstaticTable.ToString, dtp_From.Value.Date, dtp_Till.Value.Date, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     frmReport.ShowDialog()
+                    frmReport.Dispose()
 
                 Case 25
 
@@ -322,6 +323,7 @@ Partial Public Class frm_ReportLeftJoin
 
                     Dim frmReport1 As New frmReportsViewer(Caller, strstaticTable.ToString, dt_Startval.Date, dt_Endval.Date, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     frmReport1.ShowDialog()
+                    frmReport1.Dispose()
 
                 Case 26
 
@@ -345,6 +347,7 @@ Partial Public Class frm_ReportLeftJoin
 
                     Dim frmReport2 As New frmReportsViewer(Caller, strstaticTable.ToString, dtp_From.Value.Date, dtp_Till.Value.Date, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     frmReport2.ShowDialog()
+                    frmReport2.Dispose()
 
                 Case 27
 
@@ -368,6 +371,7 @@ Partial Public Class frm_ReportLeftJoin
 
                     Dim frmReport3 As New frmReportsViewer(Caller, strstaticTable.ToString, dtp_From.Value.Date, dtp_Till.Value.Date, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     frmReport3.ShowDialog()
+                    frmReport3.Dispose()
 
             End Select
 
