@@ -333,7 +333,7 @@ Partial Public Class frm_BulkUpdateEmp
                 ' When the stored join date is 01/01/1900, the birth-date check is skipped and
                 ' True is returned.
                 If JoinDate = "01/01/1900" Then Return True
-                Dim intDiff As Integer = DateDiff(DateInterval.Year, DOB, JoinDate)
+                Dim intDiff As Integer = DateDiff(DateInterval.Year, dtDate, JoinDate)
                 ' This uses the same year-boundary count as the joining check, but here a
                 ' difference of exactly 18 passes.
                 If intDiff < 18 Then
