@@ -138,7 +138,7 @@ Partial Public Class frm_BulkUpdateEmp
 
         End If
         If IsHeaderCheckBoxClicked_Group = False Then
-            RowCheckBoxClick_Group(dgv_EmpListGroup.Item(e.ColumnIndex, e.RowIndex))
+            RowCheckBoxClick_Group(TryCast(dgv_EmpListGroup.Item(e.ColumnIndex, e.RowIndex), DataGridViewCheckBoxCell))
         End If
     End Sub
     'Data Gridview current cell
