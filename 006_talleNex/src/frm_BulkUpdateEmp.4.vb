@@ -274,10 +274,10 @@ Partial Public Class frm_BulkUpdateEmp
 
             Dt_EmpListGrp.DefaultView.RowFilter = "comp_id in (" & Mid(strCompID.ToString, 1, strCompID.Length - 1) & ") and branch_id in (" & Mid(strBranchID.ToString, 1, strBranchID.Length - 1) & ") and department_id in (" & Mid(strDeptID.ToString, 1, strDeptID.Length - 1) & ") and designation_id in (" & Mid(strDesigId.ToString, 1, strDesigId.Length - 1) & ") and grade_id in (" & Mid(strGradId.ToString, 1, strGradId.Length - 1) & ") and shift_groupid in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ") and shift_id in (" & Mid(strShiftID.ToString, 1, strShiftID.Length - 1) & ") and category_id in (" & Mid(strEmpGroupID.ToString, 1, strEmpGroupID.Length - 1) & ") " & strStatus & " "
 
-            lblNoOfEmp_Group.Text = "No of Employees :  " & dgv_EmpListGroup.RowCount
             ' The grouped grid is bound to the live view, so it follows any later RowFilter
             ' change. Dt_SearchGrpEmployee is a copy taken now.
             dgv_EmpListGroup.DataSource = Dt_EmpListGrp.DefaultView
+            lblNoOfEmp_Group.Text = "No of Employees :  " & dgv_EmpListGroup.RowCount
             Dt_SearchGrpEmployee = Dt_EmpListGrp.DefaultView.ToTable
 
         Catch ex As Exception
