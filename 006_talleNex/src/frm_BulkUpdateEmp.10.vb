@@ -92,12 +92,14 @@ Partial Public Class frm_BulkUpdateEmp
                     ''EMPLOYEE GROUP
                     ''CALCULATE FIELD ID
                     If ddl_GroupFieldDetail.SelectedIndex = -1 And ddl_GroupFieldDetail.Visible = True Then Exit Sub
-                    ' On the group tab every row of the grid is written, checked or not.
+                    ' On the group tab, as on the employee tab, only checked rows are written.
                     ' Checked_Row above only requires that at least one row is checked.
                     If strBulkGrpField.ToUpper = "EMPLOYEE GROUP" Or strBulkGrpField.ToUpper = "HOLIDAY GROUP" Then
                         For i As Integer = 0 To dgv_EmpListGroup.Rows.Count - 1
+                            intRec = IIf(IsDBNull(dgv_EmpListGroup.Item("chk", i).Value), 0, dgv_EmpListGroup.Item("chk", i).Value)
+                            If intRec = 0 Then Continue For
                             ' The filter depends only on the combo text, so each pass finds the
-                            ' same row and every employee gets the same id.
+                            ' same row and every checked employee gets the same id.
                             FillDatarow = Dt_FillCombo.Select("name='" & ddl_GroupFieldDetail.Text.Trim.Replace("'", "''") & "'")
                             If FillDatarow.Length > 0 Then
                                 intGrdComboId = FillDatarow(0)("id")
@@ -120,6 +122,8 @@ Partial Public Class frm_BulkUpdateEmp
                         If ddl_FieldNameOfGroup.SelectedIndex = -1 And ddl_FieldNameOfGroup.Visible = True Then Exit Sub
 
                         For i As Integer = 0 To dgv_EmpListGroup.Rows.Count - 1
+                            intRec = IIf(IsDBNull(dgv_EmpListGroup.Item("chk", i).Value), 0, dgv_EmpListGroup.Item("chk", i).Value)
+                            If intRec = 0 Then Continue For
                             dgv_EmpListGroup.Item(strSecFldNm, i).Value = ddl_FieldNameOfGroup.Text
                             FillDatarowNew = Dt_ShiftMst.Select("name='" & ddl_FieldNameOfGroup.Text.Trim.Replace("'", "''") & "'")
                         Next
@@ -258,6 +262,7 @@ Partial Public Class frm_BulkUpdateEmp
                 dtp = DirectCast(e.Control, DateTimePicker)
             Else
                 TxtBox = DirectCast(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 ' The grid reuses one TextBox editing control across columns, so casing is set
                 ' back to normal each time it is shown.
