@@ -347,7 +347,7 @@ Public Class frm_CoffEncash
                 Exit Function
             End If
 
-            If txt_CoffEncash.Text = " " Or txt_CoffEncash.Text = 0 Then
+            If txt_CoffEncash.Text.Trim = "" OrElse txt_CoffEncash.Text = 0 Then
                 MessageBox.Show(" Number of Compoff encashment day's is required!", "Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Function
             End If
@@ -375,6 +375,12 @@ Public Class frm_CoffEncash
                 dec_pre_TakenLeav = 0
             End If
             Call Get_Master_Id()
+            ' UpdateCompoff marks one balance row a day, so a request above the balance rows is
+            ' refused here also where the leave-group rules below do not apply.
+            If CInt(txt_CoffEncash.Text) - CInt(dec_pre_TakenLeav) > Dt_CompoffBalance.Rows.Count Then
+                MessageBox.Show("Encash days exceeded, With current balance", "Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Function
+            End If
             ' When the leave group has no COFFLEAVE row, the balance, frequency and
             ' minimum-balance checks are all skipped and only the duplicate-month check applies.
             If Dt_Enchform.Rows.Count > 0 Then
@@ -398,7 +404,7 @@ Public Class frm_CoffEncash
                         txt_CoffEncash.Focus()
                         Exit Function
                     End If
-                    If strMaxEncash > 0 And txt_CoffEncash.Text > CompoffEncash Then
+                    If strMaxEncash > 0 And CDec(txt_CoffEncash.Text) > CDec(strMaxEncash) Then
 
                         MessageBox.Show("Monthly encashment leave exceeded", "Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Function
@@ -494,7 +500,7 @@ Public Class frm_CoffEncash
     ''' <summary>
     ''' Inserts one master row: att_month is the first of the picker's month and for_year the first
     ''' of January of its year, with leave_id 1010 and tag "COFF". Comp-off days are marked only
-    ''' after the insert succeeds. Returns False when an exception is caught.
+    ''' after the insert succeeds. Returns False when an exception is caught or the days are not marked.
     ''' </summary>
     Function AddCoffEncashEntry() As Boolean
         Try
@@ -522,8 +528,7 @@ Public Class frm_CoffEncash
                 If objMaster.AddMaster(objDataSet, strDatabaseType) = False Then
                     Throw New Exception("Insert CompOff Master Failed")
                 Else
-                    AddCoffEncashEntry = True
-                    Call UpdateCompoff()
+                    AddCoffEncashEntry = UpdateCompoff()
                 End If
             End Using
 
@@ -565,6 +570,7 @@ Public Class frm_CoffEncash
                 End Using
 
             Next
+            UpdateCompoff = True
 
         Catch ex As Exception
             Call ShowErrorMessage(ex)
@@ -604,8 +610,7 @@ Public Class frm_CoffEncash
                 If objMaster.UpdateMaster(objDataSet, strDatabaseType) = False Then
                     Throw New Exception("Update CompOff Master Failed")
                 Else
-                    UpdateCoffEncashEntry = True
-                    Call UpdateCompoff()
+                    UpdateCoffEncashEntry = UpdateCompoff()
                 End If
             End Using
 
@@ -698,7 +703,9 @@ Public Class frm_CoffEncash
             Else
                 Exit Sub
             End If
-            blndelete = True
+            If blndelete = False Then
+                Throw New Exception("Delete CompOff Master Failed")
+            End If
 
             SqlStr = ""
 
