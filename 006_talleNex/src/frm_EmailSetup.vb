@@ -130,7 +130,7 @@ Public Class frm_EmailSetup
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
-
+            Return False
         End Try
         Return True
     End Function
@@ -140,8 +140,7 @@ Public Class frm_EmailSetup
 
                 Return objEmailConfiq.GetMaxMasterID("SQL")
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
-                Exit Try
+                Throw
             End Try
         End Using
 
@@ -195,7 +194,7 @@ Public Class frm_EmailSetup
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Transaction_log(intEmailConfiq, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, MaskPassword(objDataSet.Tables("Master_info")), Nothing, Nothing, strDatabaseType)
+            Transaction_log(intEmailConfiq, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, MaskPassword(objDataSet.Tables("Master_info"))), Nothing, Nothing, strDatabaseType)
             Exit Function
         End Try
     End Function
@@ -239,7 +238,7 @@ Public Class frm_EmailSetup
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Transaction_log(intEmailConfiq, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, MaskPassword(objDataSet.Tables("Master_info")), MaskPassword(DtSelectedRecord), Nothing, strDatabaseType)
+            Transaction_log(intEmailConfiq, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, MaskPassword(objDataSet.Tables("Master_info"))), MaskPassword(DtSelectedRecord), Nothing, strDatabaseType)
             Exit Function
         End Try
     End Function
