@@ -73,6 +73,9 @@ Public Class frm_EmpReimbursement
             ' In wizard mode there is no border painting and no Save or Exit button. Dragging is
             ' blocked in lbl_Header_MouseDown.
             If m_Variable.blnWizardOn = False Then
+                ' A delete runs this load again, so the handlers are removed before they are added.
+                RemoveHandler Me.Paint, AddressOf BorderPaint
+                RemoveHandler Me.Resize, AddressOf Invalidate
                 AddHandler Me.Paint, AddressOf BorderPaint
                 AddHandler Me.Resize, AddressOf Invalidate
             Else
@@ -410,6 +413,7 @@ Public Class frm_EmpReimbursement
                 ' With at most 5 characters and only digits or control keys let through, an
                 ' entered amount is a whole number up to 99999.
                 TxtBox = e.Control : TxtBox.MaxLength = 5
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
             End If
         Catch ex As Exception
