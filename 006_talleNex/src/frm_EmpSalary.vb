@@ -756,10 +756,11 @@ Public Class frm_EmpSalary
 
             Dim strEmply As String = strstaticTable
             ' Errors inside these two calls are shown and swallowed, so this method carries on to
-            ' the grid refresh even after a failed step.
+            ' the grid refresh after a failed step, unless the salary calculation left no result.
             Call Calaculate_Salary(strEmply)
             Call InsertMonthlyMasterProcess(strEmply)
             df.Dispose()
+            If ds_reCalSalary Is Nothing Then Exit Sub
 
             Dim dt_ReCalNeg As DataTable
             ' ds_reCalSalary is assigned only on the SQL path of Calaculate_Salary; other paths
@@ -838,6 +839,7 @@ Public Class frm_EmpSalary
                         ds_reCalSalary = ObjMaster.Execute_StoredProcedure(strEmployee_Id, dt_Startval, dt_Startval, 0, strDatabaseType, 0, "")
                     Catch ex As Exception
                         MessageBox.Show(ex.Message.ToString)
+                        ds_reCalSalary = Nothing
                     End Try
 
                 End Using
