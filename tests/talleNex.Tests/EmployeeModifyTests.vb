@@ -90,4 +90,23 @@ Public Class EmployeeModifyTests
             Assert.Equal({"14", "15-General", "16"}, {week("Mon"), week("Tue"), week("Wed")})
         End Using
     End Sub
+
+    ' Bulk Update, Date Details > Joining Date: the joining date typed in the grid was checked by
+    ' the stored one, so a join date stored ten years after birth could not be corrected.
+    <Fact>
+    Public Sub BulkUpdate_JoiningDate_SavesTheCorrectedDate()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,birth_date,join_date,confirm_date,resig_date,retire_date,Marriage_Date,left_date) " &
+                    "values (1,'E1','Asha',1,1,1,2,3,1,'101',1,25,#2000-01-01#,#2010-01-01#,#1900-01-01#,#1900-01-01#,#1900-01-01#,#1900-01-01#,#1900-01-01#)")
+        Using form As New frm_BulkUpdateEmp("BULKUPDATE", "Bulk Update", "ACCESS")
+            form.Show()
+            Find(Of CustomComboBox)(form, "ddl_GroupField").SelectedIndex = 1
+            Find(Of CustomComboBox)(form, "ddl_GroupFieldDetail").SelectedIndex = 1
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_EmpList")
+            grid.Item("chk", 0).Value = 1
+            grid.Item("Joining Date", 0).Value = "01/06/2020"
+            Answering("MessageBoxForm", Sub(box) AnswerMessage(box), AddressOf Find(Of Button)(form, "btn_SaveAll").PerformClick)
+        End Using
+        Assert.Equal(#6/1/2020#, Query(cs, "select join_date from employees where employee_id=1").Rows(0)(0))
+    End Sub
 End Class
