@@ -53,12 +53,13 @@ Partial Public Class frm_EmployeeMaster
                             Insertstr(0) = "delete from emp_allowance_tra where employee_id=" & intMaxEmpId & " and alw_nature in ('E','D') "
                             Insertstr(1) = "update employees set paygroup_id=" & intPayGrpId & " where employee_id=" & intMaxEmpId & ""
                             objCommand = New BCLCommonMaster(m_Variable.G_ConString, "", strDatabaseType, 1)
-                            ' On Access the delete and update run immediately. A failure is only
-                            ' shown, and the insert below still runs.
+                            ' On Access the delete and update run immediately. A failure is
+                            ' shown and the save stops before the insert below.
                             Try
                                 objCommand.Execute_Multiple_Tran(Insertstr, strDatabaseType)
                             Catch ex As Exception
                                 MessageBox.Show(ex.Message.ToString)
+                                Exit Sub
                             Finally
                                 objCommand.Dispose()
                             End Try
@@ -67,11 +68,12 @@ Partial Public Class frm_EmployeeMaster
                         strQuery = "delete from emp_allowance_tra where employee_id=" & intMaxEmpId & " and alw_nature='D' "
                     End If
                 Else
-                    ' Other database types delete through Delete_Allowance by nature and later
-                    ' insert the full, untrimmed dataset.
+                    ' Other database types delete through Delete_Allowance by nature, both natures
+                    ' for earnings, and later insert the full, untrimmed dataset.
                     objCommand = New BCLCommonMaster(m_Variable.G_ConString, "ALW", strDatabaseType, 1)
                     Try
                         objCommand.Delete_Allowance(intMaxEmpId, strAlw_Nature, strDatabaseType)
+                        If strAlw_Nature = "E" Then objCommand.Delete_Allowance(intMaxEmpId, "D", strDatabaseType)
                     Finally
                         objCommand.Dispose()
                     End Try
@@ -291,8 +293,8 @@ Partial Public Class frm_EmployeeMaster
                     MessageBox.Show("Image size should be less than 10 KB", "Size Is Too Large", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 Else
-                    ' Image.FromFile keeps the file open until the image is disposed.
-                    pic_EmpImage.Image = Image.FromFile(OpenFileDialog1.FileName)
+                    ' The file is read into memory, so it is not kept open while the image is in use.
+                    pic_EmpImage.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(OpenFileDialog1.FileName)))
                     strFile = OpenFileDialog1.FileName
                     pic_EmpImage.BorderStyle = BorderStyle.Fixed3D
                 End If
@@ -306,6 +308,7 @@ Partial Public Class frm_EmployeeMaster
 
     Private Sub AssignShiftToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AssignShiftToolStripMenuItem.Click
         Dim DtFrDt, DtToDt As Date
+        Dim blnDatesRead As Boolean = False
         Try
             Dim row, rows1, rows2 As Integer
             Dim SelectedCells As DataGridViewSelectedCellCollection
@@ -335,6 +338,7 @@ Partial Public Class frm_EmployeeMaster
                 ' lands in the catch below.
                 DtFrDt = New DateTime(dtp_CalenderMonth.Value.Year, dtp_CalenderMonth.Value.Month, row)
                 DtToDt = New DateTime(dtp_CalenderMonth.Value.Year, dtp_CalenderMonth.Value.Month, rows1)
+                blnDatesRead = True
                 Dim objLeaveEntry As New frmLevEntry("NEW", "Employee Leave Entry", CInt(intMaxEmpId.ToString), Nothing, "LEAVEFROM_EMP", DtFrDt, DtToDt, strEmployeeName, intLeaveGroup, strDatabaseType)
                 objLeaveEntry.ShowInTaskbar = False
                 objLeaveEntry.ShowDialog()
@@ -345,9 +349,9 @@ Partial Public Class frm_EmployeeMaster
                 dgv_LeaveDetail.Columns("Already_Availed").ReadOnly = True
             End If
         Catch ex As Exception
-            ' Any exception in this handler, including from the dialog or the refills, is shown as
-            ' this one message.
-            MsgBox("Invalid Date Selection", MsgBoxStyle.Critical)
+            ' An exception while reading the selection is shown as an invalid date selection; one
+            ' from the dialog or the refills shows its own message.
+            If blnDatesRead Then MsgBox(ex.Message) Else MsgBox("Invalid Date Selection", MsgBoxStyle.Critical)
         End Try
     End Sub
 
