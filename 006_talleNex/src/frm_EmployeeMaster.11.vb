@@ -361,7 +361,7 @@ Partial Public Class frm_EmployeeMaster
                     col.DefaultCellStyle.BackColor = Color.Bisque
                     col.DefaultCellStyle.ForeColor = Color.Red
                 End If
-                If col.HeaderText.ToUpper = ddl_WeeklyOff_II.Text.Trim.Substring(0, 3).ToUpper Then
+                If ddl_WeeklyOff_II.Text.Trim.Length >= 3 AndAlso col.HeaderText.ToUpper = ddl_WeeklyOff_II.Text.Trim.Substring(0, 3).ToUpper Then
                     col.DefaultCellStyle.BackColor = Color.Blue
                     col.DefaultCellStyle.ForeColor = Color.White
                 End If

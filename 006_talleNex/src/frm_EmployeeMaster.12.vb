@@ -21,7 +21,7 @@ Partial Public Class frm_EmployeeMaster
         ' employee's saved paygroup_id, which needs DtAlw to have at least one row.
         If blnPgrp Then
             If blnEdit = True Then
-                Drow = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim() & "'")
+                Drow = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim().Replace("'", "''") & "'")
                 If Drow.Length > 0 Then
                     intPayGrpId = Drow(0).Item("id")
                 End If
@@ -42,9 +42,9 @@ Partial Public Class frm_EmployeeMaster
 
     Public Sub Get_PayGroupId()
         Dim Drow() As DataRow
-        ' The name is quoted straight into the filter, so a group name containing a single quote
-        ' makes Select throw. When no row matches, intPayGrpId keeps its previous value.
-        Drow = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim() & "'")
+        ' Single quotes in the name are doubled for the filter. When no row matches, intPayGrpId
+        ' keeps its previous value.
+        Drow = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim().Replace("'", "''") & "'")
         If Drow.Length > 0 Then
             intPayGrpId = CType(Drow(0).Item("id"), Integer)
         End If
@@ -55,7 +55,7 @@ Partial Public Class frm_EmployeeMaster
 
         Try
             Dim Dr() As DataRow
-            Dr = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim() & "'")
+            Dr = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim().Replace("'", "''") & "'")
             If Dr.Length > 0 Then
                 intPayGrpId = CType(Dr(0).Item("id"), Integer)
             Else
@@ -190,7 +190,7 @@ Partial Public Class frm_EmployeeMaster
 
         Try
             Dim dr() As DataRow
-            dr = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim() & "'")
+            dr = Dt_PayGroup.Select("grp_name='" & ddl_paygroup.Text.Trim().Replace("'", "''") & "'")
             If dr.Length > 0 Then
                 intPayGrpId = CType(dr(0).Item("id"), Integer)
             Else

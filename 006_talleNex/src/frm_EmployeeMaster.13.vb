@@ -442,6 +442,7 @@ Partial Public Class frm_EmployeeMaster
     Private Sub ToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ToolStripMenuItem1.Click
 
         Dim DtFrDt, DtToDt As Date
+        Dim blnDatesRead As Boolean = False
         Try
             Dim row, rows1, rows2 As Integer
             Dim SelectedCells As DataGridViewSelectedCellCollection
@@ -476,13 +477,14 @@ Partial Public Class frm_EmployeeMaster
                 ' Dates use the shift calendar's month, not the leave calendar's.
                 DtFrDt = New DateTime(dtp_ShiftMonth.Value.Year, dtp_ShiftMonth.Value.Month, row)
                 DtToDt = New DateTime(dtp_ShiftMonth.Value.Year, dtp_ShiftMonth.Value.Month, rows1)
+                blnDatesRead = True
                 Dim objShiftEntry As New frmManual_Shift(intRosterID, intShiftGroup, CInt(intMaxEmpId.ToString), DtFrDt, DtToDt, strDatabaseType)
                 objShiftEntry.ShowInTaskbar = False
                 objShiftEntry.ShowDialog()
                 Fill_ShiftCalender()
             End If
         Catch ex As Exception
-            MessageBox.Show("Invalid Date Selection.....", "Please Select Valid Date Range", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            If blnDatesRead Then MsgBox(ex.Message) Else MessageBox.Show("Invalid Date Selection.....", "Please Select Valid Date Range", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
     End Sub
