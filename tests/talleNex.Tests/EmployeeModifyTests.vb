@@ -109,4 +109,25 @@ Public Class EmployeeModifyTests
         End Using
         Assert.Equal(#6/1/2020#, Query(cs, "select join_date from employees where employee_id=1").Rows(0)(0))
     End Sub
+
+    ' Leave Detail, Modify, a leave group and its first leave: the balance after Availed is typed
+    ' took off the availed days stored before the edit, not the ones typed.
+    <Fact>
+    Public Sub EmployeeMaster_LeaveAvailedTyped_LowersTheBalance()
+        Dim cs As String = NewDatabase()
+        Using form As frm_EmployeeMaster = ModifyForm(cs)
+            Find(Of TabControl)(form, "tc_EmpDetails").SelectedTab = Find(Of TabPage)(form, "tb_Leave")
+            Find(Of Button)(form, "btn_ModifyLeave").PerformClick()
+            Find(Of CustomComboBox)(form, "ddl_LeaveGroup").Text = "Leave Grp"
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_LeaveDetail")
+            grid.Focus()
+            For Each typed As String() In {({"opening", "12"}), ({"Already_Availed", "2"})}
+                grid.CurrentCell = grid.Rows(0).Cells(typed(0))
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = typed(1)
+                grid.EndEdit()
+            Next
+            Assert.Equal(10D, CDec(grid.Rows(0).Cells("balance").Value))
+        End Using
+    End Sub
 End Class
