@@ -135,8 +135,8 @@ Public Class frm_HolidayMaster
 
                 dr = objDataSet.Tables("Master_info").NewRow
                 ' The ID is read again just before the insert rather than reusing the one taken at
-                ' load.
-                intHolidayID = LoadHolidayID()
+                ' load; a failed lookup stops the insert.
+                intHolidayID = clsBCLCommonMaster.GetMaxMasterID(strDatabaseType)
                 dr("id") = intHolidayID
                 dr("name") = txt_HolidayName.Text.Trim
                 ' Only the date part is stored; the time of day is dropped.
