@@ -393,6 +393,7 @@ Partial Public Class frm_LeaveGroup
 
             If dgv_LeaveList.CurrentCell.ColumnIndex = 7 Or dgv_LeaveList.CurrentCell.ColumnIndex = 4 Or dgv_LeaveList.CurrentCell.ColumnIndex = 9 Or dgv_LeaveList.CurrentCell.ColumnIndex = 15 Or dgv_LeaveList.CurrentCell.ColumnIndex = 16 Or dgv_LeaveList.CurrentCell.ColumnIndex = 15 Then
                 TxtBox = CType(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 ' Caps typed values at five characters, so the largest number that can be entered
                 ' is 99999.
@@ -419,6 +420,7 @@ Partial Public Class frm_LeaveGroup
             Else
                 If dgv_CompOff.CurrentCell.ColumnIndex = 4 Then
                     TxtBox = CType(e.Control, TextBox)
+                    RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                     AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                     TxtBox.MaxLength = 5
                 End If
@@ -431,9 +433,10 @@ Partial Public Class frm_LeaveGroup
     End Sub
     Private Sub TextBox_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Try
-            ' This tests dgv_CompOff's current column even when the textbox being typed in belongs
-            ' to dgv_LeaveList.
-            If dgv_CompOff.CurrentCell.ColumnIndex = 4 Then
+            ' This tests the current column of the grid that owns the textbox being typed in.
+            Dim grid As DataGridView = CType(sender, IDataGridViewEditingControl).EditingControlDataGridView
+            Dim intCol As Integer = grid.CurrentCell.ColumnIndex
+            If (grid Is dgv_CompOff AndAlso intCol = 4) OrElse (grid Is dgv_LeaveList AndAlso (intCol = 4 OrElse intCol = 7 OrElse intCol = 9 OrElse intCol = 15 OrElse intCol = 16)) Then
                 ' Digits and control keys such as Backspace pass; every other key is dropped.
                 If Char.IsNumber(e.KeyChar) Or Char.IsControl(e.KeyChar) Then
                     e.Handled = False
@@ -555,13 +558,13 @@ Partial Public Class frm_LeaveGroup
             monthStartDate = Date.Now.Date
             For s As Integer = 0 To Dt_Distinct.Rows.Count - 1
                 intStartDay = CInt(Dt_Distinct.Rows(s).Item(0))
-                ' Throws when start_day is past the last day of the current month, for example 31
-                ' in April; the Catch then closes the progress form and shows the error.
-                nextfrmDate = New Date(monthStartDate.Year, monthStartDate.Month, intStartDay)
+                ' A start_day past the last day of the current month, for example 31 in April,
+                ' falls on that month's last day.
+                nextfrmDate = New Date(monthStartDate.Year, monthStartDate.Month, Math.Min(intStartDay, Date.DaysInMonth(monthStartDate.Year, monthStartDate.Month)))
 
                 ' Picks the cycle that contains today. With start_day 21, on 10 March the cycle is
                 ' 21 Feb to 20 Mar, and on 25 March it is 21 Mar to 20 Apr.
-                If day < intStartDay Then
+                If day < nextfrmDate.Day Then
                     StartDate = nextfrmDate.AddMonths(-1)
                 Else
                     StartDate = nextfrmDate
