@@ -202,7 +202,9 @@ Public Class frm_PTmaster
         blnAdd = True
         ' The comparison is numeric, and the new max must be strictly above the current min. For
         ' example, a min of 7501 needs a max of at least 7502.
-        If Convert.ToUInt32(txt_maxsal.Text.Trim) > Convert.ToUInt32(txt_minsal.Text.Trim) Then
+        Dim intMax As Integer
+        Dim intMin As Integer
+        If Integer.TryParse(txt_maxsal.Text.Trim, intMax) AndAlso Integer.TryParse(txt_minsal.Text.Trim, intMin) AndAlso intMax > intMin Then
             fill_range()
             slab_txtbox()
             txt_maxsal.Focus()
@@ -263,6 +265,7 @@ Public Class frm_PTmaster
                         ' if the last remaining slab ends at 10000, the next min is 10001.
                         txt_minsal.Text = Dt_SalRange.Rows(Dt_SalRange.Rows.Count - 1)("max_salary") + 1
                     End If
+                    ddl_Disable()
                 End If
             Else
                 MessageBox.Show("Delete last row...", "Alert !", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -426,9 +429,13 @@ Public Class frm_PTmaster
                 dgv_SalRange.CreateTextBox("additional_ded", "Additional Deduction", 150, True, True)
                 dgv_SalRange.CreateTextBox("master_id", "Master id", 0, True, False)
                 dgv_SalRange.CreateTextBox("master_tag", "Master Tag", 0, True, False)
-                ' The next min follows the last saved slab. With no saved rows the index is -1,
-                ' and the exception goes to ShowErrorMessage.
-                txt_minsal.Text = Dt_SalRange.Rows(Dt_SalRange.Rows.Count - 1)("max_salary") + 1
+                ' The next min follows the last saved slab. With no saved rows the first slab
+                ' starts at 1.
+                If Dt_SalRange.Rows.Count = 0 Then
+                    txt_minsal.Text = 1
+                Else
+                    txt_minsal.Text = Dt_SalRange.Rows(Dt_SalRange.Rows.Count - 1)("max_salary") + 1
+                End If
 
                 dgv_SalRange.RowHeadersVisible = False
                 dgv_SalRange.Columns("min_salary").SortMode = DataGridViewColumnSortMode.NotSortable
@@ -508,13 +515,20 @@ Public Class frm_PTmaster
             ' The master row must be saved first. AddPTMaster sets intPtId, and the slab and
             ' formula saves then write that id into their rows.
             If AddPTMaster() Then
-                If blnNew = True Then
-                    AddPTMaster_tra()
+                ' The master is saved: a failed slab or formula save leaves the form open in
+                ' edit mode, so Save again updates it.
+                If AddPTMaster_tra() = False Then
+                    blnNew = False
+                    blnEdit = True
+                    Exit Sub
                 End If
 
                 If ddl_dedpton.SelectedValue = "Formula Based" Then
-                    AddFormulaMaster()
-
+                    If AddFormulaMaster() = False Then
+                        blnNew = False
+                        blnEdit = True
+                        Exit Sub
+                    End If
                 End If
                 MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
@@ -697,6 +711,7 @@ Public Class frm_PTmaster
                 ' ToTable copies the filtered rows. Removing columns from the copy therefore
                 ' leaves Dt_Allowance and its grid untouched.
                 Dt_Filter = Dt_Allowance.DefaultView.ToTable
+                Dt_Allowance.DefaultView.RowFilter = ""
 
                 For i As Integer = 0 To Dt_Filter.Rows.Count - 1
                     num = IIf(IsDBNull(Dt_Filter.Rows(i)("status")), 0, Dt_Filter.Rows(i)("status")).ToString
@@ -914,11 +929,13 @@ Public Class frm_PTmaster
     Private Sub ddl_Calc_Type_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_Ded_Type.SelectedIndexChanged
         If ddl_Ded_Type.SelectedValue = "Amount" Then
             lbl_dedrate.Text = "Ded Amt"
+            RemoveHandler txt_dedrate.KeyPress, AddressOf TextBox_KeyPress
             AddHandler txt_dedrate.KeyPress, AddressOf TextBox_KeyPress
 
 
         ElseIf ddl_Ded_Type.SelectedValue = "Percent" Then
             lbl_dedrate.Text = "Ded %"
+            RemoveHandler txt_dedrate.KeyPress, AddressOf txt_enterval_KeyPress
             AddHandler txt_dedrate.KeyPress, AddressOf txt_enterval_KeyPress
 
 
@@ -928,10 +945,12 @@ Public Class frm_PTmaster
     Private Sub ddl_dedcalctype_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_AddDedType.SelectedIndexChanged
         If ddl_AddDedType.SelectedValue = "Amount" Then
             lbl_add_ded.Text = "Add Ded Amt"
+            RemoveHandler txt_addded.KeyPress, AddressOf TextBox_KeyPress
             AddHandler txt_addded.KeyPress, AddressOf TextBox_KeyPress
 
         ElseIf ddl_AddDedType.SelectedValue = "Percent" Then
             lbl_add_ded.Text = "Add Ded %"
+            RemoveHandler txt_addded.KeyPress, AddressOf txt_enterval_KeyPress
             AddHandler txt_addded.KeyPress, AddressOf txt_enterval_KeyPress
 
         End If
