@@ -187,7 +187,7 @@ Public Class frm_PtApplicablState
                 ddl_country.SelectedIndex = 0
             End Using
         Catch ex As Exception
-
+            ShowErrorMessage(ex)
         End Try
     End Sub
 
