@@ -512,6 +512,7 @@ Partial Public Class frm_LeaveGroup
             Dim Update As New frmLeaveProcess("LEAVEGROUP", "All", "All", "All", "All", strNewLeaveGrp, date_Applicable, dt_apply_from, strDatabaseType)
             Update.ShowInTaskbar = False
             Update.ShowDialog()
+            Update.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -858,6 +858,7 @@ Public Class frm_PayGroupMaster
             strGrpName = txt_PayGroupName.Text.Trim
             frmLeaveProcess = New frmLeaveProcess("EMPASSIGN", "All", "All", "All", "All", strGrpName, dtp_AppDate.Value.Date, Now.Date, strDatabaseType)
             frmLeaveProcess.ShowDialog()
+            frmLeaveProcess.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -870,6 +871,7 @@ Public Class frm_PayGroupMaster
             strGrpName = txt_PayGroupName.Text.Trim
             frmLeaveProcess = New frmLeaveProcess("EMPNEWALW", "All", "All", "All", "All", strGrpName, dtp_AppDate.Value.Date, Now.Date, strDatabaseType)
             frmLeaveProcess.ShowDialog()
+            frmLeaveProcess.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -882,6 +884,7 @@ Public Class frm_PayGroupMaster
             strGrpName = txt_PayGroupName.Text.Trim
             frmLeaveProcess = New frmLeaveProcess("EMP_OVERRIGHT_ALW", "All", "All", "All", "All", strGrpName, dtp_AppDate.Value.Date, Now.Date, strDatabaseType)
             frmLeaveProcess.ShowDialog()
+            frmLeaveProcess.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -894,6 +897,7 @@ Public Class frm_PayGroupMaster
             strGrpName = txt_PayGroupName.Text.Trim
             frmLeaveProcess = New frmLeaveProcess("EMP_REMOVE_ALW", "All", "All", "All", "All", strGrpName, dtp_AppDate.Value.Date, Now.Date, strDatabaseType)
             frmLeaveProcess.ShowDialog()
+            frmLeaveProcess.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
