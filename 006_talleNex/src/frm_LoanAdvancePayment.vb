@@ -349,7 +349,7 @@ Public Class frm_LoanAdvancePayment
             drNew = objDataSet.Tables("Master_info").NewRow
             ' The new tran_id comes from the current maximum. It stays in intAdvanceId for the
             ' schedule that follows.
-            intAdvanceId = LoadMaxAdvanceID()
+            intAdvanceId = obalMst.GetMaxMasterID(strDatabaseType)
             drNew("sno") = intsnoId
             drNew("tran_id") = intAdvanceId
             drNew("emp_id") = intEmpID

@@ -779,8 +779,8 @@ Public Class frm_PTmaster
                 Dim drMaster As DataRow = objDataset.Tables("Master_info").NewRow
 
                 ' The new record's id comes from GetMaxMasterID. It is stored in intPtId so that
-                ' the slab and formula saves use it. LoadMaxPTId returns 0 if that call throws.
-                intPtId = LoadMaxPTId()
+                ' the slab and formula saves use it. A failed lookup stops the save.
+                intPtId = BSLCommonMaster.GetMaxMasterID(strDatabaseType)
                 Get_State_Id()
                 drMaster("id") = intPtId
                 drMaster("name") = txt_ptname.Text.Trim

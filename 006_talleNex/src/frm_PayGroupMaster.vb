@@ -314,7 +314,9 @@ Public Class frm_PayGroupMaster
     Function AddPayGroupMaster() As Boolean
         Try
             If blnNew Then
-                intPayGroupId = LoadMaxPayGroupID()
+                Using bm As New BCLCommonMaster(G_ConString, "PAYGRPMST", strDatabaseType, 1)
+                    intPayGroupId = bm.GetMaxMasterID(strDatabaseType)
+                End Using
                 int_cuser = intGlobalUserID
                 int_muser = 0
 
