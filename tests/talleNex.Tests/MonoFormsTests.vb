@@ -136,6 +136,27 @@ Public Class MonoFormsTests
         End Using
     End Sub
 
+    ' Leave and Holiday > Leave Group, Modify: Delete of a leave type that employees' leave of the
+    ' group uses is refused, and the rows clicked afterwards still load into the editors.
+    <Fact>
+    Public Sub LeaveGroupDelete_Refused_LeavesRowsLoadingIntoTheEditors()
+        Dim cs As String = NewSession()
+        Dim group As DataTable = Selected(cs, "LEAVEGROUP", "id=1")
+        Execute(cs, "insert into emp_leave (employee_id,leave_group,leave_id,opening,balance,for_year) values (1,1,20,0,0,#" & CDate(group.Rows(0)("start_month")).ToString("yyyy-MM-dd") & "#)")
+        Using form As New frm_LeaveGroup("MODIFY", "Leave Group Modification", 1, group, "", "ACCESS")
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_LeaveList")
+            Dim rows As Integer = grid.Rows.Count
+            GetType(frm_LeaveGroup).GetField("rowIndex", Hidden).SetValue(form, 0)
+            Answering("MessageBoxForm", Sub(box) AnswerMessage(box),
+                      Sub() GetType(frm_LeaveGroup).GetMethod("DeleteToolStripMenuItem_Click", Hidden).Invoke(form, {Nothing, EventArgs.Empty}))
+            Assert.Equal(rows, grid.Rows.Count)
+            grid.CurrentCell = grid.Rows(1).Cells("leave_type")
+            Assert.Equal(CStr(grid.Rows(1).Cells("leave_type").Value), Find(Of ComboBox)(form, "ddl_SelectLeaveType").Text)
+            form.Close()
+        End Using
+    End Sub
+
     ' Manual Punch > Employee Wise Punch, shown in the main window's panel, the open forms watched
     ' as Main does: the screen's loading window and the punch form that View opens take the focus,
     ' and once they are gone a click on a date picker focuses it again, so the picker takes typed
