@@ -54,8 +54,8 @@ Partial Public Class frm_ReportCallerMemo
             Dim blnIsChecked As Integer = IIf(IsDBNull(RCheckBox.Value) = True, 0, RCheckBox.Value)
             ' The counter only moves inside 0..TotalCheckBoxes; a repeated check at the top or an
             ' uncheck at zero leaves it unchanged.
-            If blnIsChecked <> False AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
-                TotalCheckedCheckBoxes += 1
+            If blnIsChecked <> False Then
+                If TotalCheckedCheckBoxes < TotalCheckBoxes Then TotalCheckedCheckBoxes += 1
             ElseIf TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
@@ -301,8 +301,9 @@ Partial Public Class frm_ReportCallerMemo
                         dt_Endval = Custom_Date(dt_Startval, "M", "F")
                         Parameter3 = strTitle & vbCr + vbCr + "For the Month of  : " & dtp_From.Value.ToString("MMMM/yyyy")
                     End If
-                    Dim frm As New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
-                    frm.ShowDialog()
+                    Using frm As New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
+                        frm.ShowDialog()
+                    End Using
 
                 Case 12, 13, 14
                     'Absenteeism, Late Arrival & Early Departure Memo
@@ -338,8 +339,9 @@ Partial Public Class frm_ReportCallerMemo
 
                     dt_Startval = dtp_From.Value.Date
                     dt_Endval = dtp_Till.Value.Date
-                    Dim frm As New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, strSubject, Parameter4, "", Nothing, "", strDbType)
-                    frm.ShowDialog()
+                    Using frm As New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, strSubject, Parameter4, "", Nothing, "", strDbType)
+                        frm.ShowDialog()
+                    End Using
 
 
                 Case 15, 16, 17
@@ -380,8 +382,9 @@ Partial Public Class frm_ReportCallerMemo
                     End If
                     dt_Startval = dtp_From.Value.Date
                     dt_Endval = dtp_Till.Value.Date
-                    Dim frm As New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, strSubject, Parameter4, Parameter5, Nothing, "", strDbType)
-                    frm.ShowDialog()
+                    Using frm As New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, strSubject, Parameter4, Parameter5, Nothing, "", strDbType)
+                        frm.ShowDialog()
+                    End Using
                 Case Else
                     Exit Sub
             End Select
