@@ -6,6 +6,8 @@ Imports CrystalDecisions.ReportSource
 Partial Public Class frm_ReportCallerMemo
     Inherits System.Windows.Forms.Form
 
+    Private strCompFieldNm As String = String.Empty
+
     Private Sub chk_AllComp_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chk_AllComp.CheckedChanged
         Try
             ' While blnLoad is True these handlers do nothing, so grids filled during loading do
@@ -258,9 +260,10 @@ Partial Public Class frm_ReportCallerMemo
                 ' Filter_EmployeeList runs first, and the shift list below is built from
                 ' strShiftGrpID after it returns. Mid drops the last character of strShiftGrpID,
                 ' which must therefore end in one separator. For example, "3,7," becomes "3,7" and
-                ' the filter reads "grp_id in (3,7)". If strShiftGrpID is empty, Mid gets a length
-                ' of -1 and raises an exception, which ends up in the Catch below.
+                ' the filter reads "grp_id in (3,7)". It is empty when Filter_EmployeeList left
+                ' early (no employees): then, as there, it stands for the single id 0.
                 Filter_EmployeeList()  ' For Filter Emp List
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 ' For Load Shift Master list
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' The shift grid is rebound to the filtered view, so it lists only shifts whose
@@ -279,8 +282,8 @@ Partial Public Class frm_ReportCallerMemo
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
                 ' Same rule as the CellValueChanged handler: strShiftGrpID must end in one
-                ' separator, and an empty value makes Mid raise an exception, which the Catch then
-                ' shows.
+                ' separator, and an empty value stands for the single id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -321,9 +324,9 @@ Partial Public Class frm_ReportCallerMemo
 
     Private Sub txt_SearchComp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ' The column searched is whatever strFieldNm holds at this moment, set by the most
-            ' recent CellEnter in any grid.
-            Call Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            ' The column searched is the one last entered in the company grid, or strFieldNm
+            ' if no company cell has been entered yet.
+            Call Search_Master_TextChanged(Dt_Company, dgv_Company, If(strCompFieldNm = String.Empty, strFieldNm, strCompFieldNm), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -332,9 +335,10 @@ Partial Public Class frm_ReportCallerMemo
     Private Sub dgv_Company_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Company.CellEnter
         Try
             If blnLoad = True Then Exit Sub
-            ' strFieldNm is shared by all six grids. Each search box searches on the column last
-            ' entered in any grid, not necessarily its own.
+            ' strFieldNm is shared by all six grids. Apart from the company box, each search box
+            ' searches on the column last entered in any grid, not necessarily its own.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name()
+            strCompFieldNm = strFieldNm
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
             ShowErrorMessage(ex)
