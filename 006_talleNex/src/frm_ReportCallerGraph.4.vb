@@ -408,9 +408,8 @@ Partial Public Class frm_ReportCallerGraph
             For intRow = 0 To dgv_EmpList.Rows.Count - 1
                 intRec = IIf(IsDBNull(dgv_EmpList.Item("chk", intRow).Value), 0, dgv_EmpList.Item("chk", intRow).Value)
                 If intRec <> 0 Then
-                    ' Only cells equal to 1 are listed here, while btn_Generate_Click also
-                    ' accepts -1.
-                    If dgv_EmpList.Item("chk", intRow).Value = 1 Then
+                    ' Cells equal to 1 or -1 are listed here, as in btn_Generate_Click.
+                    If intRec = 1 Or intRec = -1 Then
                         strBuildEmp.Append(dgv_EmpList.Item("employee_id", intRow).Value & ",")
                     End If
                 End If
