@@ -77,8 +77,8 @@ Partial Public Class frm_ReportCaller
         ' A DBNull value counts as unchecked.
         Dim CheckBoxValue As Integer = IIf(IsDBNull(RCheckBox.Value), 0, RCheckBox.Value)
         ' Keeps the checked count between zero and TotalCheckBoxes.
-        If CheckBoxValue AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
-            TotalCheckedCheckBoxes += 1
+        If CheckBoxValue Then
+            If TotalCheckedCheckBoxes < TotalCheckBoxes Then TotalCheckedCheckBoxes += 1
         ElseIf TotalCheckedCheckBoxes > 0 Then
             TotalCheckedCheckBoxes -= 1
         End If

@@ -16,8 +16,8 @@ Partial Public Class frm_ReportCallerGraph
         If (RCheckBox IsNot Nothing) Then
             ' A DBNull cell value counts as unchecked, 0.
             Dim bChecked As Integer = IIf(IsDBNull(RCheckBox.Value), 0, RCheckBox.Value)
-            If bChecked <> 0 AndAlso (TotalCheckedCheckBoxes < TotalCheckBoxes) Then
-                TotalCheckedCheckBoxes = TotalCheckedCheckBoxes + 1
+            If bChecked <> 0 Then
+                If TotalCheckedCheckBoxes < TotalCheckBoxes Then TotalCheckedCheckBoxes = TotalCheckedCheckBoxes + 1
             ElseIf TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes = TotalCheckedCheckBoxes - 1
             End If
