@@ -142,7 +142,7 @@ Partial Public Class frm_ReportCallerGraph
             For intRow As Integer = 0 To dgv_EmpList.Rows.Count - 1
                 ' A null cell counts as unchecked. Both 1 and -1 (the numeric value of True)
                 ' count as checked.
-                Chk = IIf(IsDBNull(dgv_EmpList.Item("chk", intRow).Value), 0, dgv_EmpList.Item("chk", intRow).Value).ToString
+                Chk = IIf(IsDBNull(dgv_EmpList.Item("chk", intRow).Value), 0, dgv_EmpList.Item("chk", intRow).Value)
                 If Chk = 1 Or Chk = -1 Then
                     dr = dt.NewRow
                     ' A null employee_id is stored as "0".

@@ -237,7 +237,7 @@ Partial Public Class frm_ReportCallerMemo
             For iCount As Integer = 0 To dgv_EmpList.Rows.Count - 1
                 ' Both 1 and -1 are accepted as ticked, so the cell may hold either form. DBNull
                 ' reads as 0.
-                intEMP = IIf(IsDBNull(dgv_EmpList("chk", iCount).Value) = True, 0, dgv_EmpList("chk", iCount).Value).ToString
+                intEMP = IIf(IsDBNull(dgv_EmpList("chk", iCount).Value) = True, 0, dgv_EmpList("chk", iCount).Value)
                 If intEMP = 1 Or intEMP = -1 Then
                     Dim dr As DataRow = dt_Emp.NewRow
                     ' A row with a DBNull employee id is sent as "0".
