@@ -294,6 +294,7 @@ Partial Public Class frm_ReportCaller
                     ' and dt_Endval.
                     objReportViewer = New frmReportsViewer(Caller, strEmpID.ToString, dtp_From.Value.Date, dtp_Till.Value.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, strColumns, "", "", Nothing, "", strDbType)
                     objReportViewer.ShowDialog()
+                    objReportViewer.Dispose()
                 Case 9
                     ' With neither option checked, Parameter2 and the sub-header keep their values
                     ' from the previous run.
@@ -334,6 +335,7 @@ Partial Public Class frm_ReportCaller
                     End If
                     objReportViewer = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     objReportViewer.ShowDialog()
+                    objReportViewer.Dispose()
 
                 Case 10
                     Dim strSSParam As String
@@ -361,6 +363,7 @@ Partial Public Class frm_ReportCaller
                     End If
                     objReportViewer = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     objReportViewer.ShowDialog()
+                    objReportViewer.Dispose()
             End Select
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -247,6 +247,7 @@ Partial Public Class frm_ReportCallerGraph
                     End If
                     Dim frmsReport As New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, "", strDbType)
                     frmsReport.ShowDialog()
+                    frmsReport.Dispose()
             End Select
         Catch ex As Exception
             Call ShowErrorMessage(ex)
