@@ -318,8 +318,9 @@ Partial Public Class frm_ReportCaller
             If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                ' Mid with Length - 1 requires strShiftGrpID to be non-empty here. Otherwise the
-                ' call throws into the Catch.
+                ' Mid with Length - 1 requires strShiftGrpID to be non-empty here. It is empty
+                ' when Filter_EmployeeList left early (no employees), and then stands for id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinds the shift grid so it lists only shifts whose grp_id is in the ticked
                 ' shift groups.
@@ -340,6 +341,7 @@ Partial Public Class frm_ReportCaller
                 Filter_EmployeeList()
                 ' Same shift-list refresh as in CellValueChanged, run when the checkbox is
                 ' committed on click.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

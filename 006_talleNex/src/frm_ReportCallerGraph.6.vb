@@ -298,6 +298,7 @@ Visible:
                 ' This reads strShiftGrpID as it was last built in Filter_forSearch, so it must
                 ' come after Filter_EmployeeList. With no shift group ticked, the list is "0", and
                 ' the shift grid shows only shifts whose grp_id is 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinding makes dgv_Shift show the narrowed shift view.
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
@@ -314,6 +315,7 @@ Visible:
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
 
                 Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
