@@ -387,11 +387,13 @@ Partial Public Class frm_ReportCaller
 
 #Region "Search Company, Search Department"
 
+    Private strCompFieldNm As String = String.Empty
+
     Private Sub txt_SearchComp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ' strFieldNm is shared by both search boxes and holds the column most recently set by
-            ' a CellEnter.
-            Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            ' strFieldNm holds the column most recently set by a CellEnter in any grid; the
+            ' company box searches the column last entered in its own grid, once there is one.
+            Search_Master_TextChanged(Dt_Company, dgv_Company, If(strCompFieldNm = String.Empty, strFieldNm, strCompFieldNm), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -405,6 +407,7 @@ Partial Public Class frm_ReportCaller
             ' Remembers the entered column so the company search box searches that column. The
             ' label shows its header.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
+            strCompFieldNm = strFieldNm
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
             ShowErrorMessage(ex)

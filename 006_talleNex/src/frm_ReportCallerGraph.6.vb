@@ -352,11 +352,14 @@ Visible:
         txt_Search.Text = String.Empty
     End Sub
 
+    Private strCompFieldNm As String = String.Empty
+
     Private Sub txt_SearchComp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
             ' strFieldNm names the column to search. It is shared across grids and holds the
-            ' column of the last cell entered.
-            Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            ' column of the last cell entered; the company box takes the column last entered in
+            ' its own grid, once there is one.
+            Search_Master_TextChanged(Dt_Company, dgv_Company, If(strCompFieldNm = String.Empty, strFieldNm, strCompFieldNm), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -368,6 +371,7 @@ Visible:
             ' The entered column becomes the search field, and the label tells the user which
             ' column the search box covers.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
+            strCompFieldNm = strFieldNm
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
             ShowErrorMessage(ex)
