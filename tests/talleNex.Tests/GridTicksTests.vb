@@ -65,4 +65,22 @@ Public Class GridTicksTests
             Assert.Equal({1, 1, 1}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("chk").Value)))
         End Using
     End Sub
+
+    ' Attendance Report > Memo Report (frm_ReportCallerMemo) before any employee is entered: a shift
+    ' group's tick changed on the Shift tab refilters the shift list, without an error.
+    <Fact>
+    Public Sub ShiftGroupTickWithNoEmployeesRefiltersTheShifts()
+        NewSession()
+        Using report As New frm_ReportCallerMemo("MEMO", "Memo Report", 0, "ACCESS")
+            report.Show()
+            Dim tabs As CheckBox = CType(report.Controls.Find("chk_AllTabs", True)(0), CheckBox)
+            tabs.Checked = False
+            tabs.Checked = True
+            Dim groups As DataGridView = CType(report.Controls.Find("dgv_ShiftGroup", True)(0), DataGridView)
+            CType(report.Controls.Find("TC_Filteration", True)(0), TabControl).SelectedTab = CType(groups.Parent, TabPage)
+            groups.CurrentCell = groups.Rows(0).Cells("chk")
+            GetType(DataGridView).GetMethod("ProcessSpaceKey", Hidden).Invoke(groups, {Keys.Space})
+            Assert.Equal("grp_id in (0)", CType(CType(report.Controls.Find("dgv_Shift", True)(0), DataGridView).DataSource, DataView).RowFilter)
+        End Using
+    End Sub
 End Class
