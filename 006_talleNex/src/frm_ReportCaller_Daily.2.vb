@@ -103,7 +103,7 @@ Partial Public Class frm_ReportCaller_Daily
             ' push it outside that range.
             If IsChecked <> 0 AndAlso Me.TotalCheckedCheckBoxes < Me.TotalCheckBoxes Then
                 Me.TotalCheckedCheckBoxes += 1
-            ElseIf Me.TotalCheckedCheckBoxes > 0 Then
+            ElseIf IsChecked = 0 AndAlso Me.TotalCheckedCheckBoxes > 0 Then
                 Me.TotalCheckedCheckBoxes -= 1
             End If
 
