@@ -269,12 +269,15 @@ Partial Public Class frm_ReportCallerPf
                     blnDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                     blnDateFilterPfValidity = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(PfValidity= '01-01-1900 00:00:00' or PfValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
 
-                ' Only the SQL branch sets the PF validity clause. The Access branch writes its
-                ' 1900 value as a # date literal instead of a quoted string.
+                ' The Access branch writes its 1900 value as a # date literal instead of a quoted
+                ' string. Access's employee list has no PfValidity column, so its PF validity
+                ' clause holds for every row.
                 Case "ACCESS"
                     blnDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    blnDateFilterPfValidity = "1=1"
                 Case "ORACLE"
                     blnDateFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    blnDateFilterPfValidity = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(PfValidity= '01-01-1900 00:00:00' or PfValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
 
             End Select
 
