@@ -155,9 +155,12 @@ Partial Public Class frm_ReportCallerPf
 
                     Case "ACCESS"
                         Filter_year = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        ' Access's employee list has no PfValidity column.
+                        FIlter_parameters = "1=1"
 
                     Case "ORACLE"
                         Filter_year = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                        FIlter_parameters = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(PfValidity= '01-01-1900 00:00:00' or PfValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 End Select
 
                 ' The day is always moved to the 1st of dtp_Till's month before Custom_Date runs.
@@ -303,6 +306,7 @@ Partial Public Class frm_ReportCallerPf
                 Label8.Location = New Point(5, 37)
                 Label6.Location = New Point(5, 63)
                 dtp_ChequeDt.Location = New Point(99, 60)
+                Label6.Text = "Cheque Date"
                 txt_ChequeNo.Location = New Point(99, 34)
                 Label6.Visible = True
                 dtp_ChequeDt.Enabled = True
