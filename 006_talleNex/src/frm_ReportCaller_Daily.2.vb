@@ -62,7 +62,7 @@ Partial Public Class frm_ReportCaller_Daily
       Handles dgv_EmpList.CellPainting
         ' Only the header cell of column 0 moves the checkbox, and it runs on every paint so the
         ' box follows scrolling and column resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso Me.HeaderCheckBox IsNot Nothing Then ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
     End Sub
 
     Private Sub ResetHeaderCheckBoxLocation(ByVal ColumnIndex As Integer, ByVal RowIndex As Integer)

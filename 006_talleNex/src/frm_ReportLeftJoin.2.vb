@@ -53,7 +53,7 @@ Partial Public Class frm_ReportLeftJoin
     Handles dgv_EmpList.CellPainting
         ' Only the header cell of column 0 (row index -1) holds the checkbox. It is moved on every
         ' paint so it follows scrolling and column resizing.
-        If e.RowIndex = -1 And e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 And e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub
