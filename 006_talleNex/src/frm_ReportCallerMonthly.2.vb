@@ -60,7 +60,7 @@ Partial Public Class frm_ReportCallerMonthly
             ' of range.
             If ichk <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf ichk = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
             ' The header is ticked only when every row is ticked.

@@ -86,7 +86,7 @@ Partial Public Class frm_ReportLeftJoin
             Dim Chkd As Integer = CInt(IIf(IsDBNull(RCheckBox.Value) = True, 0, RCheckBox.Value))
             If Chkd <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf Chkd = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
             ' The header stays unticked while any row is unticked and becomes ticked only when all
