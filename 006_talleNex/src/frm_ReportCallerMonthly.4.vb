@@ -289,8 +289,7 @@ Partial Public Class frm_ReportCallerMonthly
         Try
             Dim dtStart As Date
             ' Setting the pickers below raises ValueChanged, which calls back into this handler.
-            ' The flag stops that re-entry. If anything throws before it is cleared, later date
-            ' changes are ignored until the filter is changed again.
+            ' The flag stops that re-entry; it is cleared in Finally, even when something throws.
             blnDtp_To = True
             ' An empty filter text is treated as Date Wise.
             If ddl_FilterBy.Text.ToUpper.Trim = "DATE WISE" Or ddl_FilterBy.Text = "" Then
@@ -322,10 +321,11 @@ Partial Public Class frm_ReportCallerMonthly
             dtp_Till.Value = dt_Endval.Date
 
             Call Filter_EmployeeList()
-            blnDtp_To = False
 
         Catch ex As Exception
             ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
     End Sub
 

@@ -79,9 +79,10 @@ Partial Public Class frm_ReportCallerPT
             End If
             ' Filter_EmployeeList runs only after both pickers hold the new values.
             dtp_From.Value = dt_Startval.Date : dtp_Till.Value = dt_Endval.Date : Filter_EmployeeList()
-            blnDtp_To = False
         Catch ex As Exception
             Call ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
     End Sub
 

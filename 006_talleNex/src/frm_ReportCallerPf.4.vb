@@ -67,8 +67,8 @@ Partial Public Class frm_ReportCallerPf
     End Sub
     Private Sub ddl_FilterBy_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ddl_FilterBy.SelectedIndexChanged
         Try
-            ' blnDtp_To stays True while this handler writes to the pickers. It is reset only at
-            ' the end of the Try block, so an exception leaves it True.
+            ' blnDtp_To stays True while this handler writes to the pickers. It is reset in
+            ' Finally, so an exception does not leave it True.
             blnDtp_To = True
             If ddl_FilterBy.Text.Trim = "Period Wise" Then
                 dtp_Till.Enabled = True
@@ -124,9 +124,10 @@ Partial Public Class frm_ReportCallerPf
             dtp_Till.Value = dt_Endval.Date
             Filter_EmployeeList()
 
-            blnDtp_To = False
         Catch ex As Exception
             ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
     End Sub
 

@@ -449,9 +449,10 @@ Partial Public Class frm_ReportLeftJoin
             ' The employee list is refiltered on every mode or date change, using the range just
             ' set.
             Call Filter_EmployeeList()
-            blnDtp_To = False
         Catch ex As Exception
             Call ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
     End Sub
 #End Region
