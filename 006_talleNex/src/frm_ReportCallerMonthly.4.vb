@@ -270,6 +270,7 @@ Partial Public Class frm_ReportCallerMonthly
                     ObjViewer = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", Parameter5, Nothing, "", strDbType)
                     ' The viewer is modal, so this handler resumes only after it closes.
                     ObjViewer.ShowDialog()
+                    ObjViewer.Dispose()
 
             End Select
         Catch ex As Exception

@@ -115,6 +115,7 @@ Partial Public Class frm_ReportCaller_Daily
                         ' uses for chkpunch, so keep each call's order as it stands.
                         myFrm = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter5, Parameter1, Parameter3, Parameter4, "", Nothing, "", strDbType)
                         myFrm.ShowDialog()
+                        myFrm.Dispose()
 
 
                     ElseIf Caller = 2 Then
@@ -245,6 +246,7 @@ Partial Public Class frm_ReportCaller_Daily
 
                         myFrm = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, chkpunch, Parameter1, Parameter3, Parameter4, strDID, Nothing, strD, strDbType)
                         myFrm.ShowDialog()
+                        myFrm.Dispose()
 
                     End If
 
@@ -376,6 +378,7 @@ Partial Public Class frm_ReportCaller_Daily
                     ' and 2.
                     myFrm = New frmReportsViewer(Caller, strEmpID, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter3, Parameter1, Parameter2, strDID, strD, Nothing, strSub, strDbType)
                     myFrm.ShowDialog()
+                    myFrm.Dispose()
 
                 Case 18, 19, 20
 
@@ -421,6 +424,7 @@ Partial Public Class frm_ReportCaller_Daily
 
                     myFrm = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     myFrm.ShowDialog()
+                    myFrm.Dispose()
                 Case 21
 
 
@@ -457,6 +461,7 @@ Partial Public Class frm_ReportCaller_Daily
 
                     myFrm = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     myFrm.ShowDialog()
+                    myFrm.Dispose()
 
                 Case 34
                     Dim strText As String = String.Empty
@@ -487,6 +492,7 @@ Partial Public Class frm_ReportCaller_Daily
 
                     myFrm = New frmReportsViewer(Caller, strEmpID.ToString, dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
                     myFrm.ShowDialog()
+                    myFrm.Dispose()
 
             End Select
 
