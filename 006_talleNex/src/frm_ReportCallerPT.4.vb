@@ -70,12 +70,12 @@ Partial Public Class frm_ReportCallerPT
                 Dt_SearchTill = New Date(dtp_Till.Value.Year, dtp_Till.Value.Month, 1).AddMonths(1).AddDays(-1)
                 dt_Endval = Dt_SearchTill
             ElseIf ddl_FilterBy.Text.Trim = "Month Wise" Then
-                ' A single month uses the same date for start and end, and the Till picker is
+                ' A single month runs from its 1st to its last day, and the Till picker is
                 ' disabled.
                 dtp_From.CustomFormat = "MMM/yyyy" : dtp_Till.CustomFormat = "MMM/yyyy" : dtp_Till.Enabled = False : Lbl_DateTill.Enabled = False : dtp_From.Size = New System.Drawing.Size(104, 22) : dtp_Till.Size = New System.Drawing.Size(104, 22)
                 LblFeb.Visible = False
                 Dt_SearchDate = New Date(dtp_From.Value.Year, dtp_From.Value.Month, 1)
-                dt_Startval = Dt_SearchDate : dt_Endval = Dt_SearchDate
+                dt_Startval = Dt_SearchDate : dt_Endval = Custom_Date(Dt_SearchDate, "M", "F")
             End If
             ' Filter_EmployeeList runs only after both pickers hold the new values.
             dtp_From.Value = dt_Startval.Date : dtp_Till.Value = dt_Endval.Date : Filter_EmployeeList()
