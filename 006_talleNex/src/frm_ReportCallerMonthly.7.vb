@@ -256,7 +256,8 @@ Partial Public Class frm_ReportCallerMonthly
     End Sub
 
     Private Sub rbtTab1_CheckedChanged(sender As Object, e As EventArgs) Handles rbtnmnthlyatt.CheckedChanged, rdidinout.CheckedChanged, rbtnmusterRoll.CheckedChanged, rbtnPerformanceReg.CheckedChanged,
-        rbtnperformanceSum.CheckedChanged, rbtnlateArr.CheckedChanged, rbtnlateDep.CheckedChanged, rbtnEarlyarr.CheckedChanged, rbtnEarlydep.CheckedChanged, rbtnOtRegister.CheckedChanged, rbtnAbbestism.CheckedChanged
+        rbtnperformanceSum.CheckedChanged, rbtnlateArr.CheckedChanged, rbtnlateDep.CheckedChanged, rbtnEarlyarr.CheckedChanged, rbtnEarlydep.CheckedChanged, rbtnOtRegister.CheckedChanged, rbtnAbbestism.CheckedChanged,
+        rbtn_monthlyformat.CheckedChanged, rbtnAttendancePenalty.CheckedChanged
         Try
             Dim rdb As RadioButton = TryCast(sender, RadioButton)
             ' Radio buttons only clear each other within the same parent control, so checking a
@@ -334,6 +335,8 @@ Partial Public Class frm_ReportCallerMonthly
                     rbtnEarlydep.Checked = bool
                     rbtnOtRegister.Checked = bool
                     rbtnAbbestism.Checked = bool
+                    rbtn_monthlyformat.Checked = bool
+                    rbtnAttendancePenalty.Checked = bool
             End Select
         Catch ex As Exception
             MsgBox(ex.Message)
