@@ -125,16 +125,16 @@ Partial Public Class frm_ReportLeftJoin
             ' so the Trim below raises and the Catch reports it.
             Select Case strDbType.ToUpper
                 Case "SQL"
-                    strFilter = $"(left_date= '01-01-1900 00:00:00' or left_date >= #{dtp_From.Value:MM/dd/yyyy}#)"
+                    strFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
-                    strFilter = $"(left_date= #01-01-1900# or left_date >= #{dtp_From.Value:MM/dd/yyyy}#)"
+                    strFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ORACLE"
-                    strFilter = $"(left_date= '01-01-1900 00:00:00' or left_date >= #{dtp_From.Value:MM/dd/yyyy}#)"
+                    strFilter = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
 
             ' The DataView filter syntax reads #...# literals as month/day/year, so the format is
             ' fixed here.
-            strFilter1 = $"join_date <= #{dtp_Till.Value:MM/dd/yyyy}#"
+            strFilter1 = String.Format(System.Globalization.CultureInfo.InvariantCulture, "join_date <= #{0:MM/dd/yyyy}#", dtp_Till.Value)
 
             ' The two branches differ only in the branch_id clause.
             If intBranchID > 0 Then
