@@ -135,11 +135,12 @@ Public Class HandlersTests
     End Sub
 
     ' frm_ReportCallerPf's Generate: the PF report of the month, by department, for the employees
-    ' left ticked. The PF data itself is SQL Server's: on Access the viewer finds none, and the
-    ' screen's employee filter (a PF validity clause only SQL Server has) reports an error.
+    ' left ticked. The PF data itself is SQL Server's: on Access the viewer finds none.
     <Fact>
     Public Sub PfReportAsksForTheChosenReportOfTheMonthForTheTickedEmployees()
         NewDatabase()
+        ' A grade and a shift group, which the screen's employee filter asks of each employee.
+        Execute("update employees set grade_id=3,shift_groupid=25")
         Using form As New frm_ReportCallerPf("PF", "EPF Report", 0, "ACCESS")
             Dim seen As Dialogs = Answering(
                 Sub()
@@ -157,6 +158,26 @@ Public Class HandlersTests
             Dim chosen As New DataSet()
             chosen.ReadXml(New StringReader(CStr(seen.Field("strEmpID"))))
             Assert.Equal({"1", "3"}, chosen.Tables("Emp").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("employee_id"))).ToArray())
+        End Using
+    End Sub
+
+    ' frm_ReportCallerPf's employee list on Access: a department unticked takes its employees out.
+    <Fact>
+    Public Sub PfEmployeeListLeavesOutAnUntickedDepartment()
+        NewDatabase()
+        Execute("update employees set grade_id=3,shift_groupid=25")
+        Using form As New frm_ReportCallerPf("PF", "EPF Report", 0, "ACCESS")
+            Dim seen As Dialogs = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of CheckBox)(form, "chk_AllTabs").Checked = True
+                    Dim departments As DataGridView = Find(Of DataGridView)(form, "dgv_Department")
+                    departments.CurrentCell = departments.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("id").Value) = 92).Cells("chk")
+                    departments.CurrentCell.Value = 0
+                End Sub)
+            Assert.True(seen.Messages.Count = 0, String.Join(vbLf, seen.Messages))
+            Dim employees As DataGridView = Find(Of DataGridView)(form, "dgv_EmpList")
+            Assert.Equal({1, 2}, employees.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("employee_id").Value)).ToArray())
         End Using
     End Sub
 End Class
