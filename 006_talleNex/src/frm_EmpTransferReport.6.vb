@@ -67,7 +67,7 @@ Partial Public Class frm_EmpTransferReport
             ' The employee search runs over the list as already filtered by the selections, so
             ' each keystroke rebuilds it and uses it as both source and result table.
             Dim dtSource As DataTable = Filter_forSearch()
-            Search_Master_TextChanged(dtSource, dgv_EmpList, strFieldNm, txt_Search, dtSource)
+            Search_Master_TextChanged(dtSource, dgv_EmpList, GridFieldNm(dgv_EmpList), txt_Search, dtSource)
 
         Catch ex As Exception
             ShowErrorMessage(ex)
