@@ -296,7 +296,7 @@ Partial Public Class frm_EmpTransferReport
         If ctrl.Name = Me.Name Then
             ' Width - 1 and Height - 1 keep the right and bottom edges of the one-pixel border
             ' inside the form.
-            e.Graphics.DrawRectangle(New System.Drawing.Pen(System.Drawing.Color.Blue), New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
+            e.Graphics.DrawRectangle(System.Drawing.Pens.Blue, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
         End If
         System.GC.Collect()
     End Sub
