@@ -115,8 +115,8 @@ Partial Public Class frm_EmpNomination
             chk_IsPension.Checked = IIf(dgv_Nominee("is_pension", e.RowIndex).Value = True, True, False)
             txt_SharePer_Pension.Text = IIf(String.IsNullOrEmpty(dgv_Nominee("pension_per", e.RowIndex).Value.ToString()), Nothing, dgv_Nominee("pension_per", e.RowIndex).Value.ToString())
             chk_IsActive.Checked = IIf(dgv_Nominee("is_active", e.RowIndex).Value = True, True, False)
-            date_Applicable = IIf(String.IsNullOrEmpty(dgv_Nominee("cdate", e.RowIndex).Value.ToString()), 0, dgv_Nominee("cdate", e.RowIndex).Value.ToString())
-            int_cuser = IIf(String.IsNullOrEmpty(dgv_Nominee("cuser", e.RowIndex).Value.ToString()), "", dgv_Nominee("cuser", e.RowIndex).Value.ToString())
+            date_Applicable = IIf(String.IsNullOrEmpty(dgv_Nominee("cdate", e.RowIndex).Value.ToString()), Nothing, dgv_Nominee("cdate", e.RowIndex).Value.ToString())
+            int_cuser = IIf(String.IsNullOrEmpty(dgv_Nominee("cuser", e.RowIndex).Value.ToString()), 0, dgv_Nominee("cuser", e.RowIndex).Value.ToString())
             txt_Remarks.Text = IIf(String.IsNullOrEmpty(dgv_Nominee("remarks", e.RowIndex).Value.ToString()), Nothing, dgv_Nominee("remarks", e.RowIndex).Value.ToString())
             chk_IsNominee.Checked = IIf(dgv_Nominee("is_nominee", e.RowIndex).Value = True, True, False)
             ' Clears the load flag, which Fill_Grid also resets after binding.
