@@ -4,9 +4,10 @@ Partial Public Class frm_EmpNomination
 #Region "For User Defined Function"
 
     ''' <summary>
-    ''' Resolves the guardian's country, state and city names to ids from Dt_Country, Dt_State and
-    ''' Dt_City. An unknown country, or an empty state or city table, sets that id and the ones
-    ''' below it to -1 and stops there.
+    ''' Resolves the guardian's country, state and city names to ids: the country from Dt_Country,
+    ''' the state among that country's states and the city among that state's cities in
+    ''' Dt_CountryStateCity. An unknown name, or a country or state with none below it, sets that
+    ''' id and the ones below it to -1.
     ''' </summary>
     Private Sub Get_MasterId_CSC_G()
         Dim R() As DataRow
@@ -20,19 +21,23 @@ Partial Public Class frm_EmpNomination
                 intCountryId_g = -1 : intStateId_g = -1 : intCityId_g = -1
                 Exit Sub
             End If
-            If Dt_State.Rows.Count > 0 Then
-                R = Dt_State.Select("name='" & ddl_State_G.Text.Trim.Replace("'", "''") & "'")
+            If Dt_CountryStateCity.Select("parent_id = " & intCountryId_g.ToString).Length > 0 Then
+                R = Dt_CountryStateCity.Select("parent_id = " & intCountryId_g.ToString & " AND name='" & ddl_State_G.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intStateId_g = R(0)("id").ToString
+                Else
+                    intStateId_g = -1
                 End If
             Else
                 intStateId_g = -1 : intCityId_g = -1
                 Exit Sub
             End If
-            If Dt_City.Rows.Count > 0 Then
-                R = Dt_City.Select("name='" & ddl_City_G.Text.Trim.Replace("'", "''") & "'")
+            If Dt_CountryStateCity.Select("parent_id = " & intStateId_g.ToString).Length > 0 Then
+                R = Dt_CountryStateCity.Select("parent_id = " & intStateId_g.ToString & " AND name='" & ddl_City_G.Text.Trim.Replace("'", "''") & "'")
                 If R.Length > 0 Then
                     intCityId_g = R(0)("id").ToString
+                Else
+                    intCityId_g = -1
                 End If
             Else
                 intCityId_g = -1
@@ -80,9 +85,8 @@ Partial Public Class frm_EmpNomination
             '----------- New State Filter
             Dt_CountryStateCity.DefaultView.RowFilter = "parent_id = " & intCountryId_n.ToString & " "
             ' RowFilter is set on the shared DefaultView of Dt_CountryStateCity, and ToTable
-            ' copies the filtered rows. The guardian handlers and Get_MasterId_CSC_G read this
-            ' same Dt_State, so it holds the states of whichever country, nominee or guardian, was
-            ' changed last.
+            ' copies the filtered rows. The guardian handlers read this same Dt_State, so it holds
+            ' the states of whichever country, nominee or guardian, was changed last.
             Dt_State = Dt_CountryStateCity.DefaultView.ToTable
             ' The selection is reset before the items are cleared and the combo is given the new
             ' table.
