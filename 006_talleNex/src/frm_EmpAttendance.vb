@@ -226,7 +226,7 @@ Public Class frm_EmpAttendance
             End If
 
             blnload = False
-            ' Set once from the rows loaded here; later filtering does not change it.
+            ' Set from the rows loaded here; Fill_Punch_Grid updates it when the filter changes.
             TotalCheckBoxes = dgv_Attendance.RowCount
             TotalCheckedCheckBoxes = 0
             ' chk_All is already checked in the designer, so assigning True raises no event. The
@@ -465,6 +465,7 @@ Public Class frm_EmpAttendance
             Dt_EmpPunch.AcceptChanges()
             ' Baseline snapshot; later edits to Dt_EmpPunch do not reach this copy.
             Dt_Temp1 = Dt_EmpPunch.Copy
+            TotalCheckBoxes = dgv_Attendance.RowCount
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -703,6 +704,7 @@ Public Class frm_EmpAttendance
         Try
             If Me.dgv_Attendance.Columns(Me.dgv_Attendance.CurrentCell().ColumnIndex).Name = "In_Time" Or Me.dgv_Attendance.Columns(Me.dgv_Attendance.CurrentCell().ColumnIndex).Name = "Out_Time" Then
                 DTPBox = DirectCast(e.Control, DateTimePicker)
+                RemoveHandler DTPBox.ValueChanged, AddressOf DateTimePic_ValueChanged
                 AddHandler DTPBox.ValueChanged, AddressOf DateTimePic_ValueChanged
             End If
         Catch ex As Exception
@@ -767,6 +769,7 @@ Public Class frm_EmpAttendance
             objLeave = New frmLevEntry("NEW", "Employee Leave Entry", CInt(intEmployee_id.ToString), Nothing, "LEAVEFROM_EMP", logdate, logdate, empnm, Idx, strDatabaseType)
             objLeave.ShowInTaskbar = False
             objLeave.ShowDialog()
+            objLeave.Dispose()
         Catch ex As Exception
             ' Every failure here, including a missing or unparseable date, is reported as an
             ' invalid date.
@@ -787,6 +790,7 @@ Public Class frm_EmpAttendance
 
             objLeave.ShowInTaskbar = False
             objLeave.ShowDialog()
+            objLeave.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -811,6 +815,7 @@ Public Class frm_EmpAttendance
 
             objLeave.ShowInTaskbar = False
             objLeave.ShowDialog()
+            objLeave.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -830,6 +835,7 @@ Public Class frm_EmpAttendance
 
             objLeave.ShowInTaskbar = False
             objLeave.ShowDialog()
+            objLeave.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -841,8 +847,8 @@ Public Class frm_EmpAttendance
     ''' </summary>
     Private Sub DateTimePic_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            vLastInDt = IIf(IsDBNull(Me.dgv_Attendance.Item("In_Time", Me.dgv_Attendance.CurrentRow.Index).Value) = True, "", Me.dgv_Attendance.Item("In_Time", Me.dgv_Attendance.CurrentRow.Index).Value.ToString)
-            vLastOutDt = IIf(IsDBNull(Me.dgv_Attendance.Item("Out_Time", Me.dgv_Attendance.CurrentRow.Index).Value) = True, "", Me.dgv_Attendance.Item("Out_Time", Me.dgv_Attendance.CurrentRow.Index).Value.ToString)
+            vLastInDt = IIf(IsDBNull(Me.dgv_Attendance.Item("In_Time", Me.dgv_Attendance.CurrentRow.Index).Value) = True, Nothing, Me.dgv_Attendance.Item("In_Time", Me.dgv_Attendance.CurrentRow.Index).Value.ToString)
+            vLastOutDt = IIf(IsDBNull(Me.dgv_Attendance.Item("Out_Time", Me.dgv_Attendance.CurrentRow.Index).Value) = True, Nothing, Me.dgv_Attendance.Item("Out_Time", Me.dgv_Attendance.CurrentRow.Index).Value.ToString)
 
         Catch ex As Exception
             ShowErrorMessage(ex)
