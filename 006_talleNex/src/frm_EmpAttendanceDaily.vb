@@ -329,7 +329,7 @@ Public Class frm_EmpAttendanceDaily
                     If Dt_Select.Rows(intRow)("I_Half") = Dt_Select.Rows(intRow)("II_Half") Then
                         Dt_Select.Rows(intRow)("day_status") = "Full Day"
                     Else
-                        Dt_Select.Rows(intRow)("day_status") = "Full Day"
+                        Dt_Select.Rows(intRow)("day_status") = "Half Day"
                     End If
                 Next
                 Dt_Select.AcceptChanges()
@@ -662,6 +662,7 @@ Public Class frm_EmpAttendanceDaily
         Try
             If dgv_Attendance.Columns(dgv_Attendance.CurrentCell.ColumnIndex).Name = "In_Time" Or dgv_Attendance.Columns(dgv_Attendance.CurrentCell.ColumnIndex).Name = "Out_Time" Then
                 DTPBox = CType(e.Control, DateTimePicker)
+                RemoveHandler Me.DTPBox.ValueChanged, AddressOf Me.DateTimePic_ValueChanged
                 AddHandler Me.DTPBox.ValueChanged, AddressOf Me.DateTimePic_ValueChanged
             End If
 
@@ -702,6 +703,7 @@ Public Class frm_EmpAttendanceDaily
             objEntry = New frmLevEntry("NEW", "Employee Leave Entry", intEmp_Id.ToString, Nothing, "LEAVEFROM_EMP", dt_Endval, dt_Endval, strEmp_Name, intLvgrp_ID, strDatabaseType)
             objEntry.ShowInTaskbar = False
             objEntry.ShowDialog()
+            objEntry.Dispose()
         Catch ex As Exception
             ' Every failure here, whatever its cause, shows the same date message.
             MsgBox("Invalid Date Selection", MsgBoxStyle.Critical)
@@ -721,6 +723,7 @@ Public Class frm_EmpAttendanceDaily
             objEntry = New frmLevEntry("NEW", "Employee On Duty Entry", intEmp_Id.ToString, Nothing, "ONDUTYFROM_EMP", dt_Endval, dt_Endval, strEmp_Name, intLvgrp_ID, strDatabaseType)
             objEntry.ShowInTaskbar = False
             objEntry.ShowDialog()
+            objEntry.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -739,6 +742,7 @@ Public Class frm_EmpAttendanceDaily
             objEntry = New frmLevEntry("MODIFY", "Employee On Duty Entry", intEmp_Id.ToString, Nothing, "LEAVE_DELETE", Nothing, Nothing, strEmp_Name, intLvgrp_ID, strDatabaseType)
             objEntry.ShowInTaskbar = False
             objEntry.ShowDialog()
+            objEntry.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -757,6 +761,7 @@ Public Class frm_EmpAttendanceDaily
             objEntry = New frmLevEntry("MODIFY", "Employee On Duty Entry", intEmp_Id.ToString, Nothing, "OD_DELETE", Nothing, Nothing, strEmp_Name, intLvgrp_ID, strDatabaseType)
             objEntry.ShowInTaskbar = False
             objEntry.ShowDialog()
+            objEntry.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -766,8 +771,8 @@ Public Class frm_EmpAttendanceDaily
         Try
             ' Reads the grid cell rather than the picker. This keeps the value from before the
             ' edit is committed, and CellEndEdit reverts to it when an In/Out entry is rejected.
-            vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("In_Time", dgv_Attendance.CurrentRow.Index).Value), "", dgv_Attendance.Item("In_Time", dgv_Attendance.CurrentRow.Index).Value.ToString)
-            vLastOutDt = IIf(IsDBNull(dgv_Attendance.Item("Out_Time", dgv_Attendance.CurrentRow.Index).Value), "", dgv_Attendance.Item("Out_Time", dgv_Attendance.CurrentRow.Index).Value.ToString)
+            vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("In_Time", dgv_Attendance.CurrentRow.Index).Value), Nothing, dgv_Attendance.Item("In_Time", dgv_Attendance.CurrentRow.Index).Value.ToString)
+            vLastOutDt = IIf(IsDBNull(dgv_Attendance.Item("Out_Time", dgv_Attendance.CurrentRow.Index).Value), Nothing, dgv_Attendance.Item("Out_Time", dgv_Attendance.CurrentRow.Index).Value.ToString)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
