@@ -320,9 +320,10 @@ Public Class frm_EmpMonthlyAttendance
             ' For example present 20, absent 2, leave 1, holiday 1, week off 4 and OD 1 give 29.
             dbl_TotDays = dbl_PresentDays + dbl_AbsentDays + dbl_LeaveDays + dbl_HolidayDays + dbl_WeekoffDays + dbl_ODDays
 
-            ' The limit is the day part of dt_Startval, so a start date on the 30th caps the sum
-            ' at 30.
-            If dbl_TotDays > dt_Startval.Day Then
+            ' The limit is the number of days of the attendance month that ends on dt_Startval
+            ' (the caller's To date, a month after its From less a day): 31 for 1 to 31 Jan or
+            ' 26 Jan to 25 Feb, 28 for 1 to 28 Feb.
+            If dbl_TotDays > DateDiff(DateInterval.Day, dt_Startval.AddDays(1).AddMonths(-1), dt_Startval) + 1 Then
                 MessageBox.Show("Total can't be greater than month days", "Requiire", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.dgv_Attendance.CurrentCell.Value = dec_ValueOld
                 Exit Sub
@@ -358,6 +359,7 @@ Public Class frm_EmpMonthlyAttendance
             Me.TxtBox = e.Control
             ' Five characters fit a value such as 31.50.
             Me.TxtBox.MaxLength = 5
+            RemoveHandler Me.TxtBox.KeyPress, AddressOf TextBox_KeyPress
             AddHandler Me.TxtBox.KeyPress, AddressOf TextBox_KeyPress
 
         Catch ex As Exception
@@ -407,6 +409,7 @@ Public Class frm_EmpMonthlyAttendance
             Dim frm As New frmLevEntry("NEW", "Employee Leave Entry", Emp_id.ToString, Nothing, "LEAVEFROM_EMP", dt_Startval, dt_Startval, empName, Group_id, strDatabaseType)
             frm.ShowInTaskbar = False
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             MsgBox("Invalid Date Selection", MsgBoxStyle.Critical)
         End Try
@@ -422,6 +425,7 @@ Public Class frm_EmpMonthlyAttendance
             Dim frm As New frmLevEntry("NEW", "Employee On Duty Entry", Emp_id.ToString, Nothing, "ONDUTYFROM_EMP", dt_Startval, dt_Startval, empName, Group_id, strDatabaseType)
             frm.ShowInTaskbar = False
             frm.ShowDialog()
+            frm.Dispose()
             ' CellEndEdit reads only the current row and never e, so passing Nothing re-runs the
             ' total check and paid-day sum for it.
             dgv_Attendance_CellEndEdit(dgv_Attendance.CurrentCell, Nothing)
@@ -440,6 +444,7 @@ Public Class frm_EmpMonthlyAttendance
             Dim frm As New frmLevEntry("MODIFY", "Employee On Duty Entry", Emp_id.ToString, Nothing, "LEAVE_DELETE", Nothing, Nothing, empName, Group_id, strDatabaseType)
             frm.ShowInTaskbar = False
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -455,6 +460,7 @@ Public Class frm_EmpMonthlyAttendance
             Dim frm As New frmLevEntry("MODIFY", "Employee On Duty Entry", Emp_id.ToString, Nothing, "OD_DELETE", Nothing, Nothing, empName, Group_id, strDatabaseType)
             frm.ShowInTaskbar = False
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
