@@ -322,6 +322,7 @@ Public Class frm_EmpDateAttendance
 
             entry.ShowInTaskbar = False
             entry.ShowDialog()
+            entry.Dispose()
         Catch ex As Exception
             ' Every failure here shows this date message, including a parse failure of the
             ' dd/MM/yyyy string under the current culture.
@@ -346,6 +347,7 @@ Public Class frm_EmpDateAttendance
 
             entry.ShowInTaskbar = False
             entry.ShowDialog()
+            entry.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -368,6 +370,7 @@ Public Class frm_EmpDateAttendance
 
             entry.ShowInTaskbar = False
             entry.ShowDialog()
+            entry.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -391,6 +394,7 @@ Public Class frm_EmpDateAttendance
 
             entry.ShowInTaskbar = False
             entry.ShowDialog()
+            entry.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
