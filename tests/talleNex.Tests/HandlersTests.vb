@@ -180,4 +180,25 @@ Public Class HandlersTests
             Assert.Equal({1, 2}, employees.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CInt(r.Cells("employee_id").Value)).ToArray())
         End Using
     End Sub
+
+    ' frm_EmpTransferReport's master lists: typing in the department search box searches the column
+    ' of the department grid's current cell, though a cell of another list was entered last.
+    <Fact>
+    Public Sub TransferReportSearchesEachListOnItsOwnColumn()
+        NewDatabase()
+        Using form As New frm_EmpTransferReport("EMPTRANSFER", "Employee Transfer Detail's", "ACCESS")
+            Dim seen As Dialogs = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of CheckBox)(form, "chk_AllTabs").Checked = True
+                    Dim departments As DataGridView = Find(Of DataGridView)(form, "dgv_Department")
+                    departments.CurrentCell = departments.Rows(0).Cells("name")
+                    Dim designations As DataGridView = Find(Of DataGridView)(form, "dgv_Designation")
+                    designations.CurrentCell = designations.Rows(0).Cells("chk")
+                    Find(Of TextBox)(form, "txt_SearchDept").Text = "Acc"
+                    Assert.Equal({"Accounts"}, departments.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("name").Value).Trim()).ToArray())
+                End Sub)
+            Assert.True(seen.Messages.Count = 0, String.Join(vbLf, seen.Messages))
+        End Using
+    End Sub
 End Class
