@@ -427,9 +427,8 @@ Public Class frm_BackupRestorePunch
                 Call MessageBox.Show("Please select at least one device", "Device Not Selected", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
-            ' DtDevice is the live Dt_ToDevice, not the copy. The loop paints dgv_ToDevice.Rows(l)
-            ' using the table index l. That only hits the right grid row while the grid shows
-            ' every table row in table order, with no search filter or sort applied.
+            ' DtDevice is the live Dt_ToDevice, not the copy. A failed device is painted on the
+            ' grid row bound to its table row; a row hidden by the search filter is not painted.
             Dim DtDevice As DataTable = Me.Dt_ToDevice
             Dim Dt_DevSel As New DataTable
 
@@ -509,7 +508,7 @@ Public Class frm_BackupRestorePunch
                         If vConStatus = False Then
                             Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                             Me.lblStatus.Refresh()
-                            Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                            Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                             Me.dgv_ToDevice.Refresh()
                             GoTo Nextone
                         ElseIf vConStatus = blnStaus Then
@@ -546,7 +545,7 @@ Public Class frm_BackupRestorePunch
                         If vConStatus = False Then
                             Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                             Me.lblStatus.Refresh()
-                            Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                            Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                             Me.dgv_ToDevice.Refresh()
                             GoTo Nextone
                         ElseIf vConStatus = blnStaus Then
@@ -571,7 +570,7 @@ Public Class frm_BackupRestorePunch
                         If vConStatus = False Then
                             Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                             Me.lblStatus.Refresh()
-                            Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                            Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                             Me.dgv_ToDevice.Refresh()
                             GoTo Nextone
                         ElseIf vConStatus = blnStaus Then
@@ -617,7 +616,7 @@ Public Class frm_BackupRestorePunch
                         If vConStatus = False Then
                             Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                             Me.lblStatus.Refresh()
-                            Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                            Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                             Me.dgv_ToDevice.Refresh()
                             GoTo Nextone
                         ElseIf vConStatus = blnStaus Then
@@ -667,7 +666,7 @@ Public Class frm_BackupRestorePunch
                         ' branch jumps to Nextone.
                         Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                         Me.lblStatus.Refresh()
-                        Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                        Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                         Me.dgv_ToDevice.Refresh()
                     End If
                 End If
@@ -715,6 +714,16 @@ Nextone:
             Me.MyProgress.Visible = False
             MessageBox.Show(ex.Message.ToString)
         End Try
+    End Sub
+
+    Private Sub MarkToDeviceRow(ByVal drDevice As DataRow, ByVal clrBack As Color)
+        For Each grRow As DataGridViewRow In Me.dgv_ToDevice.Rows
+            Dim drv As DataRowView = TryCast(grRow.DataBoundItem, DataRowView)
+            If drv IsNot Nothing AndAlso drv.Row Is drDevice Then
+                grRow.DefaultCellStyle.BackColor = clrBack
+                Exit For
+            End If
+        Next
     End Sub
 
 #End Region
@@ -917,8 +926,7 @@ Nextone:
                     Dim strSql = String.Empty
                     If Me.rdRestore.Checked Then
                         ' For face devices on NETWORK only the S-F1K and S-F2K products, in any
-                        ' case, reload Dt_Emp. Other face network products leave Dt_Emp holding
-                        ' its previous rows.
+                        ' case, reload Dt_Emp. Other face network products get an empty Dt_Emp.
                         If strCategory = "Face" And strConnType = "NETWORK" Then
                             If strDevBrand.ToUpper = ("S-F1K").ToUpper Or strDevBrand.ToUpper = ("S-F2K").ToUpper Then
                                 If strDatabaseType.ToUpper = "SQL" Then
@@ -932,6 +940,8 @@ Nextone:
                                 Else
                                     Dt_Emp = obj.ExecuteProcedure("sp_GetEmpForRestoreByDevID", "RESTOREFACE", strDatabaseType, strDevCode, "", "").Tables(0)
                                 End If
+                            Else
+                                Dt_Emp = Dt_Emp.Clone()
                             End If
                         Else
                             If strDatabaseType.ToUpper = "SQL" Then
@@ -1289,7 +1299,7 @@ Nextone:
                     If vConStatus = False Then
                         Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                         Me.lblStatus.Refresh()
-                        Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                        Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                         Me.dgv_ToDevice.Refresh()
                         GoTo Nextone1
                     ElseIf vConStatus = blnStaus Then
@@ -1310,7 +1320,7 @@ Nextone:
                     If vConStatus = False Then
                         Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                         Me.lblStatus.Refresh()
-                        Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                        Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                         Me.dgv_ToDevice.Refresh()
                         GoTo Nextone1
                     ElseIf vConStatus = blnStaus Then
@@ -1328,7 +1338,7 @@ Nextone:
                     If vConStatus = False Then
                         Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                         Me.lblStatus.Refresh()
-                        Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                        Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                         Me.dgv_ToDevice.Refresh()
                         GoTo Nextone1
                     ElseIf vConStatus = blnStaus Then
@@ -1353,7 +1363,7 @@ Nextone:
                     If vConStatus = False Then
                         Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                         Me.lblStatus.Refresh()
-                        Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                        Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                         Me.dgv_ToDevice.Refresh()
                         GoTo Nextone1
                     ElseIf vConStatus = blnStaus Then
@@ -1382,7 +1392,7 @@ Nextone:
                     End If
                     Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                     Me.lblStatus.Refresh()
-                    Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                    Call MarkToDeviceRow(DtDevice.Rows(l), Color.Red)
                     Me.dgv_ToDevice.Refresh()
                 End If
             End If
@@ -1460,7 +1470,7 @@ Nextone1:
 
             ' Blank or all-space text clears the filter.
             If Me.txt_Search.Text.Trim.Length > 0 Then
-                If rdDeleteDeviceAdmin.Checked Then
+                If rdDeleteDeviceAdmin.Checked Or rdAdmin.Checked Then
                     ' Single quotes are replaced by spaces, so typing O'Neil searches for names
                     ' starting with "O Neil". The Convert to System.String lets the prefix LIKE
                     ' also match numeric columns.
@@ -1469,9 +1479,9 @@ Nextone1:
                     Me.Dt_Emp.DefaultView.RowFilter = " Convert([" & strFieldNm & "],'System.String') Like '" & EscapeLikeText(Replace(Me.txt_Search.Text.Trim, "'", " ")) & "%'  "
                 End If
             Else
-                ' In delete-admin mode the grid is bound to Ds_Permission, so that table is
+                ' In the admin modes the grid is bound to Ds_Permission, so that table is
                 ' filtered instead of Dt_Emp.
-                If rdDeleteDeviceAdmin.Checked Then
+                If rdDeleteDeviceAdmin.Checked Or rdAdmin.Checked Then
                     Me.Ds_Permission.Tables(0).DefaultView.RowFilter = ""
                 Else
                     Me.Dt_Emp.DefaultView.RowFilter = ""
@@ -1554,8 +1564,8 @@ Nextone1:
 #Region " Get Device Admin "
     ''' <summary>
     ''' Reads the device administrators from the single ticked device into Ds_Permission. It returns
-    ''' False only for the three selection checks below; once past them it returns True, including
-    ''' after a caught exception.
+    ''' False for the three selection checks below and after a caught exception; otherwise it
+    ''' returns True.
     ''' </summary>
     Private Function Get_DeviceAdmin() As Boolean
         Dim blnStaus As Boolean = True
@@ -1753,13 +1763,13 @@ Nextone1:
                         ' Green means the admin list was read. Hanvon never sets blnBackStatus, so
                         ' its row always turns red.
                         If blnBackStatus = True Then
-                            Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Green
+                            Call MarkToDeviceRow(DtDevice2.Rows(l), Color.Green)
                             Me.dgv_ToDevice.Refresh()
 
                         Else
                             Me.lblStatus.Text = "Device ID :" & strDevCode & ", Location : " & strDevLocation & " ,with IP Address :" & strIpAddress & " is not connected"
                             Me.lblStatus.Refresh()
-                            Me.dgv_ToDevice.Rows(l).DefaultCellStyle.BackColor = Color.Red
+                            Call MarkToDeviceRow(DtDevice2.Rows(l), Color.Red)
                             Me.dgv_ToDevice.Refresh()
                         End If
                     End If
@@ -1773,7 +1783,9 @@ Nextone1:
             Me.btn_Save.Enabled = True
 
         Catch ex As Exception
+            If objShow IsNot Nothing Then Call HideWorking()
             ModGeneral.ShowErrorMessage(ex)
+            Return False
         End Try
         Return True
     End Function
