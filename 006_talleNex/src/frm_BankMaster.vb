@@ -275,7 +275,7 @@ Public Class frm_BankMaster
                 Dim objDataRow As DataRow = objDataSet.Tables("Master_info").NewRow
 
                 ' The id is taken again just before insert, not reused from Load.
-                intBankId = LoadMaxBankID()
+                intBankId = objMaster.GetMaxMasterID(strDatabaseType)
                 objDataRow("id") = intBankId
                 objDataRow("bank_name") = Trim(txt_BankName.Text.Trim())
                 objDataRow("disp_name") = Trim(txt_DisplayName.Text.Trim())
@@ -514,7 +514,7 @@ Public Class frm_BankMaster
             ' Cities are the rows whose parent_id is the chosen state id.
             Dt_CountryStateCity.DefaultView.RowFilter = "parent_id = " & intStateId.ToString & "  "
 
-            If ddl_State.SelectedIndex > 0 Then
+            If ddl_State.SelectedIndex >= 0 Then
                 Dt_City = Dt_CountryStateCity.DefaultView.ToTable
                 ddl_City.SelectedIndex = -1
                 ddl_City.Items.Clear()
