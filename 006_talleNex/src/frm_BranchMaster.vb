@@ -288,7 +288,7 @@ Public Class frm_BranchMaster
                 ' The id is fetched again just before the insert, replacing the value read at
                 ' Load. CheckControl has already run its duplicate check against the earlier
                 ' value.
-                intBranchId = LoadMaxEmpID()
+                intBranchId = ObjData.GetMaxMasterID(strDatabaseType)
                 NewRow.Item("id") = intBranchId
                 NewRow.Item("name") = Trim(txt_Branch.Text.Trim)
                 NewRow.Item("addressL1") = Trim(txt_Add1.Text.Trim)
@@ -533,10 +533,10 @@ Public Class frm_BranchMaster
                 intStateId = 0
             End If
             Dt_CountryStateCity.DefaultView.RowFilter = "parent_id = " & intStateId.ToString & "  "
-            ' Only an index above 0 rebuilds the city list. Choosing the first state, or none,
-            ' leaves the previous cities in ddl_City, although the shared view filter has already
+            ' Only an index of 0 or above rebuilds the city list. Choosing no state leaves the
+            ' previous cities in ddl_City, although the shared view filter has already
             ' changed.
-            If ddl_State.SelectedIndex > 0 Then
+            If ddl_State.SelectedIndex >= 0 Then
                 Dt_City = Dt_CountryStateCity.DefaultView.ToTable
                 With ddl_City
                     .SelectedIndex = -1
