@@ -254,7 +254,7 @@ Public Class frm_CommonMaster
                 drMaster = objDataSet.Tables("Master_info").NewRow
                 ' The id is read again at save time, so the saved row can get a different id from
                 ' the one loaded in Load and used by the duplicate checks in CheckControl.
-                intMaxMstId = LoadMaxID()
+                intMaxMstId = ObjComm.GetMaxMasterID(strDatabaseType)
                 drMaster.Item("id") = intMaxMstId
                 drMaster.Item("name") = Trim(txt_Name.Text.Trim)
                 drMaster.Item("tag_type") = strTagType
