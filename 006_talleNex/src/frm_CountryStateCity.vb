@@ -329,7 +329,7 @@ Public Class frm_CountryStateCity
                 drNew1 = objDataSet.Tables("Master_info").NewRow
                 ' The id is fetched again at save time, not reused from Load. It then reflects the
                 ' maximum at the moment of insert.
-                intCSC_Id = LoadMaxCSC_ID()
+                intCSC_Id = objMstCommon.GetMaxMasterID(strDatabaseType)
                 drNew1("id") = intCSC_Id
                 If strTagType = "COUNTRY" Then
                     drNew1("name") = Trim(txtCountry.Text.Trim)
@@ -455,10 +455,10 @@ Public Class frm_CountryStateCity
             ' intCountryId keeps the country id separately, because Get_Master_Id later overwrites
             ' intParentID.
             intCountryId = intParentID
-            ' The filter matches on parent_id alone, so the state list holds only rows whose
-            ' parent is the chosen country. ToTable copies those rows, so a later RowFilter change
+            ' The filter matches on parent_id and tag_type, so the state list holds only state rows
+            ' whose parent is the chosen country. ToTable copies those rows, so a later RowFilter change
             ' on the shared view does not alter Dt_State.
-            Dt_CountryStateCity.DefaultView.RowFilter = "parent_id = " + intParentID.ToString + " "
+            Dt_CountryStateCity.DefaultView.RowFilter = "parent_id = " + intParentID.ToString + " and tag_type = 'STATE' "
             Dt_State = Dt_CountryStateCity.DefaultView.ToTable
 
             ' Changing country rebuilds the state list. The state chosen earlier is dropped from
