@@ -225,4 +225,25 @@ Public Class UsersMastersTests
         Assert.Equal(2, shown.Count)
         Assert.Equal({"2|A|S"}, Query(cs, "select emp_userid,Tag_Type,Role_Type from tbl_ApprovelMaster").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)).ToArray())
     End Sub
+
+    ' Company Master > Modify of the Demo Company, saved: it keeps its stored rules. The save
+    ' deleted them to insert the rules grid again, which the form never fills.
+    <Fact>
+    Public Sub ModifyingACompany_KeepsItsRules()
+        Dim cs As String = NewSession()
+        Dim company As DataTable
+        Using m As New BCLCommonMaster(cs, "COMPMST", "ACCESS", 1)
+            company = m.GetMaster(0, "ACCESS").Tables("Master_info")
+        End Using
+        Dim shown As New List(Of String)
+        Using form As New frm_Company("MODIFY", "Company Modification", 1, company, "", "ACCESS")
+            form.Show()
+            Find(Of Control)(form, "txt_Address1").Text = "1 Park Road"
+            Find(Of Control)(form, "txt_Phone").Text = "0201234567"
+            Find(Of Control)(form, "txt_Email").Text = "office@example.com"
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
+        End Using
+        Assert.Equal(2, shown.Count)
+        Assert.Equal({"2", "3"}, Query(cs, "select rule_id from company_rules_tra where comp_id=1 order by rule_id").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
 End Class
