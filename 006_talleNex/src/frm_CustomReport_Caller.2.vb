@@ -96,7 +96,7 @@ Partial Public Class frm_CustomReport_Caller
             ' it out of range.
             If CheckBoxValue <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf CheckBoxValue = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
 
