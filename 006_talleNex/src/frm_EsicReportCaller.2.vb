@@ -100,7 +100,7 @@ Partial Public Class frm_EsicReportCaller
             ' cannot push it out of range.
             If iChecked <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf iChecked = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
             '  Change state of the header CheckBox. 
