@@ -154,8 +154,11 @@ Partial Public Class frm_EsicReportCaller
                     strDateCHK = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
                     strDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value) ''String variable created for emp left date filter
+                    ' Access's employee list has no EsicValidity column, so it adds no condition.
+                    strDateCHK = "True"
                 Case "ORACLE"
                     strDate = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strDateCHK = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
             ' This starts from the first day of the Till month, for example 17 March gives 1
             ' March. Custom_Date then derives the join-date cutoff from it.
