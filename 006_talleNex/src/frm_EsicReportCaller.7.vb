@@ -130,8 +130,11 @@ Partial Public Class frm_EsicReportCaller
                     strValidity = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
                 Case "ACCESS"
                     strLeft = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= #01-01-1900# or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    ' Access's employee list has no EsicValidity column, so it adds no condition.
+                    strValidity = "True"
                 Case "ORACLE"
                     strLeft = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(left_date= '01-01-1900 00:00:00' or left_date >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
+                    strValidity = String.Format(System.Globalization.CultureInfo.InvariantCulture, "(EsicValidity= '01-01-1900 00:00:00' or EsicValidity >= #{0:MM/dd/yyyy}#)", dtp_From.Value)
             End Select
             ' The join cutoff is derived from the first day of the Till month by Custom_Date. Only
             ' employees who joined on or before dt_Endval are kept.
