@@ -35,7 +35,7 @@ Partial Public Class frm_GratuityCalculation
                 ' trailing comma and the "0," placeholder. Mid then trims that comma, and the
                 ' shift grid lists only shifts of the checked groups, or shifts with grp_id 0 if
                 ' none are checked.
-                Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" + Mid(strShiftGrpID.ToString(), 1, (strShiftGrpID.Length - 1)) + ")"
+                If strShiftGrpID.Length > 0 Then Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" + Mid(strShiftGrpID.ToString(), 1, (strShiftGrpID.Length - 1)) + ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
                 ' The search runs again on the new Dt_SearchEmpData, so the text already in
                 ' txt_Search applies to the refiltered list.
@@ -55,7 +55,7 @@ Partial Public Class frm_GratuityCalculation
                 ' cell.
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" + Mid(strShiftGrpID.ToString(), 1, (strShiftGrpID.Length - 1)) + ")"
+                If strShiftGrpID.Length > 0 Then Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" + Mid(strShiftGrpID.ToString(), 1, (strShiftGrpID.Length - 1)) + ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
                 Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
