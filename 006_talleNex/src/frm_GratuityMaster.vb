@@ -331,10 +331,11 @@ Public Class frm_GratuityMaster
     End Function
     ''' <summary>
     ''' Returns True when the first value is not less than the second. For example, 5 and 5 gives
-    ''' True and 5 and 10 gives False. Text that is not an integer throws from Convert.ToInt32.
+    ''' True and 5 and 10 gives False. Text is read with Val, so decimals compare by value and
+    ''' text that is not numeric counts as zero.
     ''' </summary>
     Public Function Check_Max(ByVal txt1 As String, ByVal txt2 As String) As Boolean
-        If Convert.ToInt32(txt1) < Convert.ToInt32(txt2) Then
+        If Val(txt1) < Val(txt2) Then
             Return False
         End If
         Return True
