@@ -302,7 +302,7 @@ Partial Public Class frm_EsicReportCaller
                 ' strShiftGrpID must already hold the ticked group ids with a trailing comma when
                 ' this line runs. For groups 2 and 5, the filter becomes "grp_id in (2,5)" and
                 ' restricts the shift grid to those groups' shifts.
-                Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
+                If strShiftGrpID.Length > 0 Then Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinding the shift grid replaces the visible shift rows with the filtered view.
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -319,7 +319,7 @@ Partial Public Class frm_EsicReportCaller
                 Filter_EmployeeList()
                 ' This keeps the shift grid in step with the shift groups in the same way as the
                 ' CellValueChanged handler does.
-                Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
+                If strShiftGrpID.Length > 0 Then Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
         Catch ex As Exception
