@@ -201,4 +201,21 @@ Public Class HandlersTests
             Assert.True(seen.Messages.Count = 0, String.Join(vbLf, seen.Messages))
         End Using
     End Sub
+
+    ' frm_EsicReportCaller on Access: the employee list is filtered on the month without the ESIC
+    ' validity condition, whose column only the SQL Server list has.
+    <Fact>
+    Public Sub EsicReportListsTheEmployeesWhoHadNotLeftByTheMonth()
+        NewDatabase()
+        Execute("update employees set grade_id=3,shift_groupid=25", "update employees set left_date=#2024-02-01# where employee_id=3")
+        Using form As New frm_EsicReportCaller("ESIC", "ESIC Report", 0, "ACCESS")
+            Dim seen As Dialogs = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of DateTimePicker)(form, "dtp_From").Value = #3/15/2024#
+                End Sub)
+            Assert.True(seen.Messages.Count = 0, String.Join(vbLf, seen.Messages))
+            Assert.Equal("No of Employees :  2", Find(Of Label)(form, "lblNoOfEmp").Text)
+        End Using
+    End Sub
 End Class
