@@ -72,7 +72,7 @@ Partial Public Class UserControl_Attendance
         ' Keeps TotalCheckedCheckBoxes between 0 and TotalCheckBoxes.
         If IsChecked <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
             TotalCheckedCheckBoxes += 1
-        ElseIf TotalCheckedCheckBoxes > 0 Then
+        ElseIf IsChecked = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
             TotalCheckedCheckBoxes -= 1
         End If
         ' Any unchecked row clears the header box, and it is checked again only when the counts

@@ -72,7 +72,7 @@ Partial Public Class frmLeaveReportCaller
 
             If Chk <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf Chk = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
 

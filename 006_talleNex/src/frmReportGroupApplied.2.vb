@@ -84,7 +84,7 @@ Partial Public Class frmReportGroupApplied
             ' of range.
             If isChecked <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf (TotalCheckedCheckBoxes > 0) Then
+            ElseIf isChecked = 0 AndAlso (TotalCheckedCheckBoxes > 0) Then
                 TotalCheckedCheckBoxes -= 1
             End If
 

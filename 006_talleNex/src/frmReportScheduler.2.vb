@@ -114,7 +114,7 @@ Partial Public Class frmReportScheduler
         ' the count is already full, decrements.
         If blnChecked <> 0 AndAlso Me.TotalCheckedCheckBoxes < Me.TotalCheckBoxes Then
             Me.TotalCheckedCheckBoxes += 1
-        ElseIf Me.TotalCheckedCheckBoxes > 0 Then
+        ElseIf blnChecked = 0 AndAlso Me.TotalCheckedCheckBoxes > 0 Then
             Me.TotalCheckedCheckBoxes -= 1
         End If
         ' if all the rows cehckbox are checked then only set header checkbox value to checked

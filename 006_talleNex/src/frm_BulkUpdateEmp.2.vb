@@ -99,7 +99,7 @@ Partial Public Class frm_BulkUpdateEmp
             Else
                 ' The counter never drops below zero, even if more untick events arrive than ticks
                 ' were counted.
-                If TotalCheckedCheckBoxes > 0 Then
+                If chk = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                     TotalCheckedCheckBoxes -= 1
                 End If
             End If

@@ -148,7 +148,7 @@ Public Class frm_EmpAttendanceDaily
                 ' it, never below 0.
                 If bChecked <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                     TotalCheckedCheckBoxes += 1
-                ElseIf TotalCheckedCheckBoxes > 0 Then
+                ElseIf bChecked = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                     TotalCheckedCheckBoxes -= 1
                 End If
 

@@ -109,7 +109,7 @@ Public Class frm_EmpMonthlyAttendance
                 ' tell when every row is ticked.
                 If CheckBoxValue AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                     TotalCheckedCheckBoxes += 1
-                ElseIf TotalCheckedCheckBoxes > 0 Then
+                ElseIf CheckBoxValue = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                     TotalCheckedCheckBoxes -= 1
                 End If
 

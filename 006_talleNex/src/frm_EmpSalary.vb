@@ -155,7 +155,7 @@ Public Class frm_EmpSalary
             Dim intChk As Integer = CInt(IIf(IsDBNull(RCheckBox.Value), 0, RCheckBox.Value))
             If intChk <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes = TotalCheckedCheckBoxes + 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf intChk = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes = TotalCheckedCheckBoxes - 1
             End If
 

@@ -279,7 +279,7 @@ Partial Public Class frm_EmpTransferReport
         ' total, and an uncheck subtracts one only while above zero.
         If intChecked <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
             TotalCheckedCheckBoxes += 1
-        ElseIf (TotalCheckedCheckBoxes > 0) Then
+        ElseIf intChecked = 0 AndAlso (TotalCheckedCheckBoxes > 0) Then
             TotalCheckedCheckBoxes -= 1
         End If
         ' The header is ticked only when every row is counted as checked. Any shortfall clears it.

@@ -163,7 +163,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
             ' TotalCheckBoxes.
             If chk <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes = TotalCheckedCheckBoxes + 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf chk = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes = TotalCheckedCheckBoxes - 1
             End If
 

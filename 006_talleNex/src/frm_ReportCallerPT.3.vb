@@ -43,7 +43,7 @@ Partial Public Class frm_ReportCallerPT
         ' below the total, and an unchecked cell takes one off only while above zero.
         If IsChecked AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
             TotalCheckedCheckBoxes += 1
-        ElseIf (TotalCheckedCheckBoxes > 0) Then
+        ElseIf IsChecked = 0 AndAlso (TotalCheckedCheckBoxes > 0) Then
             TotalCheckedCheckBoxes -= 1
         End If
 

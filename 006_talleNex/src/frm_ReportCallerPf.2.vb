@@ -182,7 +182,7 @@ Partial Public Class frm_ReportCallerPf
             If CheckBoxValue <> 0 AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1 '' Increment total number of
                 '' checked CheckBoxes by 1.
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf CheckBoxValue = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1 '' Decrement total number of
                 '' checked CheckBoxes by 1.
             End If

@@ -81,7 +81,7 @@ Partial Public Class frm_SalaryReportCaller
             ' 0 and decrements it.
             If blnList AndAlso TotalCheckedCheckBoxes < TotalCheckBoxes Then
                 TotalCheckedCheckBoxes += 1
-            ElseIf TotalCheckedCheckBoxes > 0 Then
+            ElseIf blnList = 0 AndAlso TotalCheckedCheckBoxes > 0 Then
                 TotalCheckedCheckBoxes -= 1
             End If
             'Change state of the header CheckBox.
