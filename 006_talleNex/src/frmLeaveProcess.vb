@@ -276,7 +276,7 @@ Public Class frmLeaveProcess
     Private Sub dgvSelectAll_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles DgvMain.CellPainting
         ' Row -1 is the header row and column 0 is chk. The header box is repositioned on each
         ' header paint, so it follows scrolling and resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

@@ -26,7 +26,7 @@ Partial Public Class frmLeaveReportCaller
     Private Sub dgvSelectAll_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         ' RowIndex -1 is the header row. The header tick box is moved each time that cell is
         ' painted, so it follows column scrolling and resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

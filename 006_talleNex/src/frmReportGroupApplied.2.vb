@@ -43,7 +43,7 @@ Partial Public Class frmReportGroupApplied
     Private Sub dgvSelectAll_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         ' Only the header cell of the first column is handled, and it runs on every paint, so the
         ' box follows scrolling and column resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

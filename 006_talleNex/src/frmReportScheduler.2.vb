@@ -69,7 +69,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub dgvSelectAll_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         '     we reset the header checkBox location based on the horizontal Scroll Value Change
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso Me.HeaderCheckBox IsNot Nothing Then
             Me.ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

@@ -49,7 +49,7 @@ Partial Public Class frm_BulkUpdateEmp
     ' Handle celll Painting For Header CheckBox Location
     Private Sub dgvSelectAll_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         'Check for the Row AND Column Index at which the Hader CheckBox should be placed
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ' The header cell is repainted on resize and scroll, so placing the box here keeps it
             ' over column 0.
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
@@ -161,7 +161,7 @@ Partial Public Class frm_BulkUpdateEmp
     ' Handle celll Painting For Header CheckBox Location
     Private Sub dgvSelectAll_CellPainting_Group(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles dgv_EmpListGroup.CellPainting
         'Check for the Row AND Column Index at which the Hader CheckBox should be placed
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox_Group IsNot Nothing Then
             ResetHeaderCheckBoxLocation_Group(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

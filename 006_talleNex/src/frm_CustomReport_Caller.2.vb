@@ -49,7 +49,7 @@ Partial Public Class frm_CustomReport_Caller
     Private Sub dgvSelectAll_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
 
         ' Row index -1 is the column header row, and column 0 is the checkbox column.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
 

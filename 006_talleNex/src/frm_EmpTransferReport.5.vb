@@ -245,7 +245,7 @@ Partial Public Class frm_EmpTransferReport
     Private Sub dgvSelectAll_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         ' The header check box is a separate control on top of the grid. It is re-placed each time
         ' header cell 0 paints, so it follows scrolling and column resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then _
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then _
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
     End Sub
 

@@ -59,7 +59,7 @@ Partial Public Class frm_EsicReportCaller
 
         ' Only the first column's header cell (row -1) carries the checkbox, so it is repositioned
         ' each time that cell is painted, for example after scrolling or resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

@@ -49,7 +49,7 @@ Partial Public Class frm_ReportCallerMemo
     Private Sub dgvSelectAll_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         ' Row index -1 is the column header row, and the header checkbox sits over column 0; it is
         ' placed again on each paint so it follows scrolling and column resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

@@ -130,7 +130,7 @@ Partial Public Class frm_ReportCallerPf
 
     Private Sub dgvSelectAll_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         ' Row index -1 is the header row. Column 0 is taken to be the checkbox column.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub

@@ -44,7 +44,7 @@ Partial Public Class frm_SalaryReportCaller
     Private Sub dgvSelectAll_CellPainting(sender As Object, e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles dgv_EmpList.CellPainting
         ' RowIndex -1 is the header row. Repositioning on each paint of column 0 keeps the box on
         ' the header after scrolling or resizing.
-        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 Then
+        If e.RowIndex = -1 AndAlso e.ColumnIndex = 0 AndAlso HeaderCheckBox IsNot Nothing Then
             ResetHeaderCheckBoxLocation(e.ColumnIndex, e.RowIndex)
         End If
     End Sub
