@@ -31,7 +31,7 @@ Partial Public Class frm_EmpTransferReport
             '-----------------
             dgv_EmpList.Refresh()
             For i = 0 To dgv_EmpList.Rows.Count - 1
-                intChk = IIf(IsDBNull(dgv_EmpList.Item("chk", i).Value) = True, 0, dgv_EmpList.Item("chk", i).Value).ToString
+                intChk = IIf(IsDBNull(dgv_EmpList.Item("chk", i).Value) = True, 0, dgv_EmpList.Item("chk", i).Value)
                 If intChk = 1 Or intChk = -1 Then
                     rowTable = TableEmp.NewRow
                     ' A DBNull id is written as "0".

@@ -165,7 +165,7 @@ Partial Public Class frm_EsicReportCaller
             For I As Integer = 0 To Me.dgv_EmpList.Rows.Count - 1
                 ' A row counts as checked when its cell holds CheckState.Checked (1) or -1, the
                 ' integer value of True in VB. A DBNull cell counts as unchecked.
-                chk = IIf(IsDBNull(Me.dgv_EmpList.Item("chk", I).Value), 0, Me.dgv_EmpList.Item("chk", I).Value).ToString
+                chk = IIf(IsDBNull(Me.dgv_EmpList.Item("chk", I).Value), 0, Me.dgv_EmpList.Item("chk", I).Value)
                 If chk = CheckState.Checked Or chk = -1 Then
                     Dim NewRow As System.Data.DataRow
                     NewRow = Dtemp.NewRow()

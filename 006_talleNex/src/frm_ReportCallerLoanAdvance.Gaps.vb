@@ -49,7 +49,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
             Dt_TempSelection.Columns.Add("employee_id", Type.GetType("System.String"))
             dgv_EmpList.Refresh()
             For J As Integer = 0 To dgv_EmpList.Rows.Count - 1
-                iCount = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", J).Value), 0, dgv_EmpList.Item("chk", J).Value).ToString)
+                iCount = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", J).Value), 0, dgv_EmpList.Item("chk", J).Value))
                 If iCount = 1 Or iCount = -1 Then Dt_TempSelection.Rows.Add(dgv_EmpList.Item("employee_id", J).Value.ToString)
             Next
             If Dt_TempSelection.Rows.Count = 0 Then

@@ -47,9 +47,9 @@ Partial Public Class frm_ReportCallerMonthly
             dgv_EmpList.Refresh()
 
             For int_rw = 0 To dgv_EmpList.Rows.Count - 1
-                ' A checked cell can hold 1 or a Boolean True, and CInt("True") gives -1, so both
+                ' A checked cell can hold 1 or a Boolean True, and CInt(True) gives -1, so both
                 ' count as selected. DBNull counts as unchecked.
-                chk = CInt(IIf(IsDBNull((dgv_EmpList("chk", int_rw).Value)), 0, dgv_EmpList("chk", int_rw).Value).ToString)
+                chk = CInt(IIf(IsDBNull((dgv_EmpList("chk", int_rw).Value)), 0, dgv_EmpList("chk", int_rw).Value))
                 If chk = 1 Or chk = -1 Then
                     drowNewRow = dtblEmployee.NewRow
                     ' A DBNull employee id is written as "0".

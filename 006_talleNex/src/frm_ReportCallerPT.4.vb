@@ -100,7 +100,7 @@ Partial Public Class frm_ReportCallerPT
             For J As Integer = 0 To dgv_EmpList.Rows.Count - 1
                 ' A ticked cell can come back as 1 or as the Boolean True, which converts to -1 in
                 ' VB, so both count as selected; DBNull counts as 0.
-                iCount = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", J).Value) = True, 0, dgv_EmpList.Item("chk", J).Value).ToString)
+                iCount = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", J).Value) = True, 0, dgv_EmpList.Item("chk", J).Value))
                 If iCount = 1 Or iCount = -1 Then
                     Dim Row As DataRow = Dt_TempSelection.NewRow
                     ' A null employee id is written as "0" rather than skipping the row.

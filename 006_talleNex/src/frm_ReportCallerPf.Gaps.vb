@@ -18,7 +18,7 @@ Partial Public Class frm_ReportCallerPf
             Dtemp.Columns.Add("employee_id", System.Type.GetType("System.String"))
             dgv_EmpList.Refresh()
             For I As Integer = 0 To dgv_EmpList.Rows.Count - 1
-                chk = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", I).Value), 0, dgv_EmpList.Item("chk", I).Value).ToString)
+                chk = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", I).Value), 0, dgv_EmpList.Item("chk", I).Value))
                 If chk = 1 Or chk = -1 Then Dtemp.Rows.Add(dgv_EmpList.Item("employee_id", I).Value.ToString)
             Next
             If Dtemp.Rows.Count = 0 Then

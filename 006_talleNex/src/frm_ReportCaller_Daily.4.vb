@@ -24,7 +24,7 @@ Partial Public Class frm_ReportCaller_Daily
             For intCtr2 = 0 To dgv_EmpList.Rows.Count - 1
                 ' A null check cell counts as unchecked, and both 1 and -1 are accepted as
                 ' checked.
-                intCtr = IIf(IsDBNull(dgv_EmpList.Item("chk", intCtr2).Value), 0, dgv_EmpList.Item("chk", intCtr2).Value).ToString
+                intCtr = IIf(IsDBNull(dgv_EmpList.Item("chk", intCtr2).Value), 0, dgv_EmpList.Item("chk", intCtr2).Value)
                 If intCtr = 1 Or intCtr = -1 Then
                     dr = dt.NewRow
                     ' A null employee id is staged as "0".

@@ -71,7 +71,7 @@ Partial Public Class frm_SalaryReportCaller
             dt1.Columns.Add("employee_id", Type.GetType("System.String"))
             dgv_EmpList.Refresh()
             For i = 0 To dgv_EmpList.Rows.Count - 1 Step 1
-                str = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", i).Value) = True, 0, dgv_EmpList.Item("chk", i).Value).ToString)
+                str = CInt(IIf(IsDBNull(dgv_EmpList.Item("chk", i).Value) = True, 0, dgv_EmpList.Item("chk", i).Value))
                 If str = 1 Or str = -1 Then
                     dr = dt1.NewRow
                     dr("employee_id") = IIf(IsDBNull(dgv_EmpList.Item("employee_id", i).Value) = True, 0, dgv_EmpList.Item("employee_id", i).Value).ToString
