@@ -66,6 +66,7 @@ Partial Public Class UserControlMain
             Dim frmProcess As New frmLeaveProcess("LEAVE_ENTRY", "All", "All", "All", "All", ddl_LeaveGroup.Text, date_Applicable, date_Applicable, strDbtype)
             frmProcess.ShowInTaskbar = False
             frmProcess.ShowDialog()
+            frmProcess.Dispose()
             Fill_MasterGrid()
             Filter_MasterGrid()
         Catch ex As Exception

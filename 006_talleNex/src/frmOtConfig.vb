@@ -627,6 +627,7 @@ Public Class frmOtConfig
             ' to today.
             Dim frmLeaveProcess As New frmLeaveProcess("OTGROUP", "All", "All", "All", "All", strCode, dpl_ApplDate.Value.Date, Now.Date, strDatabaseType)
             frmLeaveProcess.ShowDialog()
+            frmLeaveProcess.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
