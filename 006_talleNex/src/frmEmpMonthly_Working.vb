@@ -425,6 +425,7 @@ Public Class frmEmpMonthly_Working
                 strReportNm = strHeadForm & Chr(13) & "For the Month of : " & Me.dt_Endval.Date.ToString("MMM/yyyy")
                 Dim objRptMachinewise As New frmReportsViewer(4, strEmp_Id.ToString(), dt_Startval.Date, dt_Endval.Date, strRD_HeaderName, strRD_Date1, strRD_Date2, strReportNm, "", "", "", Nothing, "", strDatabaseType)
                 objRptMachinewise.ShowDialog()
+                objRptMachinewise.Dispose()
             End If
 
 

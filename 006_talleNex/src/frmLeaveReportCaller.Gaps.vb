@@ -88,6 +88,7 @@ Partial Public Class frmLeaveReportCaller
 
             Dim objReportViewer As New frmReportsViewer(Caller, strstaticTable, dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, "", strDbType)
             objReportViewer.ShowDialog()
+            objReportViewer.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

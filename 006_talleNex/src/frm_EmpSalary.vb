@@ -583,6 +583,7 @@ Public Class frm_EmpSalary
 
                 Dim rpt_NewRecordPage As New frmReportsViewer(4, strEmpTable.ToString, dt_Startval.Date, dt_Endval.Date, strGrpHeader, strPageHeader, strGrpFooter, strReportView, strXml_Alw, strHeaderBrk, TemplateName, Nothing, strEmployeeBrk, strDatabaseType)
                 rpt_NewRecordPage.ShowDialog()
+                rpt_NewRecordPage.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

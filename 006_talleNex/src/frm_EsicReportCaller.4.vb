@@ -340,6 +340,7 @@ Partial Public Class frm_EsicReportCaller
                         ' when the From or Till picker changed.
                         Dim ObjFrm As New frmReportsViewer(Caller, xmlEmp.ToString, dtp_From.Value.Date, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, Parameter6, strDbType)
                         ObjFrm.ShowDialog()
+                        ObjFrm.Dispose()
 
                 End Select
 

@@ -206,6 +206,7 @@ Public Class frm_MasterReportCaller
             Dim frm As New frmReportsViewer(Caller, "", dt_Startval, dt_Endval, "", "", Parameter1, "", "", "", "", Nothing, "", strDbType)
             ' ShowDialog blocks this form until the viewer is closed.
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -92,6 +92,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
             End If
             Dim objReportViewer As New frmReportsViewer(Caller, strEmpID, dt_Startval, dt_Endval, "a", "a", Parameter1, Parameter2, Parameter3, "", "", Nothing, "", strDbType)
             objReportViewer.ShowDialog()
+            objReportViewer.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

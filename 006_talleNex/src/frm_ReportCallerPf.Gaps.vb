@@ -113,6 +113,7 @@ Partial Public Class frm_ReportCallerPf
 
             Dim ObjFrm As New frmReportsViewer(Caller, strEmpID, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, strPaymentType, strDbType)
             ObjFrm.ShowDialog()
+            ObjFrm.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -142,6 +142,7 @@ Partial Public Class frm_SalaryReportCaller
                     Parameter4 = chk_ShowPayslip.Checked
                     Dim FrmRep As New frmReportsViewer(Caller, strEmpID.ToString, dtp_From.Value.Date, dtp_Till.Value.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, strAllow, Parameter4, Parameter5, Nothing, Parameter6, strDbType)
                     FrmRep.ShowDialog()
+                    FrmRep.Dispose()
                 Case 5  'for salary & allowance details
 
                     Dim strHead As String = String.Empty
@@ -310,6 +311,7 @@ Partial Public Class frm_SalaryReportCaller
 
                     Dim FrmRep1 As New frmReportsViewer(Caller, strEmpID.ToString, dtp_From.Value.Date, dtp_Till.Value.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, strAllow, "", Nothing, "", strDbType)
                     FrmRep1.ShowDialog()
+                    FrmRep1.Dispose()
 
             End Select
         Catch ex As Exception

@@ -23,6 +23,7 @@ Partial Public Class ucHomeAttendance
             ' value when adding a tile.
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter5, Parameter1, Parameter3, Parameter4, "", Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -37,6 +38,7 @@ Partial Public Class ucHomeAttendance
             Dim objrptv As frmReportsViewer
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter5, Parameter1, Parameter3, Parameter4, "", Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -52,6 +54,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = StrConv(Parameter5, VbStrConv.ProperCase) & "  Employee List,    For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter5, Parameter1, Parameter3, Parameter4, "", Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -78,6 +81,7 @@ Partial Public Class ucHomeAttendance
             ' midnight. Callers 1 and 8 pass dt_Startval and dt_Endval with any time part kept.
             objrptv = New frmReportsViewer(intCaller, strEmpID, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter3, Parameter1, Parameter2, strMachine, strPunchType, Nothing, strWorkStatus, strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -97,6 +101,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Date wise Late Arrival Employee List (Summary)" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter3, Parameter1, Parameter2, strMachine, strPunchType, Nothing, strWorkStatus, strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -113,6 +118,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Date wise Early Departure Employee List (Summary)" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter3, Parameter1, Parameter2, strMachine, strPunchType, Nothing, strWorkStatus, strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -137,6 +143,7 @@ Partial Public Class ucHomeAttendance
             End Using
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, strPunchStatus, Parameter1, Parameter3, Parameter4, strMachine, Nothing, strPunchType, strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -158,6 +165,7 @@ Partial Public Class ucHomeAttendance
             End Using
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, strPunchStatus, Parameter1, Parameter3, Parameter4, strMachine, Nothing, strPunchType, strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -174,6 +182,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Employee's Over Time (In Hours) Register" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", Parameter5, Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -188,6 +197,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Employee Wise Attendance Summary" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", Parameter5, Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -202,6 +212,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Total Loss and Over Stay Summary" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", Parameter5, Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -215,6 +226,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Employee's Performance Register" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", Parameter5, Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -229,6 +241,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Monthly Attendance Report with (In\Out) Time" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, "", Parameter5, Nothing, "", strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -250,6 +263,7 @@ Partial Public Class ucHomeAttendance
             ' empty, so no extra condition is added.
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, strFilter, strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -267,6 +281,7 @@ Partial Public Class ucHomeAttendance
             Parameter3 = "Employee Leave Detail" & Chr(13) & "For Month  :  " & dtpCurrMonth.Text.Trim() & " "
             objrptv = New frmReportsViewer(intCaller, strEmpID.ToString, dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, Nothing, strFilter, strDbtype)
             objrptv.ShowDialog()
+            objrptv.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try

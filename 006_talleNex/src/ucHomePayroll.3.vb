@@ -45,6 +45,7 @@ Partial Public Class ucHomePayroll
             ' strDbtype in their slots, and each tile puts different fields in the same slot.
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter5, Parameter1, Parameter3, Parameter4, , , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -60,6 +61,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "" & VB.StrConv(Parameter5, 3) & "  Employee List,    For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter5, Parameter1, Parameter3, Parameter4, , , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -76,6 +78,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "" & VB.StrConv(Parameter5, 3) & "  Employee List,    For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter5, Parameter1, Parameter3, Parameter4, , , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -99,6 +102,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Date wise Employee List worked on (Weekly Off/Holiday)" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter3, Parameter1, Parameter2, strMachine, strPunchType, , strWorkStatus, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -117,6 +121,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Date wise Late Arrival Employee List (Summary)" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter3, Parameter1, Parameter2, strMachine, strPunchType, , strWorkStatus, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -135,6 +140,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Date wise Early Departure Employee List (Summary)" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID, dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter3, Parameter1, Parameter2, strMachine, strPunchType, , strWorkStatus, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -164,6 +170,7 @@ Partial Public Class ucHomePayroll
 
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, strPunchStatus, Parameter1, Parameter3, Parameter4, strMachine, , strPunchType, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -190,6 +197,7 @@ Partial Public Class ucHomePayroll
 
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, strPunchStatus, Parameter1, Parameter3, Parameter4, strMachine, , strPunchType, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -204,6 +212,7 @@ Partial Public Class ucHomePayroll
             ' example "EWA" or "TL".
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, , Parameter5, , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -220,6 +229,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Employee Wise Attendance Summary" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, , Parameter5, , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -234,6 +244,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Total Loss and Over Stay Summary" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, , Parameter5, , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -248,6 +259,7 @@ Partial Public Class ucHomePayroll
             ' Parameter5 is not set here and carries over from the previous tile.
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, , Parameter5, , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -262,6 +274,7 @@ Partial Public Class ucHomePayroll
             ' Parameter5 is not set here and carries over from the previous tile.
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, , Parameter5, , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -284,6 +297,7 @@ Partial Public Class ucHomePayroll
             ' The company name and address slots get empty strings in the leave reports.
             ObjView = New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , Leavetype, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -302,6 +316,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Employee Leave Detail" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             ObjView = New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , Leavetype, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -366,6 +381,7 @@ Partial Public Class ucHomePayroll
             ' in the third, where other tiles pass their title.
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, strAlwID, Parameter4, Parameter5, , Parameter6, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -382,6 +398,7 @@ Partial Public Class ucHomePayroll
             ' In the salary reports, strAlwID goes in the fourth slot, after the title.
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, strAlwID, , , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -396,6 +413,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Salary Variance Report" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, strAlwID, , , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -410,6 +428,7 @@ Partial Public Class ucHomePayroll
             Parameter3 = "Company vs Salary Paid Detail" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
             Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, strAlwID, , , , strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -428,6 +447,7 @@ Partial Public Class ucHomePayroll
             ' tile.
             ObjView = New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , Leavetype, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -446,6 +466,7 @@ Partial Public Class ucHomePayroll
             ' report.
             ObjView = New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, "", "", Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , LoanType, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -471,6 +492,7 @@ Partial Public Class ucHomePayroll
             Parameter5 = ""
             ObjView = New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval, dt_Endval, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , LoanType, strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -493,6 +515,7 @@ Partial Public Class ucHomePayroll
         Parameter6 = ""
         Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , Parameter6, strDbtype)
         ObjView.ShowDialog()
+        ObjView.Dispose()
     End Sub
 
     ''' <summary>
