@@ -102,9 +102,10 @@ Partial Public Class frmLeaveReportCaller
                 Lbl_DateTill.Enabled = False
                 dtp_Till.Value = dtp_From.Value
             End If
-            blnDtp_To = False
         Catch ex As Exception
             ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
     End Sub
 

@@ -478,9 +478,10 @@ Partial Public Class frm_EsicReportCaller
             dtp_From.Value = dt_Startval.Date
             dtp_Till.Value = dt_Endval.Date
             Filter_EmployeeList()
-            blnDtp_To = False
         Catch ex As Exception
             ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
 
     End Sub

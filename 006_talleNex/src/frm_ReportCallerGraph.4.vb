@@ -313,9 +313,10 @@ Partial Public Class frm_ReportCallerGraph
             dtp_From.Value = dt_Startval.Date
             dtp_Till.Value = dt_Endval.Date
             Filter_EmployeeList() 'Refresh EmployeeList
-            blnDtp_To = False
         Catch ex As Exception
             Call ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
     End Sub
     ''' <summary>

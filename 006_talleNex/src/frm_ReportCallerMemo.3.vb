@@ -452,9 +452,10 @@ Partial Public Class frm_ReportCallerMemo
             dtp_From.Value = dt_Startval.Date
             dtp_Till.Value = dt_Endval.Date
             Call Filter_EmployeeList()
-            blnDtp_To = False
         Catch ex As Exception
             ShowErrorMessage(ex)
+        Finally
+            blnDtp_To = False
         End Try
     End Sub
 
