@@ -866,13 +866,17 @@ Public Class FrmCompOffEntry
         Try
             Dim dr As DataRow
             Dim compoffDays As Integer
-            int_maxTran = GetMaxTranID()
+            Using OBJ_comm As New BCLCommonMaster(G_ConString, "MAXLOADTRANID", strDatabaseType, 1)
+                int_maxTran = OBJ_comm.GetMaxMasterID(strDatabaseType)
+            End Using
             If Update_CompoffDays() Then
                 Get_Master_Id()
                 Using OBJ_Master = New BCLCommonMaster(G_ConString, "COMPOFF_ENTRY", strDatabaseType, 1)
                     objDataSet = OBJ_Master.GetNewMasterDS()
                     dr = objDataSet.Tables("Master_info").NewRow
-                    intMaxId = LoadMaxCompoffID()
+                    Using OBJ_comm As New BCLCommonMaster(G_ConString, "LEAVE_ENTRY", strDatabaseType, 1)
+                        intMaxId = OBJ_comm.GetMaxMasterID(strDatabaseType)
+                    End Using
                     dr("id") = intMaxId
                     dr("employee_id") = intEmpID
                     dr("leave_group") = intLeavGroup

@@ -180,8 +180,8 @@ Public Class frmDevice
                 Dim dr As DataRow = objDataSet.Tables("Device").NewRow()
                 ' The id is read again at insert time and replaces the value fetched in Load. The
                 ' code box was filled from the earlier value, so the saved Dev_Id and Dev_Code can
-                ' differ if the max id moved in between.
-                intMaxDevId = LoadMaxDeviceID()
+                ' differ if the max id moved in between. A failed lookup stops the insert.
+                intMaxDevId = objDevice.GetMaxDeviceID(strDatabaseType)
                 dr("Brand") = Trim(cboBrand.Text)
                 dr("Dev_Type") = Trim(cboCategory.Text)
                 dr("Product") = Trim(cbo_product.Text)

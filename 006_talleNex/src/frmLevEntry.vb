@@ -488,9 +488,12 @@ Public Class frmLevEntry
             Using bcl As New BCLWorkforce.BCLCommonMaster(G_ConString, "LEAVE_ENTRY", _strDbType, 1)
                 objDataSet = bcl.GetNewMasterDS()
                 newRow = objDataSet.Tables("Master_info").NewRow
-                ' Both ids are fetched again here, replacing the values read on load.
-                intMaxId = LoadMaxID()
-                int_maxTran = GetMaxTranId()
+                ' Both ids are fetched again here, replacing the values read on load; a failed
+                ' lookup stops the insert.
+                intMaxId = bcl.GetMaxMasterID(_strDbType)
+                Using bclTran As New BCLWorkforce.BCLCommonMaster(G_ConString, "MAX_LEAVE_ENTRY_TRANID", _strDbType, 1)
+                    int_maxTran = bclTran.GetMaxMasterID(_strDbType)
+                End Using
                 Call Get_Backupemp_Id()
                 newRow.Item("id") = intMaxId
                 newRow.Item("employee_id") = intEmpID

@@ -494,8 +494,8 @@ Public Class frmRoster_Master
             obj_dr = objDataSet.Tables("Master_info").NewRow()
 
             ' The id is fetched again right before the insert. The day records built afterwards
-            ' use this id, not the one read when the form loaded.
-            intMaxRoster_Id = LoadMaxID()
+            ' use this id, not the one read when the form loaded. A failed lookup stops the save.
+            intMaxRoster_Id = objbcl.GetMaxMasterID(strDatabaseType)
 
             obj_dr("id") = intMaxRoster_Id
             obj_dr("name") = Trim(txt_RosterName.Text.Trim)

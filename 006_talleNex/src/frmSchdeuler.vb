@@ -316,7 +316,9 @@ Public Class frmSchdeuler
         Try
             Using objDevice As New BCLDevice(m_Variable.G_ConString, 0, strDatabaseType)
                 Dim blnFlag As Object
-                intSchedulerID = LoadMaxID()
+                Using objCommon As New BCLCommonMaster(m_Variable.G_ConString, "SCHEDULER", strDatabaseType, 1)
+                    intSchedulerID = objCommon.GetMaxMasterID(strDatabaseType)
+                End Using
                 ' Each run time is stored as a full scheduler_master row, so every row is stamped
                 ' with the same id, names and type.
                 For i As Integer = 0 To DtSlabMasterTemp.Rows.Count - 1

@@ -144,8 +144,9 @@ Partial Public Class frm_AllowanceMaster
                 Dim DrMaster As DataRow
                 objDataset = ObjMaster.GetNewMasterDS()
                 DrMaster = objDataset.Tables("Master_info").NewRow
-                intAllowanceId = LoadMaxAllowId()
-                ' The id comes from LoadMaxAllowId, not from the Get_Master_Id call above.
+                intAllowanceId = ObjMaster.GetMaxMasterID(strDatabaseType)
+                ' The id comes from GetMaxMasterID, not from the Get_Master_Id call above; a failed
+                ' lookup stops the insert.
                 DrMaster!id = intAllowanceId
 
                 DrMaster!name = Trim(txt_Allowance_name.Text.Trim)

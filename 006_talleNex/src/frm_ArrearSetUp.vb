@@ -420,7 +420,7 @@ Public Class frm_ArrearSetUp
                 Dim dr As DataRow = objDataset.Tables("Master_info").NewRow()
                 ' The id is fetched again at save time and replaces the one read at Load, so
                 ' AddFormulaMaster, which runs after this, tags its rows with the saved id.
-                intArrearId = LoadMaxAllowId()
+                intArrearId = ObjMst.GetMaxMasterID(strDatabaseType)
                 dr("id") = intArrearId
                 dr("name") = Trim(txt_Arrear_name.Text.Trim)
                 dr("allow_name") = Trim(txt_allow_arrears.Text.Trim)

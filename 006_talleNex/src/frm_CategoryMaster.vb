@@ -609,8 +609,10 @@ Public Class frm_CategoryMaster
             If blnNew Then
                 If MessageBox.Show(ModGeneral.ConfirmationMessage(m_Variable.MessageBoxMessage.Save), ModGeneral.GetCaption(m_Variable.Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' The id is read again just before inserting, so it reflects any group saved
-                    ' after this form was loaded.
-                    intCate_ID = LoadMaxID()
+                    ' after this form was loaded; a failed lookup stops the save.
+                    Using objCommonMaster As New BCLWorkforce.BCLCommonMaster(m_Variable.G_ConString, "CATEGORY", strDatabaseType, 1)
+                        intCate_ID = objCommonMaster.GetMaxMasterID(strDatabaseType)
+                    End Using
                     If AddCategoryMaster() Then
                         AddCategoryMaster_Tra()
                         Call Add_OTOption()
