@@ -113,9 +113,9 @@ Partial Public Class frm_EmpNomination
 
             '----------- New City Filter
             Dt_CountryStateCity.DefaultView.RowFilter = "parent_id = " & intStateId_n.ToString & "  "
-            ' The filter is applied on every change, but the city list is only rebuilt when the
-            ' index is above 0. Index 0 or no selection leaves the current city list in place.
-            If ddl_State_N.SelectedIndex > 0 Then
+            ' The filter is applied on every change, but the city list is only rebuilt when a
+            ' state is selected. No selection leaves the current city list in place.
+            If ddl_State_N.SelectedIndex >= 0 Then
                 Dt_City = Dt_CountryStateCity.DefaultView.ToTable
                 ddl_City_N.SelectedIndex = -1 : ddl_City_N.Items.Clear()
                 ddl_City_N.LoadingType = CustomComboBox.CaricamentoCombo.DatiTabella
@@ -162,9 +162,8 @@ Partial Public Class frm_EmpNomination
             End If
             '----------- New City Filter
             Dt_CountryStateCity.DefaultView.RowFilter = "parent_id = " & intStateId_g.ToString & "  "
-            ' As on the nominee side, the city list is only rebuilt when the state index is above
-            ' 0.
-            If ddl_State_G.SelectedIndex > 0 Then
+            ' As on the nominee side, the city list is only rebuilt when a state is selected.
+            If ddl_State_G.SelectedIndex >= 0 Then
                 Dt_City = Dt_CountryStateCity.DefaultView.ToTable
                 ddl_City_G.SelectedIndex = -1 : ddl_City_G.Items.Clear()
                 ddl_City_G.LoadingType = CustomComboBox.CaricamentoCombo.DatiTabella
