@@ -38,7 +38,7 @@ Partial Public Class frm_EmpTransferReport
                 End If
             Next
             ' The branch is found by the name shown in ddl_Branch. If no row matches, the id is 0.
-            Rows = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim() & "'")
+            Rows = Dt_Branch.Select("name='" & ddl_Branch.Text.Trim().Replace("'", "''") & "'")
             If Rows.Length > 0 Then
                 intBranchID = Rows(0)("id")
             Else

@@ -288,12 +288,12 @@ Partial Public Class frm_EmployeeMaster
                 intShiftID = Val(SelRow(0)("id"))
             End If
             'Residential Address
-            SelRow = Dt_CountryStateCity.Select("name='" & ddl_Country_Res.Text.Trim & "' and tag_type='COUNTRY'")
+            SelRow = Dt_CountryStateCity.Select("name='" & ddl_Country_Res.Text.Trim.Replace("'", "''") & "' and tag_type='COUNTRY'")
             If SelRow.Length > 0 Then
                 intCountryId_Res = Val(SelRow(0)("id"))
             End If
             'Permanent Address
-            SelRow = Dt_CountryStateCity.Select("name='" & ddl_Country_Per.Text.Trim & "' and tag_type='COUNTRY'")
+            SelRow = Dt_CountryStateCity.Select("name='" & ddl_Country_Per.Text.Trim.Replace("'", "''") & "' and tag_type='COUNTRY'")
             If SelRow.Length > 0 Then
                 intCountryId_Per = Val(SelRow(0)("id"))
             End If
@@ -305,25 +305,25 @@ Partial Public Class frm_EmployeeMaster
                 ' The search is limited to states under the resolved country, so the same state
                 ' name under two countries maps to the right one. Cities below are limited to the
                 ' resolved state in the same way.
-                SelRow = Dt_CountryStateCity.Select("name='" & ddl_State_Per.Text.Trim & "' and parent_id=" & intCountryId_Per & "")
+                SelRow = Dt_CountryStateCity.Select("name='" & ddl_State_Per.Text.Trim.Replace("'", "''") & "' and parent_id=" & intCountryId_Per & "")
                 If SelRow.Length > 0 Then
                     intStateId_Per = Val(SelRow(0)("id"))
                 End If
                 If intStateId_Per <> 0 Then
-                    SelRow = Dt_CountryStateCity.Select("name='" & ddl_City_Per.Text.Trim & "' and parent_id=" & intStateId_Per & "")
+                    SelRow = Dt_CountryStateCity.Select("name='" & ddl_City_Per.Text.Trim.Replace("'", "''") & "' and parent_id=" & intStateId_Per & "")
                     If SelRow.Length > 0 Then
                         intCityId_Per = Val(SelRow(0)("id"))
                     End If
                 End If
             End If
             If intCountryId_Res <> 0 Then
-                SelRow = Dt_CountryStateCity.Select("name='" & ddl_State_Res.Text.Trim & "' and parent_id=" & intCountryId_Res & "")
+                SelRow = Dt_CountryStateCity.Select("name='" & ddl_State_Res.Text.Trim.Replace("'", "''") & "' and parent_id=" & intCountryId_Res & "")
                 If SelRow.Length > 0 Then
                     intStateId_Res = Val(SelRow(0)("id"))
                 End If
 
                 If intStateId_Res <> 0 Then
-                    SelRow = Dt_CountryStateCity.Select("name='" & ddl_City_Res.Text.Trim & "' and parent_id=" & intStateId_Res & "")
+                    SelRow = Dt_CountryStateCity.Select("name='" & ddl_City_Res.Text.Trim.Replace("'", "''") & "' and parent_id=" & intStateId_Res & "")
                     If SelRow.Length > 0 Then
                         intCityId_Res = Val(SelRow(0)("id"))
                     End If
@@ -331,7 +331,7 @@ Partial Public Class frm_EmployeeMaster
             End If
             'End of Country State City
 
-            SelRow = Dt_Bank.Select("name='" & ddl_BankName.Text.Trim & "' ")
+            SelRow = Dt_Bank.Select("name='" & ddl_BankName.Text.Trim.Replace("'", "''") & "' ")
             If SelRow.Length > 0 Then
                 intBankId = Val(SelRow(0)("id"))
             End If
