@@ -1576,12 +1576,12 @@ Public Class frmRoster_Master
 
                 dgCol.SortMode = DataGridViewColumnSortMode.NotSortable
                 ' A column is highlighted when its header equals the first three letters of the
-                ' weekly-off name, compared case-insensitively.
-                If dgCol.HeaderText.ToUpper = ddl_I_Weekly.Text.Trim.Substring(0, 3).ToUpper Then
+                ' weekly-off name, compared case-insensitively; an empty weekly off is skipped.
+                If ddl_I_Weekly.Text.Trim.Length >= 3 AndAlso dgCol.HeaderText.ToUpper = ddl_I_Weekly.Text.Trim.Substring(0, 3).ToUpper Then
                     dgCol.DefaultCellStyle.BackColor = Color.Bisque
                     dgCol.DefaultCellStyle.ForeColor = Color.Red
                 End If
-                If dgCol.HeaderText.ToUpper = ddl_II_Weekly.Text.Trim.Substring(0, 3).ToUpper Then
+                If ddl_II_Weekly.Text.Trim.Length >= 3 AndAlso dgCol.HeaderText.ToUpper = ddl_II_Weekly.Text.Trim.Substring(0, 3).ToUpper Then
                     dgCol.DefaultCellStyle.BackColor = Color.Blue
                     dgCol.DefaultCellStyle.ForeColor = Color.White
                 End If
