@@ -506,7 +506,7 @@ Public Class frmUserMst
                     MessageBox.Show("Image size should be less than 10 KB", "Size Is Too Large", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
-                pic_EmpImage.Image = Image.FromFile(OpenFileDialog1.FileName)
+                pic_EmpImage.Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(OpenFileDialog1.FileName)))
                 strFile = OpenFileDialog1.FileName
                 pic_EmpImage.BorderStyle = BorderStyle.Fixed3D
             End If
