@@ -702,8 +702,8 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
     ''' </summary>
     Private Sub DateTimePic_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         Try
-            vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value), "", dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value.ToString)
-            vLastOutDt = IIf(IsDBNull(dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value), "", dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value.ToString)
+            vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value), Nothing, dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value.ToString)
+            vLastOutDt = IIf(IsDBNull(dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value), Nothing, dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value.ToString)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -662,10 +662,10 @@ Public Class frmPunch_Correction
     Private Sub DateTimePic_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
         Try
             If strFormType.ToUpper = "RAWPUNCH" Then
-                vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("att_punchrecdate", dgv_Attendance.CurrentRow.Index).Value), "", dgv_Attendance.Item("att_punchrecdate", dgv_Attendance.CurrentRow.Index).Value.ToString())
+                vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("att_punchrecdate", dgv_Attendance.CurrentRow.Index).Value), Nothing, dgv_Attendance.Item("att_punchrecdate", dgv_Attendance.CurrentRow.Index).Value.ToString())
             Else
-                vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value), "", dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value.ToString())
-                vLastOutDt = IIf(IsDBNull(dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value), "", dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value.ToString())
+                vLastInDt = IIf(IsDBNull(dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value), Nothing, dgv_Attendance.Item("enter_time", dgv_Attendance.CurrentRow.Index).Value.ToString())
+                vLastOutDt = IIf(IsDBNull(dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value), Nothing, dgv_Attendance.Item("out_time", dgv_Attendance.CurrentRow.Index).Value.ToString())
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
