@@ -1576,10 +1576,10 @@ Finish:
                                         ' month and dt_end on day 20 of the punch month; a punch
                                         ' on day 25 gives day 21 of this month to day 20 of the
                                         ' next.
+                                        ' A start_day past the punch month's last day falls
+                                        ' on that last day.
+                                        intStartDt = Math.Min(intStartDt, Date.DaysInMonth(CDate(strPunch_Time).Year, CDate(strPunch_Time).Month))
                                         If CDate(strPunch_Time).Day < intStartDt Then
-                                            ' start_day must be a valid day in the punch month;
-                                            ' otherwise the Date constructor throws and the Catch
-                                            ' ends the whole download with the count so far.
                                             dtPayStartDt = New Date(CDate(strPunch_Time).Year, CDate(strPunch_Time).Month, intStartDt)
                                             dtPayEndDt = dtPayStartDt.AddMonths(-1)
                                         Else

@@ -1104,9 +1104,9 @@ Skip:
 
                                 ' The pay period begins on the employee's start_day. Example with
                                 ' start_day 26: a punch on 10 March gives 26 February to 25 March,
-                                ' and a punch on 28 March gives 26 March to 25 April. start_day
-                                ' must exist in the punch month, otherwise New Date throws and the
-                                ' Catch ends the whole download with the rows added so far.
+                                ' and a punch on 28 March gives 26 March to 25 April. A start_day
+                                ' past the punch month's last day falls on that last day.
+                                mstart_day = Math.Min(mstart_day, Date.DaysInMonth(CDate(StrPunchDt).Year, CDate(StrPunchDt).Month))
                                 If CDate(StrPunchDt).Day < mstart_day Then
                                     StartDt = New Date(CDate(StrPunchDt).Year, CDate(StrPunchDt).Month, mstart_day)
                                     StartDt = StartDt.AddMonths(-1)

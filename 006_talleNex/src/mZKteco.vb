@@ -787,8 +787,9 @@ NEXTROW:
                         ' Pay periods start on the employee's start_day. With start_day 26, a
                         ' punch on day 10 falls from the 26th of the previous month to the 25th of
                         ' this month. A punch on day 27 falls from the 26th of this month to the
-                        ' 25th of the next. A start_day past the month's last day makes New Date
-                        ' throw, which ends the download through the handler.
+                        ' 25th of the next. A start_day past the month's last day falls on that
+                        ' last day.
+                        intStartDay = Math.Min(intStartDay, Date.DaysInMonth(CDate(strPunchTime).Year, CDate(strPunchTime).Month))
                         If CDate(strPunchTime).Day < intStartDay Then
                             Dim d As New Date(CDate(strPunchTime).Year, CDate(strPunchTime).Month, intStartDay)
                             DT_From = d.AddMonths(-1)
