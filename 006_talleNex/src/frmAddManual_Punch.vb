@@ -689,6 +689,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
             ' type there makes the cast throw.
             If dgv_Attendance.CurrentCell.ColumnIndex = 4 Or dgv_Attendance.CurrentCell.ColumnIndex = 5 Then
                 DTPBox = CType(e.Control, DateTimePicker)
+                RemoveHandler DTPBox.KeyPress, AddressOf Me.DateTimePic_KeyPress
                 AddHandler DTPBox.KeyPress, AddressOf Me.DateTimePic_KeyPress
             End If
         Catch ex As Exception

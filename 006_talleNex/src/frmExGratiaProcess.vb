@@ -301,6 +301,7 @@ Public Class frmExGratiaProcess
                 btn_Save.Enabled = True
                 blnChanged = True
                 TxtBox = CType(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 TxtBox.MaxLength = 8
             End If

@@ -643,6 +643,7 @@ Public Class frmPunch_Correction
                 End If
                 ' The picker's ValueChanged is hooked so the cell's value can be recorded before
                 ' CellEndEdit validates it.
+                RemoveHandler DTPBox.ValueChanged, AddressOf DateTimePic_ValueChanged
                 AddHandler DTPBox.ValueChanged, AddressOf DateTimePic_ValueChanged
             End If
             If (Me.dgv_Attendance.CurrentCell.ColumnIndex = 5 Or Me.dgv_Attendance.CurrentCell.ColumnIndex = 16) Then

@@ -1006,6 +1006,7 @@ Public Class frm_CategoryMaster
                 If dgv_RulesList.CurrentCell.ColumnIndex = 5 Then
                     TxtBox = CType(e.Control, TextBox)
                     TxtBox.MaxLength = 4
+                    RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                     AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 End If
             End If

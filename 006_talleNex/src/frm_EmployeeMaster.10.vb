@@ -107,10 +107,12 @@ Partial Public Class frm_EmployeeMaster
                 TxtBox.MaxLength = 100
             ElseIf Me.dgv_Experience.CurrentCell.ColumnIndex = 2 Then
                 TxtBox = CType(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_Experience_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_Experience_KeyPress
                 TxtBox.MaxLength = 3
             ElseIf Me.dgv_Experience.CurrentCell.ColumnIndex = 3 Then
                 TxtBox = CType(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_Experience_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_Experience_KeyPress
                 TxtBox.CharacterCasing = CharacterCasing.Normal
                 TxtBox.MaxLength = 8

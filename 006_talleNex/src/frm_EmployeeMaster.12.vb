@@ -141,6 +141,7 @@ Partial Public Class frm_EmployeeMaster
                 TxtBox = CType(e.Control, TextBox)
 
                 TxtBox.MaxLength = 5
+                RemoveHandler TxtBox.KeyPress, AddressOf Me.txt_enterval_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf Me.txt_enterval_KeyPress
             End If
         Catch ex As Exception

@@ -132,11 +132,13 @@ Public Class frm_PerquisitesDetails
                 ' Eight digits caps an amount at 99999999.
                 TxtBox.MaxLength = 8
                 TxtBox.CharacterCasing = CharacterCasing.Normal
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
             End If
             If dgv_Perqusitis.CurrentCell.ColumnIndex = 7 Then
                 TxtBox = CType(e.Control, TextBox)
                 TxtBox.CharacterCasing = CharacterCasing.Normal
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 TxtBox.MaxLength = 8
             End If

@@ -206,6 +206,7 @@ Partial Public Class frm_SalaryIncrement
                 ' The grid reuses its editing control, so the cast and handler are tied to the
                 ' cell being edited now.
                 TxtBox = CType(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 ' Six characters cap the entry, e.g. "999.99" or "100000".
                 TxtBox.MaxLength = 6

@@ -383,6 +383,7 @@ Public Class frm_loan_advance_schedule
             ' no decimal point or sign.
             If dgv_schedule.CurrentCell.ColumnIndex = 6 Then 'Desired Column
                 TxtBox = CType(e.Control, TextBox)
+                RemoveHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 AddHandler TxtBox.KeyPress, AddressOf TextBox_KeyPress
                 TxtBox.MaxLength = 5
             ElseIf dgv_schedule.CurrentCell.ColumnIndex = 14 Then
