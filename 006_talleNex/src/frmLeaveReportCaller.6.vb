@@ -301,7 +301,7 @@ Partial Public Class frmLeaveReportCaller
         Try
             ' Filters the company grid on the column chosen in CellEnter, using the text typed in
             ' txt_SearchComp.
-            Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -309,9 +309,8 @@ Partial Public Class frmLeaveReportCaller
     Private Sub dgv_Company_CellEnter(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Company.CellEnter
         Try
             If blnLoad = True Then Exit Sub
-            ' The column the user enters decides which field the company search box filters on.
-            ' strFieldNm is shared with the department search, so it holds the last column entered
-            ' in either grid.
+            ' The column the user enters decides which field the company search box filters on;
+            ' each search box takes its own grid's current column.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
             Lbl_SearchComp.Text = "Search " + dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
@@ -330,9 +329,8 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub txt_SearchDept_TextChanged(sender As Object, e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            ' Department search works the same way, filtering on the department grid with the same
-            ' shared strFieldNm.
-            Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
+            ' Department search works the same way, on the department grid's current column.
+            Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -295,9 +295,8 @@ Partial Public Class frmReportGroupApplied
 
     Private Sub txt_SearchComp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ' Searches Dt_Company on the column in strFieldNm, which may have been set from the
-            ' branch grid.
-            Call Search_Master_TextChanged(Dt_Company, Me.dgv_Company, strFieldNm, Me.txt_SearchComp, Dt_SearchCompany)
+            ' Searches Dt_Company on the company grid's current column.
+            Call Search_Master_TextChanged(Dt_Company, Me.dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), Me.txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -306,8 +305,8 @@ Partial Public Class frmReportGroupApplied
     Private Sub dgv_Company_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Company.CellEnter
         Try
             If blnLoad = True Then Exit Sub
-            ' strFieldNm is shared with the branch grid. The search column for both boxes is
-            ' whichever column was entered last in either grid.
+            ' Remembers the entered column; each search box filters on its own grid's current column,
+            ' and on strFieldNm only when that grid has none.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
@@ -325,9 +324,8 @@ Partial Public Class frmReportGroupApplied
 
     Private Sub txt_SearchBranch_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchBranch.TextChanged
         Try
-            ' Searches Dt_Branch on the column in strFieldNm, which may have been set from the
-            ' company grid.
-            Call Search_Master_TextChanged(Dt_Branch, Me.dgv_Branch, strFieldNm, Me.txt_SearchBranch, Dt_SearchBranch)
+            ' Searches Dt_Branch on the branch grid's current column.
+            Call Search_Master_TextChanged(Dt_Branch, Me.dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), Me.txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -12,8 +12,8 @@ Partial Public Class frm_GratuityCalculation
 
     Private Sub txt_SearchEmpGrp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            ' The employee-group search uses the column most recently chosen in any grid.
-            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            ' The employee-group search uses its own grid's current column.
+            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -23,9 +23,8 @@ Partial Public Class frm_GratuityCalculation
         Try
             ' Cell entry during loading must not change the search column or the label.
             If blnLoad = True Then Exit Sub
-            ' strFieldNm is shared by every grid on the form. The search column is whichever
-            ' column was last entered in any grid, so each grid's search depends on the user
-            ' having entered a cell in that grid first.
+            ' Remembers the entered column; each search box filters on its own grid's current column,
+            ' and on strFieldNm only when that grid has none.
             strFieldNm = dgv_EmpGrp.Columns(e.ColumnIndex).Name
             lbl_SearchEmpGrp.Text = "Search " & dgv_EmpGrp.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
@@ -43,8 +42,8 @@ Partial Public Class frm_GratuityCalculation
 
     Private Sub txt_SearchPayGrp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            ' The pay-group search also uses the shared strFieldNm.
-            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
+            ' The pay-group search also uses its own grid's current column.
+            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -74,7 +73,7 @@ Partial Public Class frm_GratuityCalculation
     ''' </summary>
     Private Sub txt_SearchGrade_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchGrade.TextChanged, btn_ClearGrade.TextChanged
         Try
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -115,7 +114,7 @@ Partial Public Class frm_GratuityCalculation
             ' the column the user was searching. If the list was empty beforehand, column 0 is
             ' used.
             If dgv_EmpList.RowCount > 0 Then dgv_EmpList.CurrentCell = dgv_EmpList(intColindex, 0)
-            Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+            Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -377,7 +376,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Company.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Company.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -393,7 +392,7 @@ Partial Public Class frm_GratuityCalculation
                 ' CellValueChanged.
                 dgv_Company.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -406,7 +405,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Branch.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Branch.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -419,7 +418,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Branch.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Branch.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -432,7 +431,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Department.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Department.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -445,7 +444,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Department.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Department.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -458,7 +457,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Designation.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Designation.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -471,7 +470,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Designation.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Designation.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

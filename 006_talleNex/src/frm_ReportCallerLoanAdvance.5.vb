@@ -255,8 +255,8 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
         Try
             If blnLoad Then Exit Try
-            ' strFieldNm is shared by every search box. The last cell entered in any grid decides
-            ' which column the next search uses.
+            ' Remembers the entered column; each search box filters on its own grid's current column,
+            ' and on strFieldNm only when that grid has none.
             strFieldNm = dgv_EmpList.Columns(e.ColumnIndex).Name
             lbl_Search.Text = "Search " & dgv_EmpList.Columns(e.ColumnIndex).HeaderText
 
@@ -268,9 +268,8 @@ Partial Public Class frm_ReportCallerLoanAdvance
     Private Sub txt_SearchEmpGrp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchEmpGrp.TextChanged
 
         Try
-            ' This searches on strFieldNm, which may have been set by a different grid if that
-            ' grid was entered last.
-            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            ' This searches the employee group grid's current column.
+            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -299,7 +298,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
 
         Try
-            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
+            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -328,7 +327,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchGrade.TextChanged, btn_ClearGrade.TextChanged
 
         Try
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

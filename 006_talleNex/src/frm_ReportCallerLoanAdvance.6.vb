@@ -108,8 +108,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
         End Try
     End Sub
     ''' <summary>
-    ''' The column entered here becomes the search field for the shift group search box too, because
-    ''' strFieldNm is shared.
+    ''' Remembers the entered column; each search box filters on its own grid's current column.
     ''' </summary>
     Private Sub dgv_ShiftGrp_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_ShiftGrp.CellEnter
         Try
@@ -225,7 +224,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
     ''' </summary>
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDesign.TextChanged
         Try
-            Search_Master_TextChanged(Dt_designation, dgv_Designation, strFieldNm, txt_SearchDesign, Dt_SearchDesignation)
+            Search_Master_TextChanged(Dt_designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesign, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -233,19 +232,18 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
     Private Sub txt_SearchDept_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Search_Master_TextChanged(dt_department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
+            Search_Master_TextChanged(dt_department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
     End Sub
 
     ''' <summary>
-    ''' strFieldNm may hold a column name picked on another grid if the user has not entered a
-    ''' company cell since then.
+    ''' Searches the company grid's current column.
     ''' </summary>
     Private Sub txt_SearchComp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            Search_Master_TextChanged(Dt_company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -253,7 +251,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Search_Master_TextChanged(Dt_shiftgrp, dgv_ShiftGrp, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Search_Master_TextChanged(Dt_shiftgrp, dgv_ShiftGrp, If(dgv_ShiftGrp.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGrp.Columns(dgv_ShiftGrp.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -261,13 +259,13 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Search_Master_TextChanged(Dt_shift, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
+            Search_Master_TextChanged(Dt_shift, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
     End Sub
     ''' <summary>
-    ''' Search on the employee list, using whatever column strFieldNm holds.
+    ''' Search on the employee list, on its current column.
     ''' </summary>
     Private Sub txt_Search_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Search.TextChanged
         Try
@@ -281,7 +279,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
             ' table is passed as both source and search table, unlike the master grids, which keep
             ' a separate full copy.
             dtSearchData = Filter_forSearch()
-            Search_Master_TextChanged(dtSearchData, dgv_EmpList, strFieldNm, txt_Search, dtSearchData)
+            Search_Master_TextChanged(dtSearchData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, dtSearchData)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -271,8 +271,8 @@ Partial Public Class frm_ReportCallerMemo
                 Exit Sub
             End If
 
-            ' strFieldNm is shared by every grid on the form. The column most recently entered in
-            ' any grid decides which field the next search uses.
+            ' Remembers the entered column; each search box filters on its own grid's current column,
+            ' and on strFieldNm only when that grid has none.
             strFieldNm = dgv_EmpGrp.Columns(e.ColumnIndex).Name
             lbl_SearchEmpGrp.Text = "Search " & dgv_EmpGrp.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
@@ -397,9 +397,8 @@ Partial Public Class frm_ReportCallerMemo
 
     Private Sub txt_SearchPayGrp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            ' The search uses whichever column name strFieldNm last received, which may come from
-            ' another grid.
-            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
+            ' The search uses the pay group grid's current column.
+            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -407,7 +406,7 @@ Partial Public Class frm_ReportCallerMemo
 
     Private Sub txt_SearchEmpGrp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

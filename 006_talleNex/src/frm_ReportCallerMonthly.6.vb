@@ -441,10 +441,8 @@ Partial Public Class frm_ReportCallerMonthly
 
         Try
 
-            ' strFieldNm is shared with the department grid and holds the column name from
-            ' whichever grid's CellEnter ran last. The company search therefore filters on that
-            ' column.
-            Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            ' The company search filters on the company grid's current column.
+            Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -482,9 +480,8 @@ Partial Public Class frm_ReportCallerMonthly
     Private Sub txt_SearchDept_TextChanged(sender As Object, e As System.EventArgs) Handles txt_SearchDept.TextChanged
 
         Try
-            ' This uses the same shared strFieldNm as the company search, so the column searched
-            ' depends on the last grid entered.
-            Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
+            ' This searches the department grid's current column.
+            Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -344,11 +344,10 @@ Partial Public Class frm_ReportCallerPf
 #Region " Company Selection "
 
     Private Sub txt_SearchComp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
-        ' strFieldNm is shared by every grid on the form. The search filters on the column last
-        ' entered in whichever grid, so a cell in this grid should be entered first.
+        ' The search filters on the company grid's current column.
         Try
             'To filter the grid view
-            Call ModGeneral.Search_Master_TextChanged(Dt_company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            Call ModGeneral.Search_Master_TextChanged(Dt_company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -386,7 +385,7 @@ Partial Public Class frm_ReportCallerPf
     Private Sub txt_SearchDept_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
             'To filter the grid view
-            Call ModGeneral.Search_Master_TextChanged(dt_department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
+            Call ModGeneral.Search_Master_TextChanged(dt_department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -420,7 +419,7 @@ Partial Public Class frm_ReportCallerPf
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            Call ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
+            Call ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -454,7 +453,7 @@ Partial Public Class frm_ReportCallerPf
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Call ModGeneral.Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Call ModGeneral.Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -487,7 +486,7 @@ Partial Public Class frm_ReportCallerPf
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Call ModGeneral.Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
+            Call ModGeneral.Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -523,9 +522,8 @@ Partial Public Class frm_ReportCallerPf
 
     Private Sub txt_SearchEmpGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            ' The employee group search uses whichever column strFieldNm last named, even if
-            ' another grid set it.
-            Call ModGeneral.Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            ' The employee group search uses its own grid's current column.
+            Call ModGeneral.Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -562,8 +560,8 @@ Partial Public Class frm_ReportCallerPf
 
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            ' The payroll group search filters by the column last entered in any grid.
-            Call ModGeneral.Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
+            ' The payroll group search filters by its own grid's current column.
+            Call ModGeneral.Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -601,7 +599,7 @@ Partial Public Class frm_ReportCallerPf
         ' The handler is also bound to btn_ClearGrade.TextChanged, so changing that button's text
         ' reruns the grade search with the current box contents.
         Try
-            Call ModGeneral.Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
+            Call ModGeneral.Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try

@@ -6,8 +6,8 @@ Partial Public Class frm_ReportCallerPf
             ' Skipped while the form is loading. Otherwise it records which grade column the
             ' search text applies to.
             If blnLoad Then Return
-            ' strFieldNm is shared by all grids, so the grid whose cell was entered last decides
-            ' the search column.
+            ' Remembers the entered column; each search box filters on its own grid's current column,
+            ' and on strFieldNm only when that grid has none.
             strFieldNm = dgv_Grade.Columns(e.ColumnIndex).Name
             Lbl_SearchGrade.Text = "Search " & dgv_Grade.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
@@ -30,7 +30,7 @@ Partial Public Class frm_ReportCallerPf
                 If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim Blank_Table As DataTable = Filter_forSearch()
-            Search_Master_TextChanged(Blank_Table, dgv_EmpList, strFieldNm, txt_Search, Blank_Table)
+            Search_Master_TextChanged(Blank_Table, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Blank_Table)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

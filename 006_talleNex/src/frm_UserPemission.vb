@@ -837,12 +837,11 @@ Public Class frm_UserPemission
     End Sub
 
     ''' <summary>
-    ''' strFieldNm is shared by all six grids. It holds the column last entered in any of them, so a
-    ''' search here filters on that column.
+    ''' A search here filters on the company grid's current column.
     ''' </summary>
     Private Sub txt_SearchComp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
+            ModGeneral.Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -851,7 +850,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_searchUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_searchUser.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_User, dgv_user, strFieldNm, txt_searchUser, Dt_SearchUser)
+            ModGeneral.Search_Master_TextChanged(Dt_User, dgv_user, If(dgv_user.CurrentCell Is Nothing, strFieldNm, dgv_user.Columns(dgv_user.CurrentCell.ColumnIndex).Name), txt_searchUser, Dt_SearchUser)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -859,7 +858,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_SearchBranch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchBranch.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Branch, dgv_Branch, strFieldNm, txt_SearchBranch, Dt_SearchBranch)
+            ModGeneral.Search_Master_TextChanged(Dt_Branch, dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -867,7 +866,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_SearchDept_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
+            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -875,7 +874,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
+            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -883,7 +882,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_CategorySearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_CategorySearch.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_EmpGroup, dgv_Category, strFieldNm, txt_CategorySearch, Dt_SearchEmpgroup)
+            ModGeneral.Search_Master_TextChanged(Dt_EmpGroup, dgv_Category, If(dgv_Category.CurrentCell Is Nothing, strFieldNm, dgv_Category.Columns(dgv_Category.CurrentCell.ColumnIndex).Name), txt_CategorySearch, Dt_SearchEmpgroup)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -903,8 +902,7 @@ Public Class frm_UserPemission
     Private Sub dgv_user_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_user.CellEnter
         Try
             If blnLoad Then Exit Sub
-            ' Records the entered column so the next search on any grid filters by it, and names
-            ' it in this tab's label.
+            ' Records the entered column and names it in this tab's label.
             strFieldNm = dgv_user.Columns(e.ColumnIndex).Name
             Lbl_SearchUser.Text = "Search " & dgv_user.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception

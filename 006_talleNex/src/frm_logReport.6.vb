@@ -105,10 +105,8 @@ Partial Public Class frm_logReport
                 If dgv_MasterLog.Rows.Count = 0 Then
                     Exit Sub
                 Else
-                    ' strFieldNm holds the column Name stored by the most recent CellEnter on any
-                    ' of the three grids, since they share the field. Entering a cell in another
-                    ' grid changes which column this search uses.
-                    Search_Master_TextChanged(Dt_Master_Grid, dgv_MasterLog, strFieldNm, txt_SearchMasterLog, Nothing)
+                    ' The search filters on this grid's current column.
+                    Search_Master_TextChanged(Dt_Master_Grid, dgv_MasterLog, If(dgv_MasterLog.CurrentCell Is Nothing, strFieldNm, dgv_MasterLog.Columns(dgv_MasterLog.CurrentCell.ColumnIndex).Name), txt_SearchMasterLog, Nothing)
                 End If
             End If
         Catch ex As Exception
@@ -149,9 +147,8 @@ Partial Public Class frm_logReport
                 If dgv_TransactionLog.Rows.Count = 0 Then
                     Exit Sub
                 Else
-                    ' The search column comes from the shared strFieldNm, set by the last
-                    ' CellEnter on any grid.
-                    Search_Master_TextChanged(Dt_Master_Grid, dgv_TransactionLog, strFieldNm, txt_SearchTransactionLog, Nothing)
+                    ' The search filters on this grid's current column.
+                    Search_Master_TextChanged(Dt_Master_Grid, dgv_TransactionLog, If(dgv_TransactionLog.CurrentCell Is Nothing, strFieldNm, dgv_TransactionLog.Columns(dgv_TransactionLog.CurrentCell.ColumnIndex).Name), txt_SearchTransactionLog, Nothing)
                 End If
             End If
         Catch ex As Exception
@@ -189,9 +186,8 @@ Partial Public Class frm_logReport
                 If dgv_UserWiseLog.Rows.Count = 0 Then
                     Exit Sub
                 Else
-                    ' The search column comes from the shared strFieldNm, set by the last
-                    ' CellEnter on any grid.
-                    Search_Master_TextChanged(Dt_Master_Grid, dgv_UserWiseLog, strFieldNm, txt_SearchUserWiseLog, Nothing)
+                    ' The search filters on this grid's current column.
+                    Search_Master_TextChanged(Dt_Master_Grid, dgv_UserWiseLog, If(dgv_UserWiseLog.CurrentCell Is Nothing, strFieldNm, dgv_UserWiseLog.Columns(dgv_UserWiseLog.CurrentCell.ColumnIndex).Name), txt_SearchUserWiseLog, Nothing)
                 End If
             End If
         Catch ex As Exception
