@@ -72,4 +72,26 @@ Public Class ReportSchedulerTests
         End Using
         Assert.Equal({1, 2}, Query(cs, "select emp_id from ReportGroupEmpRelation order by emp_id").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray())
     End Sub
+
+    ' Typing in the department search box after a cell of the employee list was entered searches the
+    ' departments on their own grid's column (it searched them on the employee list's column, an error).
+    <Fact>
+    Public Sub DepartmentSearch_AfterEnteringTheEmployeeList_SearchesTheDepartmentColumn()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into emp_common_master (id,name,tag_type,disp_name,remarks) values (50,'Stores','DEPARTMENT','','')",
+                "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (1,'E1','Emp1',1,1,50,2,3,1,'101',1,25,#2020-01-01#,#1900-01-01#)")
+        Dim messages As New List(Of String)
+        Dim shown As String() = Nothing
+        Using group As New frmReportGroupApplied("NEW", 0, Nothing, "ACCESS")
+            group.Show()
+            Dim departments As DataGridView = Find(Of DataGridView)(group, "dgv_Department")
+            departments.CurrentCell = departments.Rows(0).Cells("name")
+            Dim employees As DataGridView = Find(Of DataGridView)(group, "dgv_EmpList")
+            employees.CurrentCell = employees.Rows(0).Cells("Employee Code")
+            Answering("MessageBoxForm", Sub(box) messages.Add(AnswerMessage(box)), Sub() Find(Of Control)(group, "txt_SearchDept").Text = "Sto")
+            shown = departments.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("name").Value)).ToArray()
+        End Using
+        Assert.Empty(messages)
+        Assert.Equal({"Stores"}, shown)
+    End Sub
 End Class
