@@ -187,8 +187,9 @@ Partial Public Class Frm_ApplyRateToAlw
             ' shift list uses the id list as it stands after that call. Mid drops the last
             ' character, which assumes a trailing separator. For example, "3,7," becomes "3,7" and
             ' the filter reads grp_id in (3,7). The ids go into the expression unquoted, so each
-            ' must already be a valid DataView literal.
-            If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit) : FilterEmployee() : Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")" : dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
+            ' must already be a valid DataView literal. An empty list (FilterEmployee left early,
+            ' no employees) stands for id 0.
+            If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit) : FilterEmployee() : Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & If(strShiftGrpID.Length = 0, "0", Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1)) & ")" : dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -197,10 +198,9 @@ Partial Public Class Frm_ApplyRateToAlw
     Private Sub dgv_ShiftGroup_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgv_ShiftGroup.CurrentCellDirtyStateChanged
         Try
             If blnLoad Then Exit Sub
-            ' Same shift filter as the ShiftGroup CellValueChanged handler. If strShiftGrpID is
-            ' empty, Length - 1 is -1 and Mid throws ArgumentException. The Catch then shows the
-            ' error and the shift list keeps its old filter and binding.
-            If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit) : FilterEmployee() : Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")" : dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
+            ' Same shift filter as the ShiftGroup CellValueChanged handler. strShiftGrpID is
+            ' empty when FilterEmployee left early (no employees), and then stands for id 0.
+            If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit) : FilterEmployee() : Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & If(strShiftGrpID.Length = 0, "0", Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1)) & ")" : dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -248,6 +248,7 @@ Partial Public Class frmLeaveReportCaller
                 ' Narrows the shift grid to the ticked shift groups, using the comma-ended list
                 ' with its last comma removed. With no group ticked the list is "0", so only
                 ' shifts in group 0 remain.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinding to the filtered view makes the shift grid show only shifts of the
                 ' selected groups.
@@ -263,6 +264,7 @@ Partial Public Class frmLeaveReportCaller
             If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

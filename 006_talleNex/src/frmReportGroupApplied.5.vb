@@ -241,6 +241,7 @@ Partial Public Class frmReportGroupApplied
                 Call Filter_EmployeeList()
                 ' This must come after Filter_EmployeeList, which rebuilds strShiftGrpID. With no
                 ' group ticked this gives "grp_id in (0)".
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, (strShiftGrpID.Length) - 1) & ")"
                 ' The shift grid shows only shifts from the ticked groups. Shifts hidden here
                 ' still keep their tick values, and the filter call above has already read them.
@@ -258,6 +259,7 @@ Partial Public Class frmReportGroupApplied
                 ' shift list is narrowed.
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Call Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, (strShiftGrpID.Length) - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

@@ -45,9 +45,10 @@ Partial Public Class frmReportScheduler
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Call Filter_EmployeeList()
                 ' strShiftGrpID is expected to end with one trailing separator, which Mid drops;
-                ' for example "3,5," becomes the filter "grp_id in (3,5)". If the builder is
-                ' empty, the length passed is -1, Mid raises an ArgumentException and the Catch
-                ' shows it. The shift list is rebound only after Filter_EmployeeList has run.
+                ' for example "3,5," becomes the filter "grp_id in (3,5)". It is unset or empty
+                ' when Filter_EmployeeList left early (no employees), and then stands for id 0.
+                ' The shift list is rebound only after Filter_EmployeeList has run.
+                If strShiftGrpID Is Nothing OrElse strShiftGrpID.Length = 0 Then strShiftGrpID = New System.Text.StringBuilder(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -67,6 +68,7 @@ Partial Public Class frmReportScheduler
                 Call Filter_EmployeeList()
                 ' Same rebuild of the shift list as on a value change, keyed on whatever
                 ' strShiftGrpID holds after the filter.
+                If strShiftGrpID Is Nothing OrElse strShiftGrpID.Length = 0 Then strShiftGrpID = New System.Text.StringBuilder(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

@@ -131,9 +131,10 @@ Partial Public Class frm_ArrearCalculation
                 Filter_EmployeeList()
                 ' Mid keeps all but the last character of strShiftGrpID, so "3,7," becomes "3,7"
                 ' and the filter reads "grp_id in (3,7)". The value is read after
-                ' Filter_EmployeeList runs, so it reflects whatever that call leaves in it. If
-                ' strShiftGrpID is empty, the length passed is -1, Mid raises an
-                ' ArgumentException, and the Catch shows it, leaving the shift grid unfiltered.
+                ' Filter_EmployeeList runs, so it reflects whatever that call leaves in it. It is
+                ' empty when Filter_EmployeeList left early (no employees), and then stands for
+                ' id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -149,8 +150,8 @@ Partial Public Class frm_ArrearCalculation
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
                 ' Same filter as the CellValueChanged handler. Mid drops the final character, and
-                ' an empty strShiftGrpID gives a length of -1, which raises an ArgumentException
-                ' that the Catch shows.
+                ' an empty strShiftGrpID stands for id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

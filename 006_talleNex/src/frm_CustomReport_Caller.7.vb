@@ -132,8 +132,9 @@ Partial Public Class frm_CustomReport_Caller
                 Call Filter_EmployeeList()
                 ' The last character of strShiftGrpID is dropped before it goes into the IN list,
                 ' so the value is expected to end in one separator. For example, "3,7," becomes
-                ' "grp_id in (3,7)". If the string is empty, the length passed to Mid is -1, and
-                ' the resulting exception is shown through the Catch block.
+                ' "grp_id in (3,7)". It is empty when Filter_EmployeeList left early (no
+                ' employees), and then stands for id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -149,6 +150,7 @@ Partial Public Class frm_CustomReport_Caller
             If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Call Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString(), 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

@@ -246,6 +246,7 @@ Partial Public Class frm_EmpTransferReport
                 Filter_EmployeeList()
                 ' This uses strShiftGrpID as rebuilt by the call above, so the shift grid shows
                 ' only shifts of the ticked groups. It shows grp_id 0 when no group is ticked.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" + Microsoft.VisualBasic.Strings.Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) + ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -264,6 +265,7 @@ Partial Public Class frm_EmpTransferReport
             If TypeOf (dgv_ShiftGroup.CurrentCell) Is DataGridViewCheckBoxCell Then
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" + Microsoft.VisualBasic.Strings.Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) + ")"
 
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView

@@ -359,6 +359,7 @@ Partial Public Class frm_ReportCallerMonthly
                 ' shared strShiftGrpID as left by the last Filter_forSearch run, so with no group
                 ' ticked it becomes "grp_id in (0)". The trailing comma is stripped as in the
                 ' employee filter.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -380,6 +381,7 @@ Partial Public Class frm_ReportCallerMonthly
                 Filter_EmployeeList()
                 ' This has the same shift narrowing as the CellValueChanged handler and must be
                 ' kept in step with it.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

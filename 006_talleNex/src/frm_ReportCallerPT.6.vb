@@ -284,8 +284,9 @@ NextPayGrp:
                 Me.dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
                 ' This runs after Filter_EmployeeList and reads strShiftGrpID as it stands after
-                ' that call. It relies on that list holding at least "0," so that stripping the
-                ' trailing comma leaves a valid grp_id list.
+                ' that call. An empty list (Filter_EmployeeList left early, no employees) stands
+                ' for id 0, so that stripping the trailing comma leaves a valid grp_id list.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinding the shift grid to the filtered view shows only shifts in the ticked
                 ' groups. Unticking every group leaves only shifts whose grp_id is 0.
@@ -301,6 +302,7 @@ NextPayGrp:
             If TypeOf Me.dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then
                 Me.dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

@@ -148,8 +148,9 @@ Partial Public Class frm_ReportCallerPf
                 Filter_EmployeeList()
                 ' Mid keeps all but the last character of strShiftGrpID, so a value ending in a
                 ' comma becomes a valid IN list: "3,7," gives "grp_id in (3,7)". It is read only
-                ' after Filter_EmployeeList has run for this tick. If strShiftGrpID is empty, the
-                ' length passed to Mid is -1, Mid throws, and the Catch shows the error.
+                ' after Filter_EmployeeList has run for this tick. It is empty when
+                ' Filter_EmployeeList left early (no employees), and then stands for id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinding to the filtered view limits the shift grid to shifts whose grp_id is
                 ' in that list.
@@ -170,6 +171,7 @@ Partial Public Class frm_ReportCallerPf
                 Filter_EmployeeList()
                 ' This repeats the CellValueChanged steps in the same order. The shift grid is
                 ' narrowed only after Filter_EmployeeList has run.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

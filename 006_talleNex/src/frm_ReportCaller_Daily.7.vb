@@ -343,8 +343,8 @@ Line_Err:
                 Filter_EmployeeList()
                 ' This reuses strShiftGrpID as last built, with its trailing comma cut off. It
                 ' runs after Filter_EmployeeList, so any rebuild of the list there is already
-                ' done. If the list was never built, the Length call throws and the error is
-                ' shown.
+                ' done. If the list was never built (no employees), it stands for id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinding makes the shift grid show only shifts in the selected groups.
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
@@ -365,6 +365,7 @@ Line_Err:
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
 
                 Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

@@ -288,6 +288,7 @@ Partial Public Class frm_ReportLeftJoin
                 ' and leaves the old lists in place when Dt_EmpList has no rows. Rebinding
                 ' dgv_Shift limits shift choices to the ticked groups, or to grp_id 0 when none
                 ' are ticked.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
@@ -302,6 +303,7 @@ Partial Public Class frm_ReportLeftJoin
             If TypeOf dgv_ShiftGroup.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

@@ -612,9 +612,9 @@ Partial Public Class frm_SalaryIncrement
                 ' The shift list is limited to the ticked shift groups, using strShiftGrpID as it
                 ' stands after Filter_EmployeeList has run, so these two calls must stay in this
                 ' order. The last character is dropped as a trailing separator: "3,7," becomes
-                ' "grp_id in (3,7)". If strShiftGrpID is empty, the length passed to Mid is -1 and
-                ' Mid raises an error, which is shown by ShowErrorMessage, and the shift grid
-                ' keeps its previous filter.
+                ' "grp_id in (3,7)". It is empty when Filter_EmployeeList left early (no
+                ' employees), and then stands for id 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' The grid is rebound to the filtered view, so shifts of unticked groups drop out
                 ' of dgv_Shift until a group tick changes again.
@@ -639,6 +639,7 @@ Partial Public Class frm_SalaryIncrement
                 Filter_EmployeeList()
                 ' This mirrors the shift filter in dgv_ShiftGroup_CellValueChanged, so a single
                 ' click usually applies it from both handlers. Both copies must change together.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If

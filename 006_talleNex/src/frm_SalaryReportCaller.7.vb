@@ -317,6 +317,7 @@ Partial Public Class frm_SalaryReportCaller
                 Filter_EmployeeList()
                 ' strShiftGrpID holds the group ticks as of the last Filter_forSearch run. With no
                 ' group ticked it is "0,", and the shift grid shows only shifts of group 0.
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 ' Rebinding hides shifts of unticked groups. Filter_forSearch walks only the
                 ' grid's visible rows, so ticks on hidden shifts stop counting.
@@ -334,6 +335,7 @@ Partial Public Class frm_SalaryReportCaller
             If TypeOf (dgv_ShiftGroup.CurrentCell) Is DataGridViewCheckBoxCell Then
                 dgv_ShiftGroup.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
+                If strShiftGrpID.Length = 0 Then strShiftGrpID.Append(0 & ",")
                 Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" & Mid(strShiftGrpID.ToString, 1, strShiftGrpID.Length - 1) & ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
             End If
