@@ -971,7 +971,7 @@ Partial Class frm_ReportCallerPT
         Me.Lbl_SearchGrade.AutoSize = True
         Me.Lbl_SearchGrade.BackColor = System.Drawing.Color.Transparent
         Me.Lbl_SearchGrade.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Lbl_SearchGrade.ForeColor = System.Drawing.Color.Transparent
+        Me.Lbl_SearchGrade.ForeColor = System.Drawing.Color.White
         Me.Lbl_SearchGrade.Location = New System.Drawing.Point(222, 10)
         Me.Lbl_SearchGrade.Name = "Lbl_SearchGrade"
         Me.Lbl_SearchGrade.Size = New System.Drawing.Size(44, 14)
