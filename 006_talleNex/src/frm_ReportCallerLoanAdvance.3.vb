@@ -141,6 +141,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
                     dgv_PayGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -453,6 +453,7 @@ Partial Public Class frm_ReportCallerMemo
                     dgv_PayGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
