@@ -207,18 +207,6 @@ Partial Public Class frm_ReportCallerLoanAdvance
             ShowErrorMessage(ex)
         End Try
     End Sub
-    Private Sub dgv_EmpGrp_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles dgv_EmpGrp.ColumnWidthChanged
-        Try
-            If blnLoad = True Then Exit Sub
-            If TypeOf dgv_EmpGrp.CurrentCell Is DataGridViewCheckBoxCell Then
-                dgv_EmpGrp.CommitEdit(DataGridViewDataErrorContexts.Commit)
-                Call Filter_EmployeeList()
-            End If
-        Catch ex As Exception
-            ShowErrorMessage(ex)
-        End Try
-
-    End Sub
     ''' <summary>
     ''' Search Data Grid View based on the Entered Text in Text Box and Field Selected by User
     ''' </summary>
