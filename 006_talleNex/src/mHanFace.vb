@@ -404,9 +404,9 @@ Module mHanFace
                                 Dim dateStartdy As Date
                                 ' Pay period for a punch: start_day 16 and a punch on day 10 of
                                 ' month M give day 16 of M-1 to day 15 of M. A punch on day 20
-                                ' gives day 16 of M to day 15 of M+1. start_day must be a valid
-                                ' day of the punch month, or New Date throws and the outer Catch
-                                ' ends the download.
+                                ' gives day 16 of M to day 15 of M+1. A start_day past the punch
+                                ' month's last day falls on that last day.
+                                intEmpStartday = Math.Min(intEmpStartday, Date.DaysInMonth(CDate(strEventTime).Year, CDate(strEventTime).Month))
                                 If CDate(strEventTime).Day < intEmpStartday Then
                                     dateStartdy = New Date(CDate(strEventTime).Year, CDate(strEventTime).Month, intEmpStartday)
                                     dtEmpDateFrom = dateStartdy.AddMonths(-1)

@@ -1062,8 +1062,9 @@ Module mHseries
                                     ' The pay period starts on the employee's start_day. With
                                     ' start_day 26, a punch on 10 March falls in 26 Feb to 25 Mar,
                                     ' and a punch on 27 March falls in 26 Mar to 25 Apr. A
-                                    ' start_day larger than the month's length throws. The Catch
-                                    ' then unlocks the device and returns the count so far.
+                                    ' start_day past the punch month's last day falls on that
+                                    ' last day.
+                                    month_start_day = Math.Min(month_start_day, Date.DaysInMonth(CDate(PunchTime).Year, CDate(PunchTime).Month))
                                     If CDate(PunchTime).Day < month_start_day Then
                                         punch_start_day = New Date(CDate(PunchTime).Year, CDate(PunchTime).Month, month_start_day)
                                         dtfromdate = punch_start_day.AddMonths(-1)

@@ -1191,10 +1191,11 @@ GoExit:
                             drEmpRec("employee_id") = intempId
 
                             '---find startdate and end date of punch record
+                            ' A start_day past the punch month's last day falls on that last
+                            ' day. A value of 0 makes New Date throw, and the Catch ends the
+                            ' whole download with the count so far.
+                            s_Day = Math.Min(s_Day, Date.DaysInMonth(CDate(StrDTakenTime).Year, CDate(StrDTakenTime).Month))
                             If CDate(StrDTakenTime).Day < s_Day Then
-                                ' start_day must exist in the punch's month. A value of 0, or 31
-                                ' in a 30-day month, makes New Date throw, and the Catch ends the
-                                ' whole download with the count so far.
                                 Dim dtTempStartDate As Date = New Date(CDate(StrDTakenTime).Year, CDate(StrDTakenTime).Month, s_Day)
                                 'end date should be start date of new month -1(previous month date) 
                                 dtStartDate = dtTempStartDate.AddMonths(-1)
