@@ -362,6 +362,7 @@ Partial Public Class frmLeaveReportCaller
             ' than a copy, so later edits to one show in the other.
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -379,6 +380,7 @@ Partial Public Class frmLeaveReportCaller
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -396,6 +398,7 @@ Partial Public Class frmLeaveReportCaller
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -413,6 +416,7 @@ Partial Public Class frmLeaveReportCaller
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -430,6 +434,7 @@ Partial Public Class frmLeaveReportCaller
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -447,6 +452,7 @@ Partial Public Class frmLeaveReportCaller
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

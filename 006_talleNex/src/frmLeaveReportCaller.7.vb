@@ -325,6 +325,7 @@ Partial Public Class frmLeaveReportCaller
                     dgv_EmpGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -342,6 +343,7 @@ Partial Public Class frmLeaveReportCaller
                     dgv_PayGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try

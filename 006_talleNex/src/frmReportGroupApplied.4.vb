@@ -240,6 +240,7 @@ Partial Public Class frmReportGroupApplied
             ' Dt_Company itself, so the branch search covers every company.
             Dt_SearchCompany = New DataTable ''For branch list according to company
             Dt_SearchCompany = Dt_Company ''For branch list according to company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -263,6 +264,7 @@ Partial Public Class frmReportGroupApplied
                     dgv_Branch.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -285,6 +287,7 @@ Partial Public Class frmReportGroupApplied
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -307,6 +310,7 @@ Partial Public Class frmReportGroupApplied
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -329,6 +333,7 @@ Partial Public Class frmReportGroupApplied
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -351,6 +356,7 @@ Partial Public Class frmReportGroupApplied
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -373,6 +379,7 @@ Partial Public Class frmReportGroupApplied
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -310,6 +310,7 @@ Partial Public Class frmReportScheduler
             Dt_SearchCompany = New DataTable
             ' Dt_SearchCompany now refers to the same table as Dt_Company, not a copy.
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -327,6 +328,7 @@ Partial Public Class frmReportScheduler
                     dgv_Branch.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -345,6 +347,7 @@ Partial Public Class frmReportScheduler
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -364,6 +367,7 @@ Partial Public Class frmReportScheduler
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -382,6 +386,7 @@ Partial Public Class frmReportScheduler
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)

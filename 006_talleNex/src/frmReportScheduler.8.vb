@@ -29,6 +29,7 @@ Partial Public Class frmReportScheduler
                     dgv_ShiftGroup("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -50,6 +51,7 @@ Partial Public Class frmReportScheduler
                     dgv_Shift("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -173,6 +173,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_EmpGrp.Rows
                 r.Cells("chk").Value = chk_AllEmpGrp.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -188,6 +189,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_PayGrp.Rows
                 r.Cells("chk").Value = chk_AllPayGrp.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -205,6 +207,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_Branch.Rows
                 r.Cells("chk").Value = chk_AllBranch.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -458,6 +461,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_Grade.Rows
                 r.Cells("chk").Value = chk_AllGrade.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -476,6 +480,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_ShiftGroup.Rows
                 r.Cells("chk").Value = chk_AllShiftGroup.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -493,6 +498,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_Shift.Rows
                 r.Cells("chk").Value = chk_AllShift.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -510,6 +516,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_Department.Rows
                 r.Cells("chk").Value = chk_AllDept.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -534,6 +541,7 @@ Partial Public Class frm_ArrearCalculation
             ' After this line Dt_SearchCompany and Dt_company refer to the same DataTable, so
             ' changes made through either name are seen by both.
             Dt_SearchCompany = Dt_company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -551,6 +559,7 @@ Partial Public Class frm_ArrearCalculation
             For Each r In dgv_Designation.Rows
                 r.Cells("chk").Value = chk_AllDesig.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub

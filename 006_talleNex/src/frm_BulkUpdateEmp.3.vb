@@ -368,6 +368,7 @@ Partial Public Class frm_BulkUpdateEmp
                     dgv_Company.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -386,6 +387,7 @@ Partial Public Class frm_BulkUpdateEmp
                     dgv_Branch.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

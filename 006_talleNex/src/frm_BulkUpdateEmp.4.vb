@@ -21,6 +21,7 @@ Partial Public Class frm_BulkUpdateEmp
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
 
             MsgBox(ex.Message)
@@ -40,6 +41,7 @@ Partial Public Class frm_BulkUpdateEmp
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
 
             MsgBox(ex.Message)
@@ -59,6 +61,7 @@ Partial Public Class frm_BulkUpdateEmp
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
 
             MsgBox(ex.Message)
@@ -78,6 +81,7 @@ Partial Public Class frm_BulkUpdateEmp
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
 
             MsgBox(ex.Message)
@@ -97,6 +101,7 @@ Partial Public Class frm_BulkUpdateEmp
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
 

@@ -184,6 +184,7 @@ Partial Public Class frm_CustomReport_Caller
                     dgv_Company.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -210,6 +211,7 @@ Partial Public Class frm_CustomReport_Caller
                     dgv_Branch.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -236,6 +238,7 @@ Partial Public Class frm_CustomReport_Caller
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
             Exit Sub
@@ -261,6 +264,7 @@ Partial Public Class frm_CustomReport_Caller
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -286,6 +290,7 @@ Partial Public Class frm_CustomReport_Caller
                 Next
 
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -312,6 +317,7 @@ Partial Public Class frm_CustomReport_Caller
                 Next
 
             End If
+            Filter_EmployeeList()
 
 
         Catch ex As Exception
@@ -339,6 +345,7 @@ Partial Public Class frm_CustomReport_Caller
                 Next
 
             End If
+            Filter_EmployeeList()
 
 
         Catch ex As Exception

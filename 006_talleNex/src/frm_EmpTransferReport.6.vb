@@ -120,6 +120,7 @@ Partial Public Class frm_EmpTransferReport
             ' company search starts from all companies.
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -140,6 +141,7 @@ Partial Public Class frm_EmpTransferReport
                 Next
 
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -157,6 +159,7 @@ Partial Public Class frm_EmpTransferReport
                     dgv_Designation.Item("chk", intRowCheck).Value = CheckState.Unchecked
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -175,6 +178,7 @@ Partial Public Class frm_EmpTransferReport
                 Next
 
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -195,6 +199,7 @@ Partial Public Class frm_EmpTransferReport
                 Next
 
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -214,6 +219,7 @@ Partial Public Class frm_EmpTransferReport
                 Next
 
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -232,6 +238,7 @@ Partial Public Class frm_EmpTransferReport
                 Next
 
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -250,6 +257,7 @@ Partial Public Class frm_EmpTransferReport
                 Next
 
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -129,6 +129,7 @@ Partial Public Class frm_EsicReportCaller
             ' both.
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -148,6 +149,7 @@ Partial Public Class frm_EsicReportCaller
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -167,6 +169,7 @@ Partial Public Class frm_EsicReportCaller
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -186,6 +189,7 @@ Partial Public Class frm_EsicReportCaller
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -205,6 +209,7 @@ Partial Public Class frm_EsicReportCaller
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -224,6 +229,7 @@ Partial Public Class frm_EsicReportCaller
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -273,6 +279,7 @@ Partial Public Class frm_EsicReportCaller
                     dgv_EmpGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -292,6 +299,7 @@ Partial Public Class frm_EsicReportCaller
                     dgv_PayGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

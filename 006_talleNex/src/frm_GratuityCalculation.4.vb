@@ -184,6 +184,7 @@ Partial Public Class frm_GratuityCalculation
             ' This is a reference assignment, so both names point to the same DataTable, and later
             ' changes through either one are seen by both.
             Dt_SearchCompany = Dt_company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -196,6 +197,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_Department.Rows
                 dgvRow.Cells("chk").Value = chk_AllDept.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -208,6 +210,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_Designation.Rows
                 dgvRow.Cells("chk").Value = chk_AllDesig.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -220,6 +223,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_Grade.Rows
                 dgvRow.Cells("chk").Value = chk_AllGrade.Checked
             Next
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -233,6 +237,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_ShiftGroup.Rows
                 dgvRow.Cells("chk").Value = chk_AllShiftGroup.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -245,6 +250,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_Shift.Rows
                 dgvRow.Cells("chk").Value = chk_AllShift.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -257,6 +263,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_EmpGrp.Rows
                 dgvRow.Cells("chk").Value = chk_AllEmpGrp.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -269,6 +276,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_PayGrp.Rows
                 dgvRow.Cells("chk").Value = chk_AllPayGrp.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -281,6 +289,7 @@ Partial Public Class frm_GratuityCalculation
             For Each dgvRow In dgv_Branch.Rows
                 dgvRow.Cells("chk").Value = chk_AllBranch.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

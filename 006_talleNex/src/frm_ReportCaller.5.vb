@@ -103,6 +103,7 @@ Partial Public Class frm_ReportCaller
             ' After this line, both fields point to the same table, so a change made through
             ' either one shows in the other. The table created on the line above is not kept.
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -121,6 +122,7 @@ Partial Public Class frm_ReportCaller
                     dgv_Department("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -138,6 +140,7 @@ Partial Public Class frm_ReportCaller
                     dgv_Designation("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -156,6 +159,7 @@ Partial Public Class frm_ReportCaller
                     dgv_Grade("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -173,6 +177,7 @@ Partial Public Class frm_ReportCaller
                     dgv_ShiftGroup("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -190,6 +195,7 @@ Partial Public Class frm_ReportCaller
                     dgv_Shift("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

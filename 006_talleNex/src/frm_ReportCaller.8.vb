@@ -485,6 +485,7 @@ Partial Public Class frm_ReportCaller
                     dgv_EmpGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

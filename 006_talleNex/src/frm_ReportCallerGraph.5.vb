@@ -77,6 +77,7 @@ Partial Public Class frm_ReportCallerGraph
             ' Dt_Company, not a copy.
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -97,6 +98,7 @@ Partial Public Class frm_ReportCallerGraph
                     dgv_Department("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -115,6 +117,7 @@ Partial Public Class frm_ReportCallerGraph
                     dgv_Designation("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -134,6 +137,7 @@ Partial Public Class frm_ReportCallerGraph
                     dgv_Grade("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -153,6 +157,7 @@ Partial Public Class frm_ReportCallerGraph
                     dgv_ShiftGroup("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -172,6 +177,7 @@ Partial Public Class frm_ReportCallerGraph
                     dgv_Shift("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

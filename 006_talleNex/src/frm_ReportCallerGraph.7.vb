@@ -593,7 +593,7 @@ Partial Public Class frm_ReportCallerGraph
             End If
             If chk_AllEmpGrp.Checked = True Then
                 ' Each assignment raises dgv_EmpGrp_CellValueChanged. That handler refilters only
-                ' while the current cell is a checkbox cell, and nothing here suppresses it.
+                ' while the current cell is a checkbox cell, so the list is refiltered after the loop.
                 For intRowCheck = 0 To dgv_EmpGrp.Rows.Count - 1
                     dgv_EmpGrp.Rows(intRowCheck).Cells("chk").Value = 1
                 Next
@@ -602,6 +602,7 @@ Partial Public Class frm_ReportCallerGraph
                     dgv_EmpGrp.Rows(intRowCheck).Cells("chk").Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -195,6 +195,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_company
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -215,6 +216,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

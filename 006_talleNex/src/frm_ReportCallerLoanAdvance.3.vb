@@ -56,6 +56,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
                     dgv_Designation("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -73,6 +74,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
                     dgv_Grade("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -90,6 +92,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
                     dgv_ShiftGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -107,6 +110,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
                     dgv_Shift("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -124,6 +128,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
                     dgv_EmpGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -29,6 +29,7 @@ Partial Public Class frm_ReportCallerMemo
             ' new DataTable is discarded at once.
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -46,6 +47,7 @@ Partial Public Class frm_ReportCallerMemo
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next intRowCheck
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -63,6 +65,7 @@ Partial Public Class frm_ReportCallerMemo
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next intRowCheck
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -80,6 +83,7 @@ Partial Public Class frm_ReportCallerMemo
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next intRowCheck
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -97,6 +101,7 @@ Partial Public Class frm_ReportCallerMemo
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next intRowCheck
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -114,6 +119,7 @@ Partial Public Class frm_ReportCallerMemo
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next intRowCheck
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -431,6 +431,7 @@ Partial Public Class frm_ReportCallerMemo
                     dgv_EmpGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -27,6 +27,7 @@ Partial Public Class frm_ReportCallerMonthly
             ' Dt_Company. Changes made through either name show in both.
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -46,6 +47,7 @@ Partial Public Class frm_ReportCallerMonthly
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -65,6 +67,7 @@ Partial Public Class frm_ReportCallerMonthly
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -84,6 +87,7 @@ Partial Public Class frm_ReportCallerMonthly
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -103,6 +107,7 @@ Partial Public Class frm_ReportCallerMonthly
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -122,6 +127,7 @@ Partial Public Class frm_ReportCallerMonthly
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -551,7 +551,7 @@ Partial Public Class frm_ReportCallerMonthly
             If Chk_AllEmpGrp.Checked = True Then
                 ' This ticks or clears every employee group row at once. Writing these cells
                 ' raises CellValueChanged, and that handler refilters only when the current cell
-                ' is a check box cell.
+                ' is a check box cell, so the list is refiltered after the loop.
                 For intRowCheck = 0 To dgv_EmpGrp.Rows.Count - 1
                     dgv_EmpGrp("chk", intRowCheck).Value = 1
                 Next
@@ -560,6 +560,7 @@ Partial Public Class frm_ReportCallerMonthly
                     dgv_EmpGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -580,6 +581,7 @@ Partial Public Class frm_ReportCallerMonthly
                     dgv_PayGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -417,6 +417,7 @@ Partial Public Class frm_ReportCallerPT
             ' This assigns the same DataTable instance, not a copy. After select-all changes, the
             ' company search table is the full company list again.
             Dt_SearchCompany = Dt_company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -434,6 +435,7 @@ Partial Public Class frm_ReportCallerPT
                     dgv_Department("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -451,6 +453,7 @@ Partial Public Class frm_ReportCallerPT
                     dgv_Designation("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -468,6 +471,7 @@ Partial Public Class frm_ReportCallerPT
                     dgv_Grade("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -485,6 +489,7 @@ Partial Public Class frm_ReportCallerPT
                     dgv_ShiftGroup("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -502,6 +507,7 @@ Partial Public Class frm_ReportCallerPT
                     dgv_Shift("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -519,6 +525,7 @@ Partial Public Class frm_ReportCallerPT
                     dgv_EmpGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -17,6 +17,7 @@ Partial Public Class frm_ReportCallerPT
                     dgv_PayGrp("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -82,6 +82,7 @@ Partial Public Class frm_ReportCallerPf
             ' change made through either one is seen through the other.
             Dt_SearchCompany = New DataTable
             Dt_SearchCompany = Dt_company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -99,6 +100,7 @@ Partial Public Class frm_ReportCallerPf
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -116,6 +118,7 @@ Partial Public Class frm_ReportCallerPf
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -133,6 +136,7 @@ Partial Public Class frm_ReportCallerPf
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -150,6 +154,7 @@ Partial Public Class frm_ReportCallerPf
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -167,6 +172,7 @@ Partial Public Class frm_ReportCallerPf
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -184,6 +190,7 @@ Partial Public Class frm_ReportCallerPf
                     dgv_EmpGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -202,6 +209,7 @@ Partial Public Class frm_ReportCallerPf
                     dgv_PayGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -259,6 +259,7 @@ Partial Public Class frm_ReportCaller_Daily
             ' After this, Dt_SearchCompany and Dt_Company refer to one table object, so a change
             ' made through either name shows in both.
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -281,6 +282,7 @@ Partial Public Class frm_ReportCaller_Daily
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -299,6 +301,7 @@ Partial Public Class frm_ReportCaller_Daily
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -317,6 +320,7 @@ Partial Public Class frm_ReportCaller_Daily
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -335,6 +339,7 @@ Partial Public Class frm_ReportCaller_Daily
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -353,6 +358,7 @@ Partial Public Class frm_ReportCaller_Daily
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -372,6 +378,7 @@ Partial Public Class frm_ReportCaller_Daily
                     dgv_EmpGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -390,6 +397,7 @@ Partial Public Class frm_ReportCaller_Daily
                     dgv_PayGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -497,6 +497,7 @@ Partial Public Class frm_ReportLeftJoin
             ' After this, Dt_SearchCompany refers to the same DataTable object as Dt_Company, not
             ' a copy, so changes to one show in the other.
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
 
         Catch ex As Exception
             Call ShowErrorMessage(ex)
@@ -520,6 +521,7 @@ Partial Public Class frm_ReportLeftJoin
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
 
         Catch ex As Exception
             Call ShowErrorMessage(ex)

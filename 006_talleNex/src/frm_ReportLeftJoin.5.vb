@@ -17,6 +17,7 @@ Partial Public Class frm_ReportLeftJoin
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -34,6 +35,7 @@ Partial Public Class frm_ReportLeftJoin
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -51,6 +53,7 @@ Partial Public Class frm_ReportLeftJoin
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -68,6 +71,7 @@ Partial Public Class frm_ReportLeftJoin
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

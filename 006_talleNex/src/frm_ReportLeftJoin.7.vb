@@ -621,6 +621,7 @@ Partial Public Class frm_ReportLeftJoin
                     dgv_EmpGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -645,6 +646,7 @@ Partial Public Class frm_ReportLeftJoin
                     dgv_PayGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

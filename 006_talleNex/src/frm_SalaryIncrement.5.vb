@@ -178,7 +178,7 @@ Partial Public Class frm_SalaryIncrement
             If blnLoad = True Then Exit Sub
 
             ' Each assignment raises dgv_Company.CellValueChanged. That handler refilters only
-            ' when the current cell is a checkbox, so the filter can run once per row.
+            ' when the current cell is a checkbox, so the list is refiltered after the loop.
             For Each row As DataGridViewRow In dgv_Company.Rows
                 row.Cells("chk").Value = chk_AllComp.Checked
             Next
@@ -187,6 +187,7 @@ Partial Public Class frm_SalaryIncrement
             ' Dt_SearchCompany refers to the same DataTable object as Dt_company, not a copy, so
             ' changes made through either name show in both.
             Dt_SearchCompany = Dt_company
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -204,6 +205,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_Department.Rows
                 row.Cells("chk").Value = chk_AllDept.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -220,6 +222,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_Designation.Rows
                 row.Cells("chk").Value = chk_AllDesig.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -236,6 +239,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_Grade.Rows
                 row.Cells("chk").Value = chk_AllGrade.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -251,6 +255,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_ShiftGroup.Rows
                 row.Cells("chk").Value = chk_AllShiftGroup.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -266,6 +271,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_Shift.Rows
                 row.Cells("chk").Value = chk_AllShift.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -282,6 +288,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_EmpGrp.Rows
                 row.Cells("chk").Value = chk_AllEmpGrp.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -298,6 +305,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_PayGrp.Rows
                 row.Cells("chk").Value = chk_AllPayGrp.Checked
             Next
+            Filter_EmployeeList()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -315,6 +323,7 @@ Partial Public Class frm_SalaryIncrement
             For Each row As DataGridViewRow In dgv_Branch.Rows
                 row.Cells("chk").Value = chk_AllBranch.Checked
             Next
+            Filter_EmployeeList()
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -179,6 +179,7 @@ Partial Public Class frm_SalaryReportCaller
             ' After this assignment Dt_SearchCompany and Dt_Company refer to the same table, so a
             ' change made through either name shows in both.
             Dt_SearchCompany = Dt_Company
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
@@ -198,6 +199,7 @@ Partial Public Class frm_SalaryReportCaller
                     dgv_Department.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
@@ -218,6 +220,7 @@ Partial Public Class frm_SalaryReportCaller
                     dgv_Designation.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
@@ -238,6 +241,7 @@ Partial Public Class frm_SalaryReportCaller
                     dgv_Grade.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
@@ -257,6 +261,7 @@ Partial Public Class frm_SalaryReportCaller
                     dgv_ShiftGroup.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
@@ -276,6 +281,7 @@ Partial Public Class frm_SalaryReportCaller
                     dgv_Shift.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
@@ -324,6 +330,7 @@ Partial Public Class frm_SalaryReportCaller
                     dgv_EmpGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
@@ -343,6 +350,7 @@ Partial Public Class frm_SalaryReportCaller
                     dgv_PayGrp.Item("chk", intRowCheck).Value = 0
                 Next
             End If
+            Filter_EmployeeList()
         Catch exCaught As Exception
             Ex = exCaught
             ShowErrorMessage(Ex)
