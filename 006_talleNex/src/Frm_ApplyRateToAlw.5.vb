@@ -407,7 +407,7 @@ Partial Public Class Frm_ApplyRateToAlw
 
     Private Sub txt_SearchComp_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            Call Search_Master_TextChanged(Dt_company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -438,7 +438,7 @@ Partial Public Class Frm_ApplyRateToAlw
 
     Private Sub txt_SearchDept_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Call Search_Master_TextChanged(dt_department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Call Search_Master_TextChanged(dt_department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -464,7 +464,7 @@ Partial Public Class Frm_ApplyRateToAlw
 
     Private Sub txt_SearchDesg_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchDesg.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesg, Dt_SearchDesignation)
+            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesg, Dt_SearchDesignation)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -490,7 +490,7 @@ Partial Public Class Frm_ApplyRateToAlw
 
     Private Sub txt_SearchEmpGroup_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchEmpGroup.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGroup, If(dgv_EmpGroup.CurrentCell Is Nothing, strFieldNm, dgv_EmpGroup.Columns(dgv_EmpGroup.CurrentCell.ColumnIndex).Name), txt_SearchEmpGroup, Dt_SearchEmpGrp)
+            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGroup, strFieldNm, txt_SearchEmpGroup, Dt_SearchEmpGrp)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -531,7 +531,7 @@ Partial Public Class Frm_ApplyRateToAlw
 
     Private Sub txt_SearchGrade_TextChanged(sender As Object, e As EventArgs) Handles btn_ClearGrade.TextChanged, txt_SearchGrade.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try

@@ -34,6 +34,9 @@ Partial Module ModGeneral
             Else
                 iCurrentCellIndex = dgv_GridName.CurrentCell.ColumnIndex
             End If
+            ' A grid with a current cell is searched on that cell's column, so a column entered
+            ' in another grid of the form (strFieldNm is shared by every grid) is not used.
+            If dgv_GridName.CurrentCell IsNot Nothing Then strFieldNm = dgv_GridName.Columns(dgv_GridName.CurrentCell.ColumnIndex).Name
 
             ' The first column is treated as column 1, and the search always runs on "Employee
             ' Code".

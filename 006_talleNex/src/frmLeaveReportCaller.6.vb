@@ -303,7 +303,7 @@ Partial Public Class frmLeaveReportCaller
         Try
             ' Filters the company grid on the column chosen in CellEnter, using the text typed in
             ' txt_SearchComp.
-            Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -332,7 +332,7 @@ Partial Public Class frmLeaveReportCaller
     Private Sub txt_SearchDept_TextChanged(sender As Object, e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
             ' Department search works the same way, on the department grid's current column.
-            Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

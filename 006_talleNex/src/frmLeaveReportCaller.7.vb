@@ -33,7 +33,7 @@ Partial Public Class frmLeaveReportCaller
         Try
             ' Dt_Designation is filtered on dgv_Designation's current column and shown in
             ' dgv_Designation, with Dt_SearchDesignation passed as the search table.
-            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -60,7 +60,7 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchGrade.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -87,7 +87,7 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -113,7 +113,7 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -151,7 +151,7 @@ Partial Public Class frmLeaveReportCaller
             ' therefore works over what Filter_forSearch returns for the current filters, not over
             ' a stored master table.
             Dim Dt_Search As DataTable = Filter_forSearch()
-            Call Search_Master_TextChanged(Dt_Search, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_Search)
+            Call Search_Master_TextChanged(Dt_Search, dgv_EmpList, strFieldNm, txt_Search, Dt_Search)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -381,7 +381,7 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub txt_SearchEmpGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try
@@ -389,7 +389,7 @@ Partial Public Class frmLeaveReportCaller
 
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
+            Call Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             Call ShowErrorMessage(ex)
         End Try

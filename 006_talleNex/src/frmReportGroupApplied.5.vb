@@ -298,7 +298,7 @@ Partial Public Class frmReportGroupApplied
     Private Sub txt_SearchComp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchComp.TextChanged
         Try
             ' Searches Dt_Company on the company grid's current column.
-            Call Search_Master_TextChanged(Dt_Company, Me.dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), Me.txt_SearchComp, Dt_SearchCompany)
+            Call Search_Master_TextChanged(Dt_Company, Me.dgv_Company, strFieldNm, Me.txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -327,7 +327,7 @@ Partial Public Class frmReportGroupApplied
     Private Sub txt_SearchBranch_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchBranch.TextChanged
         Try
             ' Searches Dt_Branch on the branch grid's current column.
-            Call Search_Master_TextChanged(Dt_Branch, Me.dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), Me.txt_SearchBranch, Dt_SearchBranch)
+            Call Search_Master_TextChanged(Dt_Branch, Me.dgv_Branch, strFieldNm, Me.txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -10,7 +10,7 @@ Partial Public Class frmReportGroupApplied
     ' Fill then Search by department
     Private Sub txt_SearchDept_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -49,7 +49,7 @@ Partial Public Class frmReportGroupApplied
     ' Fill then Search by designation
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -85,7 +85,7 @@ Partial Public Class frmReportGroupApplied
     ' Fill then search by grade
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchGrade.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            ModGeneral.Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -119,7 +119,7 @@ Partial Public Class frmReportGroupApplied
     ' Fill then search by shift group
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            ModGeneral.Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -153,7 +153,7 @@ Partial Public Class frmReportGroupApplied
     ' Fill then search by shift code
     Private Sub txt_SearchShift_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            ModGeneral.Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -196,7 +196,7 @@ Partial Public Class frmReportGroupApplied
 
             ' Dt_EmpList serves as both source and result here. The master grids instead use
             ' separate Dt_Search tables.
-            ModGeneral.Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_EmpList)
+            ModGeneral.Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, strFieldNm, txt_Search, Dt_EmpList)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -320,7 +320,7 @@ Partial Public Class frmReportScheduler
             ' The RowCount test comes first so CurrentCell is read only when rows exist. Typing
             ' while column 0 is current does not search.
             If dgvTeam.RowCount > 0 AndAlso dgvTeam.CurrentCell.ColumnIndex = 0 Then Exit Sub
-            Search_Master_TextChanged(Dt_Team, dgvTeam, If(dgvTeam.CurrentCell Is Nothing, strFieldNm, dgvTeam.Columns(dgvTeam.CurrentCell.ColumnIndex).Name), txtTeamSearch, Dt_Team)
+            Search_Master_TextChanged(Dt_Team, dgvTeam, strFieldNm, txtTeamSearch, Dt_Team)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

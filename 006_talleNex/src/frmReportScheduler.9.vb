@@ -112,7 +112,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub txt_SearchComp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            Call Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -142,7 +142,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub txt_SearchBranch_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchBranch.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Branch, dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), txt_SearchBranch, Dt_SearchBranch)
+            Call Search_Master_TextChanged(Dt_Branch, dgv_Branch, strFieldNm, txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -168,7 +168,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub txt_SearchDept_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Call Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -194,7 +194,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -221,7 +221,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchGrade.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -247,7 +247,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -272,7 +272,7 @@ Partial Public Class frmReportScheduler
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -301,7 +301,7 @@ Partial Public Class frmReportScheduler
             ' while the first column is current does not search.
             If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell.ColumnIndex = 0 Then Exit Sub
             ' The employee table is passed as both the source and the search table.
-            Call Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), Me.txt_Search, Dt_EmpList) 'Search Master values in employee list
+            Call Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, strFieldNm, Me.txt_Search, Dt_EmpList) 'Search Master values in employee list
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

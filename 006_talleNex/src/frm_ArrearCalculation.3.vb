@@ -288,7 +288,7 @@ Partial Public Class frm_ArrearCalculation
     ''' </summary>
     Private Sub txt_SearchComp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            Search_Master_TextChanged(Dt_company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -334,7 +334,7 @@ Partial Public Class frm_ArrearCalculation
     ''' </summary>
     Private Sub txt_SearchBranch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchBranch.TextChanged
         Try
-            Search_Master_TextChanged(dt_Branch, dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), txt_SearchBranch, Dt_SearchBranch)
+            Search_Master_TextChanged(dt_Branch, dgv_Branch, strFieldNm, txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -375,7 +375,7 @@ Partial Public Class frm_ArrearCalculation
     ''' </summary>
     Private Sub txt_SearchDept_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Search_Master_TextChanged(dt_department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Search_Master_TextChanged(dt_department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -413,7 +413,7 @@ Partial Public Class frm_ArrearCalculation
     ''' </summary>
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -449,7 +449,7 @@ Partial Public Class frm_ArrearCalculation
     ''' </summary>
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -484,7 +484,7 @@ Partial Public Class frm_ArrearCalculation
     ''' </summary>
     Private Sub txt_SearchShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

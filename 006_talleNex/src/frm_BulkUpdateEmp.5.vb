@@ -123,7 +123,7 @@ Partial Public Class frm_BulkUpdateEmp
         Try
             ' strFieldNm is shared by every grid on the form, so each search box takes the column
             ' of its own grid's current cell when there is one.
-            Call Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            Call Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -154,7 +154,7 @@ Partial Public Class frm_BulkUpdateEmp
 
     Private Sub txt_SearchBranch_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchBranch.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Branch, dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), txt_SearchBranch, Dt_SearchBranch)
+            Call Search_Master_TextChanged(Dt_Branch, dgv_Branch, strFieldNm, txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -180,7 +180,7 @@ Partial Public Class frm_BulkUpdateEmp
 
     Private Sub txt_SearchDept_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Call Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -206,7 +206,7 @@ Partial Public Class frm_BulkUpdateEmp
 
     Private Sub txt_SearchDesig_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -240,7 +240,7 @@ Partial Public Class frm_BulkUpdateEmp
 
     Private Sub txt_SearchGrade_TextChanged_1(sender As System.Object, e As System.EventArgs) Handles txt_SearchGrade.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            Call Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -266,7 +266,7 @@ Partial Public Class frm_BulkUpdateEmp
 
     Private Sub txt_SearchShiftGroup_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -295,7 +295,7 @@ Partial Public Class frm_BulkUpdateEmp
 
     Private Sub txt_SearchShift_TextChanged(sender As System.Object, e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -325,7 +325,7 @@ Partial Public Class frm_BulkUpdateEmp
         Try
             ' The employee list is searched in Dt_SearchEmpList, which is passed as both the
             ' source table and the search table.
-            Call Search_Master_TextChanged(Dt_SearchEmpList, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpList)
+            Call Search_Master_TextChanged(Dt_SearchEmpList, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpList)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -378,7 +378,7 @@ Partial Public Class frm_BulkUpdateEmp
         Try
             ' Source and search table are both Dt_SearchGrpEmployee, as with the main employee
             ' list.
-            Call Search_Master_TextChanged(Dt_SearchGrpEmployee, dgv_EmpListGroup, If(dgv_EmpListGroup.CurrentCell Is Nothing, strFieldNm, dgv_EmpListGroup.Columns(dgv_EmpListGroup.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchGrpEmployee)
+            Call Search_Master_TextChanged(Dt_SearchGrpEmployee, dgv_EmpListGroup, strFieldNm, txt_SearchEmpGrp, Dt_SearchGrpEmployee)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

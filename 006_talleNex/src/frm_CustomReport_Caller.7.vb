@@ -192,7 +192,7 @@ Partial Public Class frm_CustomReport_Caller
         Try
             ' Dt_Company supplies the rows and Dt_SearchCompany holds the search result. Searches
             ' use the company grid's current column.
-            ModGeneral.Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            ModGeneral.Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -222,7 +222,7 @@ Partial Public Class frm_CustomReport_Caller
 
     Private Sub txt_SearchBranch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchBranch.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Branch, dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), txt_SearchBranch, Dt_SearchBranch)
+            ModGeneral.Search_Master_TextChanged(Dt_Branch, dgv_Branch, strFieldNm, txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -250,7 +250,7 @@ Partial Public Class frm_CustomReport_Caller
     Private Sub txt_SearchDept_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
 
-            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -277,7 +277,7 @@ Partial Public Class frm_CustomReport_Caller
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -305,7 +305,7 @@ Partial Public Class frm_CustomReport_Caller
 
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchGrade.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            ModGeneral.Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -331,7 +331,7 @@ Partial Public Class frm_CustomReport_Caller
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            ModGeneral.Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -356,7 +356,7 @@ Partial Public Class frm_CustomReport_Caller
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            ModGeneral.Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -387,7 +387,7 @@ Partial Public Class frm_CustomReport_Caller
             If dgv_EmpList.RowCount > 0 Then If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             Dim datSearch As DataTable = Filter_forSearch()
             ' The freshly filtered table is passed both as the source and as the search table.
-            ModGeneral.Search_Master_TextChanged(datSearch, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, datSearch)
+            ModGeneral.Search_Master_TextChanged(datSearch, dgv_EmpList, strFieldNm, txt_Search, datSearch)
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try

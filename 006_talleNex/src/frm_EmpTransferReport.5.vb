@@ -409,22 +409,17 @@ Partial Public Class frm_EmpTransferReport
     Private Sub txt_SearchComp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
             ' Each master grid searches its own table. The grid's own current column picks the field.
-            Call Search_Master_TextChanged(Dt_Company, dgv_Company, GridFieldNm(dgv_Company), txt_SearchComp, Dt_SearchCompany)
+            Call Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
     End Sub
 
-    Private Function GridFieldNm(ByVal dgv As DataGridView) As String
-        If dgv.CurrentCell IsNot Nothing Then Return dgv.Columns(dgv.CurrentCell.ColumnIndex).Name
-        Return strFieldNm
-    End Function
-
     Private Sub dgv_Company_CellEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Company.CellEnter
         Try
             If blnLoad = True Then Exit Sub
             ' strFieldNm is one field shared by every grid's CellEnter; a search takes its own
-            ' grid's current column (GridFieldNm) and this only when that grid has no current cell.
+            ' grid's current column, and this only when that grid has no current cell.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
@@ -446,7 +441,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchDept_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Department, dgv_Department, GridFieldNm(dgv_Department), txt_SearchDept, Dt_SearchDepartment)
+            Call Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -476,7 +471,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, GridFieldNm(dgv_Designation), txt_SearchDesig, Dt_SearchDesignation)
+            Call Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -506,7 +501,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, GridFieldNm(dgv_ShiftGroup), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Call Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -535,7 +530,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, GridFieldNm(dgv_Shift), txt_SearchShift, Dt_SearchShiftMst)
+            Call Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -564,7 +559,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchEmpGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, GridFieldNm(dgv_EmpGrp), txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            Call Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -594,7 +589,7 @@ Partial Public Class frm_EmpTransferReport
 
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            Call Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, GridFieldNm(dgv_PayGrp), txt_SearchPayGrp, Dt_SearchPayGrp)
+            Call Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -31,7 +31,7 @@ Partial Public Class frm_EmpTransferReport
         Try
             ' The grade search uses the grade grid's current column; strFieldNm, which is shared by
             ' every grid, is used only when the grade grid has no current cell.
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, GridFieldNm(dgv_Grade), txt_SearchGrade, Dt_SearchGrade)
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -67,7 +67,7 @@ Partial Public Class frm_EmpTransferReport
             ' The employee search runs over the list as already filtered by the selections, so
             ' each keystroke rebuilds it and uses it as both source and result table.
             Dim dtSource As DataTable = Filter_forSearch()
-            Search_Master_TextChanged(dtSource, dgv_EmpList, GridFieldNm(dgv_EmpList), txt_Search, dtSource)
+            Search_Master_TextChanged(dtSource, dgv_EmpList, strFieldNm, txt_Search, dtSource)
 
         Catch ex As Exception
             ShowErrorMessage(ex)

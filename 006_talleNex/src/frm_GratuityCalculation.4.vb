@@ -13,7 +13,7 @@ Partial Public Class frm_GratuityCalculation
     Private Sub txt_SearchEmpGrp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
             ' The employee-group search uses its own grid's current column.
-            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -43,7 +43,7 @@ Partial Public Class frm_GratuityCalculation
     Private Sub txt_SearchPayGrp_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
             ' The pay-group search also uses its own grid's current column.
-            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
+            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -73,7 +73,7 @@ Partial Public Class frm_GratuityCalculation
     ''' </summary>
     Private Sub txt_SearchGrade_TextChanged(sender As Object, e As EventArgs) Handles txt_SearchGrade.TextChanged, btn_ClearGrade.TextChanged
         Try
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -114,7 +114,7 @@ Partial Public Class frm_GratuityCalculation
             ' the column the user was searching. If the list was empty beforehand, column 0 is
             ' used.
             If dgv_EmpList.RowCount > 0 Then dgv_EmpList.CurrentCell = dgv_EmpList(intColindex, 0)
-            Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+            Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -385,7 +385,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Company.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Company.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -401,7 +401,7 @@ Partial Public Class frm_GratuityCalculation
                 ' CellValueChanged.
                 dgv_Company.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -414,7 +414,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Branch.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Branch.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -427,7 +427,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Branch.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Branch.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -440,7 +440,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Department.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Department.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -453,7 +453,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Department.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Department.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -466,7 +466,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Designation.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Designation.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -479,7 +479,7 @@ Partial Public Class frm_GratuityCalculation
             If TypeOf dgv_Designation.CurrentCell Is DataGridViewCheckBoxCell Then
                 dgv_Designation.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -39,7 +39,7 @@ Partial Public Class frm_GratuityCalculation
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
                 ' The search runs again on the new Dt_SearchEmpData, so the text already in
                 ' txt_Search applies to the refiltered list.
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -57,7 +57,7 @@ Partial Public Class frm_GratuityCalculation
                 Filter_EmployeeList()
                 If strShiftGrpID.Length > 0 Then Dt_ShiftMst.DefaultView.RowFilter = "grp_id in (" + Mid(strShiftGrpID.ToString(), 1, (strShiftGrpID.Length - 1)) + ")"
                 dgv_Shift.DataSource = Dt_ShiftMst.DefaultView
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -70,7 +70,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_Shift.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_Shift.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -83,7 +83,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_Shift.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_Shift.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -96,7 +96,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_EmpGrp.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_EmpGrp.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -109,7 +109,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_EmpGrp.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_EmpGrp.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -122,7 +122,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_PayGrp.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_PayGrp.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -135,7 +135,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_PayGrp.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_PayGrp.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -148,7 +148,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_Grade.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -161,7 +161,7 @@ Partial Public Class frm_GratuityCalculation
             If (TypeOf dgv_Grade.CurrentCell Is DataGridViewCheckBoxCell) Then
                 dgv_Grade.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 Filter_EmployeeList()
-                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_SearchEmpData)
+                Search_Master_TextChanged(Dt_SearchEmpData, dgv_EmpList, strFieldNm, txt_Search, Dt_SearchEmpData)
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)

@@ -387,13 +387,10 @@ Partial Public Class frm_ReportCaller
 
 #Region "Search Company, Search Department"
 
-    Private strCompFieldNm As String = String.Empty
-
     Private Sub txt_SearchComp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ' strFieldNm holds the column most recently set by a CellEnter in any grid; the
-            ' company box searches the column last entered in its own grid, once there is one.
-            Search_Master_TextChanged(Dt_Company, dgv_Company, If(strCompFieldNm = String.Empty, strFieldNm, strCompFieldNm), txt_SearchComp, Dt_SearchCompany)
+            ' The company box searches the company grid's current column.
+            Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -407,7 +404,6 @@ Partial Public Class frm_ReportCaller
             ' Remembers the entered column so the company search box searches that column. The
             ' label shows its header.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
-            strCompFieldNm = strFieldNm
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -426,7 +422,7 @@ Partial Public Class frm_ReportCaller
     Private Sub txt_SearchDept_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
             ' Searches the department grid's current column.
-            Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -30,7 +30,7 @@ Partial Public Class frm_ReportCaller
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -56,7 +56,7 @@ Partial Public Class frm_ReportCaller
 
     Private Sub txt_SearchGrade_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchGrade.TextChanged
         Try
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -82,7 +82,7 @@ Partial Public Class frm_ReportCaller
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, If(dgv_ShiftGroup.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGroup.Columns(dgv_ShiftGroup.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Search_Master_TextChanged(Dt_ShiftGroup, dgv_ShiftGroup, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -108,7 +108,7 @@ Partial Public Class frm_ReportCaller
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            Search_Master_TextChanged(Dt_ShiftMst, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -139,7 +139,7 @@ Partial Public Class frm_ReportCaller
             DT = Filter_forSearch()
             ' Parentheses around DT pass it as a value expression. If that parameter is ByRef, the
             ' callee cannot replace the local DT variable.
-            Search_Master_TextChanged(DT, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, (DT))
+            Search_Master_TextChanged(DT, dgv_EmpList, strFieldNm, txt_Search, (DT))
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -446,7 +446,7 @@ Partial Public Class frm_ReportCaller
 
     Private Sub txt_SearchEmpGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchEmpGrp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, If(dgv_EmpGrp.CurrentCell Is Nothing, strFieldNm, dgv_EmpGrp.Columns(dgv_EmpGrp.CurrentCell.ColumnIndex).Name), txt_SearchEmpGrp, Dt_SearchEmpGrp)
+            Search_Master_TextChanged(Dt_EmpGrp, dgv_EmpGrp, strFieldNm, txt_SearchEmpGrp, Dt_SearchEmpGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -454,7 +454,7 @@ Partial Public Class frm_ReportCaller
 
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
+            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

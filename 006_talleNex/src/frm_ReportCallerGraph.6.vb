@@ -352,14 +352,10 @@ Visible:
         txt_Search.Text = String.Empty
     End Sub
 
-    Private strCompFieldNm As String = String.Empty
-
     Private Sub txt_SearchComp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ' strFieldNm names the column to search. It is shared across grids and holds the
-            ' column of the last cell entered; the company box takes the column last entered in
-            ' its own grid, once there is one.
-            Search_Master_TextChanged(Dt_Company, dgv_Company, If(strCompFieldNm = String.Empty, strFieldNm, strCompFieldNm), txt_SearchComp, Dt_SearchCompany)
+            ' The company box searches the company grid's current column.
+            Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -371,7 +367,6 @@ Visible:
             ' The entered column becomes the search field, and the label tells the user which
             ' column the search box covers.
             strFieldNm = dgv_Company.Columns(e.ColumnIndex).Name
-            strCompFieldNm = strFieldNm
             Lbl_SearchComp.Text = "Search " & dgv_Company.Columns(e.ColumnIndex).HeaderText
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -391,7 +386,7 @@ Visible:
     Private Sub txt_SearchDept_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
             ' This searches the department grid's current column.
-            Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -35,7 +35,7 @@ Partial Public Class frm_ReportCallerGraph
 
     Private Sub txt_SearchPayGrp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchPayGrp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, If(dgv_PayGrp.CurrentCell Is Nothing, strFieldNm, dgv_PayGrp.Columns(dgv_PayGrp.CurrentCell.ColumnIndex).Name), txt_SearchPayGrp, Dt_SearchPayGrp)
+            Search_Master_TextChanged(Dt_PayGrp, dgv_PayGrp, strFieldNm, txt_SearchPayGrp, Dt_SearchPayGrp)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

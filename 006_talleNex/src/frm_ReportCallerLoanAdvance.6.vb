@@ -212,7 +212,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
     ''' </summary>
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDesign.TextChanged
         Try
-            Search_Master_TextChanged(Dt_designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesign, Dt_SearchDesignation)
+            Search_Master_TextChanged(Dt_designation, dgv_Designation, strFieldNm, txt_SearchDesign, Dt_SearchDesignation)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -220,7 +220,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
     Private Sub txt_SearchDept_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            Search_Master_TextChanged(dt_department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            Search_Master_TextChanged(dt_department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -231,7 +231,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
     ''' </summary>
     Private Sub txt_SearchComp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            Search_Master_TextChanged(Dt_company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            Search_Master_TextChanged(Dt_company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -239,7 +239,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
     Private Sub txt_SearchShiftGroup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShiftGroup.TextChanged
         Try
-            Search_Master_TextChanged(Dt_shiftgrp, dgv_ShiftGrp, If(dgv_ShiftGrp.CurrentCell Is Nothing, strFieldNm, dgv_ShiftGrp.Columns(dgv_ShiftGrp.CurrentCell.ColumnIndex).Name), txt_SearchShiftGroup, Dt_SearchShiftGroup)
+            Search_Master_TextChanged(Dt_shiftgrp, dgv_ShiftGrp, strFieldNm, txt_SearchShiftGroup, Dt_SearchShiftGroup)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -247,7 +247,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
 
     Private Sub txt_SearchShift_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_SearchShift.TextChanged
         Try
-            Search_Master_TextChanged(Dt_shift, dgv_Shift, If(dgv_Shift.CurrentCell Is Nothing, strFieldNm, dgv_Shift.Columns(dgv_Shift.CurrentCell.ColumnIndex).Name), txt_SearchShift, Dt_SearchShiftMst)
+            Search_Master_TextChanged(Dt_shift, dgv_Shift, strFieldNm, txt_SearchShift, Dt_SearchShiftMst)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try
@@ -267,7 +267,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
             ' table is passed as both source and search table, unlike the master grids, which keep
             ' a separate full copy.
             dtSearchData = Filter_forSearch()
-            Search_Master_TextChanged(dtSearchData, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, dtSearchData)
+            Search_Master_TextChanged(dtSearchData, dgv_EmpList, strFieldNm, txt_Search, dtSearchData)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

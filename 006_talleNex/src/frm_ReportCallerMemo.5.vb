@@ -8,7 +8,7 @@ Partial Public Class frm_ReportCallerMemo
                 If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim dt As DataTable = Filter_forSearch()
-            Search_Master_TextChanged(dt, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, dt)
+            Search_Master_TextChanged(dt, dgv_EmpList, strFieldNm, txt_Search, dt)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

@@ -30,7 +30,7 @@ Partial Public Class frm_ReportCallerPf
                 If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim Blank_Table As DataTable = Filter_forSearch()
-            Search_Master_TextChanged(Blank_Table, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Blank_Table)
+            Search_Master_TextChanged(Blank_Table, dgv_EmpList, strFieldNm, txt_Search, Blank_Table)
         Catch ex As Exception
             ShowErrorMessage(ex)
         End Try

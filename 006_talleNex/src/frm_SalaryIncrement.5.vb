@@ -19,7 +19,7 @@ Partial Public Class frm_SalaryIncrement
         'Last Modify Date       :   27-Jan-2015
         '----------------------------
         Try
-            Search_Master_TextChanged(Dt_Grade, dgv_Grade, If(dgv_Grade.CurrentCell Is Nothing, strFieldNm, dgv_Grade.Columns(dgv_Grade.CurrentCell.ColumnIndex).Name), txt_SearchGrade, Dt_SearchGrade)
+            Search_Master_TextChanged(Dt_Grade, dgv_Grade, strFieldNm, txt_SearchGrade, Dt_SearchGrade)
         Catch ex As Exception
             ' Errors are shown to the user and not rethrown, so the form stays open with the last
             ' successful search result.
@@ -74,7 +74,7 @@ Partial Public Class frm_SalaryIncrement
             End If
             ' Dt_EmpList is passed as both the source table and the search table, so the search
             ' runs over the full employee table.
-            Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, If(dgv_EmpList.CurrentCell Is Nothing, strFieldNm, dgv_EmpList.Columns(dgv_EmpList.CurrentCell.ColumnIndex).Name), txt_Search, Dt_EmpList)
+            Search_Master_TextChanged(Dt_EmpList, dgv_EmpList, strFieldNm, txt_Search, Dt_EmpList)
 
         Catch ex As Exception
             ShowErrorMessage(ex)

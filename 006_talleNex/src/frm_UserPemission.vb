@@ -841,7 +841,7 @@ Public Class frm_UserPemission
     ''' </summary>
     Private Sub txt_SearchComp_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchComp.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Company, dgv_Company, If(dgv_Company.CurrentCell Is Nothing, strFieldNm, dgv_Company.Columns(dgv_Company.CurrentCell.ColumnIndex).Name), txt_SearchComp, Dt_SearchCompany)
+            ModGeneral.Search_Master_TextChanged(Dt_Company, dgv_Company, strFieldNm, txt_SearchComp, Dt_SearchCompany)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -850,7 +850,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_searchUser_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_searchUser.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_User, dgv_user, If(dgv_user.CurrentCell Is Nothing, strFieldNm, dgv_user.Columns(dgv_user.CurrentCell.ColumnIndex).Name), txt_searchUser, Dt_SearchUser)
+            ModGeneral.Search_Master_TextChanged(Dt_User, dgv_user, strFieldNm, txt_searchUser, Dt_SearchUser)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -858,7 +858,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_SearchBranch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchBranch.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Branch, dgv_Branch, If(dgv_Branch.CurrentCell Is Nothing, strFieldNm, dgv_Branch.Columns(dgv_Branch.CurrentCell.ColumnIndex).Name), txt_SearchBranch, Dt_SearchBranch)
+            ModGeneral.Search_Master_TextChanged(Dt_Branch, dgv_Branch, strFieldNm, txt_SearchBranch, Dt_SearchBranch)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -866,7 +866,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_SearchDept_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDept.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, If(dgv_Department.CurrentCell Is Nothing, strFieldNm, dgv_Department.Columns(dgv_Department.CurrentCell.ColumnIndex).Name), txt_SearchDept, Dt_SearchDepartment)
+            ModGeneral.Search_Master_TextChanged(Dt_Department, dgv_Department, strFieldNm, txt_SearchDept, Dt_SearchDepartment)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -874,7 +874,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_SearchDesig_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_SearchDesig.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, If(dgv_Designation.CurrentCell Is Nothing, strFieldNm, dgv_Designation.Columns(dgv_Designation.CurrentCell.ColumnIndex).Name), txt_SearchDesig, Dt_SearchDesignation)
+            ModGeneral.Search_Master_TextChanged(Dt_Designation, dgv_Designation, strFieldNm, txt_SearchDesig, Dt_SearchDesignation)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -882,7 +882,7 @@ Public Class frm_UserPemission
 
     Private Sub txt_CategorySearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_CategorySearch.TextChanged
         Try
-            ModGeneral.Search_Master_TextChanged(Dt_EmpGroup, dgv_Category, If(dgv_Category.CurrentCell Is Nothing, strFieldNm, dgv_Category.Columns(dgv_Category.CurrentCell.ColumnIndex).Name), txt_CategorySearch, Dt_SearchEmpgroup)
+            ModGeneral.Search_Master_TextChanged(Dt_EmpGroup, dgv_Category, strFieldNm, txt_CategorySearch, Dt_SearchEmpgroup)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

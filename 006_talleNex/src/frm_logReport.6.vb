@@ -106,7 +106,7 @@ Partial Public Class frm_logReport
                     Exit Sub
                 Else
                     ' The search filters on this grid's current column.
-                    Search_Master_TextChanged(Dt_Master_Grid, dgv_MasterLog, If(dgv_MasterLog.CurrentCell Is Nothing, strFieldNm, dgv_MasterLog.Columns(dgv_MasterLog.CurrentCell.ColumnIndex).Name), txt_SearchMasterLog, Nothing)
+                    Search_Master_TextChanged(Dt_Master_Grid, dgv_MasterLog, strFieldNm, txt_SearchMasterLog, Nothing)
                 End If
             End If
         Catch ex As Exception
@@ -148,7 +148,7 @@ Partial Public Class frm_logReport
                     Exit Sub
                 Else
                     ' The search filters on this grid's current column.
-                    Search_Master_TextChanged(Dt_Master_Grid, dgv_TransactionLog, If(dgv_TransactionLog.CurrentCell Is Nothing, strFieldNm, dgv_TransactionLog.Columns(dgv_TransactionLog.CurrentCell.ColumnIndex).Name), txt_SearchTransactionLog, Nothing)
+                    Search_Master_TextChanged(Dt_Master_Grid, dgv_TransactionLog, strFieldNm, txt_SearchTransactionLog, Nothing)
                 End If
             End If
         Catch ex As Exception
@@ -187,7 +187,7 @@ Partial Public Class frm_logReport
                     Exit Sub
                 Else
                     ' The search filters on this grid's current column.
-                    Search_Master_TextChanged(Dt_Master_Grid, dgv_UserWiseLog, If(dgv_UserWiseLog.CurrentCell Is Nothing, strFieldNm, dgv_UserWiseLog.Columns(dgv_UserWiseLog.CurrentCell.ColumnIndex).Name), txt_SearchUserWiseLog, Nothing)
+                    Search_Master_TextChanged(Dt_Master_Grid, dgv_UserWiseLog, strFieldNm, txt_SearchUserWiseLog, Nothing)
                 End If
             End If
         Catch ex As Exception
