@@ -211,8 +211,8 @@ Partial Public Class DalCommonMaster
     Public Function Validate_Deletion(ByVal Master_Id As Integer, Optional ByVal strDbType As String = "SQL", Optional ByVal strTag As String = "", Optional ByVal dateApp As Date = Nothing) As String
         Try
             Dim m_ds As New DataSet
-            If strDbType.ToUpper = "SQL" Then
-                If strMasterTag.ToUpper = "CATEGORY" Or _
+            ' The tags that SP_Validate_AllMaster checks, on SQL Server and on Oracle alike.
+            Dim blnAllMaster As Boolean = strMasterTag.ToUpper = "CATEGORY" Or _
                     strMasterTag.ToUpper = "SHIFTMASTER" Or _
                     strMasterTag.ToUpper = "SHIFTGROUP" Or _
                     strMasterTag.ToUpper = "ROSTERMASTER" Or _
@@ -253,7 +253,9 @@ Partial Public Class DalCommonMaster
                     strMasterTag.ToUpper = "SLABMST" Or _
                     strMasterTag.ToUpper = "D" Or _
                     strMasterTag.ToUpper = "E" Or _
-                    strMasterTag.ToUpper = "CALC_MONTH" Then
+                    strMasterTag.ToUpper = "CALC_MONTH"
+            If strDbType.ToUpper = "SQL" Then
+                If blnAllMaster Then
                     Me.SQL = "exec SP_Validate_AllMaster @strMasterTag,@Master_Id,@strTag"
                     Me.InitializeCommand(strDbType)
                     Me.AddParameter("@strMasterTag", SqlDbType.VarChar, 8000, strMasterTag.ToUpper)
@@ -267,48 +269,7 @@ Partial Public Class DalCommonMaster
             ElseIf strDbType.ToUpper = "ACCESS" Then
                 Return DalModuleFunction.SP_Validate_AllMaster(DalModuleFunction.strConstring, strMasterTag, Master_Id, strTag, strDbType, dateApp).Tables("Master_info").Rows(0)("Caption").ToString()
             Else
-                If strMasterTag.ToUpper = "CATEGORY" Or _
-                    strMasterTag.ToUpper = "SHIFTMASTER" Or _
-                    strMasterTag.ToUpper = "SHIFTGROUP" Or _
-                    strMasterTag.ToUpper = "ROSTERMASTER" Or _
-                    strMasterTag.ToUpper = "LEAVEGROUP" Or _
-                    strMasterTag.ToUpper = "HOLIDAYGROUP" Or _
-                    strMasterTag.ToUpper = "BRANCH" Or _
-                    strMasterTag.ToUpper = "COMPMST" Or _
-                    strMasterTag.ToUpper = "DEPARTMENT" Or _
-                    strMasterTag.ToUpper = "DESIGNATION" Or _
-                    strMasterTag.ToUpper = "GRADE" Or _
-                    strMasterTag.ToUpper = "QUALIFICATION" Or _
-                    strMasterTag.ToUpper = "LEAVETYPE" Or _
-                    strMasterTag.ToUpper = "LEAVE_APPROVAL" Or _
-                    strMasterTag.ToUpper = "HOLIDAYMST" Or _
-                    strMasterTag.ToUpper = "BLOODGROUP" Or _
-                    strMasterTag.ToUpper = "RELIGION" Or _
-                    strMasterTag.ToUpper = "NATIONALITY" Or _
-                    strMasterTag.ToUpper = "SOCIALSTATUS" Or _
-                    strMasterTag.ToUpper = "COUNTRY" Or _
-                    strMasterTag.ToUpper = "STATE" Or _
-                    strMasterTag.ToUpper = "CITY" Or _
-                    strMasterTag.ToUpper = "ROLE" Or _
-                    strMasterTag.ToUpper = "USER" Or _
-                    strMasterTag.ToUpper = "SHIFT_REMOVE_FROMGROUP" Or _
-                    strMasterTag.ToUpper = "DEVICE" Or _
-                    strMasterTag.ToUpper = "REPORTGROUPMASTER" Or _
-                    strMasterTag.ToUpper = "REPORTCONFIGTRA" Or _
-                    strMasterTag.ToUpper = "REPORTGROUPEMP" Or _
-                    strMasterTag.ToUpper = "EMPMST" Or _
-                    strMasterTag.ToUpper = "APPROVER" Or _
-                    strMasterTag.ToUpper = "BANKMST" Or _
-                    strMasterTag.ToUpper = "RELATIONSHIP" Or _
-                    strMasterTag.ToUpper = "LOANTYPE" Or _
-                    strMasterTag.ToUpper = "OTMST" Or _
-                    strMasterTag.ToUpper = "BONUS" Or _
-                    strMasterTag.ToUpper = "PAYGRPMST" Or _
-                    strMasterTag.ToUpper = "REIMBURSE" Or _
-                    strMasterTag.ToUpper = "SLABMST" Or _
-                    strMasterTag.ToUpper = "D" Or _
-                    strMasterTag.ToUpper = "E" Or _
-                    strMasterTag.ToUpper = "CALC_MONTH" Then
+                If blnAllMaster Then
                     Me.SQL = "SP_Validate_AllMaster"
                     Me.InitializeCommand(strDbType)
                     Me.AddParameter(":strMasterTag", OracleDbType.Varchar2, 8000, strMasterTag, ParameterDirection.Input)
