@@ -349,7 +349,7 @@ Public Class frm_LoanAdvancePayment
             drNew = objDataSet.Tables("Master_info").NewRow
             ' The new tran_id comes from the current maximum. It stays in intAdvanceId for the
             ' schedule that follows.
-            intAdvanceId = obalMst.GetMaxMasterID(strDatabaseType)
+            intAdvanceId = LoadMaxAdvanceID()
             drNew("sno") = intsnoId
             drNew("tran_id") = intAdvanceId
             drNew("emp_id") = intEmpID
@@ -571,15 +571,14 @@ Public Class frm_LoanAdvancePayment
 
 #Region "Load Max Payment ID()"
    ''' <summary>
-   ''' If the lookup throws, the message is shown and the function returns 0, the default for
-   ''' Integer.
+   ''' A failed lookup throws to the save, which then stops.
    ''' </summary>
    Function LoadMaxAdvanceID() As Integer
       Using oMasMst As New BCLCommonMaster(G_ConString, strTagType, strDatabaseType, 1)
          Try
             Return oMasMst.GetMaxMasterID(strDatabaseType)
          Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            Throw
          End Try
       End Using
    End Function

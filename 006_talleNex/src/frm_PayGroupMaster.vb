@@ -314,9 +314,7 @@ Public Class frm_PayGroupMaster
     Function AddPayGroupMaster() As Boolean
         Try
             If blnNew Then
-                Using bm As New BCLCommonMaster(G_ConString, "PAYGRPMST", strDatabaseType, 1)
-                    intPayGroupId = bm.GetMaxMasterID(strDatabaseType)
-                End Using
+                intPayGroupId = LoadMaxPayGroupID()
                 int_cuser = intGlobalUserID
                 int_muser = 0
 
@@ -603,7 +601,7 @@ Public Class frm_PayGroupMaster
     End Sub
 
     ''' <summary>
-    ''' Returns 0 after showing the message when the lookup fails.
+    ''' A failed lookup throws to the save, which then stops.
     ''' </summary>
     Function LoadMaxPayGroupID() As Integer
         Using bm As New BCLCommonMaster(G_ConString, "PAYGRPMST", strDatabaseType, 1)
@@ -612,7 +610,7 @@ Public Class frm_PayGroupMaster
                 Return bm.GetMaxMasterID(strDatabaseType)
 
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                Throw
             End Try
         End Using
     End Function
