@@ -190,8 +190,8 @@ Partial Public Class frm_SalaryIncrement
                     Dt_AlwHead = m_cmmCommon.GetMaster(0, strDbType).Tables("Master_info")
                 End Using
                 ' This adds the column where the increment for each head is entered. Because it is
-                ' typed Integer, only whole numbers can be stored, including percentages.
-                Dt_AlwHead.Columns.Add("Value", GetType(Integer))
+                ' typed Decimal, fractional percentages and amounts can be stored.
+                Dt_AlwHead.Columns.Add("Value", GetType(Decimal))
                 dgv_Alw_Ded_Heads.DataSource = Dt_AlwHead
                 dgv_Alw_Ded_Heads.CreateTextBox("name", "Name", 50, True, True)
                 dgv_Alw_Ded_Heads.CreateTextBox("id", "id", 0, True, False)
@@ -310,10 +310,14 @@ Partial Public Class frm_SalaryIncrement
                     ' Any other selection in ddl_IncrementType falls through both branches, and no
                     ' Incr_Amount is changed.
                     If ddl_IncrementType.SelectedValue = "Percentage Base" Then
-                        ' This is only a warning. It has an OK button only, so nothing can be
-                        ' cancelled, and the loop goes on to apply the percentage above 100.
+                        ' This asks for confirmation. Answering No clears this head's value, so its
+                        ' percentage above 100 is neither shown nor saved, and Process must run again.
                         If block_value > 100 Then
-                            MessageBox.Show("Do you really want to make the percentage of " & dgv_Alw_Ded_Heads.Item("name", intRowCnt).Value & " greater than 100", "Warining", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            If MessageBox.Show("Do you really want to make the percentage of " & dgv_Alw_Ded_Heads.Item("name", intRowCnt).Value & " greater than 100", "Warining", MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> DialogResult.Yes Then
+                                dgv_Alw_Ded_Heads.Item("Value", intRowCnt).Value = DBNull.Value
+                                btn_Process.Enabled = True
+                                Continue For
+                            End If
                         End If
                         For Each dr As DataRow In Dt_Alw_Detail_Emp.Rows
                             ' Heads are matched to detail rows by alw_id, so the order or sorting
