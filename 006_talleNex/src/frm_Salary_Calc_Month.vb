@@ -82,7 +82,7 @@ Public Class frm_Salary_Calc_Month
                 btn_Save.Enabled = False
 
                 dtpAttMonth.Value = CDate(Dt_Selected.Rows(0).Item("att_month").ToString)
-                chk_Calc_Month.Checked = IIf(CBool(Dt_Selected.Rows(0).Item("IsCalcMonth").ToString), True, False)
+                chk_Calc_Month.Checked = IIf(IsDBNull(Dt_Selected.Rows(0).Item("IsCalcMonth")), False, Dt_Selected.Rows(0).Item("IsCalcMonth").ToString)
                 intMaxID = Dt_Selected.Rows(0).Item("id").ToString
 
             End If
@@ -99,15 +99,12 @@ Public Class frm_Salary_Calc_Month
             If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 ' dt_Another_Lock is filled by CheckControl, so CheckControl must run first. Any
                 ' row means another month already carries the attendance flag.
+                Dim strMonthQuery As String = ""
                 If chk_Calc_Month.Checked = True And dt_Another_Lock.Rows.Count > 0 Then
                     If MessageBox.Show("Calculation month is already check...Still you Want to make this as Calculation Month", "", MessageBoxButtons.YesNo, MessageBoxIcon.Error) = Windows.Forms.DialogResult.Yes Then
                         ' Clears the attendance flag on every row except this id, so this month
                         ' holds it alone once saved. It runs before the insert or update below.
-                        Dim strquery As String = "update Calc_month set isCalcMonth= 0 where id<>" & intMaxID & ""
-                        Using objCalc = New BCLDevice(m_Variable.G_ConString, 0, strDatabaseType)
-
-                            objCalc.ExecuteProcedure(strquery, strDatabaseType)
-                        End Using
+                        strMonthQuery = "update Calc_month set isCalcMonth= 0 where id<>" & intMaxID & ""
                     Else
                         ' Answering No unchecks the box and stops here, so nothing is written. The
                         ' user must press Save again.
@@ -131,6 +128,11 @@ Public Class frm_Salary_Calc_Month
                         Exit Sub
                     End If
 
+                End If
+                If strMonthQuery <> "" Then
+                    Using objCalc = New BCLDevice(m_Variable.G_ConString, 0, strDatabaseType)
+                        objCalc.ExecuteProcedure(strMonthQuery, strDatabaseType)
+                    End Using
                 End If
                 If strCallType.ToUpper = "NEW" Then
 

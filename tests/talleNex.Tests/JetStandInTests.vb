@@ -57,6 +57,24 @@ Public Class JetStandInTests
     End Sub
 
     <Fact>
+    Public Sub CalcMonth_TakingTheMonthFlagButNotTheSalaryFlag_LeavesTheFlagsAsTheyWere()
+        Dim cs As String = NewSession()
+        AddMaster(cs, "CALC_MONTH", "id", 2, "att_month", #3/1/2024#, "iscalcMonth", 0, "IsCalcSalary", 0, "cuser", 1, "cdate", Today)
+        ' Modify March 2024, tick both flags, Save: Yes to the month's question, No to the salary's.
+        Using form As New frm_Salary_Calc_Month("MODIFY", Query(cs, "select * from Calc_Month where id=2"), "ACCESS")
+            Answering("MessageBoxForm", Sub(box) box.DialogResult = If(AnswerMessage(box).StartsWith("Calculation Salary"), Windows.Forms.DialogResult.No, Windows.Forms.DialogResult.Yes),
+                Sub()
+                    form.Show()
+                    Find(Of Windows.Forms.CheckBox)(form, "chk_Calc_Month").Checked = True
+                    Find(Of Windows.Forms.CheckBox)(form, "chk_Calc_Salary").Checked = True
+                    Find(Of Windows.Forms.Button)(form, "btn_Save").PerformClick()
+                End Sub)
+        End Using
+        ' The first start's month still holds the month flag.
+        Assert.Equal(1, CInt(Query(cs, "select id from Calc_Month where IsCalcMonth=True").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub UserMaster_ListsTheUsersWithoutAPhoto()
         Dim cs As String = NewDatabase()
         blnAccess = True
