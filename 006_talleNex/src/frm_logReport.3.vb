@@ -234,7 +234,7 @@ Partial Public Class frm_logReport
                     dgv_UserWiseLog.CreateTextBox("prev_set_value", "Previous Value", 80, True, True)
                     dgv_UserWiseLog.CreateTextBox("curr_set_value", "Current Value", 80, True, True)
                 End If
-                If strUserTransaction.ToUpper <> "LEAVE GROUP" Or strUserTransaction.ToUpper <> "EMP. GROUP" Or strUserTransaction.ToUpper <> "HOLIDAY GROUP" Or strUserTransaction.ToUpper <> "SHIFT GROUP" Then
+                If strUserTransaction.ToUpper <> "LEAVE GROUP" And strUserTransaction.ToUpper <> "EMP. GROUP" And strUserTransaction.ToUpper <> "HOLIDAY GROUP" And strUserTransaction.ToUpper <> "SHIFT GROUP" Then
                     dgv_UserWiseLog.CreateTextBox("Employee Name", "Employee Name", 150, True, False)
                 Else
                     dgv_UserWiseLog.CreateTextBox("Employee Name", "Employee Name", 150, True, True)
