@@ -16,7 +16,7 @@ Partial Public Class frm_logReport
             ElseIf TC_Filteration.SelectedTab.Name.ToUpper.Trim = "TP_USERWISELOG" Then
                 ' In VB a string compared with Nothing is also equal to an empty string. So an
                 ' empty selection falls back to "EMPLOYEE MASTER" as well.
-                If ddl_Master_UWL.SelectedValue.ToUpper = Nothing Then
+                If ddl_Master_UWL.SelectedValue Is Nothing OrElse ddl_Master_UWL.SelectedValue.ToUpper = Nothing Then
                     ddl_Master_UWL.SelectedValue = "EMPLOYEE MASTER"
                 End If
                 tableName = ddl_Master_UWL.SelectedValue.ToUpper.Trim
@@ -287,8 +287,8 @@ Partial Public Class frm_logReport
 
     ''' <summary>
     ''' Returns every user id joined by commas with no trailing comma, e.g. ids 3, 7, 9 give
-    ''' "3,7,9". An empty table, or a failure after the message box, returns "" or the ids gathered
-    ''' so far.
+    ''' "3,7,9". An empty table returns "". A failure is passed on to the caller, which shows it,
+    ''' so no partial list is returned.
     ''' </summary>
     Private Function GetUserId() As String
         Dim strIds As String = ""
@@ -306,7 +306,7 @@ Partial Public Class frm_logReport
                 End If
             Next
         Catch ex As Exception
-            MsgBox(ex.Message)
+            Throw
         End Try
         Return strIds
     End Function
