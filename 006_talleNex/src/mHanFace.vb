@@ -337,6 +337,7 @@ Module mHanFace
         strAntiPass = "NA"
         strPunchTag = "NA"
         strDevSno = "NA"
+        Dim objStrmRdr As System.IO.StreamReader = Nothing
         Try
             Application.DoEvents()
             Application.DoEvents()
@@ -353,7 +354,6 @@ Module mHanFace
                 Dim str As String
                 Dim line As String
                 Dim arryStr() As String
-                Dim objStrmRdr As System.IO.StreamReader
                 objStrmRdr = System.IO.File.OpenText(G_AplPath + "/GetAllDeviceLog.txt")
                 Dim objNewDsRow As DataRow
                 Dim objNewDtblRow As DataRow
@@ -490,6 +490,9 @@ Module mHanFace
                 Return intRecCount
             End If
         Catch ex As Exception
+            If objStrmRdr IsNot Nothing Then
+                objStrmRdr.Close()
+            End If
             ShowErrorMessage(ex)
             ' Rows added before the error stay in Ds_GridRec, and their count is returned.
             Return intRecCount
