@@ -118,7 +118,7 @@ Module mRealTime
                 Case "COMM PORT"
 
                     FP_CLOCK.CommPort = intCommPort
-                    FP_CLOCK.Baudrate = 38400
+                    FP_CLOCK.Baudrate = intbaudRate
             End Select
 
             ' The port is opened again once the transport properties are set. retVal from the
@@ -184,7 +184,7 @@ Module mRealTime
                 Res = RealTimeFPclock.AxFPCLOCK.GetDeviceTime(intDeviceCode, nYear, MH, DD, Hour, Minute, Second)
                 If Res Then
                     If Second = 0 Then Second = 7
-                    strTime = "Current Date && Time = " & DD & "/" & MH & "/" & nYear & " " & String.Format(Hour, "0#") & ":" & String.Format(Minute, "0#")
+                    strTime = "Current Date && Time = " & DD & "/" & MH & "/" & nYear & " " & Hour.ToString("00") & ":" & Minute.ToString("00")
                 Else
                     RealTimeFPclock.AxFPCLOCK.GetLastError(nErrCode)
                     strTime = ""
@@ -530,6 +530,7 @@ GoExit:
 
         Res = RealTimeFPclock.AxFPCLOCK.GetDeviceStatus(intDeviceCode, 6, RecordNo)
         If Not Res Then
+            RealTimeFPclock.AxFPCLOCK.EnableDevice(intDeviceCode, -1)
             Return 0
         End If
         Res = RealTimeFPclock.AxFPCLOCK.EmptyGeneralLogData(intDeviceCode)
@@ -560,6 +561,7 @@ GoExit:
 
         Res = RealTimeFPclock.AxFPCLOCK.GetDeviceStatus(intDeviceCode, 6, RecordNo)
         If Not Res Then
+            RealTimeFPclock.AxFPCLOCK.EnableDevice(intDeviceCode, -1)
             Return False
         End If
         Res = RealTimeFPclock.AxFPCLOCK.ClearKeeperData(intDeviceCode)
@@ -586,6 +588,7 @@ GoExit:
 
         Res = RealTimeFPclock.AxFPCLOCK.GetDeviceStatus(intDeviceCode, 6, RecordNo)
         If Not Res Then
+            RealTimeFPclock.AxFPCLOCK.EnableDevice(intDeviceCode, -1)
             Return False
         End If
         Res = RealTimeFPclock.AxFPCLOCK.EmptyEnrollData(intDeviceCode)
@@ -622,6 +625,7 @@ GoExit:
             If Not result Then Return ResString
             Dim strCompany As Object = New VariantWrapper(ResString)
             result = RealTimeFPclock.AxFPCLOCK.GetCompanyName(intDeviceCode, strCompany)
+            If result Then ResString = Convert.ToString(strCompany)
 
             RealTimeFPclock.AxFPCLOCK.EnableDevice(intDeviceCode, -1)
             Return ResString
@@ -674,11 +678,15 @@ GoExit:
         Res = RealTimeFPclock.AxFPCLOCK.EnableDevice(Dev_Id, 0)
 
         ' If not disable
-        If Not Res Then Exit Function
+        If Not Res Then
+            gch.Free()
+            Exit Function
+        End If
 
         If Not RealTimeFPclock.AxFPCLOCK.ReadAllUserID(Dev_Id) Then
             RealTimeFPclock.AxFPCLOCK.GetLastError(nErrCode)
             RealTimeFPclock.AxFPCLOCK.EnableDevice(Dev_Id, -1)
+            gch.Free()
             Exit Function
         End If
 
@@ -811,11 +819,15 @@ LOOP_END:
         Res = RealTimeFPclock.AxFPCLOCK.EnableDevice(Dev_Id, 0)
 
         ' If not disable
-        If Not Res Then Exit Function
+        If Not Res Then
+            gch.Free()
+            Exit Function
+        End If
 
         If Not RealTimeFPclock.AxFPCLOCK.ReadAllUserID(Dev_Id) Then
             RealTimeFPclock.AxFPCLOCK.GetLastError(nErrCode)
             RealTimeFPclock.AxFPCLOCK.EnableDevice(Dev_Id, -1)
+            gch.Free()
             Exit Function
         End If
 
@@ -1381,6 +1393,8 @@ ConnClose:
                 '--- If GetUserName is true then write UserName
                 If bTrue = True Then
                     UserName = tempEnrollno
+                Else
+                    UserName = ""
                 End If
 
                 drEmpRec = dsEnrollTble.Tables("Emp_Punch").NewRow
