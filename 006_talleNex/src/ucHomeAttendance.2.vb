@@ -138,8 +138,9 @@ Partial Public Class ucHomeAttendance
             If Val(lblAbsentQty.Text) > 0 Then
                 ' The status code tells the list which employees to show; each label passes a
                 ' different one.
-                Dim oEmpstatus As New frmEmpAttStatus("ABSENT", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("ABSENT", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -149,8 +150,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblPresentQty_Click(sender As Object, e As EventArgs) Handles lblPresentQty.Click
         Try
             If Val(lblPresentQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("PRESENT", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("PRESENT", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -160,8 +162,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblOdQty_Click(sender As Object, e As EventArgs) Handles lblOdQty.Click
         Try
             If Val(lblOdQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("ONDUTY", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("ONDUTY", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -171,8 +174,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblLeaveQty_Click(sender As Object, e As EventArgs) Handles lblLeaveQty.Click
         Try
             If Val(lblLeaveQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("LEAVE", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("LEAVE", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -182,8 +186,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblMissQty_Click(sender As Object, e As EventArgs) Handles lblMissQty.Click
         Try
             If Val(lblMissQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("MISPUNCH", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("MISPUNCH", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -193,8 +198,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblLateQty_Click(sender As Object, e As EventArgs) Handles lblLateQty.Click
         Try
             If Val(lblLateQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("LATEARRIVAL", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("LATEARRIVAL", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -204,8 +210,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblEarlyDepQty_Click(sender As Object, e As EventArgs) Handles lblEarlyDepQty.Click
         Try
             If Val(lblEarlyDepQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("EARLYDEP", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("EARLYDEP", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -216,8 +223,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblNewJoinQty_Click(sender As Object, e As EventArgs) Handles lblNewJoinQty.Click
         Try
             If Val(lblNewJoinQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("NEWJOIN", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("NEWJOIN", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -227,8 +235,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblLeftQty_Click(sender As Object, e As EventArgs) Handles lblLeftQty.Click
         Try
             If Val(lblLeftQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("LEFTEMP", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("LEFTEMP", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -238,8 +247,9 @@ Partial Public Class ucHomeAttendance
     Private Sub lblActivQty_Click(sender As Object, e As EventArgs) Handles lblActivQty.Click
         Try
             If Val(lblActivQty.Text) > 0 Then
-                Dim oEmpstatus As New frmEmpAttStatus("ACTIVEEMP", strDbtype)
-                oEmpstatus.ShowDialog()
+                Using oEmpstatus As New frmEmpAttStatus("ACTIVEEMP", strDbtype)
+                    oEmpstatus.ShowDialog()
+                End Using
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
