@@ -30,7 +30,7 @@ Partial Public Class ucHomePayroll
 
 
         Catch ex As Exception
-
+            ShowErrorMessage(ex)
         End Try
     End Sub
 
@@ -123,6 +123,7 @@ Partial Public Class ucHomePayroll
                 ' modal dialog.
                 Dim FRMEMPAD As New frmEmpAttStatus("ABSENT", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
 
         Catch ex As Exception
@@ -135,6 +136,7 @@ Partial Public Class ucHomePayroll
             If Val(lblPresentQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("PRESENT", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -146,6 +148,7 @@ Partial Public Class ucHomePayroll
             If Val(lblOdQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("ONDUTY", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -157,6 +160,7 @@ Partial Public Class ucHomePayroll
             If Val(lblLeaveQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("LEAVE", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -168,6 +172,7 @@ Partial Public Class ucHomePayroll
             If Val(lblMissQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("MISPUNCH", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -179,6 +184,7 @@ Partial Public Class ucHomePayroll
             If Val(lblLateQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("LATEARRIVAL", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -190,6 +196,7 @@ Partial Public Class ucHomePayroll
             If Val(lblEarlyDepQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("EARLYDEP", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -201,6 +208,7 @@ Partial Public Class ucHomePayroll
             If Val(lblNewJoinQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("NEWJOIN", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -212,6 +220,7 @@ Partial Public Class ucHomePayroll
             If Val(lblLeftQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("LEFTEMP", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -223,6 +232,7 @@ Partial Public Class ucHomePayroll
             If Val(lblActivQty.Text) > 0 Then
                 Dim FRMEMPAD As New frmEmpAttStatus("ACTIVEEMP", strDbtype)
                 FRMEMPAD.ShowDialog()
+                FRMEMPAD.Dispose()
             End If
         Catch ex As Exception
             ShowErrorMessage(ex)
