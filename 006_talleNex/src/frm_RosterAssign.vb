@@ -453,9 +453,11 @@ Public Class frm_RosterAssign
                     End If
                 End If
             Next
-            ' Keeps the IN list non-empty. With nothing ticked the list is "0," and the filter
-            ' becomes "department_id in (0) ".
-            If strFillter.Length = 0 Then strFillter.Append(0 & ",")
+            ' With nothing ticked the type filter is cleared and the full list is shown.
+            If strFillter.Length = 0 Then
+                dt_Employees.DefaultView.RowFilter = String.Empty
+                Exit Sub
+            End If
             Dim strFillterDT As String = String.Empty
             Select Case ddl_FillterBy.SelectedValue.ToUpper
                 Case "DEPARTMENT"
@@ -599,6 +601,8 @@ Public Class frm_RosterAssign
                     Try
                         dtCheck = objBCLAlw.CheckRosterAssignment(iShiftID, strXMLTableString, strDatabaseType)
                     Catch ex As Exception
+                        MsgBox(ex.Message)
+                        Return
                     End Try
                     ' Any returned row refuses the whole save. None of the selected employees are
                     ' assigned, not even those without a clash.
@@ -632,10 +636,12 @@ Public Class frm_RosterAssign
         Call Fill_Grid()
     End Sub
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
-        If dt_Employees.Rows.Count = 0 Then Exit Sub
+        If ddl_Shift.SelectedItem Is Nothing OrElse dt_Employees.Rows.Count = 0 Then Exit Sub
         ' Moving the current cell off the tick column ends any pending edit, so the last tick
         ' reaches the table before it is read.
-        Me.dgv_EmployeeDetails.CurrentCell = Me.dgv_EmployeeDetails.Item(2, 0)
+        If Me.dgv_EmployeeDetails.RowCount > 0 Then
+            Me.dgv_EmployeeDetails.CurrentCell = Me.dgv_EmployeeDetails.Item(2, 0)
+        End If
         Me.dgv_EmployeeDetails.Focus()
         Dim Answer As MsgBoxResult
         Answer = MessageBox.Show("Do you want to delete?", "Please Confirm...", MessageBoxButtons.YesNo, MessageBoxIcon.Question)

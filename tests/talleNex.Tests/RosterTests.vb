@@ -26,6 +26,33 @@ Public Class RosterTests
         End Using
     End Sub
 
+    ' Roster Assignment: with the company unticked in New and then Cancel, a search that leaves no
+    ' row, cleared, brings the roster's employees back (it filtered "comp_id in (0)"), and Delete
+    ' with no row shown asks, not crashes.
+    <Fact>
+    Public Sub RosterAssignment_ClearedSearchShowsAllAndDeleteWithNoRowAsks()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into roster_master (id,name,category_id,shift_grp_id,pattern_type,start_date,end_date,first_weekly_off,second_weekly_off) values (1,'Dec Roster',1,25,'DAILY',#2024-01-01#,#2099-12-31#,'Sunday','None')",
+                "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (1,'E1','Asha',1,1,1,2,3,1,'101',1,25,#2024-01-01#,#1900-01-01#)",
+                "insert into emp_shift_schedule (month_date,employee_id,roster_id,shift_id,curr_shift_id,pre_shift_id) values (#2024-03-04#,1,1,1,1,1)")
+        Using form As New frm_RosterAssign("ACCESS")
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_EmployeeDetails")
+            Dim search As TextBox = Find(Of TextBox)(form, "txtSearch")
+            Find(Of Button)(form, "btnNew").PerformClick()
+            Find(Of DataGridView)(form, "dgv_Type").Item("chk", 0).Value = 0
+            Find(Of Button)(form, "btnCancel").PerformClick()
+            grid.CurrentCell = grid.Item(2, 0)
+            search.Text = "zzz"
+            Assert.Equal(0, grid.RowCount)
+            search.Text = ""
+            Assert.Equal(1, grid.RowCount)
+            search.Text = "zzz"
+            Answering("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.No, AddressOf Find(Of Button)(form, "btnDelete").PerformClick)
+            form.Close()
+        End Using
+    End Sub
+
     ' A Thursday weekly off: Shift Roster takes the employee group's, and Shift Reschedule gives
     ' Thursdays the weekly off (1001). Both forms listed the day as Thrusday.
     <Fact>
