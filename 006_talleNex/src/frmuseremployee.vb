@@ -166,7 +166,8 @@ Public Class frmuseremployee
                 DgvMain.Focus()
 
             Catch ex As Exception
-
+                blnFillGrid = False
+                ModGeneral.ShowErrorMessage(ex)
             End Try
         End Using
     End Sub
@@ -191,12 +192,12 @@ Public Class frmuseremployee
             If intMaster_Filter1_Id = 0 Then
                 strfil1 = ""
             Else
-                strfil1 = " and branch='" & ddl_Master_1.Text.Trim & "'"
+                strfil1 = " and branch='" & ddl_Master_1.Text.Trim.Replace("'", "''") & "'"
             End If
             If intMaster_Filter2_Id = 0 Then
                 strfil2 = ""
             Else
-                strfil2 = " and department='" & ddl_Master_2.Text.Trim & "'"
+                strfil2 = " and department='" & ddl_Master_2.Text.Trim.Replace("'", "''") & "'"
             End If
             If intEmp_category_Id = 0 Then
                 stremg = ""
@@ -221,7 +222,7 @@ Public Class frmuseremployee
     Private Sub Get_Master_Id()
         Try
             Dim row() As DataRow
-            If ddl_Master_2.Text.Length > 0 Then
+            If ddl_Master_1.Text.Length > 0 Then
                 row = Dt_Master_1.Select("name='" & ddl_Master_1.Text.Trim.Replace("'", "''") & "'")
                 If row.Length > 0 Then
                     intMaster_Filter1_Id = row(0)("id")
