@@ -96,7 +96,7 @@ Partial Public Class frm_SalaryIncrement
 #Region "Form Events"
 
     Public Sub New(ByVal strTag As String, ByVal strDatabaseType As String)
-        strFrmTag = strDatabaseType
+        strFrmTag = strTag
         strDbType = strDatabaseType
         InitializeComponent()
     End Sub
