@@ -53,7 +53,7 @@ Partial Public Class frm_ArrearCalculation
 #Region " Constructor "
 
     Public Sub New(ByVal strTag As String, ByVal strDatabaseType As String)
-        strFrmTag = strDatabaseType
+        strFrmTag = strTag
         strDbType = strDatabaseType
         InitializeComponent()
     End Sub

@@ -171,7 +171,7 @@ Partial Public Class frm_GratuityCalculation
     Dim Dt_TemplateData As New DataTable '// Datatable for binding the data from template exported
     Dim Dt_SearchCompany, Dt_EmpGrp, Dt_SearchEmpGrp, Dt_SearchShiftGroup, Dt_SearchDepartment, Dt_SearchDesignation, Dt_SearchShiftMst, Dt_PayGrp, Dt_SearchGrade, Dt_SearchPayGrp, Dt_SearchEmpList, Dt_SearchBranch, Dt_SearchPayAlwHead As New DataTable
     Public Sub New(ByVal strTag As String, ByVal strDatabaseType As String)
-        strFrmTag = strDatabaseType '// tag is database type
+        strFrmTag = strTag
         strDbType = strDatabaseType
         ' This is set before InitializeComponent, so handlers wired with Handles that fire during
         ' control creation exit early.
