@@ -111,9 +111,12 @@ Partial Public Class Frm_ApplyRateToAlw
                 dt = dt_Alw_Ded.DefaultView.ToTable
                 If dt.Rows(0).Item("calculation_style") = "Percent" Then
                     ' Val reads only the leading number: "150*2" gives 150 and "(150)" gives 0.
-                    ' The message has only an OK button, so it warns but never blocks the value.
+                    ' Answering No clears the formula, so the percentage above 100 is not kept.
                     If Val(txt_Formula.Text) > 100 Then
-                        MessageBox.Show("Do you really want to make the percentage of " & dt.Rows(0).Item("name").ToString & " greater than 100", "Warning", MessageBoxButtons.OK)
+                        If MessageBox.Show("Do you really want to make the percentage of " & dt.Rows(0).Item("name").ToString & " greater than 100", "Warning", MessageBoxButtons.YesNo) <> DialogResult.Yes Then
+                            txt_Formula.Text = ""
+                            Exit Sub
+                        End If
                     End If
                 End If
             End If
