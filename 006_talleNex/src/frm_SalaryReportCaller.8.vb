@@ -320,7 +320,7 @@ Partial Public Class frm_SalaryReportCaller
             ' Only checked when the grid has rows. With a current cell that has no column (-1),
             ' there is nothing to search by, so the search is skipped.
             If dgv_EmpList.RowCount > 0 Then
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim Dt_Search As DataTable
             ' The search source is rebuilt from Filter_forSearch each time. It is passed as both
