@@ -19,15 +19,15 @@ Partial Module ModGeneral
             Dim dt_tempdate As New DataTable
 
             If dgv_GridName.RowCount > 0 Then
-                ' With rows present but no current column selected, the search is skipped
+                ' With rows present and a current cell of no column (-1), the search is skipped
                 ' completely.
-                If dgv_GridName.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_GridName.CurrentCell IsNot Nothing AndAlso dgv_GridName.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
 
             Dim iCurrentCellIndex As Integer
             iCurrentCellIndex = 1
-            ' An empty grid has no current cell to read, so column 1 is used.
-            If dgv_GridName.RowCount - 1 < 0 Then
+            ' An empty grid, or one with no current cell, has none to read, so column 1 is used.
+            If dgv_GridName.RowCount - 1 < 0 OrElse dgv_GridName.CurrentCell Is Nothing Then
                 iCurrentCellIndex = 1
             ElseIf dgv_GridName.RowCount - 1 = 0 Then
                 iCurrentCellIndex = dgv_GridName.CurrentCell.ColumnIndex

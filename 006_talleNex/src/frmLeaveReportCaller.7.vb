@@ -143,7 +143,7 @@ Partial Public Class frmLeaveReportCaller
         Try
             ' A column index of -1 means no data column is current, so there is no column to
             ' search on.
-            If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
+            If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
                 Exit Sub
             End If
 

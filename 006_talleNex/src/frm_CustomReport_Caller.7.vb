@@ -384,7 +384,7 @@ Partial Public Class frm_CustomReport_Caller
         Try
             ' The column check runs only when the list has rows. With rows present, an index of -1
             ' means no data column is current, so no search is made.
-            If dgv_EmpList.RowCount > 0 Then If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+            If dgv_EmpList.RowCount > 0 Then If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             Dim datSearch As DataTable = Filter_forSearch()
             ' The freshly filtered table is passed both as the source and as the search table.
             ModGeneral.Search_Master_TextChanged(datSearch, dgv_EmpList, strFieldNm, txt_Search, datSearch)

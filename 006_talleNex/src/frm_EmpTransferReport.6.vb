@@ -63,7 +63,7 @@ Partial Public Class frm_EmpTransferReport
 
             ' A current-cell column index of -1 means the row header is selected, so there is no
             ' column to search on and the text is ignored.
-            If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+            If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             ' The employee search runs over the list as already filtered by the selections, so
             ' each keystroke rebuilds it and uses it as both source and result table.
             Dim dtSource As DataTable = Filter_forSearch()

@@ -291,7 +291,7 @@ Partial Public Class frm_EsicReportCaller
             ' With rows present, a current cell in column -1 stops the search. With no rows, the
             ' search runs on an empty grid.
             If dgv_EmpList.RowCount > 0 Then
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim dtList As DataTable
             ' The search runs over the table from Filter_forSearch, passed as both source and

@@ -102,7 +102,7 @@ Partial Public Class frm_GratuityCalculation
         Try
             ' The column is read before the list is rebuilt, because the rebuild replaces the
             ' current cell.
-            If dgv_EmpList.RowCount > 0 Then
+            If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell IsNot Nothing Then
                 If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
                 intColindex = dgv_EmpList.CurrentCell.ColumnIndex
             End If

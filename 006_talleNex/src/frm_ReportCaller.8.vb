@@ -133,7 +133,7 @@ Partial Public Class frm_ReportCaller
     Private Sub txt_Search_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Search.TextChanged
         Try
             ' Search is skipped while the current cell of a non-empty employee list has no column.
-            If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+            If dgv_EmpList.RowCount > 0 AndAlso dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
 
             Dim DT As DataTable
             DT = Filter_forSearch()

@@ -158,7 +158,7 @@ Partial Public Class frm_ReportCallerGraph
     Private Sub txt_Search_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt_Search.TextChanged
         Try
             If dgv_EmpList.RowCount > 0 Then
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
                     Exit Sub
                 End If
             End If

@@ -260,7 +260,7 @@ Partial Public Class frm_ReportCallerLoanAdvance
             ' CurrentCell is read only when rows exist. On an empty list the search goes ahead
             ' without this check.
             If dgv_EmpList.RowCount > 0 Then
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim dtSearchData As DataTable
             ' The source is rebuilt on every keystroke from the current filter state. The same

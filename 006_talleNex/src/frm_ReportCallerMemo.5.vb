@@ -5,7 +5,7 @@ Partial Public Class frm_ReportCallerMemo
         Try
             If dgv_EmpList.RowCount > 0 Then
                 ' Does not search while the grid's current cell has no column.
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim dt As DataTable = Filter_forSearch()
             Search_Master_TextChanged(dt, dgv_EmpList, strFieldNm, txt_Search, dt)

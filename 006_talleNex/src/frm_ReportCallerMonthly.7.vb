@@ -137,7 +137,7 @@ Partial Public Class frm_ReportCallerMonthly
             Dim dtEmpCode As DataTable
             ' If the grid has rows but no column is current (index -1), no search is run.
             If dgv_EmpList.RowCount > 0 Then
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
                     Exit Sub
                 End If
             End If

@@ -355,7 +355,7 @@ Partial Public Class frm_ReportCallerPT
             If dgv_EmpList.RowCount > 0 Then
                 ' CurrentCell is only read when the grid has rows. A search without a column
                 ' selected is ignored.
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim dtSearch As DataTable
             ' The employee search works on a freshly filtered table, which is passed as both the

@@ -27,7 +27,7 @@ Partial Public Class frm_ReportCallerPf
         Try
             If dgv_EmpList.RowCount > 0 Then
                 ' When rows exist but no column is current (index -1), no search is run.
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim Blank_Table As DataTable = Filter_forSearch()
             Search_Master_TextChanged(Blank_Table, dgv_EmpList, strFieldNm, txt_Search, Blank_Table)

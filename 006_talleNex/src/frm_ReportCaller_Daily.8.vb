@@ -227,7 +227,7 @@ Partial Public Class frm_ReportCaller_Daily
             ' CurrentCell is read only when the grid has rows. The search does nothing while the
             ' current cell has column index -1.
             If dgv_EmpList.RowCount > 0 Then
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then Exit Sub
             End If
             Dim dt_filter As DataTable = Filter_forSearch()
             ' The filtered table is passed as both source and second table. The employee list is

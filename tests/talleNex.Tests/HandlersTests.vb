@@ -181,6 +181,27 @@ Public Class HandlersTests
         End Using
     End Sub
 
+    ' Monthly Salary Report's employee search on a list with rows and no current cell searches the
+    ' column entered last (it stopped on a null reference).
+    <Fact>
+    Public Sub SalaryReportSearchesAListWithNoCurrentCell()
+        NewDatabase()
+        Execute("update employees set grade_id=3,shift_groupid=25")
+        strProdSerial = "Trial"
+        Using form As New frm_SalaryReportCaller("SALARY", "Monthly Salary Report", 0, "ACCESS")
+            Dim seen As Dialogs = Answering(
+                Sub()
+                    form.Show()
+                    Dim employees As DataGridView = Find(Of DataGridView)(form, "dgv_EmpList")
+                    employees.CurrentCell = employees.Rows(0).Cells("Employee Code")
+                    employees.CurrentCell = Nothing
+                    Find(Of TextBox)(form, "txt_Search").Text = "E2"
+                    Assert.Equal({"E2"}, employees.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Employee Code").Value)).ToArray())
+                End Sub)
+            Assert.True(seen.Messages.Count = 0, String.Join(vbLf, seen.Messages))
+        End Using
+    End Sub
+
     ' frm_EmpTransferReport's master lists: typing in the department search box searches the column
     ' of the department grid's current cell, though a cell of another list was entered last.
     <Fact>
