@@ -331,7 +331,7 @@ Public Class frm_ShiftReschedule
             Dt_Weekly_Off.AcceptChanges()
             dgv_WeeklyII_Status.Refresh()
             dgv_WeeklyII_Status.Columns("Day_status").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
-            For Each column As DataGridViewColumn In dgv_EmpList.Columns
+            For Each column As DataGridViewColumn In dgv_WeeklyII_Status.Columns
                 column.SortMode = DataGridViewColumnSortMode.NotSortable
             Next
 
@@ -654,9 +654,7 @@ Public Class frm_ShiftReschedule
                         'Changes For WeeklyOff
                         effective_date = dt_table.Rows(j)("month_date")
                         ' DT_SecondWeekly is filled only when at least one week row is checked.
-                        ' CheckControl requires a checked row whenever the second weekly off is
-                        ' not None.
-                        If ddl_II_Weekly.Text <> "None" Then
+                        If strOnDays.Length > 0 Then
                             For int_check = 0 To DT_SecondWeekly.Rows.Count - 1
                                 ' A day matching the second weekly off replaces the shift set
                                 ' above with changed_ShiftId. CheckControl rejects both weekly
@@ -703,6 +701,7 @@ Public Class frm_ShiftReschedule
 
             End Using
         Catch ex As Exception
+            AddShiftReschedule = False
             ModGeneral.ShowErrorMessage(ex)
         End Try
     End Function
