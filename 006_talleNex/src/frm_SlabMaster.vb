@@ -338,10 +338,10 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
 
             If blnNew Then
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    ' And (not AndAlso) runs all three saves even when an earlier one returns
-                    ' False, and the result is False if any fails. AddSlabMaster must stay first
+                    ' AndAlso stops at the first save that returns False, so later saves do not
+                    ' run, and the result is False if any fails. AddSlabMaster must stay first
                     ' because it sets intSlabId, which the formula and range saves use.
-                    If AddSlabMaster() = True And AddFormulaMaster() = True And AddSlabMaster_tra() = True Then
+                    If AddSlabMaster() = True AndAlso AddFormulaMaster() = True AndAlso AddSlabMaster_tra() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Me.Close()
                     Else
@@ -354,7 +354,7 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
                 ElseIf MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then
                     Exit Sub
                 End If
-                If UpdateSlabMaster() = True And AddFormulaMaster() = True And AddSlabMaster_tra() = True Then
+                If UpdateSlabMaster() = True AndAlso AddFormulaMaster() = True AndAlso AddSlabMaster_tra() = True Then
                     If Not m_Variable.blnWizardOn Then MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Me.Close()
                 Else
@@ -668,11 +668,12 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
             dtt = Dt_SalRange.Copy
             Dim strDelSlab_tra As String = "Delete from slab_master_tra where master_id=" & intSlabId & " and master_tag='SLAB'  "
 
+            Dim dr_Max_Sno As Long = 0
+            If strDatabaseType.ToUpper = "ORACLE" Then dr_Max_Sno = LoadMaxSlabMasterTra_Sno() - 1
             For intRow = 0 To dtt.Rows.Count - 1
                 If strDatabaseType.ToUpper = "ORACLE" Then
-                    ' For Oracle the sno is fetched for every row, minus one then plus one, so
-                    ' each row gets the returned value unchanged.
-                    Dim dr_Max_Sno As Long = LoadMaxSlabMasterTra_Sno() - 1
+                    ' For Oracle the sno is fetched once, so the first row gets the returned
+                    ' value and each later row adds one.
                     dr_Max_Sno = dr_Max_Sno + 1
                     dtt.Rows(intRow)("sno") = dr_Max_Sno
                 End If
@@ -700,14 +701,14 @@ ByVal wParam As Int32, ByVal lParam As Int32) As Int32
     End Function
 
     ''' <summary>
-    ''' On failure the message is shown and the function returns 0, the default Integer.
+    ''' A failed lookup throws to the caller, so a save stops.
     ''' </summary>
     Public Function LoadMaxSlabID() As Integer
         Using oCommonMaster As New BCLWorkforce.BCLCommonMaster(G_ConString, "SLABMST", strDatabaseType, 1)
             Try
                 Return oCommonMaster.GetMaxMasterID(strDatabaseType)
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                Throw
             End Try
         End Using
     End Function
