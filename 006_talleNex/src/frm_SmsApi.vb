@@ -338,8 +338,9 @@ Public Class frm_SmsApi
 
             ' The sno column is added to the shared grid table and moved to the first position, so
             ' it leads the column order handed to the bulk insert.
-            Dt_GridData.Columns.Add("sno")
+            If Not Dt_GridData.Columns.Contains("sno") Then Dt_GridData.Columns.Add("sno")
             Dt_GridData.Columns("sno").SetOrdinal(0)
+            If dgvFields.Columns.Contains("sno") Then dgvFields.Columns("sno").Visible = False
 
             If strDatabaseType = "ORACLE" Then
                 Using objSno = New BCLCommonMaster(m_Variable.G_ConString, "SMSAPI_SNO", strDatabaseType, 1)
