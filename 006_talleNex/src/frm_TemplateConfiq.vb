@@ -161,7 +161,7 @@ Public Class frm_TemplateConfiq
 
     ''' <summary>
     ''' For NEW, the id is fetched before validation so the duplicate checks receive the id that
-    ''' will be saved. LoadMaxTemplateID returns 0 if its call fails.
+    ''' will be saved. If LoadMaxTemplateID fails, the save stops.
     ''' </summary>
     Private Sub btn_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Save.Click
         Try
@@ -316,7 +316,7 @@ Public Class frm_TemplateConfiq
                 ObjRow("remarks") = txt_remark.Text.Trim
 
                 objDataSet.Tables("Master_info").Rows.Add(ObjRow)
-                If ObjMaster.AddMaster(objDataSet) = True Then
+                If ObjMaster.AddMaster(objDataSet, strDatabaseType) = True Then
                     Return True
                 Else
                     Throw New Exception("Insert Template Master Failed")
@@ -364,17 +364,13 @@ Public Class frm_TemplateConfiq
     End Function
 
     Public Function LoadMaxTemplateID() As Integer
-        Try
-            Using ObjMaster As New BCLWorkforce.BCLCommonMaster(m_Variable.G_ConString, "TEMPLATE", "SQL")
-                Try
-                    Return ObjMaster.GetMaxMasterID
-                Catch ex As Exception
-                    MessageBox.Show(ex.Message.ToString)
-                End Try
-            End Using
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        Using ObjMaster As New BCLWorkforce.BCLCommonMaster(m_Variable.G_ConString, "TEMPLATE", strDatabaseType)
+            Try
+                Return ObjMaster.GetMaxMasterID(strDatabaseType)
+            Catch ex As Exception
+                Throw
+            End Try
+        End Using
     End Function
     ''' <summary>
     ''' Entering a drag unlocks the template box even when the process made it read-only. Only
