@@ -210,7 +210,7 @@ Public Class frm_TemplateMaster
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            Transaction_log(intTemplateID, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), Nothing, Nothing, strDatabaseType)
+            Transaction_log(intTemplateID, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Nothing, Nothing, strDatabaseType)
 
         End Try
     End Function
@@ -236,7 +236,7 @@ Public Class frm_TemplateMaster
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            Transaction_log(intTemplateID, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), DtSelectedRecord, Nothing, strDatabaseType)
+            Transaction_log(intTemplateID, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), DtSelectedRecord, Nothing, strDatabaseType)
 
         End Try
     End Function
@@ -246,7 +246,7 @@ Public Class frm_TemplateMaster
                 LoadMaxemplateID = objMst.GetMaxMasterID(strDatabaseType)
 
             Catch ex As Exception
-                MessageBox.Show(ex.Message.ToString)
+                Throw
 
 
             End Try
@@ -290,7 +290,7 @@ Public Class frm_TemplateMaster
 
         Catch ex As Exception
             MsgBox(ex.Message)
-
+            Return False
         End Try
 
         Return True
