@@ -256,7 +256,7 @@ Public Class frmDevice
             ShowErrorMessage(ex)
             ' This runs in the Catch, after ShowErrorMessage, so the failure is logged together
             ' with the row that was being inserted.
-            Transaction_log(intMaxDevId, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Device"), Nothing, Nothing, strDatabaseType)
+            Transaction_log(intMaxDevId, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Device")), Nothing, Nothing, strDatabaseType)
 
         End Try
     End Function
@@ -358,7 +358,7 @@ Public Class frmDevice
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Transaction_log(intMaxDevId, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Device"), Dt_Selected_Record, Nothing, strDatabaseType)
+            Transaction_log(intMaxDevId, strMode, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Device")), Dt_Selected_Record, Nothing, strDatabaseType)
 
         End Try
     End Function

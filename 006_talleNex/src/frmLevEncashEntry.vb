@@ -561,7 +561,7 @@ Public Class frmLevEncashEntry
 
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Call Transaction_log(intEmpID, strCallType, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), Nothing, Nothing, _strDbType)
+            Call Transaction_log(intEmpID, strCallType, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Nothing, Nothing, _strDbType)
         End Try
     End Function
     'Function for MODIFY Leave Entry
@@ -614,7 +614,7 @@ Public Class frmLevEncashEntry
 
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Call Transaction_log(intEmpID, strCallType, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), Dt_PrvLeavetaken, Nothing, _strDbType)
+            Call Transaction_log(intEmpID, strCallType, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Dt_PrvLeavetaken, Nothing, _strDbType)
         End Try
 
     End Function

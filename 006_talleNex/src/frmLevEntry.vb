@@ -551,7 +551,7 @@ Public Class frmLevEntry
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Transaction_log(intEmpID, strCallType, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), Nothing, Nothing, _strDbType)
+            Transaction_log(intEmpID, strCallType, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Nothing, Nothing, _strDbType)
         End Try
     End Function
     Public Function UpdateLeaveEntry() As Boolean
@@ -616,7 +616,7 @@ Public Class frmLevEntry
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Transaction_log(intEmpID, strCallType, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), Dt_PrvLeavetaken, Nothing, _strDbType)
+            Transaction_log(intEmpID, strCallType, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Dt_PrvLeavetaken, Nothing, _strDbType)
         End Try
     End Function
     Private Function validate_totalLeave() As Boolean

@@ -317,7 +317,7 @@ Public Class frmUserMst
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Call Transaction_log(intMaxMstId, strCallType, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), objDataSet.Tables("User"), Nothing, Nothing, strDatabaseType)
+            Call Transaction_log(intMaxMstId, strCallType, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), If(objDataSet Is Nothing, Nothing, objDataSet.Tables("User")), Nothing, Nothing, strDatabaseType)
         End Try
     End Function
 
@@ -366,7 +366,7 @@ Public Class frmUserMst
             End Using
         Catch ex As Exception
             ShowErrorMessage(ex)
-            Call Transaction_log(intMaxMstId, strCallType, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), objDataSet.Tables("User"), Dt_User, Nothing, strDatabaseType)
+            Call Transaction_log(intMaxMstId, strCallType, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), If(objDataSet Is Nothing, Nothing, objDataSet.Tables("User")), Dt_User, Nothing, strDatabaseType)
         End Try
     End Function
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click

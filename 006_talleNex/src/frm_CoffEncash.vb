@@ -534,7 +534,7 @@ Public Class frm_CoffEncash
 
         Catch ex As Exception
             Call ShowErrorMessage(ex)
-            Call Transaction_log(intEmpID, strCallType, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), Nothing, Nothing, strDatabaseType)
+            Call Transaction_log(intEmpID, strCallType, strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Nothing, Nothing, strDatabaseType)
         End Try
     End Function
     ''' <summary>

@@ -320,7 +320,7 @@ Public Class frm_SmsApi
 
         Catch ex As Exception
             MsgBox(ex.Message)
-            Transaction_log(int_Masterid, strMode, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), objDataSet.Tables("Master_info"), Nothing, Nothing, strDatabaseType)
+            Transaction_log(int_Masterid, strMode, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Nothing, Nothing, strDatabaseType)
         End Try
 
     End Function
@@ -406,7 +406,7 @@ Public Class frm_SmsApi
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
-            Transaction_log(int_Masterid, strMode, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), objDataSet.Tables("Master_info"), DtSelectedRecord, Nothing, strDatabaseType)
+            Transaction_log(int_Masterid, strMode, strBtnName, Me.Name.ToString(), "Failed", ex.Message.ToString(), If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), DtSelectedRecord, Nothing, strDatabaseType)
         End Try
     End Function
 #End Region

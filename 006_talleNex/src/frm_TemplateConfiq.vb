@@ -324,7 +324,7 @@ Public Class frm_TemplateConfiq
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
-            Transaction_log(intTemplateID, strMode, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"))
+            Transaction_log(intTemplateID, strMode, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")))
         End Try
     End Function
     ''' <summary>
@@ -359,7 +359,7 @@ Public Class frm_TemplateConfiq
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
-            Transaction_log(intTemplateID, strMode, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, objDataSet.Tables("Master_info"), DtSelectedRecord, Nothing, strDatabaseType)
+            Transaction_log(intTemplateID, strMode, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), DtSelectedRecord, Nothing, strDatabaseType)
         End Try
     End Function
 
