@@ -135,10 +135,10 @@ Public Class frm_EmailSetup
         Return True
     End Function
     Function LoadMaxEmailConfiqID() As Integer
-        Using objEmailConfiq As New BCLWorkforce.BCLCommonMaster(G_ConString, "EMAILCONFIQ", "SQL", 1)
+        Using objEmailConfiq As New BCLWorkforce.BCLCommonMaster(G_ConString, "EMAILCONFIQ", strDatabaseType, 1)
             Try
 
-                Return objEmailConfiq.GetMaxMasterID("SQL")
+                Return objEmailConfiq.GetMaxMasterID(strDatabaseType)
             Catch ex As Exception
                 Throw
             End Try
@@ -162,7 +162,7 @@ Public Class frm_EmailSetup
     Function AddEmail() As Boolean
         Try
 
-            Using objEmailConfiq As New BCLWorkforce.BCLCommonMaster(G_ConString, "EMAILCONFIQ", "SQL", 1)
+            Using objEmailConfiq As New BCLWorkforce.BCLCommonMaster(G_ConString, "EMAILCONFIQ", strDatabaseType, 1)
                 objDataSet = objEmailConfiq.GetNewMasterDS
                 Dim dr As DataRow
                 dr = objDataSet.Tables("Master_info").NewRow
@@ -187,7 +187,7 @@ Public Class frm_EmailSetup
 
                 End If
                 objDataSet.Tables("Master_info").Rows.Add(dr)
-                If objEmailConfiq.AddMaster(objDataSet, "SQL") = False Then
+                If objEmailConfiq.AddMaster(objDataSet, strDatabaseType) = False Then
                     Throw New Exception("Insert Email Setup Failed")
                 End If
                 Return True

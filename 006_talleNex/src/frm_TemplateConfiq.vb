@@ -324,7 +324,7 @@ Public Class frm_TemplateConfiq
             End Using
         Catch ex As Exception
             MsgBox(ex.Message)
-            Transaction_log(intTemplateID, strMode, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")))
+            Transaction_log(intTemplateID, strMode, m_Variable.strBtnName, Me.Name.ToString, "Failed", ex.Message.ToString, If(objDataSet Is Nothing, Nothing, objDataSet.Tables("Master_info")), Nothing, Nothing, strDatabaseType)
         End Try
     End Function
     ''' <summary>
