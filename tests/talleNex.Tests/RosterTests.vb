@@ -93,4 +93,21 @@ Public Class RosterTests
             form.Close()
         End Using
     End Sub
+
+    ' Shift Reschedule with the second weekly off typed in as "none": the week is saved as with
+    ' None. The save read the second weekly table, unfilled, and failed.
+    <Fact>
+    Public Sub ShiftReschedule_SecondWeeklyOffTypedNone_Saves()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,join_date,left_date) values (1,'E1','Asha',1,1,1,2,3,1,'101',1,25,#2024-01-01#,#1900-01-01#)")
+        Using form As New frm_ShiftReschedule("SHIFT_RESCHEDULE", 0, "ACCESS")
+            form.Show()
+            CType(GetType(ComboBox).GetField("textbox_ctrl", Hidden).GetValue(Find(Of ComboBox)(form, "ddl_II_Weekly")), TextBox).Text = "none"
+            Find(Of DataGridView)(form, "dgv_EmpList").Rows(0).Cells("chk").Value = 1
+            Dim saved As Boolean
+            Answering("MessageBoxForm", AddressOf AnswerMessage, Sub() saved = form.AddShiftReschedule())
+            Assert.True(saved)
+            form.Close()
+        End Using
+    End Sub
 End Class
