@@ -246,4 +246,21 @@ Public Class UsersMastersTests
         Assert.Equal(2, shown.Count)
         Assert.Equal({"2", "3"}, Query(cs, "select rule_id from company_rules_tra where comp_id=1 order by rule_id").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
     End Sub
+
+    ' Email/SMS Configuration on Access: a new template takes the next id and is saved. The lookup
+    ' and the insert used SQL Server's provider, so the error was shown and id 0 given.
+    <Fact>
+    Public Sub NewTemplateOnAccess_IsSavedUnderTheNextId()
+        Dim cs As String = ProgramDatabase.NewSession()
+        Dim last As Integer = CInt(Query(cs, "select max(id) from tbl_TemplateConfig").Rows(0)(0))
+        Using form As New frm_TemplateConfiq("NEW", "", "Email Configuration Setting", 0, Nothing, "", "ACCESS")
+            form.txt_name.Text = "Late" : form.txt_Sname.Text = "LT" : form.rtxtTemplate.Text = "Dear <<Name>>"
+            Answering("MessageBoxForm", AddressOf AnswerMessage,
+                      Sub()
+                          form.GetType().GetField("intTemplateID", Hidden).SetValue(form, form.LoadMaxTemplateID())
+                          Assert.True(form.AddtTemplate())
+                      End Sub)
+        End Using
+        Assert.Equal(last + 1, CInt(Query(cs, "select id from tbl_TemplateConfig where short_name='LT'").Rows(0)(0)))
+    End Sub
 End Class
