@@ -144,6 +144,7 @@ Public Class frm_bonusSetting
             Else
 
                 If strCallType.ToUpper = "VIEW" Then
+                    Call fill_combo()
                     Call Fill_Data()
                     Enable_False(Me)
                     btn_Save.Enabled = False

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports BCLWorkforce
 Imports talleNex
 
-''' <summary>Sundry Master's Bank Master and General Report's Custom Report on a new Access database.</summary>
+''' <summary>Sundry Master's Bank Master, Bonus Setting and General Report's Custom Report on a new Access database.</summary>
 Public Class BankCustomReportTests
 
     ' The list's View of a bank shows its state and city: the VIEW branch filled only the country
@@ -15,6 +15,21 @@ Public Class BankCustomReportTests
         Using m As New BCLCommonMaster(cs, "BANKMST", "ACCESS", 1), form As New frm_BankMaster("VIEW", "Bank Master", 1, m.GetMaster(0, "ACCESS").Tables(0), "", "ACCESS")
             form.Show()
             Assert.Equal({"INDIA", "DELHI", "Okhla"}, {"ddl_Country", "ddl_State", "ddl_City"}.Select(Function(name) Find(Of Control)(form, name).Text))
+        End Using
+    End Sub
+
+    ' The View of a bonus setting shows its calculation mode: the VIEW branch filled no combo items.
+    <Fact>
+    Public Sub BonusSetting_View_ShowsTheStoredCalculationMode()
+        NewSession()
+        Dim bonus As New DataTable
+        For Each c As String In "bon_name min_workdays bon_calcmode if_perc wages_bon max_bon_amnt bon_arrrear cross_arrear app_date is_active remarks pay_month start_month".Split(" "c)
+            bonus.Columns.Add(c)
+        Next
+        bonus.Rows.Add("Festival", "30", "Percent", "8.33", "", "", "False", "False", "01/04/2024", "True", "", "01/03/2025", "01/04/2024")
+        Using form As New frm_bonusSetting("VIEW", "Bonus Setting", 1, bonus, "", "ACCESS")
+            form.Show()
+            Assert.Equal("Percent", Find(Of Control)(form, "ddl_boncalc").Text)
         End Using
     End Sub
 
