@@ -212,11 +212,11 @@ Public Class frm_loan_advance_schedule
             Next
             ' int_total_used is the amount the kept rows already cover. For example, with
             ' instalment 1000 and rows received 700, received 0, and held, the total is 700 + 1000
-            ' + 0 = 1700. The Integer locals round Decimal amounts to whole numbers.
+            ' + 0 = 1700.
             For l As Integer = 0 To dt_tran_final.Rows.Count - 1
                 intisHOld = dt_tran_final.Rows(l)("is_hold")
-                Dim intAmount_to_Add As Integer
-                Dim intreceivableAmt As Integer
+                Dim intAmount_to_Add As Decimal
+                Dim intreceivableAmt As Decimal
                 If intisHOld = 1 Then
                     dt_tran_final.Rows(l)("received_amt") = 0
                 Else
@@ -349,12 +349,14 @@ Public Class frm_loan_advance_schedule
                     objDataset = objBclCommon.GetMasterByName("LOANPAYMENT", int_EmpId, Tran_id, strDatabaseType)
                 End If
                 Dim paylater As Integer
-                ' Dt_receive.Rows ignores its DefaultView filter, so every row loaded for the
-                ' employee is summed here.
+                dbl_TotPaidAmt = 0
+                ' Dt_receive.Rows ignores its DefaultView filter, so rows of other transactions
+                ' are skipped here.
                 For i As Integer = 0 To Dt_receive.Rows.Count - 1
-                    paylater = IsDBNull(Dt_receive.Rows(i)("is_hold"))
+                    If CInt(Dt_receive.Rows(i)("against_tran")) <> Tran_id Then Continue For
+                    paylater = IIf(IsDBNull(Dt_receive.Rows(i)("is_hold")), 0, Dt_receive.Rows(i)("is_hold"))
                     If paylater = 1 Then
-                        dbl_TotPaidAmt = 0
+                        Continue For
                     Else
                         dbl_TotPaidAmt += IIf(IsDBNull(Dt_receive.Rows(i)("received_amt")) = True, 0, Dt_receive.Rows(i)("received_amt"))
                     End If
