@@ -40,6 +40,7 @@ Public Class frmOtConfig
                 Call CheckBox_AutoFill()
                 btn_Apply.Enabled = False
             ElseIf strCallType.ToUpper = "VIEW" Then
+                Call fill_combo()
                 Call Fill_Data()
                 Call Enable_False(Me)
                 btn_Save.Enabled = False

@@ -69,13 +69,13 @@ Public Class frmPFSetting
 				txt_pfname.Focus()
 				Call checkBox_state()
 			End If
-			' VIEW does not call fill_combo; its combos show only the text Fill_Data sets.
 			If strCallType.ToUpper = "MODIFY" Then
 				Call fill_combo()
 				blnNew = False
 				blnEdit = True
 				Call Fill_Data()
 			ElseIf strCallType.ToUpper = "VIEW" Then
+				Call fill_combo()
 				Call Fill_Data()
 				Enable_False(Me)
 				btn_Save.Enabled = False

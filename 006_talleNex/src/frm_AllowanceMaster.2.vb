@@ -71,6 +71,7 @@ Partial Public Class frm_AllowanceMaster
                 End If
 
             ElseIf strCallType.ToUpper = "VIEW" Then
+                fill_combo()
                 Call Fill_Data()
                 Call Enable_False(Me)
                 Call set_Radio_Btn()

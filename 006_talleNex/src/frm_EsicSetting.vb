@@ -65,8 +65,8 @@ Public Class frm_EsicSetting
                 blnNew = False : blnEdit = True
                 Fill_Data()
             ElseIf strCallType.ToUpper = "VIEW" Then
-                ' VIEW does not load the combos, and Save stays off because blnNew and blnEdit are
-                ' both False.
+                ' Save stays off because blnNew and blnEdit are both False.
+                fill_combo()
                 Fill_Data()
                 ModGeneral.Enable_False(Me)
                 btn_Save.Enabled = False
