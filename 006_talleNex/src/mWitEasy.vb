@@ -81,7 +81,8 @@ Module mWitEasy
 
         Dim strPassword As String = ""
         Dim intRet As Integer
-        Dim mData(20079) As Byte
+        Dim mData(40079) As Byte
+        Dim strUSeriId As String = ""
         Dim iFlag As Integer = 0
 
         Dim Finger_No, Admin_no As Integer
@@ -112,9 +113,9 @@ Module mWitEasy
             If FK_GetIsSupportStringID(intDevStat) = 1 Then
                 Do While (True)
 
-                    USeriId = Space(16)
+                    strUSeriId = Space(16)
 
-                    intRet = FK_GetAllUserID_StringID(intDevStat, USeriId, Finger_No, Admin_no, intVerify)
+                    intRet = FK_GetAllUserID_StringID(intDevStat, strUSeriId, Finger_No, Admin_no, intVerify)
                     If intRet <> 1 Then
                         If intRet = -7 Then
                             intRet = 1
@@ -124,7 +125,7 @@ Module mWitEasy
 
                     ' An entry whose template cannot be read is skipped, and the loop moves to the
                     ' next user ID.
-                    intRet = FK_GetEnrollData_StringID(intDevStat, USeriId, Finger_No, Admin_no, mData, i)
+                    intRet = FK_GetEnrollData_StringID(intDevStat, strUSeriId, Finger_No, Admin_no, mData, i)
 
                     If intRet <> 1 Then
                         Continue Do
@@ -148,6 +149,7 @@ Module mWitEasy
 
                     intRet = FK_GetEnrollData(intDevStat, USeriId, Finger_No, Admin_no, mData, i)
                     If intRet = 1 Then
+                        strUSeriId = CStr(USeriId)
                         Exit Do
                     End If
 
@@ -155,7 +157,7 @@ Module mWitEasy
             End If
 
             ''
-            ds.Tables(0).DefaultView.RowFilter = "CardNo='" & USeriId & "'"
+            ds.Tables(0).DefaultView.RowFilter = "CardNo='" & strUSeriId & "'"
             ' EnrollName takes the employee name matched on CardNo, or "NA" when the card is not
             ' in the employee list.
             If ds.Tables(0).DefaultView.ToTable.Rows.Count > 0 Then
@@ -166,13 +168,13 @@ Module mWitEasy
 
             dbAddNewRow = dbEnrollTble.NewRow
             dbAddNewRow("Device_Id") = intDeviceCode
-            dbAddNewRow("Enroll_No") = USeriId
+            dbAddNewRow("Enroll_No") = strUSeriId
             dbAddNewRow("EnrollName") = strPassword
             dbAddNewRow("Finger_No") = Finger_No
             dbAddNewRow("Privilige") = Admin_no
             ' Stored length depends on Finger_No. 10 and 11 keep 40 bytes, 0 to 9 keep 1680 bytes
             ' re-encoded to 2101, 12 to 16 keep 20080, and 20 keeps 3080. Restore_WitEasy reads
-            ' the same lengths back for 0 to 12 and 20.
+            ' the stored data back.
             If Finger_No = 10 Or Finger_No = 11 Then
                 Dim newByteTmpArry(39) As Byte
                 Array.Copy(mData, newByteTmpArry, 40)
@@ -293,7 +295,7 @@ EndOfData:
         Dim dbRecRow As DataRow
         Dim intRet As Integer
         Dim intVerify As Integer
-        Dim pwdData(20079) As Byte
+        Dim pwdData(40079) As Byte
         Dim ShowMsg As Boolean
         Dim byteTmpArry() As Byte
         Dim intEnrollNo As Integer
@@ -318,6 +320,7 @@ EndOfData:
                 ' The Password column is passed as the last argument of the put call.
                 intVerify = dbRecRow("Password")
 
+                Array.Clear(pwdData, 0, pwdData.Length)
                 If intFingerNo = 10 Or intFingerNo = 11 Then
                     byteTmpArry = dbRecRow("FP_data_Binary")
                     Array.Copy(byteTmpArry, pwdData, 40)
@@ -329,14 +332,18 @@ EndOfData:
                     ' 1680 raw bytes before sending.
                     Call ConvFpDataAfterReadFromDbForCompatibility(byteTmpArry, byteTmpArry1)
                     Array.Copy(byteTmpArry1, pwdData, 1680)
-                ElseIf intFingerNo = 12 Then
+                ElseIf intFingerNo >= 12 And intFingerNo <= 16 Then
                     byteTmpArry = dbRecRow("FP_data_Binary")
                     Array.Copy(byteTmpArry, pwdData, 20080)
                 ElseIf intFingerNo = 20 Then
                     byteTmpArry = dbRecRow("FP_data_Binary")
                     Array.Copy(byteTmpArry, pwdData, 3080)
+                ElseIf intFingerNo = 30 Or intFingerNo = 50 Then
+                    byteTmpArry = dbRecRow("FP_data_Binary")
+                    Array.Copy(byteTmpArry, pwdData, byteTmpArry.Length)
                 End If
 
+                intRet = 0
                 If FK_GetIsSupportStringID(intDevStat) = 1 Then
                     Dim intIsSupported As Integer
                     ' A row is only sent when the device reports it can take enroll data for that
@@ -497,6 +504,7 @@ EndOfData:
         If intRet = 1 Then
             intRet = FK_EmptyGeneralLogData(intDevStat)
         End If
+        FK_EnableDevice(intDevStat, 1)
         If intRet = 1 Then
             Return intLogCount
         Else
@@ -581,7 +589,7 @@ EndOfData:
             intBackupNum = 0
             ' The employees table is updated only for cards the device accepted, so the database
             ' follows the device row by row.
-            If FK_ModifyPrivilege(intDevStat, intUserId, intBackupNum, intAdminDev) Then
+            If FK_ModifyPrivilege(intDevStat, intUserId, intBackupNum, intAdminDev) = 1 Then
                 intSuccessCount = intSuccessCount + 1
                 Using objDevice As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbType)
                     If intAdmin = 1 Then
@@ -821,6 +829,7 @@ EndOfData:
                         strTotFace = intValue
                 End Select
             Else
+                FK_EnableDevice(intDevId, 1)
                 Return Nothing
             End If
         Next
@@ -850,6 +859,7 @@ EndOfData:
                         strDtSaparator = intValue
                 End Select
             Else
+                FK_EnableDevice(intDevId, 1)
                 Return Nothing
             End If
         Next
