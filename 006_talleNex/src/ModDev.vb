@@ -1255,7 +1255,7 @@ Finish:
                 End If
                 ' "&&" is shown as one "&" when the text goes to a WinForms label with mnemonics
                 ' on.
-                serverTime = "Current Date && Time = " & intDay & "/" & intMonth & "/" & intYear & " " & String.Format(intHour, "0#") & ":" & String.Format(intMin, "0#") & ":" & String.Format(intSec, "0#")
+                serverTime = "Current Date && Time = " & intDay & "/" & intMonth & "/" & intYear & " " & intHour.ToString("00") & ":" & intMin.ToString("00") & ":" & intSec.ToString("00")
             Else
                 GetLastError(intDeviceCode, intError)
                 serverTime = ""

@@ -114,7 +114,7 @@ Module mHseries
         If retValue = 0 Then
             ' The && is literal text. A Windows Forms label with mnemonics shows it as a single &.
             ' The date is written as day/month/year.
-            GetTime_Hseries = "Current Date && Time = " & day & "/" & month & "/" & year & " " & String.Format(hour, "0#") & ":" & String.Format(minute, "0#") & ":" & String.Format(second, "0#")
+            GetTime_Hseries = "Current Date && Time = " & day & "/" & month & "/" & year & " " & hour.ToString("00") & ":" & minute.ToString("00") & ":" & second.ToString("00")
         Else
             GetTime_Hseries = ""
 
