@@ -775,6 +775,7 @@ NextEnroll:
         ' Status item 6 is the value GetDeviceInfo_SmackBio stores as strTotRecord.
         test = talleNex.sbxpc.SBXPCDLL.GetDeviceStatus(intDeviceCode, 6, intLogCount)
         If test = False Then
+            talleNex.sbxpc.SBXPCDLL.EnableDevice(intDeviceCode, 255)
             Return 0
         End If
         test = talleNex.sbxpc.SBXPCDLL.EmptyGeneralLogData(intDeviceCode)
@@ -794,6 +795,7 @@ NextEnroll:
         End If
         test = talleNex.sbxpc.SBXPCDLL.GetDeviceStatus(intDeviceCode, 6, intLogCount)
         If test = False Then
+            talleNex.sbxpc.SBXPCDLL.EnableDevice(intDeviceCode, 255)
             Return False
         End If
         test = talleNex.sbxpc.SBXPCDLL.ClearKeeperData(intDeviceCode)
@@ -813,6 +815,7 @@ NextEnroll:
         End If
         test = talleNex.sbxpc.SBXPCDLL.GetDeviceStatus(intDeviceCode, 6, intLogCount)
         If test = False Then
+            talleNex.sbxpc.SBXPCDLL.EnableDevice(intDeviceCode, 255)
             Return False
         End If
         test = talleNex.sbxpc.SBXPCDLL.EmptyEnrollData(intDeviceCode)
