@@ -227,12 +227,16 @@ Module ModDev
         intError = EnableDevice(inti, 0)
         ' Returns Nothing, not the table, when the device cannot be disabled or the user list
         ' cannot be read; callers must allow for a null result.
-        If intError = 0 Then Return Nothing
+        If intError = 0 Then
+            h.Free()
+            Return Nothing
+        End If
         intError = ReadAllUserID(inti)
         ' Comparing with -1 tests for True, since VB converts True to -1.
         If intError <> -1 Then
             GetLastError(inti, intError)
             EnableDevice(inti, 255)
+            h.Free()
             Return Nothing
         End If
 
@@ -387,11 +391,15 @@ NextEnroll:
         inti = intDevId
         Application.DoEvents()
         intError = EnableDevice(inti, 0)
-        If intError = 0 Then Return Nothing
+        If intError = 0 Then
+            h.Free()
+            Return Nothing
+        End If
         intError = ReadAllUserID(inti)
         If intError <> -1 Then
             GetLastError(inti, intError)
             EnableDevice(inti, 255)
+            h.Free()
             Return Nothing
         End If
 
@@ -633,11 +641,15 @@ NextEnroll:
         inti1 = intDeviceCode
         Application.DoEvents()
         intResult = EnableDevice(inti1, 0)
-        If intResult = 0 Then Return Nothing
+        If intResult = 0 Then
+            h.Free()
+            Return Nothing
+        End If
         intResult = ReadAllUserID(inti1)
         If intResult <> -1 Then
             GetLastError(inti1, inti)
             EnableDevice(inti1, 255)
+            h.Free()
             Return Nothing
         End If
 
@@ -1226,6 +1238,9 @@ Finish:
             Loop
         Catch ex As Exception
             Return dtPermission
+        Finally
+            h.Free()
+            EnableDevice(intDeviceCode, 255)
         End Try
 
         Return dtPermission
