@@ -923,7 +923,7 @@ EndOfData:
                     Ds_GridRec.Tables("Emp_Punch").DefaultView.RowFilter = ""
 
                     returnCom = FK_GetUserName(strDeviceID, enrollCode, name)
-                    returnValue = returnCom
+                    returnValue = (returnCom = 1)
                     ' The name stays empty when the name read fails or yields Nothing.
                     If Not returnValue = True Or name Is Nothing Then
                           name = ""
