@@ -232,4 +232,24 @@ Public Class DeviceAdminTests
         Dim punches As DataTable = Query(G_ConString, "select Att_PunchRecDate, Dev_Id from Tran_DeviceAttRec where Emp_id=1 order by Att_PunchRecDate")
         Assert.Equal({"2024-03-04 09:00|1", "2024-03-04 18:00|1"}, punches.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd HH:mm") & "|" & r(1)).ToArray())
     End Sub
+
+    ' mRealTime.GetCompany_RealTime returns the name that the clock's display holds.
+    <Fact>
+    Public Sub RealTimeClockGivesItsCompanyName()
+        Setup("device|5|127.0.0.1|5010|RT0005|Sunrise Foods")
+        RealTimeFPclock = New RealTimeOcx()
+        Assert.True(Connect_RealTime(RealTimeFPclock.AxFPCLOCK, "5", "127.0.0.1", "NETWORK", 5010, 0, 0, 0, "0"))
+        Assert.Equal("Sunrise Foods", GetCompany_RealTime())
+    End Sub
+
+    ' mWitEasy.SetAdmin_WitEasy lists a card that the terminal does not hold as failed.
+    <Fact>
+    Public Sub WitEasyAdminOfACardNotOnTheTerminalFails()
+        Setup("device|6|127.0.0.1|5020|WE0006|", "user|202|Ravi||0|1|")
+        Assert.True(Connect_Witeasy(6, "", "USB", 0, 0, 0, 0, "", 0, False))
+        Dim cards As New DataTable
+        cards.Columns.Add("card_no")
+        cards.Rows.Add("101")
+        Assert.Equal(1, SetAdmin_WitEasy(1, 1, "ACCESS", cards, cards.Clone()).Rows.Count)
+    End Sub
 End Class
