@@ -11,12 +11,13 @@ Partial Public Class ucHomePayroll
     ''' </summary>
     Private Sub GetLeaveId()
         Try
+            strleaveID = ""
             Using obj As New BCLWorkforce.BCLCommonMaster(G_ConString, "LEAVEREP", strDbtype, 1)
                 DtLeave = obj.GetMaster(0, strDbtype).Tables("Master_info")
             End Using
 
-            ' If the fetch above throws, strleaveID keeps its value from the previous call,
-            ' because it is only cleared after the fetch.
+            ' If the fetch above throws, strleaveID stays empty, because it is cleared
+            ' before the fetch.
             Dim i As Int32 = 0
             strleaveID = ""
             For i = 0 To DtLeave.Rows.Count - 1
@@ -286,8 +287,9 @@ Partial Public Class ucHomePayroll
             Dim ObjView As frmReportsViewer
             Dim Leavetype As String = ""
             ' GetLeaveId must run before Parameter4 is taken from strleaveID. If it fails,
-            ' Parameter4 gets an empty or earlier list.
+            ' strleaveID is empty and no report opens.
             GetLeaveId()
+            If strleaveID = "" Then Exit Sub
             GetEmpId("TABLE", 1)
             intCaller = 8
             Parameter2 = "CURRENTBALANCE"
@@ -307,6 +309,7 @@ Partial Public Class ucHomePayroll
             Dim ObjView As frmReportsViewer
             Dim Leavetype As String = ""
             GetLeaveId()
+            If strleaveID = "" Then Exit Sub
             GetEmpId("TABLE", 1)
             intCaller = 8
             Parameter2 = "DETAIL"
@@ -328,6 +331,7 @@ Partial Public Class ucHomePayroll
     Private Sub GetAlwId()
         Try
             Dim ArrData() As String
+            strAlwID = ""
             Dt_AlwMst = New DataTable
             Using obj As New BCLWorkforce.BCLCommonMaster(G_ConString, "SELECT_ALWMST", strDbtype, intGlobalUserID)
                 Dt_AlwMst = obj.GetMaster(0, strDbtype).Tables("Master_info")
@@ -342,9 +346,8 @@ Partial Public Class ucHomePayroll
             dtDistint.DefaultView.RowFilter = "chk=1"
             'Create a dtDistint Temp table from Default View
             Dt1 = dtDistint.DefaultView.ToTable(String.Empty, False, New String() {ArrData(1)})
-            ' With no allowance marked, this exits without touching strAlwID. The callers still
-            ' open their report with the strAlwID from an earlier call, which is empty on first
-            ' use.
+            ' With no allowance marked, this exits with strAlwID empty, and the callers then
+            ' open no report.
             If Dt1.Rows.Count = 0 Then
                 MessageBox.Show("Please Select Allowance Type...", "Require", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
@@ -363,11 +366,12 @@ Partial Public Class ucHomePayroll
         Try
             ' GetAlwId must run before the viewer, because strAlwID is passed below.
             GetAlwId()
+            If strAlwID = "" Then Exit Sub
             GetEmpId("XML", 1)
             intCaller = 4
             ' The text of readfile before the first "|" is used as the payslip template name.
             Dim str() As String = Split(readfile, "|")
-            If str.Length > 0 Then
+            If str.Length > 0 AndAlso str(0).Trim() <> "" Then
                 Parameter5 = str(0).ToString
             Else
                 MessageBox.Show("Default salary template will be shown, You can change this from Salary Report menu", "Payslip template not configured", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -391,6 +395,7 @@ Partial Public Class ucHomePayroll
     Private Sub PnlSalSummaryRep_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PnlSalSummaryRep.DoubleClick
         Try
             GetAlwId()
+            If strAlwID = "" Then Exit Sub
             GetEmpId("XML", 1)
             intCaller = 5
             Parameter2 = "SUMMARY"
@@ -407,6 +412,7 @@ Partial Public Class ucHomePayroll
     Private Sub PnlSalaryVariance_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PnlSalaryVariance.DoubleClick
         Try
             GetAlwId()
+            If strAlwID = "" Then Exit Sub
             GetEmpId("XML", 1)
             intCaller = 5
             Parameter2 = "SAL_VARIANCE"
@@ -422,6 +428,7 @@ Partial Public Class ucHomePayroll
     Private Sub PnlCompWiseSalRep_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PnlCompWiseSalRep.DoubleClick
         Try
             GetAlwId()
+            If strAlwID = "" Then Exit Sub
             GetEmpId("XML", 1)
             intCaller = 5
             Parameter2 = "COMP_WISE_MATRIX"
@@ -500,22 +507,26 @@ Partial Public Class ucHomePayroll
     End Sub
 
     Private Sub PnlEsicRep_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PnlEsicRep.DoubleClick
-        GetEmpId("XML", 3)
-        ' Same order as the PF tile: GetEmpId first, then the row count in dtEmp.
-        If dtEmp.Rows.Count = 0 Then
-            MessageBox.Show("No employee found as ESIC applicable ", "ESIC not applicable", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-            Exit Sub
-        End If
-        intCaller = 31
-        Parameter2 = "EMP_ESIC"
-        Parameter3 = "Employee Wise ESIC Details" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
-        ' Cleared so that values left by other tiles do not reach the ESIC report.
-        Parameter4 = ""
-        Parameter5 = ""
-        Parameter6 = ""
-        Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , Parameter6, strDbtype)
-        ObjView.ShowDialog()
-        ObjView.Dispose()
+        Try
+            GetEmpId("XML", 3)
+            ' Same order as the PF tile: GetEmpId first, then the row count in dtEmp.
+            If dtEmp.Rows.Count = 0 Then
+                MessageBox.Show("No employee found as ESIC applicable ", "ESIC not applicable", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
+            intCaller = 31
+            Parameter2 = "EMP_ESIC"
+            Parameter3 = "Employee Wise ESIC Details" + vbCr + "For Month" & " " & " : " & "  " & dtpCurrMonth.Text.Trim() & " "
+            ' Cleared so that values left by other tiles do not reach the ESIC report.
+            Parameter4 = ""
+            Parameter5 = ""
+            Parameter6 = ""
+            Dim ObjView As New frmReportsViewer(intCaller, strEmpID.ToString(), dt_Startval.Date, dt_Endval.Date, ParameterCompNm, ParameterCompAddress, Parameter1, Parameter2, Parameter3, Parameter4, Parameter5, , Parameter6, strDbtype)
+            ObjView.ShowDialog()
+            ObjView.Dispose()
+        Catch ex As Exception
+            ShowErrorMessage(ex)
+        End Try
     End Sub
 
     ''' <summary>
