@@ -330,6 +330,7 @@ Partial Public Class ucHomeAttendance
             ' modal, so the panel waits until it closes.
             frmD = New frmEmpAttStatus("TODAYBIRTHDAY", strDbtype)
             frmD.ShowDialog()
+            frmD.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -339,6 +340,7 @@ Partial Public Class ucHomeAttendance
         Try
             frmD = New frmEmpAttStatus("BIRTHDAYPERIOD", strDbtype)
             frmD.ShowDialog()
+            frmD.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -348,6 +350,7 @@ Partial Public Class ucHomeAttendance
         Try
             frmD = New frmEmpAttStatus("CONFIRMATIONDUE", strDbtype)
             frmD.ShowDialog()
+            frmD.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
@@ -357,6 +360,7 @@ Partial Public Class ucHomeAttendance
         Try
             frmD = New frmEmpAttStatus("EMPONNOTIC", strDbtype)
             frmD.ShowDialog()
+            frmD.Dispose()
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try

@@ -537,6 +537,7 @@ Partial Public Class ucHomePayroll
         Try
             Dim ObjView As New frmEmpAttStatus("TODAYBIRTHDAY", strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -547,6 +548,7 @@ Partial Public Class ucHomePayroll
         Try
             Dim ObjView As New frmEmpAttStatus("BIRTHDAYPERIOD", strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -557,6 +559,7 @@ Partial Public Class ucHomePayroll
         Try
             Dim ObjView As New frmEmpAttStatus("CONFIRMATIONDUE", strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
@@ -567,6 +570,7 @@ Partial Public Class ucHomePayroll
         Try
             Dim ObjView As New frmEmpAttStatus("EMPONNOTIC", strDbtype)
             ObjView.ShowDialog()
+            ObjView.Dispose()
 
         Catch ex As Exception
             ShowErrorMessage(ex)
