@@ -29,6 +29,7 @@ Partial Public Class ucHomeAttendance
             ' labels, chart and grid can be set there directly.
             BWFormLoad.RunWorkerAsync()
         Catch ex As Exception
+            ShowErrorMessage(ex)
         End Try
     End Sub
 
