@@ -306,6 +306,7 @@ Partial Public Class ucHomeAttendance
                 strleaveID = Microsoft.VisualBasic.Left(strleaveID, strleaveID.Length - 1)
             End If
         Catch ex As Exception
+            strleaveID = Nothing
             ShowErrorMessage(ex)
         End Try
 

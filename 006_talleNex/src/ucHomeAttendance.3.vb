@@ -251,8 +251,10 @@ Partial Public Class ucHomeAttendance
         Dim objrptv As frmReportsViewer
         Dim strFilter As String = ""
         Try
-            ' Must run before Parameter4 is set from strleaveID below.
+            ' Must run before Parameter4 is set from strleaveID below; after a failed fetch it
+            ' is Nothing and no report opens.
             GetLeaveId()
+            If strleaveID Is Nothing Then Exit Sub
             GetEmpId("TABLE", 1)
             intCaller = 8
             Parameter2 = "CURRENTBALANCE"
@@ -273,6 +275,7 @@ Partial Public Class ucHomeAttendance
         Dim strFilter As String = ""
         Try
             GetLeaveId()
+            If strleaveID Is Nothing Then Exit Sub
             GetEmpId("TABLE", 1)
             intCaller = 8
             Parameter2 = "DETAIL"
