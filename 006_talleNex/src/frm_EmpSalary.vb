@@ -573,7 +573,7 @@ Public Class frm_EmpSalary
                 strReportView = strHdrText & Chr(13) & "For the Month of : " & dt_Endval.Date.ToString(("MMM/yyyy"))
 
                 strvalue = Split(ModGeneral.readfile, "|")
-                If strvalue.Length > 0 Then
+                If strvalue.Length > 0 AndAlso strvalue(0).Trim() <> "" Then
                     TemplateName = strvalue(0).ToString
                 Else
                     TemplateName = "Template1"
