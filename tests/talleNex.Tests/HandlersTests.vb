@@ -239,4 +239,20 @@ Public Class HandlersTests
             Assert.Equal("No of Employees :  2", Find(Of Label)(form, "lblNoOfEmp").Text)
         End Using
     End Sub
+
+    ' ucHomePayroll's salary tiles: with no payslip template saved the payslip takes the default
+    ' one and says so, and with no allowance no report opens.
+    <Fact>
+    Public Sub HomeSalaryTilesTakeTheDefaultPayslipAndNeedAnAllowance()
+        NewDatabase()
+        G_AplPath = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Using home As New ucHomePayroll
+            GetType(ucHomePayroll).GetField("strDbtype", Hidden).SetValue(home, "ACCESS")
+            Dim tile = Sub(name As String) GetType(ucHomePayroll).GetMethod(name, Hidden).Invoke(home, {home, EventArgs.Empty})
+            Assert.Contains("Default salary template will be shown, You can change this from Salary Report menu", Answering(Sub() tile("PnlPaySlipRep_DoubleClick")).Messages)
+            Assert.Equal("Template1", GetType(ucHomePayroll).GetField("Parameter5", Hidden).GetValue(home))
+            Execute("delete from allowance_master")
+            Assert.Equal({"Please Select Allowance Type..."}, Answering(Sub() tile("PnlSalSummaryRep_DoubleClick")).Messages)
+        End Using
+    End Sub
 End Class
