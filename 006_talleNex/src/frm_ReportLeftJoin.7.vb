@@ -163,7 +163,7 @@ Partial Public Class frm_ReportLeftJoin
             ' The column index is read only when the grid has rows. With no rows, the search still
             ' runs.
             If dgv_EmpList.RowCount > 0 Then
-                If dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
+                If dgv_EmpList.CurrentCell IsNot Nothing AndAlso dgv_EmpList.CurrentCell.ColumnIndex = -1 Then
                     Exit Sub
                 End If
             End If
