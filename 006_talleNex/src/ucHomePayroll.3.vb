@@ -19,7 +19,6 @@ Partial Public Class ucHomePayroll
             ' If the fetch above throws, strleaveID stays empty, because it is cleared
             ' before the fetch.
             Dim i As Int32 = 0
-            strleaveID = ""
             For i = 0 To DtLeave.Rows.Count - 1
                 strleaveID += DtLeave.Rows(i).Item(1).ToString() & ","
             Next
