@@ -1,5 +1,5 @@
 ''' <summary>
-''' Theme members that forms use and ModTheme.vb lacks.
+''' Theme members that forms use besides those in ModTheme.vb.
 ''' </summary>
 Partial Module ModTheme
     ''' <summary>

@@ -1,5 +1,5 @@
 ' The report classes that frmReportsViewer shows. In the program each was generated from a Crystal
-' Reports layout (.rpt) that this commit doesn't hold; here each is a class of the Crystal Reports
+' Reports layout (.rpt) that the project doesn't hold; here each is a class of the Crystal Reports
 ' stand-in (stubs/CrystalDecisions) with what frmReportsViewer asks of it: the subreports that it
 ' binds by name, and for the payslips one payslip (one row) a page, which ExportPdfPayslip relies on.
 Imports CrystalDecisions.CrystalReports.Engine

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The handlers of UserControlMain that the first commit lacks, as UserControl_Attendance and the
+''' The handlers of UserControlMain, as UserControl_Attendance and the
 ''' device lists have them: typing in the list goes to the search box, which keeps the rows whose
 ''' value in the current column (strFieldNm) starts with the text; export, refresh, the leave
 ''' carry forward, the device ticks and the Assigned/Unassigned choice.

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Builds the controls that UserControlMain.Designer.vb declares; the first commit holds their
+''' Builds the controls that UserControlMain.Designer.vb declares; that file holds their
 ''' declarations only. From the top: the header (title and action buttons), the search row (with the
 ''' record count), the filter row (company, location, department, group, leave group, status) or, for devices, the
 ''' connection legend, then the list and the export progress bar, shown while exporting.

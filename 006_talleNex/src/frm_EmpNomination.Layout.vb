@@ -1,5 +1,5 @@
 ''' <summary>
-''' Builds the controls that frm_EmpNomination declares; the first commit holds their declarations
+''' Builds the controls that frm_EmpNomination declares; its Designer file holds their declarations
 ''' only. A borderless window: header (title, Save, Exit), the employee, the list of nominees
 ''' with New, Modify and Delete, the nominee's details, the guardian's details and the PF, ESIC
 ''' and pension shares.

@@ -1,7 +1,7 @@
 Imports System.Windows.Forms.DataVisualization.Charting
 
 ''' <summary>
-''' Builds the controls that ucHomePayroll declares; the first commit holds their declarations
+''' Builds the controls that ucHomePayroll declares; its other files hold their declarations
 ''' only. Like the attendance home screen: a row of today's counts, the month's attendance chart,
 ''' and the report tiles (attendance, salary and others) that a double-click opens. The tiles' own
 ''' images are blank placeholders (My.Resources), so each tile carries its caption as text.

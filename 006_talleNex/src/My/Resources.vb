@@ -1,5 +1,5 @@
 ''' <summary>
-''' The program's image resources. The first commit holds no image files, so every image the forms
+''' The program's image resources. The project holds no image files, so every image the forms
 ''' read from here is a blank 16 x 16 placeholder; each read returns a new Bitmap, as a resource
 ''' manager does.
 ''' </summary>
