@@ -776,8 +776,8 @@ Namespace Global.System.Data.OleDb
                 For i As Integer = 0 To agg.Count - 1
                     If Aggregates.Contains(agg(i)) AndAlso Up(agg, i + 1) = "(" Then
                         Dim m As Integer = Match(agg, i + 1)
-                        ' The rows of the column's value only, as Jet: First of a CASE took the group's first row,
-                        ' Null for the other columns (the shift and leave calendars showed one day a week).
+                        ' The rows of the column's value only, as Jet: First of a CASE would take the group's first
+                        ' row, which is Null in every column but the one of its own value.
                         cols.AddRange(Slice(agg, i, m))
                         cols.AddRange({"FILTER", "(", "WHERE"})
                         cols.AddRange(piv)
@@ -844,7 +844,7 @@ Namespace Global.System.Data.OleDb
                           " FOR EACH ROW WHEN NEW." & def(0) & " IS NULL BEGIN UPDATE " & table & " SET " & def(0) &
                           " = (SELECT IFNULL(MAX(" & def(0) & "), 0) + 1 FROM " & table & ") WHERE rowid = NEW.rowid; END")
             ElseIf TextTypes.Contains(typ) Then
-                ' Jet keeps a Memo as text; SQLite takes a type named neither CHAR nor TEXT as numeric (0201234567 was kept as 201234567).
+                ' Jet keeps a Memo as text; SQLite takes a type named neither CHAR nor TEXT as numeric (0201234567 would be kept as 201234567).
                 If Not typ.Contains("CHAR") AndAlso Not typ.Contains("TEXT") Then def(1) = "text"
                 def.InsertRange(If(Up(def, 2) = "(", Match(def, 2) + 1, 2), {"COLLATE", "NOCASE"})
             ElseIf typ = "YESNO" Then
