@@ -1505,9 +1505,6 @@ namespace AxMSChart20Lib
 			if (ocx == null)
 				throw new AxHost.InvalidActiveXStateException("GetSelectedPart", 
 					AxHost.ActiveXInvokeKind.MethodInvoke);
-			// The out parameters start at 0; the component then assigns all five through its own
-			// out parameters.
-			part = 0; index1 = 0; index2 = 0; index3 = 0; index4 = 0;
 			// The component fills in the part and the four indexes of the current selection.
 			this.ocx.GetSelectedPart(out part, out index1, out index2, 
 				out index3, out index4);
@@ -1531,10 +1528,8 @@ namespace AxMSChart20Lib
 			if (ocx == null)
 				throw new AxHost.InvalidActiveXStateException("TwipsToChartPart", 
 					AxHost.ActiveXInvokeKind.MethodInvoke);
-			// The same zeroing as GetSelectedPart applies here. Coordinates are in twips, 1440 per
-			// inch, measured from the top-left of the control. For example, a point one inch right
-			// and half an inch down is xVal 1440, yVal 720.
-			part = 0; index1 = 0; index2 = 0; index3 = 0; index4 = 0;
+			// Coordinates are in twips, 1440 per inch, measured from the top-left of the control. For
+			// example, a point one inch right and half an inch down is xVal 1440, yVal 720.
 			this.ocx.TwipsToChartPart(xVal, yVal, out part, out index1, 
 				out index2, out index3, out index4);
 		}
