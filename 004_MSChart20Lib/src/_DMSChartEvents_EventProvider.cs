@@ -34,7 +34,7 @@ namespace MSChart20Lib
             // exception. In that case m_ConnectionPoint stays null and the calling add stops
             // before any helper is created.
             this.m_ConnectionPointContainer.FindConnectionPoint(ref guid, out pFoundCP);
-            this.m_ConnectionPoint = (IConnectionPoint) pFoundCP;
+            this.m_ConnectionPoint = pFoundCP;
             // Created only after the lookup succeeded, so a failed lookup leaves the list as it
             // was.
             this.m_aEventSinkHelpers = new ArrayList();
