@@ -117,8 +117,8 @@ namespace MSChart20Lib
     }
 
     /// <summary>
-    /// A single label of a Labels collection. The files only hand it on, so it declares no
-    /// members; its type library GUID is not in the files, and without COM none is needed.
+    /// A single label of a Labels collection. It is only handed on, so it declares no members
+    /// and no GUID.
     /// </summary>
     public interface Label
     {
