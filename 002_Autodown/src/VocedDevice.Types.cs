@@ -3,10 +3,10 @@ using System.Runtime.InteropServices;
 namespace Autodown
 {
     // The records that the terminal SDK reads and writes through the declarations in
-    // VocedDevice.Service.cs, and the callback of its live watch. The SDK and its header are not
-    // here: the fields follow the names and comments of those declarations and the fields that
-    // the program's own device code reads from the same SDK's records (user, fingerprint, log and
-    // system-information records). All are laid out in order with 1-byte packing, arrays inline.
+    // VocedDevice.Service.cs, and the callback of its live watch. The fields follow the names and
+    // comments of those declarations and the fields that the program's own device code reads from
+    // the same SDK's records (user, fingerprint, log and system-information records). All are
+    // laid out in order with 1-byte packing, arrays inline.
 
     /// <summary>
     /// The user part of SyUserInfoExt. sUserType packs power, temporary and coerce-fingerprint
