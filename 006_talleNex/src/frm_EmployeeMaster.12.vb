@@ -117,15 +117,15 @@ Partial Public Class frm_EmployeeMaster
 
 
     Private Sub dgv_Earning_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv_Earning.CellEndEdit
-        Dim intMaxAlwAmt As Decimal
-        Dim intAlwAmt As Decimal
+        Dim decMaxAlwAmt As Decimal
+        Dim decAlwAmt As Decimal
 
         ' A DBNull cell counts as 0, so a row with no maximum rejects any positive entry.
         ' Both values are compared as Decimal, so a max of 100 with an entry of 100.4 shows
         ' the message and resets the entry to 0.
-        intMaxAlwAmt = IIf(IsDBNull(dgv_Earning("amount", dgv_Earning.CurrentRow.Index).Value), 0, dgv_Earning("amount", dgv_Earning.CurrentRow.Index).Value)
-        intAlwAmt = IIf(IsDBNull(dgv_Earning("alw_amount", dgv_Earning.CurrentRow.Index).Value), 0, dgv_Earning("alw_amount", dgv_Earning.CurrentRow.Index).Value)
-        If intAlwAmt > intMaxAlwAmt Then
+        decMaxAlwAmt = IIf(IsDBNull(dgv_Earning("amount", dgv_Earning.CurrentRow.Index).Value), 0, dgv_Earning("amount", dgv_Earning.CurrentRow.Index).Value)
+        decAlwAmt = IIf(IsDBNull(dgv_Earning("alw_amount", dgv_Earning.CurrentRow.Index).Value), 0, dgv_Earning("alw_amount", dgv_Earning.CurrentRow.Index).Value)
+        If decAlwAmt > decMaxAlwAmt Then
             MessageBox.Show("Allowed amount not more than max. allowed amount('" & dgv_Earning("amount", dgv_Earning.CurrentRow.Index).Value & "')", "Validation", MessageBoxButtons.OK, MessageBoxIcon.Error)
             dgv_Earning("alw_amount", dgv_Earning.CurrentRow.Index).Value = 0
         End If
