@@ -68,7 +68,7 @@ Public Class frmFTPMannual
                 Dim toDate As Date = New DateTime(dt_to.Value.Date.Year, dt_to.Value.Date.Month, dt_to.Value.Date.Day, dt_to.Value.Hour, dt_to.Value.Minute, 59)
                 ' Both bounds go to the procedure as MM/dd/yyyy HH:mm:ss text, whatever the
                 ' picker's display format is.
-                strSelect = "exec sp_ftp_punchtransfer  '" & CDate(fromDate).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', '" & CDate(toDate).ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
+                strSelect = "exec sp_ftp_punchtransfer  '" & fromDate.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "', '" & toDate.ToString("MM/dd/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "'"
                 tblDataSQL = devF.ExecuteProcedure(strSelect, "SQL")
             End Using
             If tblDataSQL.Rows.Count = 0 Then
