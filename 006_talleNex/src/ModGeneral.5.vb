@@ -80,8 +80,8 @@ Partial Module ModGeneral
                 Next
 
                 If pNoTitle = False Then
-                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).HorizontalAlignment = -4108 'Alignment Middle 
-                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).VerticalAlignment = -4107 'Alignment Bottom
+                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).HorizontalAlignment = Excel.XlHAlign.xlHAlignCenter 'Alignment Middle 
+                    excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).VerticalAlignment = Excel.XlVAlign.xlVAlignBottom 'Alignment Bottom
                     excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).Merge()     'Merge cells
                     excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).Font.Size = 14 '14  Font size
                     excelSht.Range(excelSht.Cells(iCurRow - 1, 1), excelSht.Cells(iCurRow - 1, maxCol)).Font.Bold = True 'Font-Bold

@@ -326,7 +326,7 @@ Partial Public Class frm_ReportCallerPf
         ReleaseCapture()
         ' WM_NCLBUTTONDOWN with HTCAPTION (&H2) makes Windows treat a press on the header panel as
         ' a press on the title bar, so the user can move the form by dragging it.
-        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, &H2, 0)
+        SendMessage(Me.Handle, WM_NCLBUTTONDOWN, HT_CAPTION, 0)
     End Sub
 
     'To Refresh DataGrid
