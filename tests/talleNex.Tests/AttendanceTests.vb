@@ -1,7 +1,6 @@
 ' The attendance-process job on the Access database: frmPunchDownload's "Process attendance" (Yes)
 ' hands the downloaded employees to DalModuleFunction.Attendance_Process_All, which turns the
 ' punches of Tran_DeviceAttRec into the daily rows of FinalDay_Attendance.
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports talleNex
 
@@ -18,13 +17,12 @@ Public Class AttendanceTests
 
         ' The employees and the period of the downloaded punches, as the form keeps them.
         Dim form As New frmPunchDownload("ACCESS")
-        Dim own As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-        GetType(frmPunchDownload).GetMethod("Grid_Dataset", own).Invoke(form, Nothing)
-        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", own).GetValue(form)
+        GetType(frmPunchDownload).GetMethod("Grid_Dataset", Hidden).Invoke(form, Nothing)
+        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", Hidden).GetValue(form)
         For Each id As Integer In {1, 2}
             grid.Tables("Emp_Punch").Rows.Add("E" & id, "10" & id, "Emp" & id, "Delhi", "Default Dept.", "Default Desig.", #3/4/2024 9:00:00 AM#, id, 1, #3/4/2024#, #3/4/2024#)
         Next
-        GetType(frmPunchDownload).GetMethod("Attendance_Process_All", own).Invoke(form, Nothing)
+        GetType(frmPunchDownload).GetMethod("Attendance_Process_All", Hidden).Invoke(form, Nothing)
         form.Dispose()
 
         ' The first and last punch of the day, the minutes between, and late and early against the 10:00-18:30 shift.

@@ -25,7 +25,7 @@ Public NotInheritable Class NoMessageBoxAttribute
     Private Sub CloseMessages(ByVal sender As Object, ByVal e As EventArgs)
         For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
             If seen.Add(box) Then Continue For
-            Dim text = box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(box)
+            Dim text = box.GetType().GetField("msgbox_text", Hidden)?.GetValue(box)
             shown.Add(box.Text & ": " & Convert.ToString(text))
             box.DialogResult = DialogResult.Cancel
         Next

@@ -3,7 +3,6 @@
 ' its Access save path stages them and moves them into Tran_DeviceAttRec of a new database.
 Imports System.Data.OleDb
 Imports System.Drawing
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports BCLWorkforce
 Imports talleNex
@@ -50,17 +49,16 @@ Public Class DevicesTests
         form.Show()
         CType(form.Controls.Find("dtpFrom", True)(0), DateTimePicker).Value = #3/1/2024#
         CType(form.Controls.Find("dtpTo", True)(0), DateTimePicker).Value = #3/31/2024#
-        Dim own As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
-        Dim devices As DataTable = GetType(frmPunchDownload).GetField("Dt_Device", own).GetValue(form)
+        Dim devices As DataTable = GetType(frmPunchDownload).GetField("Dt_Device", Hidden).GetValue(form)
         devices.Select("Dev_Name='Gate'")(0)("chk") = 1
         Using d As New BCLDevice(G_ConString, 0, "ACCESS")
-            GetType(frmPunchDownload).GetField("Ds_Emp", own).SetValue(form, d.GetDeviceEmployee("ACCESS"))
+            GetType(frmPunchDownload).GetField("Ds_Emp", Hidden).SetValue(form, d.GetDeviceEmployee("ACCESS"))
         End Using
-        GetType(frmPunchDownload).GetMethod("Grid_Dataset", own).Invoke(form, Nothing)
-        GetType(frmPunchDownload).GetField("intLogCount", own).SetValue(form, 0)
-        GetType(frmPunchDownload).GetMethod("DownloadAll_DeviceRecord", own).Invoke(form, {devices.DefaultView.ToTable().Copy()})
-        Assert.Equal(3, GetType(frmPunchDownload).GetField("intLogCount", own).GetValue(form))
-        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", own).GetValue(form)
+        GetType(frmPunchDownload).GetMethod("Grid_Dataset", Hidden).Invoke(form, Nothing)
+        GetType(frmPunchDownload).GetField("intLogCount", Hidden).SetValue(form, 0)
+        GetType(frmPunchDownload).GetMethod("DownloadAll_DeviceRecord", Hidden).Invoke(form, {devices.DefaultView.ToTable().Copy()})
+        Assert.Equal(3, GetType(frmPunchDownload).GetField("intLogCount", Hidden).GetValue(form))
+        Dim grid As DataSet = GetType(frmPunchDownload).GetField("Ds_GridRec", Hidden).GetValue(form)
         form.Close()
 
         ' The Access save of btnDownload_Click: a staging copy of Tran_DeviceAttRec, then InsertAttendance.

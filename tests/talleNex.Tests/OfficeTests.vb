@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports OfficeOpenXml
 
@@ -129,7 +128,6 @@ Public Class OfficeTests
     ''' question, through the fields of Mono's own file dialog.
     ''' </summary>
     Private Shared Sub AnswerDialogs(ByVal path As String)
-        Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Select Case open.GetType().Name
                 Case "DialogForm"

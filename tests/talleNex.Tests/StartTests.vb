@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports talleNex
 
@@ -21,7 +20,7 @@ Public Class StartTests
                 Sub()
                     For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
                         If box.GetType().Name = "MessageBoxForm" Then
-                            Dim text As String = Convert.ToString(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                            Dim text As String = Convert.ToString(box.GetType().GetField("msgbox_text", Hidden).GetValue(box))
                             shown.Add(text)
                             box.DialogResult = If(text.StartsWith("Do you wish"), DialogResult.Yes, DialogResult.OK)
                         End If
