@@ -23,7 +23,7 @@ Public Class ControlsTests
             Assert.False(box.Takes("a"c))
             Assert.True(box.Takes("7"c))
             Assert.False(box.Takes("."c))
-            Assert.True(box.Takes(ChrW(8)))
+            Assert.True(box.Takes(ControlChars.Back))
         End Using
     End Sub
 
