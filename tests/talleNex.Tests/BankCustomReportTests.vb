@@ -6,8 +6,7 @@ Imports talleNex
 ''' <summary>Sundry Master's Bank Master, Bonus Setting and General Report's Custom Report on a new Access database.</summary>
 Public Class BankCustomReportTests
 
-    ' The list's View of a bank shows its state and city: the VIEW branch filled only the country
-    ' list, so the stored state and city matched no item.
+    ' The list's View of a bank shows its stored country, state and city.
     <Fact>
     Public Sub BankMaster_View_ShowsTheStoredStateAndCity()
         Dim cs As String = NewSession()
@@ -18,7 +17,7 @@ Public Class BankCustomReportTests
         End Using
     End Sub
 
-    ' The View of a bonus setting shows its calculation mode: the VIEW branch filled no combo items.
+    ' The View of a bonus setting shows its stored calculation mode.
     <Fact>
     Public Sub BonusSetting_View_ShowsTheStoredCalculationMode()
         NewSession()
@@ -33,8 +32,7 @@ Public Class BankCustomReportTests
         End Using
     End Sub
 
-    ' The Employee tab counts the employees listed: it took one off for a new-row line that the
-    ' grid doesn't have.
+    ' The Employee tab counts every employee listed: the grid has no new-row line to leave out.
     <Fact>
     Public Sub CustomReport_EmployeeTab_CountsEveryEmployee()
         Dim cs As String = NewSession()

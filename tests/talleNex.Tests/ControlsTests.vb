@@ -150,7 +150,7 @@ Public Class ControlsTests
     End Sub
 
     ' Leave Entry from Employee Master: the balance grid, RoyalBlue and White in its designer, on
-    ' the theme's white rows, wrote its numbers white on white.
+    ' the theme's white rows, writes its numbers in a colour other than white.
     <Fact>
     Public Sub LeaveBalanceIsNotWrittenWhiteOnTheThemesWhiteRows()
         LeaveTests.LeaveSession(New Date(Today.Year, 1, 1), 10)

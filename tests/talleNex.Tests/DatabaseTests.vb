@@ -172,8 +172,8 @@ Public Class DatabaseTests
         End Using
     End Sub
 
-    ' A department's new id follows the highest id, also above 1100: the query's switch had no
-    ' case for it, gave null and so the id 1, which the default department holds.
+    ' A department's new id follows the highest id, also above 1100, and is not 1, which the
+    ' default department holds.
     <Fact>
     Public Sub Department_NewId_FollowsAHighestIdAbove1100()
         Dim cs As String = NewDatabase()
@@ -199,8 +199,8 @@ Public Class DatabaseTests
         End Using
     End Sub
 
-    ' Employee Master > New: the insert also bound a deleted flag, which its text writes as 0, so
-    ' probation_month, aadhar_no and pan_no each took the value before them.
+    ' Employee Master > New: probation_month, aadhar_no and pan_no are each saved with their own
+    ' value, not the one before them.
     <Fact>
     Public Sub Employee_SavedThroughBcl_KeepsProbationAadharAndPan()
         Dim cs As String = NewDatabase()

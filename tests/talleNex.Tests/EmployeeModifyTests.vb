@@ -21,8 +21,8 @@ Public Class EmployeeModifyTests
         End Using
     End Function
 
-    ' Save: the unresolved place ids went as 0, which no country_state_city row holds. The reopened
-    ' employee shows the fields as typed: a phone number (a memo field) keeps its 0.
+    ' Save with the place ids unresolved: the reopened employee shows the fields as typed, and a
+    ' phone number (a memo field) keeps its leading 0.
     <Fact>
     Public Sub EmployeeMaster_Modify_SavesTheChangedFields()
         Dim cs As String = NewDatabase()
@@ -37,8 +37,8 @@ Public Class EmployeeModifyTests
         End Using
     End Sub
 
-    ' Earning_Deduction, deductions Modify and Save: the amount typed in the grid's one row stayed
-    ' in edit when the Save button took the focus, and the saved copy of the list missed it.
+    ' Earning_Deduction, deductions Modify and Save: the amount typed in the grid's one row, still
+    ' in edit when the Save button takes the focus, is saved.
     <Fact>
     Public Sub EmployeeMaster_ModifyDeductions_SavesTheAmountTyped()
         Dim cs As String = NewDatabase()
@@ -55,8 +55,8 @@ Public Class EmployeeModifyTests
             save.Focus()
             ' The save asks first and then tells: Yes and OK.
             Answering("MessageBoxForm", Sub(box) box.DialogResult = DialogResult.Yes, AddressOf save.PerformClick)
-            ' Modify again takes one click: the save gave the button a caption that its click
-            ' handler took for Cancel.
+            ' Modify again takes one click: the save gives the button back the Modify caption that
+            ' its click handler reads.
             CType(form.Controls.Find("btn_DedModify", True)(0), Button).PerformClick()
             Assert.True(save.Enabled)
         End Using
@@ -64,7 +64,7 @@ Public Class EmployeeModifyTests
     End Sub
 
     ' Shift Detail's Apply Roster, then Change Shift on the calendar: Change Shift reads the month's
-    ' roster list, which Apply Roster left empty, so it said "Shift Roster Pattern Not Found".
+    ' roster list, which Apply Roster fills, so it finds the roster's shift.
     <Fact>
     Public Sub EmployeeMaster_ApplyRoster_GivesChangeShiftTheRoster()
         Dim cs As String = NewDatabase()
@@ -79,8 +79,8 @@ Public Class EmployeeModifyTests
         End Using
     End Sub
 
-    ' Shift Detail's calendar (the month as a crosstab of weeks and weekdays) showed one day a week
-    ' and no shift of the schedule; the leave calendar is the same crosstab.
+    ' Shift Detail's calendar (the month as a crosstab of weeks and weekdays) shows every day of a
+    ' week and the shift of the schedule; the leave calendar is the same crosstab.
     <Fact>
     Public Sub EmployeeMaster_ShiftCalendar_ShowsEveryDayAndItsShift()
         Dim cs As String = NewDatabase()
@@ -91,8 +91,8 @@ Public Class EmployeeModifyTests
         End Using
     End Sub
 
-    ' Bulk Update, Date Details > Joining Date: the joining date typed in the grid was checked by
-    ' the stored one, so a join date stored ten years after birth could not be corrected.
+    ' Bulk Update, Date Details > Joining Date: the joining date typed in the grid is checked, not
+    ' the stored one, so a join date stored ten years after birth is corrected.
     <Fact>
     Public Sub BulkUpdate_JoiningDate_SavesTheCorrectedDate()
         Dim cs As String = NewSession()
@@ -111,7 +111,7 @@ Public Class EmployeeModifyTests
     End Sub
 
     ' Leave Detail, Modify, a leave group and its first leave: the balance after Availed is typed
-    ' took off the availed days stored before the edit, not the ones typed.
+    ' takes off the availed days typed, not those stored before the edit.
     <Fact>
     Public Sub EmployeeMaster_LeaveAvailedTyped_LowersTheBalance()
         Dim cs As String = NewDatabase()

@@ -16,8 +16,7 @@ Public Class LeaveTests
     End Function
 
     ' Leave Entry > Modify (and Employee Master's leave calendar > Delete Leave) > Delete of a CL:
-    ' the leave-type list was filled in New only, so the entry's leave id stayed 0, no emp_leave row
-    ' took the day back and "Update Emp Leave Failed" was shown.
+    ' the CL row of emp_leave takes the day back, and "Update Emp Leave Failed" is not shown.
     <Fact>
     Public Sub LeaveEntry_Delete_GivesTheDayBackToTheBalance()
         Dim cs As String = LeaveSession(New Date(Today.Year, 1, 1), 10)
@@ -38,8 +37,7 @@ Public Class LeaveTests
         Assert.Equal(11.0, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20").Rows(0)(0))
     End Sub
 
-    ' Leave Entry > View: the entry's dates are locked like its other fields; Enable_False knew the
-    ' pickers by their declared type, which the range-keeping picker changed.
+    ' Leave Entry > View: the entry's dates are locked like its other fields.
     <Fact>
     Public Sub LeaveEntry_View_LocksTheDates()
         Dim cs As String = LeaveSession(New Date(Today.Year, 1, 1), 10)
@@ -64,9 +62,8 @@ Public Class LeaveTests
         End Using
     End Sub
 
-    ' Leave Entry > Save on Access: the clash checks bound their values one place out. A leave that
-    ' ends inside another was checked by its start date, and the closed-month check took the
-    ' entry's id for the employee's.
+    ' Leave Entry > Save on Access: the clash checks find a new leave that ends inside another, and
+    ' a day of a month already closed for the employee.
     <Fact>
     Public Sub LeaveEntry_Checks_FindALeaveEndingInAnotherAndAClosedMonth()
         Dim cs As String = LeaveSession(New Date(2024, 1, 1), 10)
@@ -80,8 +77,7 @@ Public Class LeaveTests
         End Using
     End Sub
 
-    ' Leave Encashment > Save on Access: the month check had no Access query for the encashment
-    ' tag, so every save stopped on "Object reference not set".
+    ' Leave Encashment > Save on Access: the month check finds a month already encashed.
     <Fact>
     Public Sub LeaveEncashment_Check_FindsAMonthAlreadyEncashed()
         Dim cs As String = LeaveSession(New Date(2024, 1, 1), 10)
@@ -93,10 +89,8 @@ Public Class LeaveTests
         End Using
     End Sub
 
-    ' Leave Entry > Leave Process > Save for January of this year: the Access branch had no
-    ' LEAVE_ENTRY query for the leave group of the year nor for the leave already given, so Save
-    ' stopped on "Object reference not set"; the carry-forward then dropped the staged employees'
-    ' table twice ("no such table").
+    ' Leave Entry > Leave Process > Save for January of this year on Access: it asks, says it is
+    ' done, and carries last year's CL balance into the new year's opening and balance.
     <Fact>
     Public Sub LeaveProcess_Save_CarriesLastYearsBalanceIntoTheNewYear()
         Dim cs As String = LeaveSession(New Date(Today.Year - 1, 1, 1), 5)
@@ -145,8 +139,7 @@ Public Class LeaveTests
 
     ' Leave Entry's leaves taken, where the category deducts weekly offs and its attendance month
     ' starts on the 26th: a leave on Friday 8 and Saturday 9 March falls in the period from 26
-    ' February, so its second weekly off (Saturday) is not counted. The period was taken from 26
-    ' March, after the leave, and both days counted.
+    ' February, not from 26 March, so its second weekly off (Saturday) is not counted.
     <Fact>
     Public Sub LeavesTaken_LeaveOutTheSecondWeeklyOffOfThePeriodThatHoldsTheLeave()
         Dim cs As String = LeaveSession(#1/1/2024#, 10)
@@ -158,8 +151,8 @@ Public Class LeaveTests
         End Using
     End Sub
 
-    ' The same Save with CL rows of the two years before: the carry was the largest balance of any
-    ' year (9, two years back) instead of last year's.
+    ' The same Save with CL rows of the two years before: the carry is last year's balance (5),
+    ' not the largest balance of any year (9, two years back).
     <Fact>
     Public Sub LeaveProcess_Save_CarriesLastYearsBalance_NotAnEarlierYears()
         Dim cs As String = LeaveSession(New Date(Today.Year - 1, 1, 1), 5)
@@ -190,8 +183,7 @@ Public Class LeaveTests
     End Sub
 
     ' Comp Off Entry > Consumed, from April to 15 May 2024: the comp-off day of 20 April shows and
-    ' the one of 20 May, after the To date, does not. The filter had no upper bound, and compared
-    ' the dd-mm-yyyy text of the day, not the date.
+    ' the one of 20 May, after the To date, does not.
     <Fact>
     Public Sub ConsumedCompOff_ShowsTheDaysFromTheFromMonthToTheToDate()
         Dim cs As String = LeaveSession(#1/1/2024#, 10)
