@@ -182,7 +182,7 @@ Public Class HandlersTests
     End Sub
 
     ' Monthly Salary Report's employee search on a list with rows and no current cell searches the
-    ' column entered last (it stopped on a null reference).
+    ' column entered last.
     <Fact>
     Public Sub SalaryReportSearchesAListWithNoCurrentCell()
         NewDatabase()

@@ -6,7 +6,7 @@ Imports BCLWorkforce
 Imports talleNex
 
 ''' <summary>
-''' Masters that Mono's WinForms broke, opened as the lists open them on a new Access database:
+''' Masters under Mono's WinForms, opened as the lists open them on a new Access database:
 ''' Employee Master's tab pages, the date pickers given a date as text (Employee Group, Leave Group),
 ''' Shift Master's break grid and Leave Group's comp-off rules; and Employee Wise Punch's pickers.
 ''' </summary>

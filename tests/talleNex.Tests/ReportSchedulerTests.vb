@@ -5,9 +5,8 @@ Imports talleNex
 ''' <summary>Report Scheduler > Report Scheduler settings, on the Access database.</summary>
 Public Class ReportSchedulerTests
 
-    ' Modify, pressed as the list opens, shows the saved setting with its week start day (Mono's
-    ' combo box matched the saved number against the list's text values and showed none, so Save
-    ' failed on a null weekdayno).
+    ' Modify, pressed as the list opens, shows the saved setting with its week start day, which
+    ' is stored as a number.
     <Fact>
     Public Sub Modify_ShowsTheSavedSettingAndItsWeekStartDay()
         Dim cs As String = NewSession()
@@ -74,7 +73,7 @@ Public Class ReportSchedulerTests
     End Sub
 
     ' Typing in the department search box after a cell of the employee list was entered searches the
-    ' departments on their own grid's column (it searched them on the employee list's column, an error).
+    ' departments on their own grid's column, not the employee list's, with no error.
     <Fact>
     Public Sub DepartmentSearch_AfterEnteringTheEmployeeList_SearchesTheDepartmentColumn()
         Dim cs As String = NewSession()

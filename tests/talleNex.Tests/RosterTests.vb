@@ -8,8 +8,8 @@ Imports talleNex
 ''' </summary>
 Public Class RosterTests
 
-    ' New shows Save beside Cancel, where a click reaches it: Mono's font scaling moved Cancel, set by
-    ' the designer, over the fixed place that NewClick gave Save.
+    ' New shows Save beside Cancel, where a click reaches it, also after Mono's font scaling has
+    ' moved Cancel from its place in the designer.
     <Fact>
     Public Sub RosterAssignment_New_ShowsSaveWhereAClickReachesIt()
         Dim cs As String = NewSession()
@@ -27,8 +27,8 @@ Public Class RosterTests
     End Sub
 
     ' Roster Assignment: with the company unticked in New and then Cancel, a search that leaves no
-    ' row, cleared, brings the roster's employees back (it filtered "comp_id in (0)"), and Delete
-    ' with no row shown asks, not crashes.
+    ' row, cleared, brings the roster's employees back, and Delete with no row shown asks, not
+    ' crashes.
     <Fact>
     Public Sub RosterAssignment_ClearedSearchShowsAllAndDeleteWithNoRowAsks()
         Dim cs As String = NewSession()
@@ -54,7 +54,7 @@ Public Class RosterTests
     End Sub
 
     ' A Thursday weekly off: Shift Roster takes the employee group's, and Shift Reschedule gives
-    ' Thursdays the weekly off (1001). Both forms listed the day as Thrusday.
+    ' Thursdays the weekly off (1001).
     <Fact>
     Public Sub ThursdayWeeklyOff_IsTakenByShiftRosterAndShiftReschedule()
         Dim cs As String = NewDatabase()
@@ -95,7 +95,7 @@ Public Class RosterTests
     End Sub
 
     ' Shift Reschedule with the second weekly off typed in as "none": the week is saved as with
-    ' None. The save read the second weekly table, unfilled, and failed.
+    ' None.
     <Fact>
     Public Sub ShiftReschedule_SecondWeeklyOffTypedNone_Saves()
         Dim cs As String = NewSession()

@@ -35,7 +35,7 @@ Public Class ShiftMasterTests
     End Sub
 
     ' Shift Setting > Shift Master > New: two breaks added, the first deleted, one more added. The
-    ' new break took the remaining break's number and name (BRK-2 twice).
+    ' new break gets a number and name of its own (BRK-3), not the remaining break's.
     <Fact>
     Public Sub ShiftMasterNew_ABreakAddedAfterTheFirstIsDeletedGetsItsOwnName()
         NewSession()

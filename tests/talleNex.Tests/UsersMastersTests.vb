@@ -84,7 +84,7 @@ Public Class UsersMastersTests
     End Sub
 
     ' Company Master's Delete asks whether employees still belong to the company (COMPMST_DEL, as
-    ' UserControlMain's IsAlreadyExistCommonMaster): the check bound the empty name to the id.
+    ' UserControlMain's IsAlreadyExistCommonMaster): the company of an employee is in use, another not.
     <Fact>
     Public Sub ACompanyOfEmployeesIsFoundInUse()
         Dim cs As String = NewDatabase()
@@ -181,8 +181,7 @@ Public Class UsersMastersTests
     End Sub
 
     ' Assign Role to User, signed in as a listed user who is not ticked: the role goes to the user
-    ' ticked. The check for the signed-in user ran over every listed user, not the ticked ones, so
-    ' the action was always refused.
+    ' ticked, as the check for the signed-in user looks at the ticked users only.
     <Fact>
     Public Sub AssignRole_GivesTheRoleToTheTickedUser_WhileTheSignedInUserIsListed()
         Dim cs As String = NewSession()
@@ -205,8 +204,8 @@ Public Class UsersMastersTests
     End Sub
 
     ' Approver list > Modify of an approver of Attendance only, saved with the role changed to
-    ' Super: the approver keeps Attendance and gets no Leave approval. The approval boxes kept their
-    ' default (Leave ticked) beside the approver's own, and the user cannot see them.
+    ' Super: the approver keeps Attendance and gets no Leave approval from the approval boxes,
+    ' which the user cannot see.
     <Fact>
     Public Sub ModifyingAnApprover_KeepsItsOwnApprovalTypesOnly()
         Dim cs As String = NewSession()
@@ -226,8 +225,8 @@ Public Class UsersMastersTests
         Assert.Equal({"2|A|S"}, Query(cs, "select emp_userid,Tag_Type,Role_Type from tbl_ApprovelMaster").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)).ToArray())
     End Sub
 
-    ' Company Master > Modify of the Demo Company, saved: it keeps its stored rules. The save
-    ' deleted them to insert the rules grid again, which the form never fills.
+    ' Company Master > Modify of the Demo Company, saved: it keeps its stored rules, though the
+    ' form never fills its rules grid.
     <Fact>
     Public Sub ModifyingACompany_KeepsItsRules()
         Dim cs As String = NewSession()
@@ -247,8 +246,8 @@ Public Class UsersMastersTests
         Assert.Equal({"2", "3"}, Query(cs, "select rule_id from company_rules_tra where comp_id=1 order by rule_id").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
-    ' Email/SMS Configuration on Access: a new template takes the next id and is saved. The lookup
-    ' and the insert used SQL Server's provider, so the error was shown and id 0 given.
+    ' Email/SMS Configuration on Access: a new template takes the next id and is saved, with no
+    ' error shown.
     <Fact>
     Public Sub NewTemplateOnAccess_IsSavedUnderTheNextId()
         Dim cs As String = ProgramDatabase.NewSession()
