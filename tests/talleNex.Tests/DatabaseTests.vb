@@ -246,9 +246,9 @@ Public Class DatabaseTests
         AddMaster(cs, "WO_II", "date_apply", #1/1/2020#, "category_id", 5, "day_status", "Sat", "weekday_no", 100)
         AddMaster(cs, "WO_II", "date_apply", #2/1/2020#, "category_id", 5, "day_status", "Sun", "weekday_no", 2)
         Using m As New BCLCommonMaster(cs, "WO_II", "ACCESS")
-            Dim r = m.GetMasterById(5, #1/1/2020#, "ACCESS").Tables("Master_info")
-            Assert.Equal(1, r.Rows.Count)
-            Assert.Equal("Last", r.Rows(0)("week_no"))
+            Dim offs = m.GetMasterById(5, #1/1/2020#, "ACCESS").Tables("Master_info")
+            Assert.Equal(1, offs.Rows.Count)
+            Assert.Equal("Last", offs.Rows(0)("week_no"))
         End Using
     End Sub
 
