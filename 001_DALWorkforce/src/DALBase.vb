@@ -467,7 +467,7 @@ Public Class DALBase
                 '---------------------------------------------------------------------------------------------
             Else
                 ' In Oracle, ALTER TABLE is DDL and commits the session's pending work anyway;
-                ' this commit does the same ahead of it.
+                ' the COMMIT statement below does the same ahead of it.
                 Dim cmd As New OracleCommand("commit", OraConnection)
                 cmd.ExecuteNonQuery()
                 ' Triggers are off for the whole load and turned back on only after the second

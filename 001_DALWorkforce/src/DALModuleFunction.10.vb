@@ -564,7 +564,7 @@ Partial Module DalModuleFunction
                 cmd.CommandText = "DROP TABLE DupEmp"
                 cmd.ExecuteNonQuery()
 
-                ' Nothing above is visible to other connections until this commit. Any failure
+                ' Nothing above is visible to other connections until tran.Commit. Any failure
                 ' before it undoes the lookup inserts as well as the employee inserts.
                 tran.Commit()
                 result = result
