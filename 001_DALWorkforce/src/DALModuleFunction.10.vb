@@ -567,7 +567,6 @@ Partial Module DalModuleFunction
                 ' Nothing above is visible to other connections until tran.Commit. Any failure
                 ' before it undoes the lookup inserts as well as the employee inserts.
                 tran.Commit()
-                result = result
             Catch ex As Exception
                 If tran IsNot Nothing Then
                     tran.Rollback()
