@@ -9,7 +9,7 @@ Partial Module DalModuleFunction
     ''' same database for the caller's employee table to be dropped there.
     ''' </summary>
     Public Function MySP_Performance_Shift(ByVal connectionString As String, ByVal Emp_TableNm As String, ByVal dt_Start As Date, ByVal dt_End As Date, Optional ByVal strDbType As String = "ACCESS") As DataSet
-        Dim real_money As OleDbTransaction
+        Dim OleDbTran As OleDbTransaction
         Dim ds_Percentage As New DataSet
         Dim tbl_CountDays As [String]
         Dim No_Of_Days As Integer
@@ -30,10 +30,10 @@ Partial Module DalModuleFunction
             Try
                 OleDbConStr.Open()
                 '****** Begin the transaction.
-                real_money = OleDbConStr.BeginTransaction()
+                OleDbTran = OleDbConStr.BeginTransaction()
                 '****** Point Select CMD to transaction
                 OleDbSelectCon.Connection = OleDbConStr
-                OleDbSelectCon.Transaction = real_money
+                OleDbSelectCon.Transaction = OleDbTran
                 ' The OLE DB provider binds these by position rather than by name, so the start
                 ' date must stay added before the end date.
                 OleDbSelectCon.Parameters.Add("@dt_Start", OleDbType.Date, 10).Value = dt_Start
@@ -118,7 +118,7 @@ Partial Module DalModuleFunction
                 ' Rollback is the only way the transaction ends; Commit is never called, so
                 ' nothing done under it is kept. It runs only if BeginTransaction was reached, and
                 ' after Fill has already read the result.
-                If real_money IsNot Nothing Then real_money.Rollback()
+                If OleDbTran IsNot Nothing Then OleDbTran.Rollback()
                 ' The caller's employee table goes to Drop_Table on success and on failure alike,
                 ' so the caller cannot use it after this call.
                 Drop_Table(strConstring, Emp_TableNm)
@@ -132,7 +132,7 @@ Partial Module DalModuleFunction
     ''' code order into Salary_Report.
     ''' </summary>
     Public Function MySP_Form_12_Detail(ByVal connectionString As String, ByVal Emp_TableNm As String, ByVal dt_Start As Date, ByVal dt_End As Date, Optional ByVal strDbType As String = "ACCESS") As DataSet
-        Dim real_money As OleDbTransaction
+        Dim OleDbTran As OleDbTransaction
         Dim ds_Form12 As New DataSet
         Dim tbl_CountDays As [String]
         Dim No_Of_Days As Integer
@@ -157,10 +157,10 @@ Partial Module DalModuleFunction
             Try
                 OleDbConStr.Open()
                 '****** Begin the transaction.
-                real_money = OleDbConStr.BeginTransaction()
+                OleDbTran = OleDbConStr.BeginTransaction()
                 '****** Point Select CMD to transaction
                 OleDbSelectCon.Connection = OleDbConStr
-                OleDbSelectCon.Transaction = real_money
+                OleDbSelectCon.Transaction = OleDbTran
                 OleDbSelectCon.Parameters.Add("@dt_Start", OleDbType.Date, 10).Value = dt_Start
                 OleDbSelectCon.Parameters.Add("@dt_End", OleDbType.Date, 10).Value = dt_End
                 OleDbSelectCon.CommandText = "select distinct Att_month,a.emp_id,a.shift_id,tot_min,break_minute,ot_minute,work_id,day_status," + _
@@ -262,7 +262,7 @@ Partial Module DalModuleFunction
             Finally
                 ' As above, the transaction is rolled back, never committed, and the caller's
                 ' table is dropped on every exit.
-                If real_money IsNot Nothing Then real_money.Rollback()
+                If OleDbTran IsNot Nothing Then OleDbTran.Rollback()
                 Drop_Table(strConstring, Emp_TableNm)
             End Try
         End Using
