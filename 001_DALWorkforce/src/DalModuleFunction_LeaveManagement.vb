@@ -235,7 +235,7 @@ Partial Module DalModuleFunction
                 cmd.CommandText = "select top 1 day(a.att_start_date) from category_master_tra a inner join employees b on (a.id=b.category_id and b.employee_id=" & intEmployeeID & " ) "
                 fidate = cmd.ExecuteScalar
 
-                Dim StartSignLetter2, endattlog1, endattlog2 As String
+                Dim strTempDays, tbl_Weeklyoff1, tbl_Weeklyoff_A As String
                 Dim strStartDate As Date
                 ' A date before the cycle day belongs to the cycle that began last month: with a
                 ' cycle day of 21, the 5th falls in the cycle running from the 21st of the
@@ -247,40 +247,40 @@ Partial Module DalModuleFunction
                 End If
                 Dim strEndDate As Date = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Month, 1, strStartDate))
 
-                StartSignLetter2 = Create_RandomTableName() & "_tempDays"
+                strTempDays = Create_RandomTableName() & "_tempDays"
 
-                cmd.CommandText = "create table " & StartSignLetter2 & "(Days datetime) "
+                cmd.CommandText = "create table " & strTempDays & "(Days datetime) "
                 cmd.ExecuteNonQuery()
-                Month_Calender(cn, cmd, strStartDate, strEndDate, StartSignLetter2, "Days", "Y")
+                Month_Calender(cn, cmd, strStartDate, strEndDate, strTempDays, "Days", "Y")
 
-                endattlog1 = Create_RandomTableName() & "_Weeklyoff1"
+                tbl_Weeklyoff1 = Create_RandomTableName() & "_Weeklyoff1"
 
-                cmd.CommandText = "select distinct a.employee_id,a.category_id,b.second_weekly_off,weekday_no,day_status  into " & endattlog1 & " from (( employees a inner join category_master_tra b on a.category_id=b.id) inner join secondweeklyoff_tra c on (c.category_id=b.id and b.applicable_date=c.date_apply)) where a.employee_id=" & intEmployeeID.ToString & " "
+                cmd.CommandText = "select distinct a.employee_id,a.category_id,b.second_weekly_off,weekday_no,day_status  into " & tbl_Weeklyoff1 & " from (( employees a inner join category_master_tra b on a.category_id=b.id) inner join secondweeklyoff_tra c on (c.category_id=b.id and b.applicable_date=c.date_apply)) where a.employee_id=" & intEmployeeID.ToString & " "
 
-                cmd.ExecuteNonQuery()
-
-                endattlog2 = Create_RandomTableName() & "_Weeklyoff_A"
-
-                cmd.CommandText = "select distinct category_id,second_weekly_off into " & endattlog2 & " from " & endattlog1 & " "
                 cmd.ExecuteNonQuery()
 
+                tbl_Weeklyoff_A = Create_RandomTableName() & "_Weeklyoff_A"
 
-                Dim endattlog3 As String = Create_RandomTableName() & "_Weeklyoff_B"
+                cmd.CommandText = "select distinct category_id,second_weekly_off into " & tbl_Weeklyoff_A & " from " & tbl_Weeklyoff1 & " "
+                cmd.ExecuteNonQuery()
+
+
+                Dim tbl_Weeklyoff_B As String = Create_RandomTableName() & "_Weeklyoff_B"
 
                 ' weekday_no counts matching days whose day of month is not after this one. The
                 ' union adds the last matching day of the cycle as 100, so a rule numbered 100
                 ' selects the last occurrence.
-                cmd.CommandText = "select M.* into " & endattlog3 & " from (select distinct b.category_id,a.days, format(a.days,'dddd') as day_name,(select count(*) from " & endattlog2 & " x inner join  " & StartSignLetter2 & " y on format(y.days,'dddd') =x.second_weekly_off   where x.category_id=b.category_id and day(y.days)<=day(a.days) ) as weekday_no    from " & StartSignLetter2 & " a inner join " & endattlog2 & " b on  format(a.days,'dddd') =b.second_weekly_off Union select b.category_id,max(a.Days) as days, b.second_weekly_off as day_name,100 as weekday_no from " & StartSignLetter2 & " a inner join " & endattlog2 & " b on  format(a.days,'dddd')=b.second_weekly_off group by b.category_id,b.second_weekly_off) as M "
+                cmd.CommandText = "select M.* into " & tbl_Weeklyoff_B & " from (select distinct b.category_id,a.days, format(a.days,'dddd') as day_name,(select count(*) from " & tbl_Weeklyoff_A & " x inner join  " & strTempDays & " y on format(y.days,'dddd') =x.second_weekly_off   where x.category_id=b.category_id and day(y.days)<=day(a.days) ) as weekday_no    from " & strTempDays & " a inner join " & tbl_Weeklyoff_A & " b on  format(a.days,'dddd') =b.second_weekly_off Union select b.category_id,max(a.Days) as days, b.second_weekly_off as day_name,100 as weekday_no from " & strTempDays & " a inner join " & tbl_Weeklyoff_A & " b on  format(a.days,'dddd')=b.second_weekly_off group by b.category_id,b.second_weekly_off) as M "
                 cmd.ExecuteNonQuery()
 
-                Dim endattlog4 As String = Create_RandomTableName() & "_Weeklyoff_C"
+                Dim tbl_Weeklyoff_C As String = Create_RandomTableName() & "_Weeklyoff_C"
 
                 ' Turns each second weekly off rule (category and weekday_no) into concrete dates
                 ' in the cycle.
-                cmd.CommandText = "select distinct a.employee_id,b.category_id,a.second_weekly_off,a.weekday_no,a.day_status,b.days as month_date into " & endattlog4 & " from " & endattlog1 & " a inner join " & endattlog3 & " b on  a.weekday_no=b.weekday_no and a.category_id=b.category_id "
+                cmd.CommandText = "select distinct a.employee_id,b.category_id,a.second_weekly_off,a.weekday_no,a.day_status,b.days as month_date into " & tbl_Weeklyoff_C & " from " & tbl_Weeklyoff1 & " a inner join " & tbl_Weeklyoff_B & " b on  a.weekday_no=b.weekday_no and a.category_id=b.category_id "
                 cmd.ExecuteNonQuery()
 
-                cmd.CommandText = "select month_date from " & endattlog4 & " where (month_date = cdate('" & dateStart & "') or month_date=cdate('" & dateEnd & "') ) "
+                cmd.CommandText = "select month_date from " & tbl_Weeklyoff_C & " where (month_date = cdate('" & dateStart & "') or month_date=cdate('" & dateEnd & "') ) "
                 InitializeDataAdapter(cmd, "ACCESS")
                 AccessDataAdapter.Fill(dtSet, "Master_info")
 
