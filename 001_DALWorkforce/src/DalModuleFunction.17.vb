@@ -133,7 +133,7 @@ Partial Module DalModuleFunction
     Public Function fn_getTaken(ByRef connection As OleDb.OleDbConnection, ByRef command As OleDb.OleDbCommand, ByVal employee_id As Integer, ByVal FromDate As Date, ByVal ToDate As Date, Optional ByVal strDbType As String = "ACCESS") As Decimal
         Dim myDataSet As New DataSet
         Dim tempDaysTBN As String
-        Dim day0a1 As Date
+        Dim dtTaken As Date
         Dim taken As Decimal
         Try
             fn_getTaken = 0
@@ -158,10 +158,10 @@ Partial Module DalModuleFunction
             command.CommandText = "DROP TABLE " & tempDaysTBN & ""
             command.ExecuteNonQuery()
             For counter = 0 To myDataSet.Tables("MyTaken").Rows.Count - 1
-                day0a1 = CDate(myDataSet.Tables("MyTaken").Rows(counter).Item("strdate"))
+                dtTaken = CDate(myDataSet.Tables("MyTaken").Rows(counter).Item("strdate"))
                 taken = Decimal.Parse(CStr(myDataSet.Tables("MyTaken").Rows(counter).Item("MyTaken")))
                 ' Each day's value is replaced by the result of fn_WO_HO for that date.
-                myDataSet.Tables("MyTaken").Rows(counter).Item("MyTaken") = fn_WO_HO(connection, command, employee_id, day0a1, taken, "ACCESS")
+                myDataSet.Tables("MyTaken").Rows(counter).Item("MyTaken") = fn_WO_HO(connection, command, employee_id, dtTaken, taken, "ACCESS")
 
             Next
             ' Compute returns DBNull when there are no rows, which becomes 0. IIf evaluates both
