@@ -170,17 +170,17 @@ Partial Module DalModuleFunction
             Dim dtWeekoff As Date
             Dim intRowEmpId As Integer
             Dim intSno As Integer
-            Dim intTaken8 As Decimal
+            Dim decTaken As Decimal
 
             For count As Integer = 0 To dsLeaveInfo.Tables("MyTaken").Rows.Count - 1
                 dtWeekoff = dsLeaveInfo.Tables("MyTaken").Rows(count).Item("strdate")
-                intTaken8 = Decimal.Parse(dsLeaveInfo.Tables("MyTaken").Rows(count).Item("taken"))
+                decTaken = Decimal.Parse(dsLeaveInfo.Tables("MyTaken").Rows(count).Item("taken"))
                 intRowEmpId = Integer.Parse(dsLeaveInfo.Tables("MyTaken").Rows(count).Item("employee_id"))
                 intSno = Integer.Parse(dsLeaveInfo.Tables("MyTaken").Rows(count).Item("sno"))
 
                 ' Each day's weight is replaced by the value fn_WO_HO returns for that employee
                 ' and date.
-                cmd.CommandText = "update " & strDateTable & " set taken = " & fn_WO_HO(cn, cmd, intRowEmpId, dtWeekoff, intTaken8, "ACCESS").ToString(System.Globalization.CultureInfo.InvariantCulture) & " where sno =" & intSno.ToString
+                cmd.CommandText = "update " & strDateTable & " set taken = " & fn_WO_HO(cn, cmd, intRowEmpId, dtWeekoff, decTaken, "ACCESS").ToString(System.Globalization.CultureInfo.InvariantCulture) & " where sno =" & intSno.ToString
                 cmd.ExecuteNonQuery()
 
             Next
