@@ -21,7 +21,7 @@ Partial Module DalModuleFunction
                 Dim k As Integer
                 Dim intTimeValue As Integer
                 Dim Emp_Id1 As Integer
-                Dim trancationdate As OleDbTransaction = Nothing
+                Dim oleDbTran As OleDbTransaction = Nothing
                 Dim count As Integer
                 Dim strdays As String
                 Dim dt As DataTable
@@ -124,9 +124,9 @@ Partial Module DalModuleFunction
                     ' Every command runs on this one transaction, so all permanent tables change
                     ' together or not at all.
                     oleDbConn.Open()
-                    trancationdate = oleDbConn.BeginTransaction
+                    oleDbTran = oleDbConn.BeginTransaction
                     cmd.Connection = oleDbConn
-                    cmd.Transaction = trancationdate
+                    cmd.Transaction = oleDbTran
                     ' The end date is moved one day forward so that punches of a night shift
                     ' starting on the last day and ending the next morning are read and assigned.
                     ' Every date filter from here until it is moved back uses the widened range.
@@ -1405,10 +1405,10 @@ Partial Module DalModuleFunction
                     cmd.ExecuteNonQuery()
                     ' All writes, including the leave, comp-off and monthly totals, are committed
                     ' together only after every step and drop has run.
-                    trancationdate.Commit()
+                    oleDbTran.Commit()
                 Catch ex As Exception
-                    If trancationdate IsNot Nothing Then
-                        trancationdate.Rollback()
+                    If oleDbTran IsNot Nothing Then
+                        oleDbTran.Rollback()
                     End If
                     ' The error is shown and swallowed; the caller then gets a DataSet without the
                     ' Attendance_info table.
