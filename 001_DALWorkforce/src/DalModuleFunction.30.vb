@@ -239,7 +239,7 @@ Partial Module DalModuleFunction
         Dim csds As New DataSet
         Dim SeparatorDate As String = GetDateSeparator()
         Dim iCompanyId As Integer = 0
-        Dim punchmonFile_name As String
+        Dim punchMonth As String
         Dim iEmployeeId As String
         Dim strCompId As String
         Dim dev_id As String = deviceid
@@ -270,7 +270,7 @@ Partial Module DalModuleFunction
         email = "NA"
         ' Year, month and day are joined with the separator from GetDateSeparator and parsed later
         ' by CDate in SQL. Month and day are not zero-padded, so month 3 is written as "3".
-        punchmonFile_name = att_punchRecDate.Year.ToString + SeparatorDate + att_punchRecDate.Month.ToString + SeparatorDate + att_punchRecDate.Day.ToString
+        punchMonth = att_punchRecDate.Year.ToString + SeparatorDate + att_punchRecDate.Month.ToString + SeparatorDate + att_punchRecDate.Day.ToString
 
         ' Seconds are always written as 00, so punches within the same minute get the same time
         ' value.
@@ -323,7 +323,7 @@ Partial Module DalModuleFunction
                 ' same order. Att_PunchDownDate takes the database's current date, while
                 ' Att_PunchRecDate and Punch_RawDate both take the device time.
                 dbCmd.CommandText = "insert into Tran_DeviceAttRec(Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,comp_id,punch_img,Dev_Direction,Apl_userid) values(" _
-                 & " cdate('" & punchmonFile_name & "')," & iEmployeeId & ",@card_no,cdate(format(date(),'short date')), cdate('" & punchInstDate & "')," _
+                 & " cdate('" & punchMonth & "')," & iEmployeeId & ",@card_no,cdate(format(date(),'short date')), cdate('" & punchInstDate & "')," _
                  & "@dev_id,@dev_location, cdate('" & punchInstDate & "'),@dev_verify,'Device','D'," & strCompId & ",@punch_img,@dev_dir," & iCompanyId.ToString & ")"
                 dbCmd.Parameters.Clear()
                 dbCmd.Parameters.Add("@card_no", OleDbType.VarWChar).Value = cardno.ToString
@@ -361,7 +361,7 @@ Partial Module DalModuleFunction
 
                 ' Echoes the gathered values as a single row without reading any table. Punch_Date
                 ' is the punch day in dd-mm-yyyy form.
-                dbCmd.CommandText = "select  @emp_code as [Employee_Code],@card_text as Card_no, @emp_name as [Employee_Name], @branch_name as Branch, @dept_name as Department,@desig_name as Designation, format(cdate('" & punchmonFile_name & "'),'dd-mm-yyyy') as[Punch_Date],@mobile_text as [mobile_no],@email_text as email "
+                dbCmd.CommandText = "select  @emp_code as [Employee_Code],@card_text as Card_no, @emp_name as [Employee_Name], @branch_name as Branch, @dept_name as Department,@desig_name as Designation, format(cdate('" & punchMonth & "'),'dd-mm-yyyy') as[Punch_Date],@mobile_text as [mobile_no],@email_text as email "
                 dbCmd.Parameters.Clear()
                 dbCmd.Parameters.Add("@emp_code", OleDbType.VarWChar).Value = If(emp_number, "")
                 dbCmd.Parameters.Add("@card_text", OleDbType.VarWChar).Value = cardno & " "
