@@ -145,7 +145,7 @@ Public Class CustomTextBox
                 Return Char.IsDigit(c)
             Case KTB_INPUTTYPES_SETTINGS.Numeric, KTB_INPUTTYPES_SETTINGS.NUMERIC_NEGATIVE
                 If Char.IsDigit(c) Then Return True
-                If c = "."c Then Return Precision <> 0 AndAlso Not rest.Contains(".")
+                If c = "."c Then Return Precision <> KTB_PRECISION_SETTINGS.Zero AndAlso Not rest.Contains(".")
                 Return c = "-"c AndAlso InputType = KTB_INPUTTYPES_SETTINGS.NUMERIC_NEGATIVE _
                     AndAlso SelectionStart = 0 AndAlso Not rest.Contains("-")
             Case KTB_INPUTTYPES_SETTINGS.PhoneNumber
