@@ -140,45 +140,45 @@ Public Class frmPFSetting
 
 	End Sub
 	Public Sub fill_combo()
-		Dim mend As MTGCComboBoxItem()
+		Dim arrItems As MTGCComboBoxItem()
 		With ddl_roundoff_type
-			mend = New MTGCComboBoxItem(2) {}
-			mend(0) = New MTGCComboBoxItem("Normal", "", "", "")
-			mend(1) = New MTGCComboBoxItem("Lower", "", "", "")
-			mend(2) = New MTGCComboBoxItem("Upper", "", "", "")
+			arrItems = New MTGCComboBoxItem(2) {}
+			arrItems(0) = New MTGCComboBoxItem("Normal", "", "", "")
+			arrItems(1) = New MTGCComboBoxItem("Lower", "", "", "")
+			arrItems(2) = New MTGCComboBoxItem("Upper", "", "", "")
             ddl_roundoff_type.Items.Clear()
 			.LoadingType = CaricamentoCombo.Manual
-			.Items.AddRange(mend)
+			.Items.AddRange(arrItems)
 			' A first item is always selected so the required-combo checks pass by default.
 			.SelectedIndex = 0
 		End With
 		With ddl_ac21wages
-			mend = New MTGCComboBoxItem(1) {}
-			mend(0) = New MTGCComboBoxItem("A/C-1", "", "", "")
-			mend(1) = New MTGCComboBoxItem("A/C-2", "", "", "")
+			arrItems = New MTGCComboBoxItem(1) {}
+			arrItems(0) = New MTGCComboBoxItem("A/C-1", "", "", "")
+			arrItems(1) = New MTGCComboBoxItem("A/C-2", "", "", "")
             ddl_ac21wages.SelectedIndex = -1
             ddl_ac21wages.Items.Clear()
 			.LoadingType = CaricamentoCombo.Manual
-			.Items.AddRange(mend)
+			.Items.AddRange(arrItems)
 			.SelectedIndex = 0
 		End With
 		' Reuses the array built for ddl_ac21wages, so both combos offer A/C-1 and A/C-2;
-		' reassigning mend above this block changes this list too.
+		' reassigning arrItems above this block changes this list too.
 		With ddl_ac22wages
             ddl_ac22wages.SelectedIndex = -1
             ddl_ac22wages.Items.Clear()
 			.LoadingType = CaricamentoCombo.Manual
-			.Items.AddRange(mend)
+			.Items.AddRange(arrItems)
 			.SelectedIndex = 0
 		End With
 		With ddl_ac2wages
-			mend = New MTGCComboBoxItem(1) {}
-			mend(0) = New MTGCComboBoxItem("Employee Wages", "", "", "")
-			mend(1) = New MTGCComboBoxItem("Employer Wages", "", "", "")
+			arrItems = New MTGCComboBoxItem(1) {}
+			arrItems(0) = New MTGCComboBoxItem("Employee Wages", "", "", "")
+			arrItems(1) = New MTGCComboBoxItem("Employer Wages", "", "", "")
             ddl_ac2wages.SelectedIndex = -1
             ddl_ac2wages.Items.Clear()
 			.LoadingType = CaricamentoCombo.Manual
-			.Items.AddRange(mend)
+			.Items.AddRange(arrItems)
 			.SelectedIndex = 0
 		End With
 		With ddl_frm12adata
