@@ -548,7 +548,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
                         ' strEmp_Id is spliced into an IN list, so it must be a comma-separated
                         ' list of numeric ids. Existing rows are deleted before the insert, so a
                         ' failed insert below leaves them removed.
-                        strSql = "delete from finalday_attendance where emp_id in(" & strEmp_Id & ") and  convert(varchar(10),in_time,103) between '" & dt_Startval.ToString("yyyy/MM/dd") & "'  and  '" & dt_Endval.ToString("yyyy/MM/dd") & "'  "
+                        strSql = "delete from finalday_attendance where emp_id in(" & strEmp_Id & ") and  convert(varchar(10),in_time,120) between '" & dt_Startval.ToString("yyyy-MM-dd") & "'  and  '" & dt_Endval.ToString("yyyy-MM-dd") & "'  "
                         Using Objscmd As New BCLCreateDatabase(G_ConString, strDatabaseType)
                             Try
                                 Objscmd.ExecuteQry(strSql, strDatabaseType)
