@@ -169,7 +169,9 @@ Public Class frmExGratiaProcess
         ElseIf blnChanged = True Then
             If MessageBox.Show("Configuration have changed, Do you want to save ", "Select No to Discard", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 btn_Save_Click(sender, e)
-                Me.Close()
+                ' A row whose amount fails the save's check stops its loop short of the row
+                ' count, so the form stays open with the edits.
+                If intRow = dgv_ExGratia.RowCount Then Me.Close()
             Else
                 Me.Close()
             End If
