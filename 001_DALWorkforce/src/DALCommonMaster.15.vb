@@ -250,6 +250,9 @@ Partial Public Class DalCommonMaster
                 ElseIf strMasterTag.ToUpper = "EF" Or strMasterTag.ToUpper = "DF" Then
                     SQL = "Select * from allowance_master where disp_pos=@MasterName and id<>@Master_Id and tag_type = '" & strMasterTag.Substring(0, 1) & "'"
                 ElseIf strMasterTag.ToUpper = "VDA" Then
+                    ' The formula is evaluated as the select list, so it may hold only what the
+                    ' formula box admits: digits, the four operators, brackets, the point and spaces.
+                    If Not System.Text.RegularExpressions.Regex.IsMatch(MasterName, "^[0-9+\-*/().\s]*$") Then Throw New Exception("Invalid Formula")
                     SQL = "Select " & MasterName & ""
                 ElseIf strMasterTag.ToUpper = "CALC_MONTH" Then
                     SQL = "Select * from calc_month where IsCalcMonth=1"
