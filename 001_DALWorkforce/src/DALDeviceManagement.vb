@@ -144,7 +144,7 @@ Partial Public Class DALDevice
                 FillDataSet(ds, "EmpMst", strDbType)
                 SQL = "SELECT distinct backup_date as backup_date FROM Mst_DevBackup where clng(Device_Id)=@Dev_Id order by backup_date desc"
             Else
-                SQL = "select 0 as Sel, NVL(a.Device_Id,0) as Device_Id,cast(NVL(a.Enroll_No,0) as Number(20)) as Enroll_No,(NVL(b.employee_fname,'')||' '||NVL(b.employee_lname,'')) as Emp_Name,NVL(a.Finger_No,0) as Finger_No,NVL(a.Privilige,0) as Privilige,NVL(a.Password,0) as Password,a.fp_data as fp_data,NVL(a.Backup_Date,'01/01/1900') as Backup_Date,NVL(a.comp_id,0) as comp_id from Mst_DevBackup a inner join employees b on b.card_no=a.enroll_no  where Device_Id = :Dev_Id  order by Enroll_No"
+                SQL = "select 0 as Sel, NVL(a.Device_Id,0) as Device_Id,cast(NVL(a.Enroll_No,0) as Number(20)) as Enroll_No,(NVL(b.employee_fname,'')||' '||NVL(b.employee_lname,'')) as Emp_Name,NVL(a.Finger_No,0) as Finger_No,NVL(a.Privilige,0) as Privilige,NVL(a.Password,0) as Password,a.fp_data as fp_data,NVL(a.Backup_Date,'01/01/1900') as Backup_Date,NVL(a.comp_id,0) as comp_id from Mst_DevBackup a left join employees b on b.card_no=a.enroll_no  where Device_Id = :Dev_Id  order by Enroll_No"
                 InitializeCommand(strDbType)
                 AddParameter(":Dev_Id", Oracle.DataAccess.Client.OracleDbType.Int32, 32, Dev_Id, ParameterDirection.Input)
                 FillDataSet(ds, "EmpMst", strDbType)
