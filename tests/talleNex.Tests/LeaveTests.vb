@@ -199,4 +199,16 @@ Public Class LeaveTests
             Assert.Equal({"20-04-2024"}, shown.Rows.Cast(Of DataRow)().Select(Function(r) Convert.ToString(r("Att_month"))).ToArray())
         End Using
     End Sub
+
+    ' Employee Master > Modify, leave grid: the CL credited monthly (1 a month) of an employee who
+    ' joined before this leave year is counted from the year's first month, not from the month of
+    ' joining, so its current balance is one day a month of this year up to the attendance month.
+    <Fact>
+    Public Sub LeaveGrid_Modify_CreditsTheMonthsOfThisLeaveYearOnly()
+        Dim cs As String = LeaveSession(New Date(Today.Year, 1, 1), 10)
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "FILL_EMP_LEAVE_MODIFY", "ACCESS", 1)
+            Dim cl As DataRow = m.GetMasterById(1, "01/01/1900", "ACCESS", 0).Tables("Master_info").Select("leave_id=20")(0)
+            Assert.Equal(CDec(Today.Month), CDec(cl("current_balance")))
+        End Using
+    End Sub
 End Class
