@@ -68,9 +68,12 @@ Partial Module DalModuleFunction
                 MsgBox(ex.Message)
             Finally
                 ' The scratch table is dropped even after a failure, so nothing from this call
-                ' stays in the database.
-                myCmd.CommandText = "drop table " & strtable & " "
-                myCmd.ExecuteNonQuery()
+                ' stays in the database. It exists only when the connection opened and the
+                ' select into above ran.
+                If myConnnection.State = ConnectionState.Open AndAlso TableExist(strtable, myConnnection) = True Then
+                    myCmd.CommandText = "drop table " & strtable & " "
+                    myCmd.ExecuteNonQuery()
+                End If
                 ' The caller's employee list table is handed to Drop_Table after every call,
                 ' success or failure. It goes through strConstring, not connectionString, so that
                 ' field must point at the same database.

@@ -34,4 +34,26 @@ Public Class ReportSlipsTests
         Assert.Equal({"101|Audit|OD|3|1", "101|Client visit|OD|3|2", "102|Client visit|OD|3|1"},
                      summary.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("Employee Code"), r("reason"), r("disp_name"), CInt(r("Month")), r("taken"))).OrderBy(Function(s) s).ToArray())
     End Sub
+
+    ' Salary Slip (caller 4) when the database file is gone (moved, or its share off line): the
+    ' error is shown and the report gets the empty result, not a second error from dropping a
+    ' scratch table that was never made.
+    <Fact>
+    Public Sub PaySlip_ShowsTheErrorAndReturnsAnEmptyResult_WhenTheDatabaseCannotBeOpened()
+        Dim cs As String = NewDatabase()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,join_date,left_date) values (1,'101','Emp1',1,1,1,2,3,1,'101',#01/01/2024#,#01/01/1900#)")
+        Dim chosen As New DataTable()
+        chosen.Columns.Add("employee_id", GetType(String))
+        chosen.Rows.Add("1")
+        ModGeneral.CraeteStaticBulk_EmpTable(chosen, "ACCESS", "TABLE", "Emp")
+        File.Delete(cs.Split(";"c)(1).Replace("Data Source=", "").Replace("\", "/"))
+        Dim shown As New List(Of String), slip As DataSet = Nothing
+        Using provider As New BCLDevice(cs, 4, "ACCESS")
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)),
+                      Sub() slip = provider.GetReport_DataSet(4, strstaticTable, #3/1/2024#, #3/31/2024#, "", "", "", "", "", "ACCESS"))
+        End Using
+        Assert.Equal(0, slip.Tables.Count)
+        Assert.NotEmpty(shown)
+        Assert.All(shown, Sub(text) Assert.StartsWith("Could not find file", text))
+    End Sub
 End Class
