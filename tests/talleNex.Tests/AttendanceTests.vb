@@ -63,6 +63,26 @@ Public Class AttendanceTests
         Assert.Equal(780, CInt(night("tot_min")))
     End Sub
 
+    ''' <summary>Daily Punch's in/out pairs (PUNCH_DAILY, type 3) of the same default night shift,
+    ''' 22:00-06:00: the 10:30 out-punch falls within the rule 18 hours (5) after the shift end and
+    ''' pairs with the 21:30 in-punch, as in the recalculation above.</summary>
+    <Fact>
+    Public Sub DailyPunchPairs_NightShift_KeepTheOutPunchWithinTheRule18Hours()
+        Dim cs As String = NewDatabase()
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'101',#03/06/2024#,#{0}#,'1',1,'IN/OUT',#{0}#,'Fp','D','A',0,1,2)"
+        Execute(cs, "insert into shift_master (id,name,disp_name,shift_start,shift_end,shift_minute,expected_minute,totalbreak_no,shift_status) values (2,'Night','Night',#01/01/1900 22:00#,#01/01/1900 06:00#,480,480,0,'N')",
+                "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,holiday_group,leave_group,autoshift_alwd,join_date,left_date,is_active) values (1,'E1','Emp1',1,1,1,2,3,1,'101',2,25,0,0,'No',#01/01/2020#,#01/01/1900#,1)",
+                String.Format(punch, "03/04/2024 21:30"), String.Format(punch, "03/05/2024 10:30"))
+        Dim chosen As New DataTable()
+        chosen.Columns.Add("emp_id", GetType(String))
+        chosen.Rows.Add("1")
+        ModGeneral.CraeteStaticBulk_EmpTable(chosen, "ACCESS", "TABLE", "Emp")
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "PUNCH_DAILY", "ACCESS", 1)
+            Dim pairs As DataTable = m.Execute_StoredProcedure(strstaticTable, #3/4/2024#, #3/4/2024#, 3, "ACCESS", 0, "").Tables("Attendance_info")
+            Assert.Equal({"04/03/2024 21:30-05/03/2024 10:30|780"}, pairs.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r("enter_time")).ToString("dd/MM/yyyy HH:mm") & "-" & CDate(r("out_time")).ToString("dd/MM/yyyy HH:mm") & "|" & r("total_min")).ToArray())
+        End Using
+    End Sub
+
     ''' <summary>The manual punch screens (UserControl_Attendance) in the main window's panel: Daily
     ''' Punch on a database whose attendance month is not set opens on today with its employees, and
     ''' Employee Wise Punch's search with a branch and a department chosen, company and category left
