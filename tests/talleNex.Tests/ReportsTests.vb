@@ -283,4 +283,22 @@ Public Class ReportsTests
         Assert.Equal({"9", "10", "10"}, Column(punches, "Employee Code"))
     End Sub
 
+    <Fact>
+    Public Sub WorkingAndLeftStaff_ShowEachAddressWithItsOwnCityStateAndPinCode()
+        Dim cs As String = NewEmployees()
+        Execute(cs, "update employees set category_id=1", "update employees set left_date=#03/15/2024# where employee_id=2",
+                "insert into country_state_city (id,name,parent_id,tag_type) values (201,'MH',39,'STATE')",
+                "insert into country_state_city (id,name,parent_id,tag_type) values (202,'Pune',201,'CITY')",
+                "insert into country_state_city (id,name,parent_id,tag_type) values (203,'Patna',5,'CITY')",
+                "update employees set res_address1='Flat 2',res_address2='MG Road',res_city_id=202,res_state_id=201,res_country_id=39,res_pincode='411001',per_address1='House 5',per_address2='Main St',per_city_id=203,per_state_id=5,per_country_id=39,per_pincode='800001'")
+
+        ' frm_ReportLeftJoin's Working Employees and Left Employees (caller 26) of March: the
+        ' residential address, then the permanent one.
+        Dim expected As String() = {"Flat 2 MG Road Pune MH-411001  INDIA|House 5 Main St Patna BIHAR-800001  INDIA"}
+        For Each kind As String In {"WORKING", "LEFT"}
+            Dim staff As DataTable = Report(cs, 26, Selected(1, 2), #3/1/2024#, #3/31/2024#, kind).Tables("Emp_Info_PaySlip")
+            Assert.Equal(expected, staff.Rows.Cast(Of DataRow).Select(Function(r) r("Address") & "|" & r("Permanent Address")).ToArray())
+        Next
+    End Sub
+
 End Class
