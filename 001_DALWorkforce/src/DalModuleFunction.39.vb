@@ -35,7 +35,7 @@ Partial Module DalModuleFunction
                         ' Numeric employee codes are zero-padded to 49 characters so that a text
                         ' sort gives numeric order ("7" before "12"). Other codes sort as trimmed
                         ' text.
-                        .CommandText = "select *,iif(isnumeric(trim([Employee_Code]))=True, right(String(49,'0') + [Employee_Code],49),trim([Employee_Code])) as Row_num from " & strTempName & " where  emp_id<>0  order by att_month, iif(isnumeric(trim([Employee_Code]))=True, right(String(49,'0') + [Employee_Code],49),trim([Employee_Code])) "
+                        .CommandText = "select *,iif(isnumeric(trim([Employee_Code]))=True, right(String(49,'0') + [Employee_Code],49),trim([Employee_Code])) as Row_num from " & strTempName & " where  employee_id<>0  order by month_date, iif(isnumeric(trim([Employee_Code]))=True, right(String(49,'0') + [Employee_Code],49),trim([Employee_Code])) "
                     ElseIf strCaller = "DEP_WISE" Then
                         ' Null or negative overtime counts as 0. Minutes are summed per
                         ' department, date and company, then shown as h:mm.

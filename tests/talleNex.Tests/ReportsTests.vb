@@ -243,6 +243,17 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub OverTimeDateWise_ListsTheDaysInDateOrder()
+        Dim cs As String = NewEmployees()
+        Dim ot = Function(emp As Integer, day As Date) Attendance(emp, day, 1005, 480, "Full Day").Replace(",1,0,0,0,1005", ",1,60,0,0,1005")
+        Execute(cs, "update employees set ot_alwd='Yes'", ot(1, #3/4/2024#), ot(2, #3/5/2024#))
+
+        ' Over Time DateWise of 3/4 to 3/5: employee 1 (code 10) of 3/4 comes before employee 2 (code 9) of 3/5.
+        Dim days As DataTable = Report(cs, 21, Selected(1, 2), #3/4/2024#, #3/5/2024#, "", "DATEWISE").Tables("Salary_Report")
+        Assert.Equal({"10", "9"}, Column(days, "Employee_Code"))
+    End Sub
+
+    <Fact>
     Public Sub DevicePunch_ListsThePunchesOfTheRangeFromTheChosenDevice()
         Dim cs As String = NewEmployees()
         Dim punch = Function(at As String, dev As String) "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchRecDate,Dev_Id,Punch_Tag,comp_id) values (#03/01/2024#,1,'C1',#" & at & "#,'" & dev & "','Device',1)"
