@@ -395,7 +395,8 @@ Partial Module DalModuleFunction
 
     End Function
     ''' <summary>
-    ''' Returns 1 when the query below matches dtDate among the Saturdays of the employee's
+    ''' Returns 1 when the query below matches dtDate among the days of the category's second
+    ''' weekly off, in the weeks that its secondweeklyoff_tra rows tick, of the employee's
     ''' attendance period, otherwise 0. Uses its own connection and no transaction.
     ''' </summary>
     Public Function fn_II_WO(ByVal connectionString As String, ByVal employee_id As Integer, ByVal dtDate As Date, ByVal Optional strDbType As String = "ACCESS") As Decimal
@@ -476,21 +477,21 @@ Partial Module DalModuleFunction
                                       " (select  *  from ( select 1 as category_id" & _
                                        " ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + strFirstDate + "')) " & _
                                        " as dt from " + strDayTable + " where num between 0 and  datediff('d',cdate('" + strFirstDate + "'),cdate('" + strSecDate + "')))  a" & _
-                                       " where format(a.dt,'dddd') = 'Saturday')  as M)where dt <=x.dt)" & _
+                                       " where format(a.dt,'dddd') = '" + weekOffs + "')  as M)where dt <=x.dt)" & _
                                        " as week_no    from (select  *  from ( select 1 as category_id" & _
                                         " ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + strFirstDate + "')) " & _
                                         " as dt from " + strDayTable + " where num between 0 and  datediff('d',cdate('" + strFirstDate + "'),cdate('" + strSecDate + "')))  a" & _
-                                        " where format(a.dt,'dddd') = 'Saturday')  as M) as x " & _
+                                        " where format(a.dt,'dddd') = '" + weekOffs + "')  as M) as x " & _
                                          " union select category_id,dt,day_name,100 as week_no from (select  *  from ( select 1 as category_id" & _
                                         " ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + strFirstDate + "')) " & _
                                         " as dt from " + strDayTable + " where num between 0 and  datediff('d',cdate('" + strFirstDate + "'),cdate('" + strSecDate + "')))  a" & _
-                                        " where format(a.dt,'dddd') = 'Saturday')  as M)  where dt = (select max(dt)" & _
+                                        " where format(a.dt,'dddd') = '" + weekOffs + "')  as M)  where dt = (select max(dt)" & _
                                         " from (select  *  from ( select 1 as category_id" & _
                                         " ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + strFirstDate + "')) " & _
                                         " as dt from " + strDayTable + " where num between 0 and  datediff('d',cdate('" + strFirstDate + "'),cdate('" + strSecDate + "')))  a" & _
-                                        " where format(a.dt,'dddd') = 'Saturday')  as M)))" & _
+                                        " where format(a.dt,'dddd') = '" + weekOffs + "')  as M)))" & _
                                         " MM where MM.category_id =1 and " & _
-                                        " dt =cdate('" + strSelectDate + "')"
+                                        " dt =cdate('" + strSelectDate + "') and week_no in (select c.weekday_no from secondweeklyoff_tra c inner join category_master_tra b on (c.category_id=b.id and c.date_apply=b.applicable_date) where b.id=" + category_id.ToString + ")"
 
                 InitializeDataAdapter(command, "ACCESS")
                 AccessDataAdapter.Fill(ds, "Master_info")

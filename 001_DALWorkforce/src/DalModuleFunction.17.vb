@@ -65,14 +65,14 @@ Partial Module DalModuleFunction
             ' offsets from StrBeginDt.
             Month_Calender(connection, command, StartDate, EndDate, TempTBNum, "num", "N")
 
-            ' Counts rows whose dt equals dtDate. week_no is worked out but the outer filter
-            ' ignores it, so any date in the period that falls on the category's second weekly off
-            ' weekday gives a count of 1.
+            ' Counts rows whose dt equals dtDate and whose week_no (its place among the period's
+            ' second weekly off weekdays, or 100 for the last) is one of the weeks that the
+            ' category's secondweeklyoff_tra rows tick, as the attendance process reads them.
             command.CommandText = "select count(*) from (select x.*,(select count(*) from (select  *  from ( select " & CategoryId.ToString & " as category_id ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + StrBeginDt + "'))  as dt from " + TempTBNum + " where num between 0 and  datediff('d',cdate('" & StrBeginDt & "'),cdate('" & StrEndDt & "')))  a where format(a.dt,'dddd') = '" + weekOff1 + "')  as M)where dt <=x.dt) as week_no " & _
                                    "   from (select  *  from ( select " & CategoryId.ToString & " as category_id ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + StrBeginDt + "'))  as dt from " + TempTBNum + " where num between 0 and  datediff('d',cdate('" & StrBeginDt & "'),cdate('" & StrEndDt & "')))  a where format(a.dt,'dddd') = '" + weekOff1 + "')  as M) as x " & _
                                    " union select category_id,dt,day_name,100 as week_no from (select  *  from ( select " & CategoryId.ToString & " as category_id ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + StrBeginDt + "'))  as dt from " + TempTBNum + " where num between 0 and  datediff('d',cdate('" & StrBeginDt & "'),cdate('" & StrEndDt & "')))  a where format(a.dt,'dddd') =  '" + weekOff1 + "')  as M) " & _
                                    " where dt = (select max(dt) from (select  *  from ( select " & CategoryId.ToString & " as category_id ,a.dt, format(a.dt,'dddd') as day_name from(select dateadd('d',num,cdate('" + StrBeginDt + "'))  as dt from " + TempTBNum + " where num between 0 and  datediff('d',cdate('" & StrBeginDt & "'),cdate('" & StrEndDt & "')))  a where format(a.dt,'dddd') =  '" + weekOff1 + "')  as M))) MM" & _
-                                   " where MM.category_id =" & CategoryId.ToString & " and  dt =cdate('" & StrCorDt & "')"
+                                   " where MM.category_id =" & CategoryId.ToString & " and  dt =cdate('" & StrCorDt & "') and week_no in (select c.weekday_no from secondweeklyoff_tra c inner join category_master_tra b on (c.category_id=b.id and c.date_apply=b.applicable_date) where b.id=" & CategoryId.ToString & ")"
 
             InitializeDataAdapter(command, "ACCESS")
             AccessDataAdapter.Fill(MyData, "Master_info")

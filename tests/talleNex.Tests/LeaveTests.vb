@@ -144,8 +144,24 @@ Public Class LeaveTests
     Public Sub LeavesTaken_LeaveOutTheSecondWeeklyOffOfThePeriodThatHoldsTheLeave()
         Dim cs As String = LeaveSession(#1/1/2024#, 10)
         Execute(cs, "update category_master_tra set second_weekly_off='Saturday',att_start_date=#2024-01-26# where id=1",
-                "update category_master_tra set applied=1 where id=1 and rule_id=25",
+                "update category_master_tra set applied=1 where id=1 and rule_id=25", SecondWeekTicked,
                 "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group) values (1,1,20,#2024-03-08#,#2024-03-09#,'Full Day',2,'A',1)")
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "EMP_LEAVE_TAKEN", "ACCESS", 1)
+            Assert.Equal(1D, CDec(m.GetMasterById(1, Nothing, "ACCESS").Tables("Master_info").Rows(0)("taken")))
+        End Using
+    End Sub
+
+    ''' <summary>Category Master's second weekly off ticked for the second week alone.</summary>
+    Private Const SecondWeekTicked As String = "insert into secondweeklyoff_tra (date_apply,category_id,weeklyoff_status,day_status,weekday_no) select top 1 applicable_date,1,'Second','Full Day',2 from category_master_tra where id=1"
+
+    ' The same, with a leave on Saturday 2 March, the period's first Saturday: the second weekly
+    ' off is ticked for the second week only, so the day counts.
+    <Fact>
+    Public Sub LeavesTaken_CountASaturdayOfAWeekThatTheSecondWeeklyOffDoesNotTick()
+        Dim cs As String = LeaveSession(#1/1/2024#, 10)
+        Execute(cs, "update category_master_tra set second_weekly_off='Saturday',att_start_date=#2024-01-26# where id=1",
+                "update category_master_tra set applied=1 where id=1 and rule_id=25", SecondWeekTicked,
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group) values (1,1,20,#2024-03-02#,#2024-03-02#,'Full Day',1,'A',1)")
         Using m As New BCLWorkforce.BCLCommonMaster(cs, "EMP_LEAVE_TAKEN", "ACCESS", 1)
             Assert.Equal(1D, CDec(m.GetMasterById(1, Nothing, "ACCESS").Tables("Master_info").Rows(0)("taken")))
         End Using
