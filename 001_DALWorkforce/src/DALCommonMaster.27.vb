@@ -311,7 +311,7 @@ Partial Public Class DalCommonMaster : Inherits DALBase
                         strSql = "UPDATE EMP_LEAVE SET balance = balance - " & dec_Taken.ToString(System.Globalization.CultureInfo.InvariantCulture) & _
                                                             "  WHERE EMPLOYEE_ID = " & intEmp_Id & _
                                                             "  AND  LEAVE_GROUP = " & intGroup_Id & _
-                                                            " AND LEAVE_ID = " & int_Leave_type & " "
+                                                            " AND LEAVE_ID = " & int_Leave_type & " AND FOR_YEAR = (SELECT MAX(X.FOR_YEAR) FROM EMP_LEAVE X WHERE X.EMPLOYEE_ID = EMP_LEAVE.EMPLOYEE_ID AND X.LEAVE_GROUP = EMP_LEAVE.LEAVE_GROUP AND X.LEAVE_ID = EMP_LEAVE.LEAVE_ID) "
                         AccessCmd.CommandText = strSql
                         AccessCmd.ExecuteNonQuery()
                         AccessCmd.Parameters.Clear()

@@ -488,10 +488,10 @@ Partial Public Class DalCommonMaster
 
                 ' This takes the same taken value off the stored balance. For example, a balance
                 ' of 10 and a taken value of 1.5 leave 8.5. The row is matched on employee_id,
-                ' leave_id and leave_group only, not on for_year, so every emp_leave row with
-                ' those three values is reduced. If no row matches, the statement updates nothing
-                ' and raises no error of its own.
-                SQL = "update emp_leave set balance=(balance-?) where employee_id=? and leave_id=? and leave_group=?"
+                ' leave_id and leave_group, and of those rows only the latest for_year's is
+                ' reduced, so the balances of earlier years stay. If no row matches, the
+                ' statement updates nothing and raises no error of its own.
+                SQL = "update emp_leave set balance=(balance-?) where employee_id=? and leave_id=? and leave_group=? and for_year=(select max(x.for_year) from emp_leave x where x.employee_id=emp_leave.employee_id and x.leave_id=emp_leave.leave_id and x.leave_group=emp_leave.leave_group)"
                 InitializeCommand(strDbtype)
                 ' The placeholders here are unnamed, so these four parameters must be added in
                 ' exactly this order: the amount first, then the three keys in the order they

@@ -367,8 +367,8 @@ Partial Public Class DalCommonMaster
                 ' one statement. For example, with balance 10, pre_taken 2 (the stored entry) and
                 ' taken 3 (the edited entry), the result is (10 + 2) - 3 = 9. When pre_taken
                 ' equals taken the balance does not change. Both amounts apply to the leave_id
-                ' held in the row.
-                SQL = "update emp_leave set balance=((balance + ?) - ?) where employee_id=? and leave_id=?"
+                ' held in the row, on its latest for_year's row as the entry's save took it.
+                SQL = "update emp_leave set balance=((balance + ?) - ?) where employee_id=? and leave_id=? and for_year=(select max(x.for_year) from emp_leave x where x.employee_id=emp_leave.employee_id and x.leave_id=emp_leave.leave_id)"
                 InitializeCommand(strDbtype)
                 AddParameter("@pre_taken", OleDbType.Decimal, 10, Master.Tables("Master_info").Rows(0)("pre_taken"))
                 AddParameter("@taken", OleDbType.Decimal, 10, Master.Tables("Master_info").Rows(0)("taken"))
@@ -380,7 +380,7 @@ Partial Public Class DalCommonMaster
                 ' This only returns pre_taken to the balance; for example, a balance of 9 with
                 ' pre_taken 3 becomes 12. The @pre_taken in the text is bound by position as the
                 ' first value, ahead of employee_id and leave_id.
-                SQL = "update emp_leave set balance=(balance + @pre_taken) where employee_id=? and leave_id=?"
+                SQL = "update emp_leave set balance=(balance + @pre_taken) where employee_id=? and leave_id=? and for_year=(select max(x.for_year) from emp_leave x where x.employee_id=emp_leave.employee_id and x.leave_id=emp_leave.leave_id)"
                 InitializeCommand(strDbtype)
                 AddParameter("@pre_taken", OleDbType.Decimal, 10, Master.Tables("Master_info").Rows(0)("pre_taken"))
                 AddParameter("@employee_id", OleDbType.Integer, 32, Master.Tables("Master_info").Rows(0)("employee_id"))

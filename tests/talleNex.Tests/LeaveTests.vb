@@ -37,6 +37,23 @@ Public Class LeaveTests
         Assert.Equal(11.0, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20").Rows(0)(0))
     End Sub
 
+    ' Leave Entry > New of a 1-day CL for an employee with CL rows of last year (balance 5) and of
+    ' this year (balance 10): this year's balance takes the day, and last year's keeps its 5.
+    <Fact>
+    Public Sub LeaveEntry_New_TakesTheDayOffThisYearsBalanceOnly()
+        Dim cs As String = LeaveSession(New Date(Today.Year - 1, 1, 1), 5)
+        Execute(cs, "insert into emp_leave (employee_id,leave_group,leave_id,opening,balance,carry_forward,for_year,Previous_Balance,Already_Availed) values (1,1,20,12,10,0,#" & New Date(Today.Year, 1, 1).ToString("yyyy-MM-dd") & "#,0,0)")
+        Using bcl As New BCLCommonMaster(cs, "LEAVE_ENTRY", "ACCESS", 1)
+            Dim entry As DataSet = bcl.GetNewMasterDS()
+            Dim row As DataRow = entry.Tables("Master_info").NewRow()
+            row("id") = 1 : row("employee_id") = 1 : row("leave_group") = 1 : row("leave_id") = 20
+            row("leave_from") = Today : row("leave_till") = Today : row("leave_status") = "Full Day" : row("taken") = 1 : row("is_approved") = "A"
+            entry.Tables("Master_info").Rows.Add(row)
+            Assert.True(bcl.AddMaster(entry, "ACCESS"))
+        End Using
+        Assert.Equal({5.0, 9.0}, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20 order by for_year").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))).ToArray())
+    End Sub
+
     ' Leave Entry > View: the entry's dates are locked like its other fields.
     <Fact>
     Public Sub LeaveEntry_View_LocksTheDates()
