@@ -582,7 +582,7 @@ Public Class frmSchdeuler
                                 dtTime.Value = DateTime.Now
                             End If
                         Else
-                            dgvSchedulerDetail.Rows.RemoveAt(dgvSchedulerDetail.CurrentRow.Index)
+                            DtSlabMasterTemp.Rows.RemoveAt(dgvSchedulerDetail.CurrentRow.Index)
 
                         End If
                     End Using

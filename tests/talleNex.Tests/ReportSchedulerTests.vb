@@ -30,6 +30,32 @@ Public Class ReportSchedulerTests
         Assert.Equal({"Weekly Set", "Wednesday"}, shown)
     End Sub
 
+    ' Report Scheduler > Scheduler, Modify: a time added and deleted again before Save leaves the
+    ' saved time, and the update succeeds.
+    <Fact>
+    Public Sub Scheduler_Modify_TimeAddedAndDeletedBeforeSave_Updates()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into scheduler_master (sno,id,short_name,name,type,time_) values (1,1,'DM','Daily Mail','Report',#2024-03-04 09:00:00#)")
+        Dim chosen As New DataTable
+        chosen.Columns.Add("name") : chosen.Columns.Add("short_name") : chosen.Columns.Add("type")
+        chosen.Rows.Add("Daily Mail", "DM", "Report")
+        Dim seen As New List(Of String)
+        Using form As New frmSchdeuler("MODIFY", "Scheduler Master Creation", 1, chosen, "", "ACCESS")
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgvSchedulerDetail")
+            Find(Of DateTimePicker)(form, "dtTime").Value = #3/4/2024 6:30:00 PM#
+            Find(Of Button)(form, "btnAdd").PerformClick()
+            grid.CurrentCell = grid.Item("time_", 1)
+            Answering("MessageBoxForm", Sub(box) seen.Add(AnswerMessage(box)),
+                      Sub()
+                          Find(Of Button)(form, "btnDelete").PerformClick()
+                          Find(Of Button)(form, "btn_Save").PerformClick()
+                      End Sub)
+        End Using
+        Assert.Equal({ConfirmationMessage(MessageBoxMessage.Delete), ConfirmationMessage(MessageBoxMessage.Update), ResultMessage(MessageBoxMessage.Update)}, seen.ToArray())
+        Assert.Equal({"09:00"}, Query(cs, "select time_ from scheduler_master").Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).ToString("HH:mm")).ToArray())
+    End Sub
+
     ' Saving a report group again from a later apply-from date rebuilds its periods from that month
     ' on, and keeps the earlier months of the year.
     <Fact>
