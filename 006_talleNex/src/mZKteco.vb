@@ -427,6 +427,9 @@ Module mZKteco
 
             strCardNo = Dt_Permission.Rows(i).Item("card_no")
             strEmpName = Dt_Permission.Rows(i).Item("Name")
+            ' A card the device does not hold yet is written with no password or card, enabled,
+            ' not with the previous row's.
+            strPassword = "" : strCardData = "" : blnStatus = True
             ' Numbers longer than the device's ~PIN2Width go straight to the failed list without
             ' touching the device.
             If strCardNo.Length <= intPin2Width Then
@@ -602,6 +605,9 @@ NEXTROW:
             For Each drfTemp In dbEnrollTble.Rows
                 strCardNo = drfTemp.Item("cardno")
                 strCardData = ""
+                ' A card the device does not hold yet takes these start values, not the previous
+                ' row's password, privilege and enable flag.
+                strPassword = "" : intPrivilige = 0 : blnStatus = False
 
 
                 ' The device's current card, password, privilege and enable flag are read so the

@@ -163,6 +163,21 @@ Public Class DeviceAdminTests
         Assert.Equal({"device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha K||0|1|5501", "template|101|0|1|TPL101"}, File.ReadAllLines(deviceFile))
     End Sub
 
+    ' mZKteco.SetAdmin_ZKteco: a card that the terminal does not hold yet, after one whose user has a
+    ' password and a card, is written as an admin of its own, without that password and card.
+    <Fact>
+    Public Sub ZktecoAdminOfANewCardTakesNotThePreviousUsersPasswordAndCard()
+        Dim deviceFile As String = Setup("device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha K|1234|0|1|5501")
+        Dim cards As New DataTable
+        cards.Columns.Add("card_no") : cards.Columns.Add("Name")
+        cards.Rows.Add("101", "Asha K") : cards.Rows.Add("102", "Ravi M")
+        Assert.True(Connect_Zkeeper(2, "127.0.0.1", "NETWORK", 4370, 0, 0, 0, 0))
+        Dim failed As DataTable = SetAdmin_ZKteco(cards, cards.Clone(), 3, "ACCESS")
+        axCZKEM1.Disconnect()
+        Assert.Equal(0, failed.Rows.Count)
+        Assert.Equal({"device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha K|1234|3|1|5501", "user|102|Ravi M||3|1|"}, File.ReadAllLines(deviceFile))
+    End Sub
+
     ' The backup merge (BCLDevice.InsertDeviceBackUP, as frmEmpUpDown's Backup calls it after staging
     ' the rows): a device's staged finger and face rows replace that device's rows only, so the
     ' backups of devices 2 and 3 both stay, and a second backup of device 2 replaces its own.
