@@ -1162,8 +1162,10 @@ Public Class frmPunch_Correction
                     Using oBCLDevice As New BCLWorkforce.BCLDevice(G_ConString, 0, strDatabaseType)
 
                         Value = oBCLDevice.BulkInsert_tran(Dt_EmpPunch, "finalday_attendance", strSql, strDatabaseType)
-                        If Value > 0 Then
-                            MessageBox.Show("Total " & Convert.ToUInt64(Value) & " Days Updated For Selected Employee" & "...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        ' True is stored as -1, so the test is against True, and the count is the
+                        ' rows handed to the insert.
+                        If Value = True Then
+                            MessageBox.Show("Total " & Dt_EmpPunch.Rows.Count & " Days Updated For Selected Employee" & "...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Else
                             MessageBox.Show(("Insert" + " Employee Attendance Failed"), "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
