@@ -1009,13 +1009,13 @@ Public Class frmPunch_Correction
 
                                 Using oBCL1 As New BCLWorkforce.BCLCreateDatabase(G_ConString, strDatabaseType)
                                     Try
-                                        oBCL1.ExecuteQry(strSql, strDatabaseType)
+                                        ' A failed batch shows its error in ExecuteQry, which then
+                                        ' returns False, so the success message shows only on True.
+                                        If oBCL1.ExecuteQry(strSql, strDatabaseType) Then MessageBox.Show(("Punch Updated For Selected Employee" & "...!"), "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                     Catch ex As Exception
                                         MessageBox.Show(ex.Message.ToString)
                                     End Try
                                 End Using
-
-                                MessageBox.Show(("Punch Updated For Selected Employee" & "...!"), "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Else
                                 If strDatabaseType.ToUpper = "ACCESS" Then
                                     Arr_sql(0) = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,remarks,tran_id,shift_id) " & _
@@ -1032,9 +1032,9 @@ Public Class frmPunch_Correction
                                     Using oBCL1 As New BCLWorkforce.BCLCommonMaster(G_ConString, "", strDatabaseType, 1)
                                         Try
                                             ' The two inserts and the drop are run together by
-                                            ' Execute_Multiple_Tran. The success message shows
-                                            ' only if it returns without an exception.
-                                            oBCL1.Execute_Multiple_Tran(Arr_sql, strDatabaseType)
+                                            ' Execute_Multiple_Tran, which returns False when one
+                                            ' fails. The success message shows only on True.
+                                            If oBCL1.Execute_Multiple_Tran(Arr_sql, strDatabaseType) = False Then Throw New Exception("Insert" + " Employee Punch Failed")
                                             df.Dispose()
                                             MessageBox.Show(("Punch Updated For Selected Employee" & "...!"), "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                         Catch ex As Exception
@@ -1059,7 +1059,7 @@ Public Class frmPunch_Correction
 
                                     Using oBCL1 As New BCLWorkforce.BCLCommonMaster(G_ConString, "", strDatabaseType, 1)
                                         Try
-                                            oBCL1.Execute_Multiple_Tran(Arr_sql, strDatabaseType)
+                                            If oBCL1.Execute_Multiple_Tran(Arr_sql, strDatabaseType) = False Then Throw New Exception("Insert" + " Employee Punch Failed")
                                             df.Dispose()
                                             MessageBox.Show(("Punch Updated For Selected Employee" & "...!"), "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
