@@ -196,7 +196,7 @@ Public Class frm_HolidayGroup
             If blnNew Then
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                     ' The form closes only when AddHolidayGroup returns True, which needs at least
-                    ' one inserted row.
+                    ' one inserted row and no failed one.
                     If AddHolidayGroup() = True Then
                         MessageBox.Show(ResultMessage(MessageBoxMessage.Save), GetCaption(Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Me.Close()
@@ -204,9 +204,11 @@ Public Class frm_HolidayGroup
                 End If
             ElseIf blnEdit Then
                 If MessageBox.Show(ConfirmationMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                    UpdateHolidayGroup()
-                    MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    Me.Close()
+                    ' As with a new group, the form closes only when the re-insert succeeded.
+                    If UpdateHolidayGroup() = True Then
+                        MessageBox.Show(ResultMessage(MessageBoxMessage.Update), GetCaption(Caption.Update), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Me.Close()
+                    End If
                 End If
             End If
         Catch ex As Exception
@@ -241,6 +243,8 @@ Public Class frm_HolidayGroup
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
+            ' A failed insert fails the save, also after earlier rows were inserted.
+            AddHolidayGroup = False
         End Try
     End Function
 
@@ -251,7 +255,7 @@ Public Class frm_HolidayGroup
             Using objStockGroup As New BCLWorkforce.BCLCommonMaster(G_ConString, "DELETE_HOLIDAYGROUP", strDatabaseType, 1)
                 objStockGroup.DeleteMaster(intGroupID.ToString, CDate("01/01/1900"), intYear, strDatabaseType)
             End Using
-            AddHolidayGroup()
+            Return AddHolidayGroup()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
