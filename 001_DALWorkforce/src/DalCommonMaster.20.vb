@@ -117,9 +117,10 @@ Partial Public Class DalCommonMaster
                        " inner join  holiday_master b on a.holiday_id =b.id and YEAR (b.date)=" & strParaPrefix & "Master_Id2  where a.id=" + strParaPrefix + "Master_Id"
                     Else
                         ' Access needs the DELETE table.* form with the join condition in
-                        ' parentheses to delete from one side of a join.
+                        ' parentheses to delete from one side of a join. Its parameters bind by
+                        ' position, so Master_Id comes before Master_Id2, as they are added below.
                         SQL = "DELETE holidaygroup_master.* FROM holidaygroup_master INNER JOIN holiday_master  ON " & _
-                              "(holidaygroup_master.holiday_id = holiday_master.id  and YEAR (holiday_master.holiday_date)=" + strParaPrefix + "Master_Id2   )  where holidaygroup_master.id=" + strParaPrefix + "Master_Id"
+                              "(holidaygroup_master.holiday_id = holiday_master.id)  where holidaygroup_master.id=" + strParaPrefix + "Master_Id and YEAR (holiday_master.holiday_date)=" + strParaPrefix + "Master_Id2"
                     End If
 
                 ElseIf strMasterTag.ToUpper = "CATEGORY" Then

@@ -54,6 +54,30 @@ Public Class LeaveTests
         Assert.Equal({5.0, 9.0}, Query(cs, "select balance from emp_leave where employee_id=1 and leave_id=20 order by for_year").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))).ToArray())
     End Sub
 
+    ' Leave and Holiday > Holiday Group, Modify: a holiday unticked before Update leaves the group,
+    ' whose rows of that year are replaced by the ticked ones.
+    <Fact>
+    Public Sub HolidayGroup_Modify_UntickedHolidayLeavesTheGroup()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into holiday_master (id,name,holiday_date,category,remarks) values (1,'New Year',#2026-01-01#,'National','')",
+                "insert into holiday_master (id,name,holiday_date,category,remarks) values (2,'Christmas',#2026-12-25#,'National','')",
+                "insert into holidaygroup_master (id,holiday_id,group_name,remarks) values (1,1,'Office','')",
+                "insert into holidaygroup_master (id,holiday_id,group_name,remarks) values (1,2,'Office','')")
+        Dim chosen As DataTable = Query(cs, "select id, group_name, remarks from holidaygroup_master where holiday_id=1")
+        Dim shown As New List(Of String)
+        Using form As New frm_HolidayGroup("MODIFY", "Holiday Group Master", 1, chosen, "", "ACCESS", 2026)
+            form.Show()
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_HolidayList")
+            Dim christmas As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("name").Value) = "Christmas")
+            grid.CurrentCell = christmas.Cells("chk")
+            christmas.Cells("chk").Value = 0
+            grid.CurrentCell = christmas.Cells("name")
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
+        End Using
+        Assert.Equal({ConfirmationMessage(MessageBoxMessage.Update), ResultMessage(MessageBoxMessage.Update)}, shown.ToArray())
+        Assert.Equal({1}, Query(cs, "select holiday_id from holidaygroup_master where id=1").Rows.Cast(Of DataRow)().Select(Function(r) CInt(r(0))).ToArray())
+    End Sub
+
     ' Leave Entry > View: the entry's dates are locked like its other fields.
     <Fact>
     Public Sub LeaveEntry_View_LocksTheDates()
