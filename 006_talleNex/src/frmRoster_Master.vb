@@ -1302,10 +1302,13 @@ Public Class frmRoster_Master
                         End If
                         Using objbcl As New BCLDevice(G_ConString, 0, strDatabaseType)
                             ' AddRosterName has already stored the master row by the time this
-                            ' check runs.
+                            ' check runs, so with no day records it is deleted again.
                             If Dt_RosterRecords.Rows.Count = 0 Then
 
                                 df.Dispose()
+                                Using objMaster As New BCLCommonMaster(G_ConString, "ROSTERMASTER", strDatabaseType, 1)
+                                    objMaster.DeleteMaster(intMaxRoster_Id, Date.Now, 0, strDatabaseType)
+                                End Using
 
                                 MessageBox.Show("Please check, no data found for selected period ", "Data not found", MessageBoxButtons.OK, MessageBoxIcon.Information)
                                 Me.Close()

@@ -79,6 +79,25 @@ Public Class RosterTests
         Assert.Equal({1, 1, 1, 1001, 1, 1, 1}, week.Rows.Cast(Of DataRow)().Select(Function(r) CInt(r("shift_id"))).ToArray())
     End Sub
 
+    ' Shift Roster > New, daily, Monday ticked, for a Thursday alone: no day is stored, so the
+    ' roster is not kept either.
+    <Fact>
+    Public Sub ShiftRoster_New_WithNoTickedDayInThePeriod_KeepsNoRoster()
+        Dim cs As String = NewSession()
+        Dim shown As New List(Of String)
+        Using form As New frmRoster_Master("NEW", New DataTable(), 0, "ACCESS")
+            form.Show()
+            form.txt_RosterName.Text = "Empty Week"
+            form.rbtn_daily.Checked = True
+            form.dtp_Start.Value = #3/7/2024#
+            form.dtp_End.Value = #3/7/2024#
+            form.dgv_RosterDetails.Rows(0).Cells("chk").Value = 1
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf form.btn_Save.PerformClick)
+        End Using
+        Assert.Equal({ConfirmationMessage(MessageBoxMessage.Save), "Please check, no data found for selected period "}, shown.ToArray())
+        Assert.Empty(Query(cs, "select id from roster_master").Rows)
+    End Sub
+
     ' Employee Master's Manual Shift > Save when the employee's shift group holds no shift: no
     ' schedule is saved, so the error is shown without a success message and the screen stays open.
     <Fact>
