@@ -32,16 +32,17 @@ Public Class frmERPMannual
             If System.IO.File.Exists(G_AplPath & "\Oraclestart_up.ini") = True Then
                 myactionStatus = True
                 ' The decrypted settings are six '^'-separated fields in this order: server, user,
-                ' password, port, service name, table name.
+                ' password, port, service name, table name. Only the password may hold a '^', so
+                ' the parts between the user and the last three make the password.
                 strSplitData = ReadDecriptFile(G_AplPath & "\Oraclestart_up.ini").ToString.Split("^"c)
                 If strSplitData.Length > 0 Then
                     If strSplitData.Length > 0 Then
                         ORA_strServerNm = strSplitData(0).ToString
                         ORA_strDbUserNm = strSplitData(1).ToString
-                        ORA_strDbPassword = strSplitData(2).ToString
-                        ORA_Oracle_Port = strSplitData(3).ToString
-                        ORA_ServiceName = strSplitData(4).ToString
-                        ORA_TableName = strSplitData(5).ToString
+                        ORA_strDbPassword = String.Join("^", strSplitData, 2, strSplitData.Length - 5)
+                        ORA_Oracle_Port = strSplitData(strSplitData.Length - 3).ToString
+                        ORA_ServiceName = strSplitData(strSplitData.Length - 2).ToString
+                        ORA_TableName = strSplitData(strSplitData.Length - 1).ToString
 
                     End If
                     ORA_ConString = "Data Source=(DESCRIPTION=(ADDRESS_LIST=(ADDRESS=(PROTOCOL=TCP)(HOST=" & ORA_strServerNm & ")(PORT=" & ORA_Oracle_Port & ")))(CONNECT_DATA=(SERVER=DEDICATED)(SERVICE_NAME=" & ORA_ServiceName & ")));User Id=" & ORA_strDbUserNm & ";Password=" & ORA_strDbPassword & ";Connection Timeout=3600;"

@@ -183,15 +183,16 @@ Public Class frmOracleConfig
 
         If IO.File.Exists(G_AplPath & "\Oraclestart_up.ini") Then
             ' The file holds six fields split on "^", in the order Apply writes them. Fewer than
-            ' six parts makes the indexing below throw, and a "^" inside a value shifts every
-            ' later field.
+            ' six parts makes the indexing below throw. Only the password may hold a "^" (host,
+            ' user, port, service and table names can't), so the two parts before it and the
+            ' three after it are the other fields, and the parts between make the password.
             strSplitData = ReadDecriptFile(G_AplPath & "\Oraclestart_up.ini").ToString.Split("^"c)
             txt_OraHostName.Text = strSplitData(0).ToString()
             txt_OraUserName.Text = strSplitData(1).ToString()
-            txt_OraPassword.Text = strSplitData(2).ToString()
-            txt_OraPortNumber.Text = strSplitData(3).ToString()
-            txt_OraServiceName.Text = strSplitData(4).ToString()
-            txt_OracleTableName.Text = strSplitData(5).ToString()
+            txt_OraPassword.Text = String.Join("^", strSplitData, 2, strSplitData.Length - 5)
+            txt_OraPortNumber.Text = strSplitData(strSplitData.Length - 3).ToString()
+            txt_OraServiceName.Text = strSplitData(strSplitData.Length - 2).ToString()
+            txt_OracleTableName.Text = strSplitData(strSplitData.Length - 1).ToString()
         End If
         AddHandler Me.Paint, AddressOf Me.BorderPaint
         ' Without this, a resize would leave the outline drawn at the old size.

@@ -7,6 +7,29 @@ Imports talleNex
 ''' </summary>
 Public Class StartTests
 
+    ' The Oracle database settings (frmOracleConfig): Apply saves them, and the next opening shows
+    ' them again, a password with a "^" in it too.
+    <Fact>
+    Public Sub OracleSettingsWithACaretInThePasswordComeBackAsSaved()
+        G_AplPath = Path.Combine(Path.GetTempPath(), "talleNex_oracle_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(G_AplPath)
+        Dim fields As String() = {"txt_OraHostName", "txt_OraUserName", "txt_OraPassword", "txt_OraPortNumber", "txt_OraServiceName", "txt_OracleTableName"}
+        Dim typed As String() = {"dbhost", "hr", "pa^ss", "1521", "ORCL", "ATTEND"}
+        Dim shown As New List(Of String)
+        Using config As New frmOracleConfig()
+            config.Show()
+            For i As Integer = 0 To fields.Length - 1
+                Find(Of TextBox)(config, fields(i)).Text = typed(i)
+            Next
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(config, "btnApply").PerformClick)
+        End Using
+        Assert.Equal({"Database Settings Save Successfully...!"}, shown)
+        Using config As New frmOracleConfig()
+            config.Show()
+            Assert.Equal(typed, fields.Select(Function(f) Find(Of TextBox)(config, f).Text).ToArray())
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FirstStart_CreatesTheDatabase_ThenAdminLogsIntoTheMainWindow()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "talleNex_start_" & Guid.NewGuid().ToString("N"))
