@@ -32,7 +32,7 @@ Partial Public Class frm_logReport
         SendMessage(Me.Handle, WM_NCLBUTTONDOWN, 2, 0)
 
     End Sub
-    Private Sub frm_logReport_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load, Me.Click
+    Private Sub frm_logReport_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim Form_txt_color As Color
         Try
             ' Stays True while the controls are set up.

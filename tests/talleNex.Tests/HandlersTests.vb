@@ -223,6 +223,22 @@ Public Class HandlersTests
         End Using
     End Sub
 
+    ' frm_logReport (the Log Report): a click on the form's background after its load keeps the
+    ' user-wise log's choice of the transaction log. (The log's dates are SQL Server's: on Access
+    ' the load says it finds none, and the message is answered.)
+    <Fact>
+    Public Sub LogReportKeepsItsChoiceWhenTheFormIsClicked()
+        NewDatabase()
+        Using form As New frm_logReport("LOG REPORT", "Log Report (Master/Transaction)", 25, "ACCESS")
+            Answering(Sub()
+                          form.Show()
+                          Find(Of RadioButton)(form, "rdTransactionLog_UWL").Checked = True
+                          GetType(Control).GetMethod("OnClick", Hidden).Invoke(form, {EventArgs.Empty})
+                      End Sub)
+            Assert.True(Find(Of RadioButton)(form, "rdTransactionLog_UWL").Checked)
+        End Using
+    End Sub
+
     ' frm_EsicReportCaller on Access: the employee list is filtered on the month without the ESIC
     ' validity condition, whose column only the SQL Server list has.
     <Fact>
