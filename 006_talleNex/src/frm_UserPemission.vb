@@ -518,12 +518,7 @@ Public Class frm_UserPemission
                 End If
             ElseIf blnEdit Then
                 If MessageBox.Show("Do You Wish To Update, User Permission Master ", "Please Comfirm", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
-                    Using Obj As New BCLCommonMaster(G_ConString, "USERPERMISSION", strDbType, 1)
-                        ' Edit mode removes every stored permission row for int_UserId before
-                        ' inserting, so the saved set replaces the old one instead of adding to
-                        ' it. Validation is not run on this path.
-                        Obj.DeleteMaster(int_UserId.ToString, DateTime.MinValue, 0, strDbType)
-                    End Using
+                    ' Validation is not run on this path.
                     If AddUserPermission() Then
                         MessageBox.Show("User Permission Updated Successfully", "Confirmation ", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
 
@@ -655,6 +650,13 @@ Public Class frm_UserPemission
         If dt.Rows.Count = 0 Then
             MessageBox.Show("No Record selected", "Please select appropriate data", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Function
+        End If
+        If blnEdit Then
+            Using Obj As New BCLCommonMaster(G_ConString, "USERPERMISSION", strDbType, 1)
+                ' Edit mode removes every stored permission row for int_UserId once there are
+                ' rows to insert, so the saved set replaces the old one instead of adding to it.
+                Obj.DeleteMaster(int_UserId.ToString, DateTime.MinValue, 0, strDbType)
+            End Using
         End If
 
         ' Only Oracle gets sno filled here, numbered consecutively from the GETMAXSNO value.

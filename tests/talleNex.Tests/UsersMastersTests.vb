@@ -203,6 +203,23 @@ Public Class UsersMastersTests
         End Try
     End Sub
 
+    ' Allowed Master > Modify of a user's permissions, saved with the user unticked: nothing is
+    ' saved, and the user keeps the permissions stored.
+    <Fact>
+    Public Sub ModifyingPermissionsSavedWithNothingTicked_KeepsTheStoredOnes()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into login_info (id,login_name,user_password) values (2,'Ravi','pw')",
+                "insert into user_app_permission (userid,master_id,master_tag) values (2,1,'COMPANY')")
+        Dim shown As New List(Of String)
+        Using form As New frm_UserPemission("USERPERMISSION", "MODIFY", "User Permission Modification", 2, Nothing, "ACCESS")
+            form.Show()
+            Find(Of DataGridView)(form, "dgv_user").Rows(0).Cells("chk").Value = 0
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
+        End Using
+        Assert.Equal({"Do You Wish To Update, User Permission Master ", "No Record selected", "Error during Update Process !"}, shown)
+        Assert.Equal({"2|1|COMPANY"}, Query(cs, "select userid,master_id,master_tag from user_app_permission").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1) & "|" & r(2)).ToArray())
+    End Sub
+
     ' Approver list > Modify of an approver of Attendance only, saved with the role changed to
     ' Super: the approver keeps Attendance and gets no Leave approval from the approval boxes,
     ' which the user cannot see.
