@@ -691,7 +691,7 @@ Public Class frmUserAccess
 
             ' Second pass: a header row at 0 is ticked again when every following row of its
             ' module is 1 in this column. The scan stops at the first 0 or the first row of
-            ' another module.
+            ' another module, and the pass goes on from the row where it stopped.
             For intRowPos = 1 To dgv_disp.Rows.Count - 1
                 intRecPos = IIf(IsDBNull(Me.dgv_disp.Item(intColPos, intRowPos).Value), 0, Me.dgv_disp.Item(intColPos, intRowPos).Value).ToString
                 intModuleType = IIf(IsDBNull(Me.dgv_disp.Item("module_id", intRowPos).Value), 0, Me.dgv_disp.Item("module_id", intRowPos).Value).ToString
@@ -713,7 +713,7 @@ Public Class frmUserAccess
                     If intFormId = 0 And intRecPos = 1 Then
                         Me.dgv_disp.Item(intColPos, intformChildid).Value = 1
                     End If
-                    intRowPos = intRowChildno + 1
+                    intRowPos = intRowChildno - 1
                 End If
             Next
         Catch ex As Exception

@@ -45,6 +45,31 @@ Public Class GridTicksTests
         End Using
     End Sub
 
+    ' Assign Rights (frmUserAccess): View ticked on every form of Shift Setting, the last one with
+    ' the space key, ticks Shift Setting's row, below Device Settings whose last form has no View.
+    <Fact>
+    Public Sub ViewTickedOnEveryFormOfASectionTicksItsRowBelowAPartlyTickedSection()
+        NewSession()
+        Dim role As New DataTable()
+        role.Columns.Add("id", GetType(Integer))
+        role.Columns.Add("name")
+        role.Rows.Add(40, "Clerk")
+        Using access As New frmUserAccess("MODIFY", "Access Role", 40, role, "ACCESS") With {.intUserid = 40, .strLoginName = "Clerk"}
+            access.Show()
+            CType(access.Controls.Find("chk_ExpandAll", True)(0), CheckBox).Checked = True
+            Dim grid As DataGridView = CType(access.Controls.Find("dgv_disp", True)(0), DataGridView)
+            Dim section = Function(name As String) grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("form_name").Value).Trim() = name)
+            Dim forms = Function(name As String) grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) CInt(r.Cells("module_id").Value) = CInt(section(name).Cells("module_id").Value) AndAlso CInt(r.Cells("form_id").Value) > 0).ToList()
+            Dim device As List(Of DataGridViewRow) = forms("Device Settings"), shift As List(Of DataGridViewRow) = forms("Shift Setting")
+            For Each row As DataGridViewRow In device.Take(device.Count - 1).Concat(shift.Take(shift.Count - 1))
+                row.Cells("view").Value = 1
+            Next
+            grid.CurrentCell = shift.Last().Cells("view")
+            GetType(DataGridView).GetMethod("ProcessSpaceKey", Hidden).Invoke(grid, {Keys.Space})
+            Assert.Equal({0, 1}, {CInt(section("Device Settings").Cells("view").Value), CInt(section("Shift Setting").Cells("view").Value)})
+        End Using
+    End Sub
+
     ' Attendance Report > Monthly Report's Employee tab (frm_ReportCallerMonthly): a row unticked
     ' with the space key clears the select-all box above the list, and the box then ticks every row.
     <Fact>
