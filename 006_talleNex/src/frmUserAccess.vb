@@ -786,7 +786,11 @@ Public Class frmUserAccess
             Dim blnResult As Boolean
             Using objBLLUser As New BCLUser(m_Variable.G_ConString, Me.strDatabaseType)
                 blnResult = objBLLUser.DML_Function("INSERTRIGHT", intUserid, strLoginName, strDatabaseType, strTableName)
-                MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                If blnResult Then
+                    MessageBox.Show(ResultMessage(m_Variable.MessageBoxMessage.Save), GetCaption(m_Variable.Caption.Save), MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Else
+                    MessageBox.Show("Record Not Saved", "Try again", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                End If
             End Using
             Using QryObj As New BCLCreateDatabase(m_Variable.G_ConString, Me.strDatabaseType)
                 Try
