@@ -300,13 +300,14 @@ Public Class frmUserAccess
                 End If
                 Me.dgv_disp.DataSource = Nothing
                 If intModuleId > 0 Then
-                    ' Both branches bind a new table (ToTable or Copy), not Dt_View_Clone itself.
-                    ' Ticks made after a filter change stay in that copy and are lost on the next
-                    ' change, and Save writes only the table bound at that moment.
+                    ' Both branches bind Dt_View_Clone itself, a module through its filtered
+                    ' default view, so ticks made under a filter stay in it and Save writes every
+                    ' module.
                     Dt_View_Clone.DefaultView.RowFilter = String.Concat("module_id=", intModuleId.ToString(), "")
-                    Me.dgv_disp.DataSource = Dt_View_Clone.DefaultView.ToTable
+                    Me.dgv_disp.DataSource = Dt_View_Clone.DefaultView
                 Else
-                    Me.dgv_disp.DataSource = Dt_View_Clone.Copy()
+                    Dt_View_Clone.DefaultView.RowFilter = ""
+                    Me.dgv_disp.DataSource = Dt_View_Clone
                 End If
                 Me.dgv_disp.CreateTextBox("sno", "sno", 0, True, False)
                 Me.dgv_disp.CreateTextBox("form_id", "form_id", 0, True, False)
@@ -462,7 +463,7 @@ Public Class frmUserAccess
             Me.dgv_disp.Refresh()
             If chk_ExpandAll.Checked = True Then
                 ' Row counts come from Dt_View_Clone, so this assumes the grid shows all of its
-                ' rows. The filter handler only calls it when the grid holds a full copy.
+                ' rows. The filter handler only calls it when the grid shows the whole table.
                 For i = 0 To Dt_View_Clone.Rows.Count - 1
                     Me.dgv_disp.Rows(i).Visible = True
                     Cell = New DataGridViewButtonCell
@@ -777,9 +778,9 @@ Public Class frmUserAccess
 
             '' Bulkinsert commad used instead of for loop inserting Record one by one into Database        
             Dim Dt_save As New Data.DataTable
-            ' The table bound right now is what gets saved: all rows when unfiltered, or one
-            ' module's rows after a filter. Header rows and row 0 are included.
-            Dt_save = Me.dgv_disp.DataSource
+            ' Every module's rows are saved, whichever module the filter shows. Header rows and
+            ' row 0 are included.
+            Dt_save = Dt_View_Clone
             Using ObjBLLcomman As New BCLDevice(m_Variable.G_ConString, 0, strDatabaseType)
                 ObjBLLcomman.BulkInsert_tran(Dt_save, strTableName, "delete from " & strTableName & "", strDatabaseType)
             End Using

@@ -129,6 +129,27 @@ Public Class UsersMastersTests
         Assert.Equal({department & "|1", department & "|3"}, Query(cs, "select formid,controlid from user_access_master where userid=40 order by controlid").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
     End Sub
 
+    ' Assign Rights filtered to the Master section: Save keeps the role's right on a form of
+    ' another section, beside the one ticked under the filter.
+    <Fact>
+    Public Sub RightsSavedUnderASectionFilterKeepTheOtherSections()
+        Dim cs As String = NewSession()
+        Dim device As Integer = FormId(cs, "menuDevice"), department As Integer = FormId(cs, "menuDepartment")
+        Execute(cs, "insert into user_access_master (userid,username,id,formid,controlid,value_data,sno) values (40,'Clerk',1," & device & ",3,'1',3)")
+        Using form As New Form(), list As New UserControlMain("ROLE", "Access Role", "menuRoleMaster")
+            form.Controls.Add(list)
+            form.Show()
+            Dim saved As List(Of String) = ClickRights(list, "assign",
+                Sub(access)
+                    Dim filter As CustomComboBox = Find(Of CustomComboBox)(access, "ddl_FilterModule")
+                    filter.SelectedIndex = Enumerable.Range(0, filter.Items.Count).First(Function(i) filter.Items(i).ToString() = "Master")
+                    Find(Of DataGridView)(access, "dgv_disp").Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("form_id").Value) = department).Cells("view").Value = 1
+                End Sub, "btn_Save")
+            Assert.Equal({"Record successfully saved !"}, saved)
+        End Using
+        Assert.Equal({device & "|3", department & "|3"}, Query(cs, "select formid,controlid from user_access_master where userid=40 order by formid").Rows.Cast(Of DataRow)().Select(Function(r) r(0) & "|" & r(1)).ToArray())
+    End Sub
+
     ' A user of a role with rights (as INSERTRIGHT keeps them) gets the main menu's sections and
     ' nodes that the set-up's forms tie them to, and the list's buttons of the rights given.
     <Fact>
