@@ -58,20 +58,20 @@ Partial Public Class frm_EmployeeMaster
                 dr("monther_lname") = Trim(txt_MothLName.Text.Trim)
                 dr("res_address1") = Trim(txt_ResAdd1.Text.Trim)
                 dr("res_address2") = Trim(txt_ResAdd2.Text.Trim)
-                dr("res_country_id") = -1
-                dr("res_state_id") = -1
-                dr("res_city_id") = -1
+                dr("res_country_id") = IIf(intCountryId_Res = 0, -1, intCountryId_Res)
+                dr("res_state_id") = IIf(intStateId_Res = 0, -1, intStateId_Res)
+                dr("res_city_id") = IIf(intCityId_Res = 0, -1, intCityId_Res)
                 dr("res_pincode") = Trim(txt_ResPincode.Text.Trim)
                 dr("per_address1") = Trim(txt_PerAdd1.Text.Trim)
                 dr("per_address2") = Trim(txt_PerAdd2.Text.Trim)
-                dr("per_country_id") = -1
-                dr("per_state_id") = -1
-                dr("per_city_id") = -1
+                dr("per_country_id") = IIf(intCountryId_Per = 0, -1, intCountryId_Per)
+                dr("per_state_id") = IIf(intStateId_Per = 0, -1, intStateId_Per)
+                dr("per_city_id") = IIf(intCityId_Per = 0, -1, intCityId_Per)
                 dr("per_pincode") = Trim(txt_PerPincode.Text.Trim)
                 dr("res_phone_no") = Trim(txt_Phone.Text.Trim)
                 dr("res_mobile_no") = Trim(txt_MobileNo.Text.Trim)
                 dr("email") = Trim(txt_Email.Text)
-                dr("bloodgroup") = intDef_BloodGrp
+                dr("bloodgroup") = IIf(intBloodGrp_Id = 0, intDef_BloodGrp, intBloodGrp_Id)
                 dr("physical_status") = "Good"
                 dr("extension_no") = txt_ExtensionNo.Text.Trim
                 dr("login_name") = Trim(txt_EmpId.Text.Trim)
@@ -88,9 +88,9 @@ Partial Public Class frm_EmployeeMaster
                 dr("bonus_grp_id") = 0
                 dr("shift_roasterid") = IIf(IsNothing(intRosterID) = True, vbNull, intRosterID)
                 dr("marital_status") = ddl_MaritalStatus.Text.Trim()
-                dr("nationality") = intDef_Nationality
-                dr("religion") = intDef_Religion
-                dr("Social_Status") = intDef_SocialStatus
+                dr("nationality") = IIf(intNationality_Id = 0, intDef_Nationality, intNationality_Id)
+                dr("religion") = IIf(intReligion_Id = 0, intDef_Religion, intReligion_Id)
+                dr("Social_Status") = IIf(intSocStatus_Id = 0, intDef_SocialStatus, intSocStatus_Id)
                 dr("machine_no") = "0"
                 dr("bank_account") = Trim(txt_BankAC.Text)
                 dr("bank_name") = Trim(ddl_BankName.Text)

@@ -37,6 +37,29 @@ Public Class EmployeeModifyTests
         End Using
     End Sub
 
+    ' New, all tabs shown, a place and the personal masters chosen, and Save: the employee keeps the
+    ' country, state and city of both addresses and the blood group, nationality, religion and
+    ' social status chosen, not the place -1 and the defaults.
+    <Fact>
+    Public Sub EmployeeMaster_New_SavesThePlacesAndMastersChosen()
+        Dim cs As String = NewSession()
+        m_Variable.blnIsPayroll = False
+        Using form As New frm_EmployeeMaster("NEW", New DataTable(), 0, "", "ACCESS")
+            form.Show()
+            Find(Of CheckBox)(form, "chk_AllTabs").Checked = True
+            form.Controls.Find("txt_EmpFName", True)(0).Text = "Ravi"
+            For Each chosen As String() In {({"ddl_Designation", "Default Desig."}), ({"ddl_Department", "Default Dept."}),
+                                            ({"ddl_Country_Res", "INDIA"}), ({"ddl_State_Res", "DELHI"}), ({"ddl_City_Res", "Okhla"}),
+                                            ({"ddl_Country_Per", "INDIA"}), ({"ddl_State_Per", "DELHI"}), ({"ddl_City_Per", "Nehru Place"}),
+                                            ({"ddl_Blood_Grp", "B+"}), ({"ddl_Natinality", "American"}), ({"ddl_Religion", "Sikh"}), ({"ddl_Social_Status", "OBC"})}
+                Find(Of CustomComboBox)(form, chosen(0)).Text = chosen(1)
+            Next
+            Assert.True(form.CheckControl() AndAlso form.AddEmployee())
+        End Using
+        Dim saved As DataRow = Query(cs, "select res_country_id,res_state_id,res_city_id,per_country_id,per_state_id,per_city_id,bloodgroup,nationality,religion,Social_Status from employees").Rows(0)
+        Assert.Equal({39, 9, 38, 39, 9, 40, 24, 9, 6, 12}, saved.ItemArray.Select(Function(v) CInt(v)).ToArray())
+    End Sub
+
     ' Earning_Deduction, deductions Modify and Save: the amount typed in the grid's one row, still
     ' in edit when the Save button takes the focus, is saved.
     <Fact>
