@@ -236,10 +236,9 @@ Public Class frmExGratiaProcess
                 ' The grid's source can be the filtered table set by Search_TextChanged, so with a
                 ' search active only the rows currently shown are deleted above and inserted here.
                 Dt_ExGratia = CType(dgv_ExGratia.DataSource, DataTable)
-                ' AcceptChanges runs before Copy so the copy's rows are all in the Unchanged
-                ' state.
+                ' The copy takes the rows of the search filter, the rows deleted above.
                 Dt_ExGratia.AcceptChanges()
-                dt_grid = Dt_ExGratia.Copy
+                dt_grid = Dt_ExGratia.DefaultView.ToTable
                 ' The display-only columns are dropped, so the copy holds only the columns passed
                 ' to BulkRecordInsert.
                 dt_grid.Columns.Remove("Employee Name")
@@ -405,11 +404,14 @@ Public Class frmExGratiaProcess
                 ' spaces so they cannot end the filter literal. For example, typing E01 in
                 ' Employee Code gives Like 'E01%'.
                 Dt_Datatable.DefaultView.RowFilter = " Convert(" & "[" & strFieldNm & "]" & ",'System.String') Like '" & EscapeLikeText(Replace(txt_Search.Text.Trim, "'", " ")) & "%'  "
-                Dt_DataTable_Temp = Dt_Datatable.DefaultView.ToTable
+                ' The grid shows the table itself through this filter, so amounts edited in the
+                ' filtered rows stay in it when the search changes or is cleared.
+                Dt_DataTable_Temp = Dt_Datatable
                 Dt_DataTable_Temp.AcceptChanges()
             Else
-                ' An empty search restores a copy of the full table.
-                Dt_DataTable_Temp = Dt_DatatableCopy.Copy
+                ' An empty search clears the filter, so the full table shows again.
+                Dt_DatatableCopy.DefaultView.RowFilter = ""
+                Dt_DataTable_Temp = Dt_DatatableCopy
             End If
 
             dgv_GridName.DataSource = Dt_DataTable_Temp

@@ -202,6 +202,30 @@ Public Class HandlersTests
         End Using
     End Sub
 
+    ' Ex-Gratia's search: an amount edited in the rows of a search is still there when the search
+    ' is cleared, so the save takes it.
+    <Fact>
+    Public Sub ExGratiaSearchKeepsTheAmountEditedInTheFoundRows()
+        Dim amounts As New DataTable()
+        amounts.Columns.Add("Employee Code", GetType(String))
+        amounts.Columns.Add("alw_amount", GetType(Decimal))
+        amounts.Rows.Add("E1", 100D)
+        amounts.Rows.Add("E2", 200D)
+        Using exGratia As New frmExGratiaProcess("MODIFY", #3/1/2024#, New System.Text.StringBuilder(), 0, "GRATIA_PROCESS", "SQL"),
+              host As New Form(), grid As New DataGridView() With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False}, search As New TextBox()
+            host.Controls.Add(grid)
+            host.Show()
+            grid.DataSource = amounts
+            search.Text = "E2"
+            exGratia.Search_TextChanged(amounts, grid, "Employee Code", search, amounts)
+            grid.CurrentCell = grid.Item("alw_amount", 0)
+            grid.CurrentCell.Value = 500D
+            search.Text = ""
+            exGratia.Search_TextChanged(amounts, grid, "Employee Code", search, amounts)
+            Assert.Equal({100D, 500D}, grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDec(r.Cells("alw_amount").Value)).ToArray())
+        End Using
+    End Sub
+
     ' frm_EmpTransferReport's master lists: typing in the department search box searches the column
     ' of the department grid's current cell, though a cell of another list was entered last.
     <Fact>
