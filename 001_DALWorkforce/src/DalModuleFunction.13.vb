@@ -151,6 +151,7 @@ Partial Module DalModuleFunction
                     cmd.ExecuteNonQuery()
                 End If
                 sqlTran.Commit()
+                sp_InsertDeviceBackUP = True
                 Exit Function
             Catch ex As Exception
                 If sqlTran IsNot Nothing Then sqlTran.Rollback()

@@ -180,7 +180,8 @@ Public Class DeviceAdminTests
 
     ' The backup merge (BCLDevice.InsertDeviceBackUP, as frmEmpUpDown's Backup calls it after staging
     ' the rows): a device's staged finger and face rows replace that device's rows only, so the
-    ' backups of devices 2 and 3 both stay, and a second backup of device 2 replaces its own.
+    ' backups of devices 2 and 3 both stay, and a second backup of device 2 replaces its own. Each
+    ' merge returns True once it has committed.
     <Fact>
     Public Sub BackupOfOneDeviceKeepsTheOtherDevicesRows()
         Dim cs As String = NewDatabase()
@@ -188,7 +189,7 @@ Public Class DeviceAdminTests
             For Each dev As String In {"2", "3", "2"}
                 Execute(cs, "insert into Temp_Mst_DevBackup (Device_Id,Enroll_No,EnrollName,Finger_No,Privilige_,Password_,CardData,FP_Data_String,Backup_Date) values ('" & dev & "','101','Asha K',0,0,0,'','TPL',#2024-03-04#)",
                     "insert into Temp_tbl_FaceBackup (Dev_Code,Card_No,Face_Data,Backup_Date) values ('" & dev & "','101','FACE',#2024-03-04#)")
-                d.InsertDeviceBackUP("InsertDeviceBackUP", "ACCESS")
+                Assert.True(d.InsertDeviceBackUP("InsertDeviceBackUP", "ACCESS"))
             Next
         End Using
         Dim Rows = Function(sql As String) Query(cs, sql).Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r.ItemArray)).ToArray()
