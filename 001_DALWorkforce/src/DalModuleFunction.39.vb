@@ -180,22 +180,23 @@ Partial Module DalModuleFunction
                     ' returns False.
                     intMonthStartDate_R = CInt(.ExecuteScalar())
                     ' With start day 21, a date of 10 March falls in the period from 21 February,
-                    ' and 25 March in the one from 21 March.
-                    If dtCalculate_R.Day < intMonthStartDate_R Then
+                    ' and 25 March in the one from 21 March. A start day that a month lacks falls
+                    ' on its last day: with start day 30, 29 February 2024 starts a period.
+                    If dtCalculate_R.Day < Math.Min(intMonthStartDate_R, Date.DaysInMonth(dtCalculate_R.Year, dtCalculate_R.Month)) Then
                         strMonth_R = "N"
                     Else
                         strMonth_R = "D"
                     End If
 
                     If strMonth_R = "N" Then
-                        ' The date is built in the current month and then moved back one month. A
-                        ' start day the current month lacks (30 in February) makes CDate throw, so
-                        ' the function returns False. Moving back clamps: on 10 March with start
-                        ' day 31, 31 March becomes the last day of February.
-                        dtAttStart_R = DateAdd(DateInterval.Month, -1, CDate(dtCalculate_R.Year.ToString & "-" & dtCalculate_R.Month.ToString & "-" & intMonthStartDate_R.ToString))
+                        ' The start day is taken in the previous month: on 10 February with start
+                        ' day 30 the period starts on 30 January, on 10 March with start day 31 on
+                        ' the last day of February.
+                        dtAttStart_R = DateAdd(DateInterval.Month, -1, dtCalculate_R.Date)
                     Else
-                        dtAttStart_R = CDate(dtCalculate_R.Year.ToString & "-" & dtCalculate_R.Month.ToString & "-" & intMonthStartDate_R.ToString)
+                        dtAttStart_R = dtCalculate_R.Date
                     End If
+                    dtAttStart_R = DateSerial(dtAttStart_R.Year, dtAttStart_R.Month, Math.Min(intMonthStartDate_R, Date.DaysInMonth(dtAttStart_R.Year, dtAttStart_R.Month)))
                     dtDateFrom_R = dtAttStart_R
                     ' The period ends the day before the next start, at 23:59 with no seconds, for
                     ' example 21 February to 20 March 23:59.
