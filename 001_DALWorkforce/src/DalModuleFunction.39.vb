@@ -199,8 +199,10 @@ Partial Module DalModuleFunction
                     dtAttStart_R = DateSerial(dtAttStart_R.Year, dtAttStart_R.Month, Math.Min(intMonthStartDate_R, Date.DaysInMonth(dtAttStart_R.Year, dtAttStart_R.Month)))
                     dtDateFrom_R = dtAttStart_R
                     ' The period ends the day before the next start, at 23:59 with no seconds, for
-                    ' example 21 February to 20 March 23:59.
-                    dtDateTo_R = dtAttStart_R.AddMonths(1).AddDays(-1).AddHours(23).AddMinutes(59)
+                    ' example 21 February to 20 March 23:59, or with start day 30, 29 February to
+                    ' 29 March 23:59.
+                    dtDateTo_R = DateAdd(DateInterval.Month, 1, dtAttStart_R)
+                    dtDateTo_R = DateSerial(dtDateTo_R.Year, dtDateTo_R.Month, Math.Min(intMonthStartDate_R, Date.DaysInMonth(dtDateTo_R.Year, dtDateTo_R.Month))).AddDays(-1).AddHours(23).AddMinutes(59)
                     ' The transaction begun here is not passed on; it covers only the start-day
                     ' query.
                     Dim bIsFlag_R As Boolean = Attendance_Process_ById(connectionString, intEmp_id, dtDateFrom_R, dtDateTo_R, False, "ACCESS")

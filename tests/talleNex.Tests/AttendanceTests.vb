@@ -63,18 +63,21 @@ Public Class AttendanceTests
         Assert.Equal(780, CInt(night("tot_min")))
     End Sub
 
-    ''' <summary>The same recalculation for a category whose attendance month starts on the 30th, of a
-    ''' day in February before the 30th: the period starts on 30 January, and the day is processed.</summary>
+    ''' <summary>The same recalculation for a category whose attendance month starts on the 30th: a day
+    ''' in February before it falls in the period from 30 January, and 29 March in the one from 29
+    ''' February (the 30th that February lacks) to 29 March; each day is processed.</summary>
     <Fact>
-    Public Sub RecalculatedDay_StartDayTheMonthLacks_IsProcessedInThePeriodFromThePreviousMonth()
+    Public Sub RecalculatedDays_StartDayAMonthLacks_AreProcessedInTheirPeriods()
         Dim cs As String = NewDatabase()
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#{0}#,1,'101',#{0}#,#{0} 09:02#,'1',1,'IN/OUT',#{0} 09:02#,'Fp','D','A',0,1,1)"
         Execute(cs, "update category_master_tra set att_start_date=#01/30/2024# where id=1",
                 "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,holiday_group,leave_group,autoshift_alwd,join_date,left_date,is_active) values (1,'E1','Emp1',1,1,1,2,3,1,'101',1,25,0,0,'No',#01/01/2020#,#01/01/1900#,1)",
-                "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#02/01/2024#,1,'101',#02/09/2024#,#02/08/2024 09:02#,'1',1,'IN/OUT',#02/08/2024 09:02#,'Fp','D','A',0,1,1)")
+                String.Format(punch, "02/08/2024"), String.Format(punch, "03/29/2024"))
         Using m As New BCLWorkforce.BCLCommonMaster(cs, "ATTENDANCE_PROCESS_BYID", "ACCESS", 1)
             Assert.True(m.DML_Punch("1", #2/8/2024#, #2/8/2024#, "ACCESS"))
+            Assert.True(m.DML_Punch("1", #3/29/2024#, #3/29/2024#, "ACCESS"))
         End Using
-        Assert.Equal(1, Query(cs, "select * from finalday_attendance where emp_id=1 and att_month=#02/08/2024#").Rows.Count)
+        Assert.Equal({#2/8/2024#, #3/29/2024#}, Query(cs, "select att_month from finalday_attendance where emp_id=1 and att_month in (#02/08/2024#,#03/29/2024#) order by att_month").Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0))).ToArray())
     End Sub
 
     ''' <summary>Daily Punch's in/out pairs (PUNCH_DAILY, type 3) of the same default night shift,
