@@ -283,6 +283,16 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PerformanceRegister_ReckonsTheAttendancePercentageOnTheDaysOfTheRange()
+        Dim cs As String = NewEmployees()
+        Execute(cs, Attendance(1, #3/4/2024#, 1005, 480, "Full Day"), Attendance(1, #3/5/2024#, 1005, 480, "Full Day"))
+
+        ' Monthly > Performance Register (caller 6, PR) of 4 to 5 March: both days present, 100 percent.
+        Dim days As DataTable = Report(cs, 6, Selected(1), #3/4/2024#, #3/5/2024#, "PR").Tables("Salary_Report")
+        Assert.Equal({"2|100", "2|100"}, days.Rows.Cast(Of DataRow).Select(Function(r) r("tot_att_days") & "|" & r("totalDay_per")).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub PunchDetail_ListsWhoJoinedOnTheMonthsLastDay()
         Dim cs As String = NewEmployees()
         Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,{0},'C{0}',#03/31/2024#,#{1}#,'1',1,'IN/OUT',#{1}#,'Fp','Device','D',0,1,1)"
