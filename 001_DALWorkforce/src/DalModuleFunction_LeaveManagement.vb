@@ -239,13 +239,14 @@ Partial Module DalModuleFunction
                 Dim strStartDate As Date
                 ' A date before the cycle day belongs to the cycle that began last month: with a
                 ' cycle day of 21, the 5th falls in the cycle running from the 21st of the
-                ' previous month to the 20th of this month.
-                If dtStart.Day < fidate Then
+                ' previous month to the 20th of this month. A cycle day that a month lacks falls
+                ' on its last day, and the cycle ends the day before the next one.
+                If dtStart.Day < Math.Min(fidate, Date.DaysInMonth(dtStart.Year, dtStart.Month)) Then
                     strStartDate = New Date(dtStart.AddMonths(-1).Year, dtStart.AddMonths(-1).Month, Math.Max(1, Math.Min(fidate, Date.DaysInMonth(dtStart.AddMonths(-1).Year, dtStart.AddMonths(-1).Month))))
                 Else
                     strStartDate = New Date(dtStart.Year, dtStart.Month, Math.Max(1, Math.Min(fidate, Date.DaysInMonth(dtStart.Year, dtStart.Month))))
                 End If
-                Dim strEndDate As Date = DateAdd(DateInterval.Day, -1, DateAdd(DateInterval.Month, 1, strStartDate))
+                Dim strEndDate As Date = DateAdd(DateInterval.Day, -1, New Date(strStartDate.AddMonths(1).Year, strStartDate.AddMonths(1).Month, Math.Max(1, Math.Min(fidate, Date.DaysInMonth(strStartDate.AddMonths(1).Year, strStartDate.AddMonths(1).Month)))))
 
                 strTempDays = Create_RandomTableName() & "_tempDays"
 

@@ -208,6 +208,20 @@ Public Class LeaveTests
         End Using
     End Sub
 
+    ' Leave Entry's check that a leave neither starts nor ends on a weekly off (validate_wo_ho),
+    ' where the attendance month starts on the 30th and the second weekly off is the period's last
+    ' Saturday: Saturday 29 March 2025 falls in the period from 28 February (the 30th that February
+    ' lacks) to 29 March, and is that weekly off.
+    <Fact>
+    Public Sub LeaveEntryCheck_StartDayAMonthLacks_FindsTheSecondWeeklyOffOfThePeriodThatHoldsTheDay()
+        Dim cs As String = LeaveSession(#1/1/2025#, 10)
+        Execute(cs, "update category_master_tra set second_weekly_off='Saturday',att_start_date=#2025-01-30# where id=1",
+                SecondWeekTicked.Replace(",2 from", ",100 from"))
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "LEAVE_ENTRY", "ACCESS", 1)
+            Assert.True(m.IsAlreadyDate(0, 1, "validate_wo_ho", #3/29/2025#, #3/29/2025#, "ACCESS", 20))
+        End Using
+    End Sub
+
     ' The same Save with CL rows of the two years before: the carry is last year's balance (5),
     ' not the largest balance of any year (9, two years back).
     <Fact>
