@@ -331,7 +331,7 @@ Partial Module DalModuleFunction
                 dbCmd.Parameters.Add("@dev_id", OleDbType.VarWChar).Value = If(dev_id, "")
                 dbCmd.Parameters.Add("@dev_location", OleDbType.VarWChar).Value = If(dev_location, "")
                 dbCmd.Parameters.Add("@dev_verify", OleDbType.VarWChar).Value = If(verify_tag, "")
-                dbCmd.Parameters.Add("@punch_img", OleDbType.LongVarBinary, 8032).Value = punch_img
+                dbCmd.Parameters.Add("@punch_img", OleDbType.LongVarBinary).Value = punch_img
                 dbCmd.Parameters.Add("@dev_dir", OleDbType.VarWChar).Value = If(dev_dir, "")
 
                 dbCmd.ExecuteNonQuery()
