@@ -161,17 +161,24 @@ Partial Public Class DALDevice
         End Try
     End Function
     ''' <summary>
-    ''' The query is SQL Server text (isnull), and the fill is always made as "SQL" whatever
-    ''' strDbType holds.
+    ''' Lists all devices ordered by name, a Null server_ip as an empty string, in the SQL of
+    ''' strDbType.
     ''' </summary>
     Public Function GetDevice_OrderByName(Optional ByVal strDbType As String = "SQL") As DataSet
         Try
             Dim _DsDevice As New DataSet()
             ' The inner join drops devices whose Dev_Location has no branch_master row, and
             ' Dev_Location comes back as the branch name, not its id.
-            SQL = "select Dev_Id,Dev_Code,Dev_Name,Dev_SortName,b.name as Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_LastLogDown,Dev_WorkingStat,Product,isnull(server_ip,'') server_ip from Device_info a inner join branch_master b on a.Dev_Location=b.id Order by Dev_Name"
+            If strDbType.ToUpper = "SQL" Then
+                SQL = "select Dev_Id,Dev_Code,Dev_Name,Dev_SortName,b.name as Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_LastLogDown,Dev_WorkingStat,Product,isnull(server_ip,'') server_ip from Device_info a inner join branch_master b on a.Dev_Location=b.id Order by Dev_Name"
+            ElseIf strDbType.ToUpper = "ACCESS" Then
+                ' Dev_Location is text in Access, so both join keys go through clng.
+                SQL = "select Dev_Id,Dev_Code,Dev_Name,Dev_SortName,b.name as Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_LastLogDown,Dev_WorkingStat,Product,iif(isnull(a.server_ip),'',a.server_ip) as server_ip from Device_info a inner join branch_master b on clng(a.Dev_Location)=clng(b.id) Order by Dev_Name"
+            Else
+                SQL = "select Dev_Id,Dev_Code,Dev_Name,Dev_SortName,b.name as Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_LastLogDown,Dev_WorkingStat,Product,server_ip from Device_info a inner join branch_master b on a.Dev_Location=b.id Order by Dev_Name"
+            End If
             InitializeCommand(strDbType)
-            FillDataSet(_DsDevice, "Device", "SQL")
+            FillDataSet(_DsDevice, "Device", strDbType)
             Return _DsDevice
         Catch ex As Exception
             Throw New Exception(ex.Message, ex.InnerException)

@@ -106,4 +106,16 @@ Public Class DevicesTests
         End Using
     End Sub
 
+    ' The devices by name (DALDevice.GetDevice_OrderByName) on a new Access database: each device
+    ' with its branch's name, and an empty server_ip where none is stored.
+    <Fact>
+    Public Sub DevicesByName_Access_ListsTheDevicesWithTheirBranch()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_WorkingStat,Product,Brand,BIndex,IsCloud) values (2,'2','Gate','1','IN/OUT','NETWORK','Finger','127.0.0.1',4370,0,0,0,'ONLINE','K40','ZKTeco',2,0)")
+        Using d As New DALWorkforce.DALDevice(cs, "ACCESS")
+            Dim devices As DataTable = d.GetDevice_OrderByName("ACCESS").Tables("Device")
+            Assert.Equal({"Attendance|Delhi|", "Gate|Delhi|"}, devices.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("Dev_Name"), r("Dev_Location"), r("server_ip"))).ToArray())
+        End Using
+    End Sub
+
 End Class
