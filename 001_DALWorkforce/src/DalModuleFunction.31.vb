@@ -135,9 +135,9 @@ Partial Module DalModuleFunction
                 AccessDataAdapter.Fill(ds, "tbl_Image")
 
                 If ds.Tables("tbl_Image").Rows.Count > 0 Then
-                    ' Only the first photo row is used. Its bytes are stored as ASCII text in the
-                    ' string column.
-                    ds.Tables("Result").Rows(0).Item("Emp_Image") = System.Text.Encoding.ASCII.GetString(ds.Tables("tbl_Image").Rows(0).Item(0))
+                    ' Only the first photo row is used. Its bytes go into the string column as
+                    ' Latin-1 text, one character a byte, so Latin-1's GetBytes gives them back.
+                    ds.Tables("Result").Rows(0).Item("Emp_Image") = System.Text.Encoding.GetEncoding(28591).GetString(ds.Tables("tbl_Image").Rows(0).Item(0))
                 Else
                     ds.Tables("Result").Rows(0).Item("Emp_Image") = "0x"
                 End If

@@ -79,6 +79,21 @@ Public Class DevicesTests
         Assert.Equal({"1|101|2024-03-04 09:02|2|Fp", "2|102|2024-03-04 09:10|2|Card", "1|101|2024-03-04 18:05|2|Fp"}, seen)
     End Sub
 
+    ' The SB8 auto-download of a punch (DalModuleFunction.sp_autodownloader_sb8) gives back the
+    ' employee's photo as Save_Image stored it, byte for byte in the text of its Emp_Image.
+    <Fact>
+    Public Sub AutoDownloadSb8_PunchOfAnEmployeeWithAPhoto_GivesThePhotoBytesAsStored()
+        Dim cs As String = NewSession()
+        Execute(cs, "insert into employees (employee_id,employee_code,employee_fname,employee_lname,comp_id,branch_id,department_id,designation_id,category_id,card_no,shift_id,join_date,left_date) values (1,'E1','Asha','K',1,1,1,2,1,'101',1,#2020-01-01#,#1900-01-01#)")
+        Dim photo As Byte() = {&HFF, &HD8, &HFF, &HE0, 0, &H10, &H4A, &H46, &H49, &H46, &H80, &H9F}
+        Dim photoFile As String = Path.GetTempFileName()
+        File.WriteAllBytes(photoFile, photo)
+        Save_Image(photoFile, 1, "Employee_Photo", "", "ACCESS")
+        Dim autoDownload As Reflection.MethodInfo = GetType(DALWorkforce.DALDevice).Assembly.GetType("DALWorkforce.DalModuleFunction").GetMethod("sp_autodownloader_sb8")
+        Dim result As DataSet = autoDownload.Invoke(Nothing, {cs, "101", #3/4/2024 9:02:00 AM#, "ACCESS"})
+        Assert.Equal(photo, System.Text.Encoding.GetEncoding(28591).GetBytes(CStr(result.Tables("Result").Rows(0)("Emp_Image"))))
+    End Sub
+
     ' The device list's Delete (UserControlMain DEVICE on a new Access database): one of two
     ' devices is deleted after the confirmation; the last device left is refused.
     <Fact>
