@@ -491,7 +491,7 @@ NoDevice:
                             ' EnableDisable(True) has just re-enabled every action button, so the
                             ' per-user form restrictions are applied again afterwards. User id 1
                             ' skips this.
-                            objPermis.UserVsForm_Restriction(Me, "DEVADMIN", intGlobalUserID, "SQL")
+                            objPermis.UserVsForm_Restriction(Me, "DEVADMIN", intGlobalUserID, strDatatbaseType)
                         End If
 
                         df.Dispose()

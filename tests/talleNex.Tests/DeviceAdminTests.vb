@@ -108,6 +108,32 @@ Public Class DeviceAdminTests
         End Using
     End Sub
 
+    ' frmDevAdmin signed in as a user of a role, not the Admin: Connect reads the form's rights from
+    ' its Access database, with no error, and the terminal's actions and Dis-Connect stay open.
+    <Fact>
+    Public Sub DeviceAdmin_UserOfARoleConnects_KeepsTheDeviceActionsOpen()
+        Setup("device|3|127.0.0.1|5005|SB0003|", "user|101|Asha||1|1|")
+        Execute(G_ConString, "insert into role_user_relation (roleid,userid) values (40,2)")
+        intGlobalUserID = 2
+        Try
+            Using form As New frmDevAdmin("ACCESS")
+                Dim open As Boolean() = Nothing
+                Dim seen As List(Of String) = Answering(
+                    Sub()
+                        form.Show()
+                        Dim devices As CustomComboBox = Find(Of CustomComboBox)(form, "cboDeviceName")
+                        devices.SelectedIndex = Enumerable.Range(0, devices.Items.Count).First(Function(i) CStr(devices.Items(i).Col1) = "Store")
+                        Find(Of Button)(form, "btnConnect").PerformClick()
+                        open = {"btnConnect", "btnGetDevInfo", "btnGetCompany"}.Select(Function(n) Find(Of Button)(form, n).Enabled).ToArray()
+                    End Sub)
+                Assert.Empty(seen)
+                Assert.Equal({True, True, True}, open)
+            End Using
+        Finally
+            intGlobalUserID = 1
+        End Try
+    End Sub
+
     ' Employee From Device (frmEmpFrmDevice) on an SBXPC terminal: the first download counts its
     ' one employee and the save is declined; after the terminal's user is removed, a second
     ' download counts none, so it says so and asks no save.
