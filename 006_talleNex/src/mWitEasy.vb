@@ -534,7 +534,8 @@ EndOfData:
         If intRet <> 1 Then
             Return Nothing
         End If
-        strGetMsg = FK_SetNewsMessage(intDevStat, 0, strGetMsg)
+        ' The company name is read from message slot 0, where SetCompany_WitEasy writes it.
+        intRet = FK_GetNewsMessage(intDevStat, 0, strGetMsg)
         FK_EnableDevice(intDevStat, 1)
         Application.DoEvents()
         Return strGetMsg

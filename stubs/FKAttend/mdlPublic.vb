@@ -89,6 +89,12 @@ Public Module mdlPublic
         Return Saved()
     End Function
 
+    Public Function FK_GetNewsMessage(ByVal handle As Integer, ByVal index As Integer, ByRef message As String) As Integer
+        If dev Is Nothing Then Return NoLink
+        message = dev.Message
+        Return Done
+    End Function
+
     ''' <summary>The stand-in terminal takes numeric enroll numbers.</summary>
     Public Function FK_GetIsSupportStringID(ByVal handle As Integer) As Integer
         Return 0

@@ -284,6 +284,15 @@ Public Class DeviceAdminTests
         Assert.Equal("Sunrise Foods", GetCompany_RealTime())
     End Sub
 
+    ' mWitEasy.GetCompany_WitEasy returns the name that the terminal's display holds, and leaves it there.
+    <Fact>
+    Public Sub WitEasyTerminalGivesItsCompanyName()
+        Dim deviceFile As String = Setup("device|6|127.0.0.1|5020|WE0006|Sunrise Foods")
+        Assert.True(Connect_Witeasy(6, "", "USB", 0, 0, 0, 0, "", 0, False))
+        Assert.Equal("Sunrise Foods", GetCompany_WitEasy(1))
+        Assert.Equal({"device|6|127.0.0.1|5020|WE0006|Sunrise Foods"}, File.ReadAllLines(deviceFile))
+    End Sub
+
     ' mWitEasy.SetAdmin_WitEasy lists a card that the terminal does not hold as failed.
     <Fact>
     Public Sub WitEasyAdminOfACardNotOnTheTerminalFails()
