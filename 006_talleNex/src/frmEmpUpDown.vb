@@ -700,9 +700,14 @@ Public Class frmEmpUpDown
                     ElseIf intBindex = 2 Then
                         Dt_Emp_Failed = mZKteco.DeleteEmployee_ZKteco(Dt_Temp, Dt_Emp_Failed)
                     ElseIf intBindex = 6 Then
-
+                        ' mHanFace has no delete, so nothing is deleted and no success is shown.
+                        HideWorking()
+                        MessageBox.Show("This feature not supported by device : " & strDevNm & " with IP Address : " & strIpAddress, "Feature not supported", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Exit Sub
                     ElseIf intBindex = 4 Then
-
+                        ' DeleteFinger_WitEasy tells only whether every row was deleted, so when
+                        ' one was not, all the selected rows are listed as failed.
+                        If Not mWitEasy.DeleteFinger_WitEasy(1, Dt_Temp) Then Dt_Emp_Failed = Dt_Temp
                     ElseIf intBindex = 7 Then
                         Dt_Emp_Failed = mRealTime.DeleteEmployee_RealTime(Dt_Temp, Dt_Emp_Failed)
                     End If

@@ -751,7 +751,8 @@ EndOfData:
         Dim strUser As Integer
         Dim intFingerNo As Integer
         Dim bolStatus As Boolean
-        bolStatus = FK_EnableDevice(intDevId, 0)
+        ' Only 1 counts as done; the result is False when the device or any row's delete fails.
+        bolStatus = FK_EnableDevice(intDevId, 0) = 1
         If bolStatus = False Then
             Return bolStatus
         End If
@@ -760,7 +761,7 @@ EndOfData:
 
             strUser = dbEnrollTble.Rows(i)("Enroll_No")
             intFingerNo = dbEnrollTble.Rows(i)("Finger_No")
-            bolStatus = FK_DeleteEnrollData(intDevId, strUser, intFingerNo)
+            bolStatus = bolStatus And FK_DeleteEnrollData(intDevId, strUser, intFingerNo) = 1
         Next
         FK_EnableDevice(intDevId, 1)
         Application.DoEvents()

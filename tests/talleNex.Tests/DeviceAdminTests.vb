@@ -204,6 +204,25 @@ Public Class DeviceAdminTests
         Assert.Equal({"device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha K|1234|3|1|5501", "user|102|Ravi M||3|1|"}, File.ReadAllLines(deviceFile))
     End Sub
 
+    ' frmEmpUpDown's Delete on a WitEasy terminal: the ticked user goes from the terminal, the other
+    ' stays.
+    <Fact>
+    Public Sub WitEasyDeleteTakesTheTickedUserOffTheTerminal()
+        Dim deviceFile As String = Setup("device|6|127.0.0.1|5020|WE0006|", "user|101|Asha|1234|0|1|", "user|202|Ravi|5678|0|1|")
+        Assert.True(Connect_Witeasy(6, "", "USB", 0, 0, 0, 0, "", 0, False))
+        Using form As New frmEmpUpDown("WitGate", "6", "USB", "", 0, 0, 0, 0, "ONLINE", "TimeWatch", "FK", "DELETE", "", "Finger", 4, 0, "ACCESS")
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Dim rows As DataSet = GetType(frmEmpUpDown).GetField("dsEnrolls", Hidden).GetValue(form)
+                    rows.Tables(0).Select("Enroll_No='101'")(0)("Sel") = True
+                    Find(Of Button)(form, "btnOperation").PerformClick()
+                End Sub)
+            Assert.Equal({ConfirmationMessage(MessageBoxMessage.Delete), "Selected Employee Delete Successfully...!"}, seen.ToArray())
+        End Using
+        Assert.Equal({"device|6|127.0.0.1|5020|WE0006|", "user|202|Ravi|5678|0|1|"}, File.ReadAllLines(deviceFile))
+    End Sub
+
     ' The backup merge (BCLDevice.InsertDeviceBackUP, as frmEmpUpDown's Backup calls it after staging
     ' the rows): a device's staged finger and face rows replace that device's rows only, so the
     ' backups of devices 2 and 3 both stay, and a second backup of device 2 replaces its own. Each
