@@ -423,6 +423,8 @@ Public Class frmEmpUpDown
             Using Deviceob As New BCLDevice(G_ConString, 0, strDatabaseType)
                 Dt_Emp = (Deviceob.GetDeviceEmployee(strDatabaseType).Tables(0))
             End Using
+            ' The face table that Backup_HanvonFace fills for a face terminal (BIndex 6) below.
+            CreatefaceTable()
             ' strOpTag is compared case-sensitively. A value that matches none of these branches
             ' leaves the button as "&Browse" with an empty grid.
             If strOpTag = "BACKUP" Then

@@ -223,6 +223,15 @@ Public Class DeviceAdminTests
         Assert.Equal({"device|6|127.0.0.1|5020|WE0006|", "user|202|Ravi|5678|0|1|"}, File.ReadAllLines(deviceFile))
     End Sub
 
+    ' frmEmpUpDown's Delete screen on a Hanvon face terminal that holds a user opens with no error.
+    <Fact>
+    Public Sub HanvonDeleteScreenOpensWithoutAnError()
+        Setup("device|7|127.0.0.1|9922|HV0007|", "user|301|Mira||0|1|")
+        Using form As New frmEmpUpDown("FaceGate", "7", "NETWORK", "127.0.0.1", 9922, 0, 0, 0, "ONLINE", "Hanvon", "FaceID", "DELETE", "", "Face", 6, 0, "ACCESS")
+            Assert.Empty(Answering(Sub() form.Show()))
+        End Using
+    End Sub
+
     ' The backup merge (BCLDevice.InsertDeviceBackUP, as frmEmpUpDown's Backup calls it after staging
     ' the rows): a device's staged finger and face rows replace that device's rows only, so the
     ' backups of devices 2 and 3 both stay, and a second backup of device 2 replaces its own. Each
