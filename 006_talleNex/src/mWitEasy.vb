@@ -443,7 +443,7 @@ EndOfData:
             intRet = FK_SetDeviceTime(intDevStat, dtDeviceTime)
             FK_EnableDevice(intDevStat, 1)
             Application.DoEvents()
-            Return intRet
+            Return intRet = 1
         Else
             Return Nothing
         End If
@@ -523,7 +523,7 @@ EndOfData:
         intRet = FK_SetNewsMessage(intDevStat, 0, Trim(strCompNm))
         FK_EnableDevice(intDevStat, 1)
         Application.DoEvents()
-        Return intRet
+        Return intRet = 1
     End Function
 
     Function GetCompany_WitEasy(ByVal intDevStat As Integer) As String
@@ -725,7 +725,7 @@ EndOfData:
             intRet = FK_EmptyEnrollData(intDevStat)
             FK_EnableDevice(intDevStat, 1)
             Application.DoEvents()
-            Return intRet
+            Return intRet = 1
         Else
             Return Nothing
         End If
@@ -739,7 +739,7 @@ EndOfData:
             intRet = FK_ClearKeeperData(intDevStat)
             FK_EnableDevice(intDevStat, 1)
             Application.DoEvents()
-            Return intRet
+            Return intRet = 1
         Else
             Return Nothing
         End If
