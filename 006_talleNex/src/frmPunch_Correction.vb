@@ -1146,7 +1146,7 @@ Public Class frmPunch_Correction
                 ElseIf strFormType.ToUpper = "ATTENDANCE_PROCESS" Then
                     If strDatabaseType.ToUpper = "SQL" Then
                         strSql = "delete from finalday_attendance where emp_id=" & intEmployee_id.ToString & " " & _
-                        "and  convert(varchar(10),in_time,103) between '" & dt_Startval.ToString("MM/dd/yyyy") & " 00:00:00'  and  '" & dt_Endval.ToString("MM/dd/yyyy") & " 23:59:59'  "
+                        "and  convert(varchar(10),in_time,120) between '" & dt_Startval.ToString("yyyy-MM-dd") & "'  and  '" & dt_Endval.ToString("yyyy-MM-dd") & "'  "
                     ElseIf strDatabaseType.ToUpper = "ACCESS" Then
                         strSql = "delete from finalday_attendance where emp_id=" & intEmployee_id.ToString & " " & _
                         "and  cdate(in_time) between '" & dt_Startval.ToString("yyyy/MM/dd") & " 00:00:00'  and  '" & dt_Endval.ToString("yyyy/MM/dd") & " 23:59:59'  "
