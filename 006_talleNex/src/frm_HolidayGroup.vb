@@ -93,7 +93,7 @@ Public Class frm_HolidayGroup
                 txt_GroupName.Text = Trim(Dt_SelectedMaster.Rows(0)("group_name"))
                 txt_Remarks.Text = Trim(IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("remarks")) = True, "", Dt_SelectedMaster.Rows(0)("remarks")))
                 strNm = Dt_SelectedMaster.Rows(0)("group_name")
-                strRemarks = Dt_SelectedMaster.Rows(0)("remarks")
+                strRemarks = IIf(IsDBNull(Dt_SelectedMaster.Rows(0)("remarks")) = True, "", Dt_SelectedMaster.Rows(0)("remarks"))
             End If
 
         Catch ex As Exception
