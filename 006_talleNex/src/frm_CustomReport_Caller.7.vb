@@ -535,9 +535,10 @@ Partial Public Class frm_CustomReport_Caller
             ' The picker limits change only when the earliest month is after 1 January 1900.
             ' Otherwise the pickers keep their existing range.
             If Min_Date.Date > CDate("01/01/1900") Then
-                ' DateTimePicker raises an exception whenever MinDate would exceed MaxDate. Each
-                ' picker gets its MinDate first and its MaxDate second, so the order matters when
-                ' the new range moves.
+                ' DateTimePicker raises an exception whenever MinDate would exceed MaxDate, so each
+                ' picker's MaxDate is first opened to the latest date a picker takes; MinDate and
+                ' MaxDate then take the new range, also one that starts after the old one ends.
+                dtp_From.MaxDate = DateTimePicker.MaximumDateTime : dtp_Till.MaxDate = DateTimePicker.MaximumDateTime
                 dtp_From.MinDate = Min_Date.Date
                 dtp_From.MaxDate = Max_Date.Date
                 dtp_Till.MinDate = Min_Date.Date

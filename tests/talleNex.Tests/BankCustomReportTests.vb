@@ -46,4 +46,24 @@ Public Class BankCustomReportTests
             Assert.Equal("No of Employees :  3", Find(Of Label)(report, "lblNoOfEmp").Text)
         End Using
     End Sub
+
+    ' A Custom Report caller opened for leave (caller 8) bounds the dates by the leave entries (March 2023);
+    ' a switch to the ATTENDANCE report then bounds them by the punches, which start later (June 2024).
+    <Fact>
+    Public Sub CustomReport_SwitchToAttendance_TakesTheLaterPunchMonths()
+        Dim cs As String = NewSession()
+        gHeadColorRepCaller = Color.Green : gBodyColorRepCaller = Color.LightGreen : gTimeMainText = Color.Black
+        Execute(cs, "insert into tbl_ReportTemplate (template_id,Name,SortName,Report_type,Header) values (1,'Punches','PU','ATTENDANCE','Punches')",
+                "insert into tbl_ReportTemplate (template_id,Name,SortName,Report_type,Header) values (2,'Leaves','LV','Leave','Leaves')",
+                "insert into emp_leave_entry (id,employee_id,leave_id,leave_from,leave_till,leave_status,taken,is_approved,leave_group) values (1,1,20,#2023-03-10#,#2023-03-10#,'Full Day',1,'A',1)",
+                "insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchRecDate,Dev_Id,Punch_RawDate,comp_id) values (#2024-06-01#,1,'101',#2024-06-10 09:00:00#,'1',#2024-06-10 09:00:00#,1)")
+        Using report As New frm_CustomReport_Caller("CUSTOM", "Custom Report", 8, "ACCESS")
+            report.Show()
+            Dim reports As ComboBox = Find(Of ComboBox)(report, "ddl_Report_Name")
+            Dim names As List(Of String) = reports.Items.Cast(Of ListViewItem)().Select(Function(item) item.Text).ToList()
+            reports.SelectedIndex = names.IndexOf("Leave")
+            reports.SelectedIndex = names.IndexOf("ATTENDANCE")
+            Assert.Equal({#6/1/2024#, #6/30/2024#}, {Find(Of CustomDateTimePicker)(report, "dtp_From").MinDate, Find(Of CustomDateTimePicker)(report, "dtp_Till").MaxDate})
+        End Using
+    End Sub
 End Class
