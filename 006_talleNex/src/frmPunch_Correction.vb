@@ -1191,9 +1191,9 @@ Public Class frmPunch_Correction
     ''' <summary>
     ''' Fills out-times in the punch-correction grid, which must have enter_time, out_time and
     ''' total_minute. For each row, strDate is the out date plus the in time of day. strd is the
-    ''' picker's full value, date included, and when it is later, out_time becomes the out date at
-    ''' the picker's hour and minute. Example: in and out both at 09:15 with the picker at 18:00
-    ''' gives out 18:00 and a total of 525.
+    ''' picker's value, whose date is the day it was set, so only its time of day is compared: when
+    ''' it is later, out_time becomes the out date at the picker's hour and minute. Example: in and
+    ''' out both at 09:15 with the picker at 18:00 gives out 18:00 and a total of 525.
     ''' </summary>
     Private Sub btn_AutoCorrect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_AutoCorrect.Click
         Dim strd As DateTime
@@ -1219,7 +1219,7 @@ Public Class frmPunch_Correction
                     dtout_Time1 = CDate(dgv_Attendance.Item("out_time", i).Value)
                     sdate = dtout_Time1.Date.ToString("dd/MM/yyyy")
                     strDate = sdate & " " & strDate
-                    If strd > CDate(strDate) Then
+                    If strd.TimeOfDay > CDate(strDate).TimeOfDay Then
                         ' Hour and minute are not zero-padded, so 8:05 becomes "8:5:00", which
                         ' CDate parses.
                         sdate = sdate & " " & strd.Hour.ToString & ":" & strd.Minute.ToString & ":00"

@@ -278,6 +278,29 @@ Public Class DeviceAdminTests
         Assert.Equal({"2024-03-05 10:15|Manual"}, punches.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd HH:mm") & "|" & r(1)).ToArray())
     End Sub
 
+    ' Employee Wise Punch's Auto Correct sets out times at the picker's time of day (its date is
+    ' today's) only where that is later than the in time: a past day's 10:00-19:00 keeps its out
+    ' time for a picker at 09:30.
+    <Fact>
+    Public Sub EmployeeWiseAutoCorrectKeepsAnOutTimeOfADayThatBeganAfterThePickerTime()
+        Setup("device|1|127.0.0.1|4370|ZK0001|")
+        For Each punch As String In {"#2024-03-04 10:00:00#", "#2024-03-04 19:00:00#"}
+            Execute(G_ConString, "insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,remarks,tran_id,shift_id) values (#2024-03-04#,1,'101',#2024-03-04#," & punch & ",'2',1,'IN/OUT'," & punch & ",'Fp','Device','A',0,1,'',0,1)")
+        Next
+        Using form As New frmPunch_Correction(1, "Asha K", "MODIFY", #3/1/2024#, #3/31/2024#, "101", 1, 0, "PUNCH_CORRECTION", "ACCESS")
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_Attendance")
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of ComboBox)(form, "ddl_EntryMode").SelectedIndex = 0
+                    Find(Of DateTimePicker)(form, "dtp_AutoTime").Value = Date.Today.AddMinutes(570)
+                    Find(Of Button)(form, "btn_AutoCorrect").PerformClick()
+                End Sub)
+            Assert.Equal({"Do You Wish To Auto Correct For Out Punch....?"}, seen.ToArray())
+            Assert.Equal(#3/4/2024 7:00:00 PM#, CDate(grid.Item("out_time", 0).Value))
+        End Using
+    End Sub
+
     ' Date Wise Punch (frmAddManual_Punch): Apply sets the day's in and out times of the ticked
     ' employees and Save stores them as two punches, with no error on the way.
     <Fact>
