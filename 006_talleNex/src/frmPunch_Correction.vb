@@ -1153,7 +1153,7 @@ Public Class frmPunch_Correction
 
                     Else
                         strSql = "delete from finalday_attendance where emp_id=" & intEmployee_id.ToString & _
-                       " and  in_time between '" & dt_Startval.ToString("MM/dd/yyyy") & " 00:00:00'  and  '" & dt_Endval.ToString("MM/dd/yyyy") & " 23:59:59'  "
+                       " and  in_time between  To_Date('" & dt_Startval.ToString("dd-MM-yyyy") & " 00:00:00','DD-MM-YYYY HH24:MI:SS') and To_Date('" & dt_Endval.ToString("dd-MM-yyyy") & " 23:59:59','DD-MM-YYYY HH24:MI:SS')"
 
                     End If
                     ' The "Employee Name" column is dropped before the rows go to
