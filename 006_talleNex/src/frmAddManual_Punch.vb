@@ -556,9 +556,11 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
                                 MessageBox.Show(ex.Message.ToString)
                             End Try
                         End Using
-                        Dt_Attendance.Columns.Remove("Employee Name")
+                        ' A copy loses the column, so the grid keeps it for the next save.
+                        Dim dtAttBulk As DataTable = Dt_Attendance.DefaultView.ToTable()
+                        dtAttBulk.Columns.Remove("Employee Name")
                         Using Objrdaact As New BCLDevice(G_ConString, 0, strDatabaseType)
-                            Dim Int_rec As Integer = Objrdaact.BulkRecordInsert(Dt_Attendance, "dbo.finalday_attendance", "SQL")
+                            Dim Int_rec As Integer = Objrdaact.BulkRecordInsert(dtAttBulk, "dbo.finalday_attendance", "SQL")
                             If Int_rec > 0 Then
                                 MessageBox.Show("Total " & CStr(Convert.ToUInt64(Int_rec)) & " Employee Updated For Selected Date...!", "Record Save", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Else
