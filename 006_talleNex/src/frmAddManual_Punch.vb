@@ -656,6 +656,7 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
                 If intDiffD > 1 Then
                     MessageBox.Show("Out Time can not be greater than 1 Day", "Please check...Invalid Out Time Entry", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     dgv_Attendance.Item("out_time", e.RowIndex).Value = dgv_Attendance.Item("enter_time", e.RowIndex).Value
+                    dtOut = dtEnter
                 End If
                 dgv_Attendance.Item("punch_rawdate", e.RowIndex).Value = dgv_Attendance.Item("enter_time", e.RowIndex).Value
                 If dtOut < dtEnter And (Not (dtOut.Hour = 0 And dtOut.Minute = 0)) Then

@@ -326,6 +326,34 @@ Public Class DeviceAdminTests
         Assert.Equal({"2024-03-04 09:00|1", "2024-03-04 18:00|1"}, punches.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd HH:mm") & "|" & r(1)).ToArray())
     End Sub
 
+    ' Date Wise Punch: an out time two days after the in time is put back to the in time, and the
+    ' row's total minutes follow it.
+    <Fact>
+    Public Sub DateWiseOutTimeRejectedAsOverADayLeavesNoMinutes()
+        Setup("device|1|127.0.0.1|4370|ZK0001|")
+        Dim chosen As New DataTable
+        chosen.Columns.Add("employee_id", GetType(Integer))
+        chosen.Rows.Add(1)
+        CraeteStaticBulk_EmpTable(chosen, "ACCESS", "TABLE", "Emp")
+        Using form As New frmAddManual_Punch("MODIFY", #3/4/2024#, New StringBuilder("1"), 0, "PUNCH_CORRECTION", "ACCESS")
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_Attendance")
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of DateTimePicker)(form, "dtp_InTime").Value = #3/4/2024 9:00:00 AM#
+                    Find(Of DateTimePicker)(form, "dtp_OutTime").Value = #3/4/2024 6:00:00 PM#
+                    Find(Of Button)(form, "btn_Apply").PerformClick()
+                    grid.CurrentCell = grid.Item("out_time", 0)
+                    grid.BeginEdit(True)
+                    CType(grid.EditingControl, DateTimePicker).Value = #3/6/2024 10:00:00 AM#
+                    grid.EndEdit()
+                End Sub)
+            Assert.Equal({"Are You Sure To Apply For All Employee....?", "Out Time can not be greater than 1 Day"}, seen.ToArray())
+            Assert.Equal(#3/4/2024 9:00:00 AM#, CDate(grid.Item("out_time", 0).Value))
+            Assert.Equal(0, CInt(grid.Item("total_min", 0).Value))
+        End Using
+    End Sub
+
     ' mRealTime.GetCompany_RealTime returns the name that the clock's display holds.
     <Fact>
     Public Sub RealTimeClockGivesItsCompanyName()
