@@ -688,9 +688,9 @@ Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, B
 
     Private Sub dgv_Attendance_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgv_Attendance.EditingControlShowing
         Try
-            ' The editor for columns 4 and 5 is cast to a DateTimePicker, and any other editor
-            ' type there makes the cast throw.
-            If dgv_Attendance.CurrentCell.ColumnIndex = 4 Or dgv_Attendance.CurrentCell.ColumnIndex = 5 Then
+            ' The date picker of the In or Out Time cell gets the key handler that keeps the
+            ' times CellEndEdit puts back.
+            If TypeOf e.Control Is DateTimePicker Then
                 DTPBox = CType(e.Control, DateTimePicker)
                 RemoveHandler DTPBox.KeyPress, AddressOf Me.DateTimePic_KeyPress
                 AddHandler DTPBox.KeyPress, AddressOf Me.DateTimePic_KeyPress

@@ -354,6 +354,34 @@ Public Class DeviceAdminTests
         End Using
     End Sub
 
+    ' Date Wise Punch: an out time typed before the in time is put back to the row's out time.
+    <Fact>
+    Public Sub DateWiseOutTimeBeforeTheInTimeIsPutBack()
+        Setup("device|1|127.0.0.1|4370|ZK0001|")
+        Dim chosen As New DataTable
+        chosen.Columns.Add("employee_id", GetType(Integer))
+        chosen.Rows.Add(1)
+        CraeteStaticBulk_EmpTable(chosen, "ACCESS", "TABLE", "Emp")
+        Using form As New frmAddManual_Punch("MODIFY", #3/4/2024#, New StringBuilder("1"), 0, "PUNCH_CORRECTION", "ACCESS")
+            Dim grid As DataGridView = Find(Of DataGridView)(form, "dgv_Attendance")
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Find(Of DateTimePicker)(form, "dtp_InTime").Value = #3/4/2024 9:00:00 AM#
+                    Find(Of DateTimePicker)(form, "dtp_OutTime").Value = #3/4/2024 6:00:00 PM#
+                    Find(Of Button)(form, "btn_Apply").PerformClick()
+                    grid.CurrentCell = grid.Item("out_time", 0)
+                    grid.BeginEdit(True)
+                    Dim picker As DateTimePicker = CType(grid.EditingControl, DateTimePicker)
+                    GetType(Control).GetMethod("OnKeyPress", Hidden).Invoke(picker, {New KeyPressEventArgs("8"c)})
+                    picker.Value = #3/4/2024 8:00:00 AM#
+                    grid.EndEdit()
+                End Sub)
+            Assert.Equal({"Are You Sure To Apply For All Employee....?", "Out Time can not be Less than Enter Time"}, seen.ToArray())
+            Assert.Equal(#3/4/2024 6:00:00 PM#, CDate(grid.Item("out_time", 0).Value))
+        End Using
+    End Sub
+
     ' mRealTime.GetCompany_RealTime returns the name that the clock's display holds.
     <Fact>
     Public Sub RealTimeClockGivesItsCompanyName()
