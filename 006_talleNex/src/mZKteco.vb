@@ -300,15 +300,14 @@ Module mZKteco
 
                     If axCZKEM1.SSR_SetUserInfo(intDeviceCode, strCardNo, strEmpName, strPassword, intPrivilige, blnStatus) = True Then
                         ' VB runs only the first matching Case. "Face & Finger" always takes this
-                        ' finger branch, so its face rows (Finger_No 50) never reach the face
-                        ' branch below.
+                        ' finger branch, so its face rows (Finger_No 50) are written there.
                         Select Case strDeviceCategory
 
                             Case "Finger", "Face & Finger", "Finger & Picture", "Palm & Finger" 'if device is palm & finger
-                                ' Rows with Finger_No 50 hold the face and are skipped here. The
-                                ' string is compared to 50 as a number.
+                                ' Rows with Finger_No 50 hold the face and are written here only for a
+                                ' "Face & Finger" device. The string is compared to 50 as a number.
                                 If strFingerNo = 50 Then
-                                    ''Do Nothing
+                                    If strDeviceCategory = "Face & Finger" Then axCZKEM1.SetUserFaceStr(intDeviceCode, strCardNo, strFingerNo, strFaceData, intFaceLength)
                                 Else
 
                                     ' Rows without a flag or template, like the placeholder rows

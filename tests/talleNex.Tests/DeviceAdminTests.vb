@@ -189,6 +189,22 @@ Public Class DeviceAdminTests
         Assert.Equal({"device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha K||0|1|5501", "template|101|0|1|TPL101"}, File.ReadAllLines(deviceFile))
     End Sub
 
+    ' A Face & Finger terminal takes back both the finger and the face (Finger_No 50) of a backup.
+    <Fact>
+    Public Sub ZktecoRestoreToAFaceAndFingerTerminalWritesTheFace()
+        Dim deviceFile As String = Setup("device|1|127.0.0.1|4370|ZK0001|")
+        Execute(G_ConString, "insert into Mst_DevBackup (Device_Id,Enroll_No,EnrollName,Finger_No,Privilige_,Password_,CardData,FP_Data_String,Backup_Date,User_EnbStat,User_Flag,FaceLength) values ('2','101','Asha K',0,0,0,'','TPL101',#2024-03-04#,1,1,6)",
+            "insert into Mst_DevBackup (Device_Id,Enroll_No,EnrollName,Finger_No,Privilige_,Password_,CardData,Face_Data,Backup_Date,User_EnbStat,FaceLength) values ('2','101','Asha K',50,0,0,'','FACE101',#2024-03-04#,1,7)")
+        Dim rows As DataTable
+        Using d As New BCLDevice(G_ConString, 0, "ACCESS")
+            rows = d.GetEmployee4Restore("2", "restore", "ACCESS")
+        End Using
+        Assert.True(Connect_Zkeeper(2, "127.0.0.1", "NETWORK", 4370, 0, 0, 0, 0))
+        Restore_ZKteco("Face & Finger", rows, rows.Clone())
+        axCZKEM1.Disconnect()
+        Assert.Equal({"template|101|0|1|TPL101", "template|101|50|0|FACE101"}, File.ReadAllLines(deviceFile).Skip(2).OrderBy(Function(l) l).ToArray())
+    End Sub
+
     ' mZKteco.SetAdmin_ZKteco: a card that the terminal does not hold yet, after one whose user has a
     ' password and a card, is written as an admin of its own, without that password and card.
     <Fact>
