@@ -565,6 +565,7 @@ NEXTROW:
             End If
             Ds_Permission.Tables(0).Rows.Add(drf)
         End While
+        axCZKEM1.EnableDevice(intDeviceCode, True) 'enable the device
 
         GetAdmin_ZKteco = Ds_Permission
     End Function
