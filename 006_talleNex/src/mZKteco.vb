@@ -631,8 +631,8 @@ NEXTROW:
 
             Next
             axCZKEM1.RefreshData(lngDeviceCode) ''the data in the device should be updated
-            axCZKEM1.EnableDevice(lngDeviceCode, True) 'enable the device
         End If
+        axCZKEM1.EnableDevice(lngDeviceCode, True) 'enable the device
         SetName_ZKteco = Dt_Emp_Failed
     End Function
 
