@@ -361,7 +361,7 @@ Module mZKteco
         ' Any runtime error moves on to the next statement instead of ending the loop.
         On Error Resume Next
 
-        Dim intEnrollNo As Integer
+        Dim intEnrollNo As String
         Dim intBackupNumber As Integer
         Dim dwErrorCode As Integer = 0,
             lwRet As Integer = 0,

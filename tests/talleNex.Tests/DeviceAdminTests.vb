@@ -205,6 +205,20 @@ Public Class DeviceAdminTests
         Assert.Equal({"template|101|0|1|TPL101", "template|101|50|0|FACE101"}, File.ReadAllLines(deviceFile).Skip(2).OrderBy(Function(l) l).ToArray())
     End Sub
 
+    ' mZKteco.DeleteEmployee_ZKteco: a letter-bearing enroll number (a terminal that takes letters in
+    ' its IDs) loses its own finger, not that finger of the row before it.
+    <Fact>
+    Public Sub ZktecoDeleteOfALetterEnrollNumberDeletesItsOwnFinger()
+        Dim deviceFile As String = Setup("device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha||0|1|", "user|A12|Ravi||0|1|", "template|101|0|1|T0", "template|101|1|1|T1", "template|A12|1|1|R1")
+        Dim rows As New DataTable
+        rows.Columns.Add("Enroll_No") : rows.Columns.Add("Finger_No")
+        rows.Rows.Add("101", "0") : rows.Rows.Add("A12", "1")
+        Assert.True(Connect_Zkeeper(2, "127.0.0.1", "NETWORK", 4370, 0, 0, 0, 0))
+        Assert.Equal(0, DeleteEmployee_ZKteco(rows, rows.Clone()).Rows.Count)
+        axCZKEM1.Disconnect()
+        Assert.Equal({"template|101|1|1|T1"}, File.ReadAllLines(deviceFile).Where(Function(l) l.StartsWith("template|")).ToArray())
+    End Sub
+
     ' mZKteco.SetAdmin_ZKteco: a card that the terminal does not hold yet, after one whose user has a
     ' password and a card, is written as an admin of its own, without that password and card.
     <Fact>
