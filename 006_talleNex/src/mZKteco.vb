@@ -340,9 +340,9 @@ Module mZKteco
 
                 ' One refresh after all writes makes the device apply them.
                 axCZKEM1.RefreshData(intDeviceCode) ''the data in the device should be updated
-                axCZKEM1.EnableDevice(intDeviceCode, True) 'enable the device
 
             End If
+            axCZKEM1.EnableDevice(intDeviceCode, True) 'enable the device
 
             Restore_ZKteco = Dt_Emp_Failed
 
