@@ -633,7 +633,7 @@ Public Class frm_CategoryMaster
                     Disable_DataGrid()
                     Exit Sub
                 End If
-                UpdateCategoryMaster()
+                If UpdateCategoryMaster() = False Then Exit Sub
                 If Not m_Variable.blnWizardOn Then
                     If MessageBox.Show("Do you wish to calculate Attendance", ModGeneral.GetCaption(m_Variable.Caption.Update), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         Attendance_Process_All()
@@ -919,9 +919,10 @@ Public Class frm_CategoryMaster
     ''' <summary>
     ''' If the applicable date is unchanged, the second-weekly-off rows for that date are deleted
     ''' before being re-added, so they are not duplicated. If the date was changed, the rows under
-    ''' the old date are kept and a new set is written under the new date.
+    ''' the old date are kept and a new set is written under the new date. Returns True only when
+    ''' the group's rows were written; when they were not, nothing else is written.
     ''' </summary>
-    Private Sub UpdateCategoryMaster()
+    Private Function UpdateCategoryMaster() As Boolean
         Dim dateApplicable As DateTime
         Try
             dateApplicable = New DateTime(dtp_Applicable.Value.Year, dtp_Applicable.Value.Month, dtp_Applicable.Value.Day)
@@ -935,15 +936,17 @@ Public Class frm_CategoryMaster
             End If
 
             '2.Insert 
-            AddCategoryMaster()
-            AddCategoryMaster_Tra()
-            Call Add_OTOption()
-            Call Add_WeeklyOff_II()
-            Call Add_AutoShift()
+            If AddCategoryMaster() Then
+                AddCategoryMaster_Tra()
+                Call Add_OTOption()
+                Call Add_WeeklyOff_II()
+                Call Add_AutoShift()
+                UpdateCategoryMaster = True
+            End If
         Catch ex As Exception
             ModGeneral.ShowErrorMessage(ex)
         End Try
-    End Sub
+    End Function
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
         If MessageBox.Show(ModGeneral.ConfirmationMessage(m_Variable.MessageBoxMessage.Close), ModGeneral.GetCaption(m_Variable.Caption.Close), MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then

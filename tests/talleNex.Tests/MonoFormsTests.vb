@@ -8,7 +8,8 @@ Imports talleNex
 ''' <summary>
 ''' Masters under Mono's WinForms, opened as the lists open them on a new Access database:
 ''' Employee Master's tab pages, the date pickers given a date as text (Employee Group, Leave Group),
-''' Shift Master's break grid and Leave Group's comp-off rules; and Employee Wise Punch's pickers.
+''' Employee Group's update, Shift Master's break grid and Leave Group's comp-off rules; and
+''' Employee Wise Punch's pickers.
 ''' </summary>
 Public Class MonoFormsTests
     ''' <summary>A new database and the session that TimeMain1 sets up for it.</summary>
@@ -81,6 +82,24 @@ Public Class MonoFormsTests
             Assert.Equal(CDate(group.Rows(0)("year_start_month")).AddMonths(-1).Month, Find(Of DateTimePicker)(form, "dtp_YearTill").Value.Month)
             form.Close()
         End Using
+    End Sub
+
+    ' Master > Employee Group > Modify, saved when the group's own rows can't be written: the form
+    ' stays open with no success shown, and the group's rules are not written again.
+    <Fact>
+    Public Sub EmployeeGroupUpdate_ThatCantWriteTheGroup_WritesNoRulesAndShowsNoSuccess()
+        Dim cs As String = NewSession()
+        Execute(cs, "create trigger kept before delete on category_master begin select raise(abort, 'locked'); end")
+        Dim rules As String = "select count(*) from category_master where id=1"
+        Dim before As Integer = CInt(Query(cs, rules).Rows(0)(0))
+        Dim shown As New List(Of String)
+        Using form As New frm_CategoryMaster("MODIFY", "Employee Category Modification", 1, Selected(cs, "CATEGORY", "id=1"), "", "ACCESS")
+            form.Show()
+            Answering("MessageBoxForm", Sub(box) shown.Add(AnswerMessage(box)), AddressOf Find(Of Button)(form, "btn_Save").PerformClick)
+            Assert.True(form.Visible)
+        End Using
+        Assert.DoesNotContain(ResultMessage(m_Variable.MessageBoxMessage.Update), shown)
+        Assert.Equal(before, CInt(Query(cs, rules).Rows(0)(0)))
     End Sub
 
     ' Shift Setting > Shift Master, Modify: a break added and timed in the grid's pickers keeps the
