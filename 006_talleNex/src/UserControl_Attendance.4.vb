@@ -257,8 +257,8 @@ Partial Public Class UserControl_Attendance
     End Sub
 
     Public Function IsAlreadyExistCommonMaster(ByVal CompanyNm As String, ByVal strcompcode As String) As Boolean
-        Using clsBLL As New BCLWorkforce.BCLCommonMaster(G_ConString, "COMPMST_DEL", "SQL", 1)
-            Return clsBLL.IsAlreadyMasterName("", intEmployee_Id.ToString, 0, "SQL", Date.MinValue)
+        Using clsBLL As New BCLWorkforce.BCLCommonMaster(G_ConString, "COMPMST_DEL", strDbtype, 1)
+            Return clsBLL.IsAlreadyMasterName(CompanyNm, strcompcode, 0, strDbtype, Date.MinValue)
         End Using
     End Function
 
