@@ -134,9 +134,8 @@ Partial Module DalModuleFunction
                         intTotal_Min = DateDiff(DateInterval.Minute, FromDate, DateOutTime)
                         'compare punchin and punchcurrent between time
 
-                        If intTotal_Min <> 0 Then
-                          ' A difference of 0 skips row y itself, and also any other punch in the
-                          ' same minute.
+                        If i <> y Then
+                          ' Row y itself is skipped; another punch in the same minute counts 0.
                           If intTotal_Min < (intOut) Then
                             dt_delete.Rows(i)("Tag") = "D"
                           End If
