@@ -68,14 +68,14 @@ Partial Module DalModuleFunction
                                         ' employee less than time_value minutes after it is marked
                                         ' 'D'. With time_value 5 and punches at 09:00, 09:03 and
                                         ' 09:07, only 09:03 is dropped: 09:07 is 7 minutes from
-                                        ' 09:00, and 09:03 is never used as a base. A difference
-                                        ' of 0 also covers the row itself, so punches within the
-                                        ' same clock minute stay 'N'.
+                                        ' 09:00, and 09:03 is never used as a base. The row
+                                        ' itself is skipped; a punch in the same clock minute
+                                        ' counts 0 and is dropped.
                                         For I_R = L To dt.Rows.Count - 1
                                             If IntEmpId = dt.Rows(I_R).Item("Emp_id") Then
                                                 NextDate = dt.Rows(I_R).Item("att_punchrecdate")
                                                 Total_Min = DateDiff(DateInterval.Minute, CurrDate, NextDate)
-                                                If Total_Min <> 0 Then
+                                                If I_R <> L Then
                                                     If Total_Min < Min Then
                                                         dt2.Rows(I_R).Item("Tag") = "D"
                                                     End If
