@@ -77,11 +77,11 @@ Partial Module DalModuleFunction
                                     diff_min = DateDiff(DateInterval.Minute, in_time, in_date2)
                                     ' Later punches within time_value minutes of a kept punch are
                                     ' tagged 'D'. Because rows are sorted by time, diff_min is
-                                    ' never negative. A zero difference, which is the row itself
-                                    ' or a punch in the same minute, is not tagged. For example,
+                                    ' never negative. The row itself is skipped; a punch in the
+                                    ' same minute counts 0 and is tagged. For example,
                                     ' with time_value 5, punches at 08:00, 08:03 and 08:10 drop
                                     ' only 08:03.
-                                    If diff_min <> 0 AndAlso diff_min < item Then
+                                    If m <> row_no AndAlso diff_min < item Then
                                         dt2.Rows(m)("Tag") = "D"
                                     End If
                                 Next

@@ -120,6 +120,26 @@ Public Class AttendanceTests
         End Using
     End Sub
 
+    ''' <summary>An employee whose category drops a repeat punch within 5 minutes (rule 1), pressing the
+    ''' reader at 09:02:00 and 09:02:40 and then at the given times of Monday 4 March.</summary>
+    Private Shared Function PressedTwiceAt0902(ByVal ParamArray times As String()) As String
+        Dim cs As String = NewDatabase()
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'101',#03/05/2024#,#03/04/2024 {0}#,'1',1,'IN/OUT',#03/04/2024 {0}#,'Fp','D','A',0,1,1)"
+        Execute(cs, {"update category_master_tra set time_value=5 where id=1 and rule_id=1", "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,holiday_group,leave_group,autoshift_alwd,join_date,left_date,is_active) values (1,'E1','Emp1',1,1,1,2,3,1,'101',1,25,0,0,'No',#01/01/2020#,#01/01/1900#,1)"}.Concat({"09:02:00", "09:02:40"}.Concat(times).Select(Function(t) String.Format(punch, t))).ToArray())
+        Return cs
+    End Function
+
+    ''' <summary>Punch Correction's pairs (EMPPUNCHDTL) of that day: the second press is a duplicate,
+    ''' so 09:02 pairs with 18:05.</summary>
+    <Fact>
+    Public Sub PunchCorrectionPairs_TwoPressesInOneMinute_KeepTheFirstOnly()
+        Dim cs As String = PressedTwiceAt0902("18:05:00")
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "EMPPUNCHDTL", "ACCESS", 1)
+            Dim pairs As DataTable = m.Execute_StoredProcedure("1", #3/4/2024#, #3/4/2024#, 0, "ACCESS", 0, "").Tables("Attendance_info")
+            Assert.Equal({"09:02-18:05|543"}, pairs.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r("enter_time")).ToString("HH:mm") & "-" & CDate(r("out_time")).ToString("HH:mm") & "|" & r("total_min")).ToArray())
+        End Using
+    End Sub
+
     ''' <summary>The manual punch screens (UserControl_Attendance) in the main window's panel: Daily
     ''' Punch on a database whose attendance month is not set opens on today with its employees, and
     ''' Employee Wise Punch's search with a branch and a department chosen, company and category left
