@@ -121,7 +121,7 @@ Partial Module DalModuleFunction
                                     ' from dt_PunchRec, which earlier passes have already changed,
                                     ' so a punch already marked 'D' never marks others. Every
                                     ' later row of the same employee whose minute distance from
-                                    ' this punch is above 0 and below time_value is tagged 'D'.
+                                    ' this punch is below time_value is tagged 'D'.
                                     ' Example with time_value 5: 09:00, 09:03 and 09:07 keep 09:00
                                     ' and 09:07 and drop 09:03.
                                     If tag = "N" Then
@@ -130,12 +130,11 @@ Partial Module DalModuleFunction
                                                 Dim date_out As Date = dt_AttData.Rows(j)("att_punchrecdate")
                                                 ' DateDiff by minute counts minute boundaries
                                                 ' crossed, not elapsed seconds, so 09:00:59 to
-                                                ' 09:01:00 gives 1. A difference of 0 never marks a
-                                                ' row. That covers the row itself and any other
-                                                ' punch in the same clock minute, so two punches in
-                                                ' one minute both stay 'N'.
+                                                ' 09:01:00 gives 1. The row itself is skipped; another
+                                                ' punch in the same clock minute gives 0 and is
+                                                ' tagged 'D'.
                                                 ti = DateDiff(DateInterval.Minute, date_in, date_out)
-                                                If ti <> 0 Then
+                                                If j <> i Then
                                                     If ti < curr_shift_ID Then
                                                         dt_PunchRec.Rows(j)("Tag") = "D"
                                                     End If
