@@ -199,13 +199,13 @@ Partial Module DalModuleFunction
                                                 Dim tempdate As Date
                                                 tempdate = dtAll.Rows(j1)("att_punchrecdate")
                                                 totminutes = DateDiff(DateInterval.Minute, punchdatetime, tempdate)
-                                                If totminutes <> 0 Then
+                                                If j1 <> i Then
                                                     ' k is the category's rule-1 time_value in minutes.
                                                     ' Example: with k=5, punches 08:00, 08:03, 08:07 tag
                                                     ' 08:03 only; 08:07 is 7 minutes away and later
                                                     ' opens its own window. DateDiff counts minute
-                                                    ' boundaries, so two punches in the same clock
-                                                    ' minute give 0 and neither is tagged.
+                                                    ' boundaries, so a later punch in the same clock
+                                                    ' minute gives 0 and is tagged.
                                                     If totminutes < k Then
                                                         dtTemp.Rows(j1).Item("Tag") = "D"
                                                     End If

@@ -140,6 +140,24 @@ Public Class AttendanceTests
         End Using
     End Sub
 
+    ''' <summary>The attendance process (ATTENDANCE_PROCESS_ALL) of that day, with lunch 13:00-13:45 and
+    ''' the category's rule 7 (deduct punched breaks) on: the second press is a duplicate, so only the
+    ''' lunch is deducted from the 543 minutes.</summary>
+    <Fact>
+    Public Sub ProcessAttendance_TwoPressesInOneMinute_DeductOnlyTheLunchBreak()
+        Dim cs As String = PressedTwiceAt0902("13:00:00", "13:45:00", "18:05:00")
+        Execute(cs, "update category_master_tra set applied=1 where id=1 and rule_id=7")
+        Dim chosen As New DataTable()
+        chosen.Columns.Add("emp_id", GetType(String))
+        chosen.Rows.Add("1")
+        ModGeneral.CraeteStaticBulk_EmpTable(chosen, "ACCESS", "TABLE", "Emp")
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "ATTENDANCE_PROCESS_ALL", "ACCESS", 1)
+            m.Execute_StoredProcedure(strstaticTable, #3/4/2024#, #3/4/2024#, 0, "ACCESS", 0, "")
+        End Using
+        Dim day As DataRow = Query(cs, "select break_minute, tot_min from finalday_attendance where emp_id=1 and att_month=#03/04/2024#").Rows(0)
+        Assert.Equal("45|498", day(0) & "|" & day(1))
+    End Sub
+
     ''' <summary>The manual punch screens (UserControl_Attendance) in the main window's panel: Daily
     ''' Punch on a database whose attendance month is not set opens on today with its employees, and
     ''' Employee Wise Punch's search with a branch and a department chosen, company and category left
