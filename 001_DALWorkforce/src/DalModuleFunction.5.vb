@@ -84,11 +84,10 @@ Partial Module DalModuleFunction
                                                 Dim out_date As Date
                                                 out_date = CDate(InDt.Rows(incr1)("att_punchrecdate"))
                                                 sno = DateDiff(DateInterval.Minute, Indate, out_date)
-                                                ' sno is 0 for the opening punch itself and for any
-                                                ' punch in the same minute, so those are never
-                                                ' tagged. Rows are in time order, so sno never goes
-                                                ' negative.
-                                                If sno <> 0 Then
+                                                ' The opening punch itself is skipped; a punch in
+                                                ' the same minute gives sno 0 and is tagged. Rows
+                                                ' are in time order, so sno never goes negative.
+                                                If incr1 <> cnt1 Then
                                                     If sno < dblTotal Then
                                                         MyDataTableNew.Rows(incr1)("Tag") = "D"
                                                     End If

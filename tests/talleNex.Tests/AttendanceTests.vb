@@ -158,6 +158,18 @@ Public Class AttendanceTests
         Assert.Equal("45|498", day(0) & "|" & day(1))
     End Sub
 
+    ''' <summary>The same day recalculated (ATTENDANCE_PROCESS_BYID): only the lunch is deducted.</summary>
+    <Fact>
+    Public Sub RecalculatedDay_TwoPressesInOneMinute_DeductOnlyTheLunchBreak()
+        Dim cs As String = PressedTwiceAt0902("13:00:00", "13:45:00", "18:05:00")
+        Execute(cs, "update category_master_tra set applied=1 where id=1 and rule_id=7")
+        Using m As New BCLWorkforce.BCLCommonMaster(cs, "ATTENDANCE_PROCESS_BYID", "ACCESS", 1)
+            Assert.True(m.DML_Punch("1", #3/4/2024#, #3/4/2024#, "ACCESS"))
+        End Using
+        Dim day As DataRow = Query(cs, "select break_minute, tot_min from finalday_attendance where emp_id=1 and att_month=#03/04/2024#").Rows(0)
+        Assert.Equal("45|498", day(0) & "|" & day(1))
+    End Sub
+
     ''' <summary>The manual punch screens (UserControl_Attendance) in the main window's panel: Daily
     ''' Punch on a database whose attendance month is not set opens on today with its employees, and
     ''' Employee Wise Punch's search with a branch and a department chosen, company and category left
