@@ -108,10 +108,10 @@ Partial Module DalModuleFunction
                                             If intEmpId = objDt.Rows(p)("Emp_id") Then
                                                 dt_MisSingdate = objDt.Rows(p).Item("att_punchrecdate")
                                                 z1 = DateDiff(DateInterval.Minute, dt_date, dt_MisSingdate)
-                                                ' DateDiff counts minute boundaries, so the anchor
-                                                ' itself, and any punch in the same clock minute,
-                                                ' gives 0 and is never tagged 'D'.
-                                                If z1 <> 0 Then
+                                                ' The anchor itself is skipped. DateDiff counts
+                                                ' minute boundaries, so a punch in the same clock
+                                                ' minute gives 0 and is tagged 'D'.
+                                                If p <> Z Then
                                                     If z1 < X1 Then
                                                         objSpDt.Rows(p).Item("Tag") = "D"
                                                     End If

@@ -316,6 +316,24 @@ Public Class ReportsTests
         Assert.Equal(2, punches.Rows.Count)
     End Sub
 
+    ''' <summary>Employee 1 (code 10) of a category that drops a repeat punch within 5 minutes, pressing the
+    ''' reader at 09:02:00, 09:02:40 and 18:05 on 4 March.</summary>
+    Private Shared Function PressedTwiceAt0902() As String
+        Dim cs As String = NewEmployees()
+        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'C1',#03/05/2024#,#03/04/2024 {0}#,'1',1,'IN/OUT',#03/04/2024 {0}#,'Fp','Device','D',0,1,1)"
+        Execute(cs, "update employees set category_id=1", "update category_master_tra set time_value=5 where id=1 and rule_id=1",
+                String.Format(punch, "09:02:00"), String.Format(punch, "09:02:40"), String.Format(punch, "18:05:00"))
+        Return cs
+    End Function
+
+    <Fact>
+    Public Sub PunchImage_TwoPressesInOneMinute_ListsTheFirstOnly()
+        Dim cs As String = PressedTwiceAt0902()
+        ' Punch Detail with photos (caller 2, PUNCH_IMAGE): the second press is a duplicate.
+        Dim punches As DataTable = Report(cs, 2, Selected(1), #3/1/2024#, #3/31/2024#, "0", "PUNCH_IMAGE", "", "").Tables("Present_Absent")
+        Assert.Equal({#3/4/2024 9:02:00 AM#, #3/4/2024 6:05:00 PM#}, punches.Rows.Cast(Of DataRow).Select(Function(r) CDate(r("Att_PunchRecDate"))).ToArray())
+    End Sub
+
     <Fact>
     Public Sub WorkingAndLeftStaff_ShowEachAddressWithItsOwnCityStateAndPinCode()
         Dim cs As String = NewEmployees()
