@@ -108,10 +108,9 @@ Partial Module DalModuleFunction
                                             If emp_id = MyAccessDatatable.Rows(rcnt).Item("Emp_id") Then
                                                 dt_punchdate = MyAccessDatatable.Rows(rcnt).Item("att_punchrecdate")
                                                 diff1 = DateDiff(DateInterval.Minute, dtStartTime, dt_punchdate)
-                                                ' A difference of zero never marks a row. The anchor
-                                                ' itself and any later punch in the same minute
-                                                ' therefore stay N.
-                                                If Not diff1 = 0 Then
+                                                ' The anchor itself is skipped. A later punch in
+                                                ' the same minute gives zero and becomes D.
+                                                If Not rcnt = j Then
                                                     ' time_value is compared with a minute count, so it
                                                     ' acts as a window in minutes. With time_value 10
                                                     ' and punches at 09:00, 09:08 and 09:12, the 09:08
@@ -271,13 +270,13 @@ Partial Module DalModuleFunction
                                     rcnt = 0
                                     If tag = "N" Then
                                         ' Same anchor scan as in MySP_DevicewisePunch: only later
-                                        ' punches of this employee within time_value minutes, and
-                                        ' not in the same minute, become D.
+                                        ' punches of this employee within time_value minutes, the
+                                        ' same minute included, become D.
                                         For rcnt = j To MyAccessDatatable.Rows.Count - 1
                                             If emp_id = MyAccessDatatable.Rows(rcnt).Item("Emp_id") Then
                                                 dt_punchdate = MyAccessDatatable.Rows(rcnt).Item("att_punchrecdate")
                                                 diff1 = DateDiff(DateInterval.Minute, dtStartTime, dt_punchdate)
-                                                If Not diff1 = 0 Then
+                                                If Not rcnt = j Then
                                                     If diff1 < intcount Then 'diff1<time_value
                                                         MyAccessbackup.Rows(rcnt).Item("Tag") = "D"
                                                     End If

@@ -335,6 +335,14 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub RawAndDevicePunch_TwoPressesInOneMinute_ListTheFirstOnly()
+        Dim cs As String = PressedTwiceAt0902()
+        ' Raw punch and device punch (caller 2, RAW_PUNCH and DEVICE_PUNCH): the second press is a duplicate.
+        Assert.Equal(2, Report(cs, 2, Selected(1), #3/1/2024#, #3/31/2024#, "0", "RAW_PUNCH", "", "").Tables("Present_Absent").Rows.Count)
+        Assert.Equal(2, Report(cs, 2, Selected(1), #3/1/2024#, #3/31/2024#, "0", "DEVICE_PUNCH", "", "").Tables("Present_Absent").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub WorkingAndLeftStaff_ShowEachAddressWithItsOwnCityStateAndPinCode()
         Dim cs As String = NewEmployees()
         Execute(cs, "update employees set category_id=1", "update employees set left_date=#03/15/2024# where employee_id=2",
