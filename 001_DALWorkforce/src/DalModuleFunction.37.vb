@@ -103,10 +103,10 @@ Partial Module DalModuleFunction
                                             If intEmp_Id = oDtable.Rows(intCount_2)!Emp_id Then
                                                 inTime = oDtable.Rows(intCount_2)!att_punchrecdate
                                                 punchingdatediff = DateDiff(DateInterval.Minute, dtCurrent, inTime)
-                                                ' DateDiff counts minute boundaries, so a punch in
-                                                ' the same clock minute gives 0 and is never marked
-                                                ' D here.
-                                                If punchingdatediff <> 0 Then
+                                                ' The scan's own first row is skipped. DateDiff
+                                                ' counts minute boundaries, so a punch in the same
+                                                ' clock minute gives 0 and is marked D.
+                                                If intCount_2 <> intCount_1 Then
                                                     If punchingdatediff < intTotalMin Then
                                                         Temp_dr_show.Rows(intCount_2)("Tag") = "D"
                                                     End If

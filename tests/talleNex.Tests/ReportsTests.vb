@@ -343,6 +343,14 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PunchMatrix_TwoPressesInOneMinute_PairTheFirstWithTheOut()
+        Dim cs As String = PressedTwiceAt0902()
+        ' Punch Matrix (caller 2, MATRIX): the second press is a duplicate, so 09:02 is the in and 18:05 the out.
+        Dim punches As DataTable = Report(cs, 2, Selected(1), #3/1/2024#, #3/31/2024#, "0", "MATRIX", "", "").Tables("Present_Absent")
+        Assert.Equal({"In", "Out"}, Column(punches, "InOut"))
+    End Sub
+
+    <Fact>
     Public Sub WorkingAndLeftStaff_ShowEachAddressWithItsOwnCityStateAndPinCode()
         Dim cs As String = NewEmployees()
         Execute(cs, "update employees set category_id=1", "update employees set left_date=#03/15/2024# where employee_id=2",
