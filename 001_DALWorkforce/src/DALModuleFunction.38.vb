@@ -94,11 +94,11 @@ Partial Module DalModuleFunction
                                             If intEmp = MY_dt_EmpPunch.Rows(intEmpPunch).Item("Emp_id") Then
                                                 dt_In = MY_dt_EmpPunch.Rows(intEmpPunch).Item("att_punchrecdate")
                                                 intFinalPunch = DateDiff(DateInterval.Minute, dd_Start, dt_In)
-                                                ' A difference of 0 minutes is skipped. This covers
-                                                ' the reference punch itself and any punch in the
-                                                ' same minute. Rows are in time order, so only later
-                                                ' punches within time_value minutes qualify.
-                                                If intFinalPunch <> 0 Then
+                                                ' The reference punch itself is skipped; a punch in
+                                                ' the same minute gives 0 and counts. Rows are in
+                                                ' time order, so only later punches within
+                                                ' time_value minutes qualify.
+                                                If intEmpPunch <> intEmpCount Then
                                                     If intFinalPunch < dt_Minute Then
                                                         All_dt.Rows(intEmpPunch).Item("Tag") = "D"
                                                     End If

@@ -351,6 +351,14 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PunchSummary_TwoPressesInOneMinute_CountAsAFullyPairedDay()
+        Dim cs As String = PressedTwiceAt0902()
+        ' Punch Type Summary of fully paired days (Cond1 2): the second press is a duplicate, so 09:02-18:05 pairs.
+        Dim summary As DataTable = Report(cs, 2, Selected(1), #3/1/2024#, #3/31/2024#, "2", "SUMMARY", "", "").Tables("Present_Absent")
+        Assert.Equal({"10"}, Column(summary, "Employee Code"))
+    End Sub
+
+    <Fact>
     Public Sub WorkingAndLeftStaff_ShowEachAddressWithItsOwnCityStateAndPinCode()
         Dim cs As String = NewEmployees()
         Execute(cs, "update employees set category_id=1", "update employees set left_date=#03/15/2024# where employee_id=2",
