@@ -884,7 +884,7 @@ AA:
             dr("Finger_No") = 52
             dr("Privilige") = Privilege
             dr("Password") = PwdVal
-            dr("FP_Data") = 0
+            dr("FP_Data_String") = 0
             dr("Face_Data") = ""
             ' The date is built from Today's year, month and day, so every row carries midnight of
             ' the backup day.
@@ -903,7 +903,7 @@ AA:
                 dr("Finger_No") = 51
                 dr("Privilige") = 99
                 dr("Password") = 99
-                dr("FP_Data") = 0
+                dr("FP_Data_String") = 0
                 dr("Face_Data") = strCardNo
                 dr("Backup_Date") = New Date(Date.Today.Year, Date.Today.Month, Date.Today.Day)
                 dr("User_EnbStat") = User_EnbStat
@@ -920,7 +920,7 @@ AA:
                     dr("Finger_No") = FingerIndex
                     dr("Privilige") = 99
                     dr("Password") = 99
-                    dr("FP_Data") = 0
+                    dr("FP_Data_String") = 0
                     dr("Face_Data") = strFcTxt
                     dr("Backup_Date") = New Date(Date.Today.Year, Date.Today.Month, Date.Today.Day)
                     dr("User_EnbStat") = User_EnbStat
@@ -938,7 +938,7 @@ AA:
                 dr("Finger_No") = FingerIndex
                 dr("Privilige") = 99
                 dr("Password") = 99
-                dr("FP_Data") = 0
+                dr("FP_Data_String") = 0
                 dr("Face_Data") = strFcTxt
                 dr("Backup_Date") = New Date(Date.Today.Year, Date.Today.Month, Date.Today.Day)
                 dr("User_EnbStat") = User_EnbStat

@@ -219,6 +219,19 @@ Public Class DeviceAdminTests
         Assert.Equal({"template|101|1|1|T1"}, File.ReadAllLines(deviceFile).Where(Function(l) l.StartsWith("template|")).ToArray())
     End Sub
 
+    ' frmBackUpFingre.Backup_FingerFace reads a ZKTeco user and his finger into the backup table
+    ' that CreateTable makes.
+    <Fact>
+    Public Sub ZktecoFingerFaceBackupReadsTheUserAndHisFinger()
+        Setup("device|1|127.0.0.1|4370|ZK0001|", "user|101|Asha||0|1|", "template|101|0|1|TPL101")
+        Dim screen As New frmBackUpFingre("ACCESS")
+        GetType(frmBackUpFingre).GetMethod("CreateTable", Hidden).Invoke(screen, Nothing)
+        Assert.True(Connect_Zkeeper(1, "127.0.0.1", "NETWORK", 4370, 0, 0, 0, 0))
+        GetType(frmBackUpFingre).GetMethod("Backup_FingerFace", Hidden).Invoke(screen, {1})
+        Dim backup As DataTable = GetType(frmBackUpFingre).GetField("dbEnrollTble", Hidden).GetValue(screen)
+        Assert.Equal({"101|52|", "101|0|TPL101"}, backup.Rows.Cast(Of DataRow)().Select(Function(r) String.Join("|", r("Enroll_No"), r("Finger_No"), r("Face_Data"))).ToArray())
+    End Sub
+
     ' mZKteco.SetAdmin_ZKteco: a card that the terminal does not hold yet, after one whose user has a
     ' password and a card, is written as an admin of its own, without that password and card.
     <Fact>
