@@ -951,7 +951,8 @@ NoDevice:
     End Sub
 
     Private Sub btn_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Exit.Click
-        ' The disconnect call is chosen by intBindex alone, whether or not a connection is open.
+        ' The disconnect call is chosen by intBindex alone, whether or not a connection is open;
+        ' the RealTime clock, made at connect, is closed only while connected.
         If intBindex = 1 Then
 
             sbxpc.SBXPCDLL.Disconnect(intDeviceCode)
@@ -964,6 +965,9 @@ NoDevice:
         ElseIf intBindex = 6 Then
         ElseIf intBindex = 4 Then
             FK_DisConnect(1)
+        ElseIf intBindex = 7 And btnConnect.Text = "&Dis-Connect" Then
+            RealTimeFPclock.AxFPCLOCK.CloseCommPort()
+            RealTimeFPclock.Dispose()
 
         End If
         ' The form is closed before control returns to the home screen.

@@ -108,6 +108,27 @@ Public Class DeviceAdminTests
         End Using
     End Sub
 
+    ' frmDevAdmin's Exit while connected to a RealTime clock closes the clock's port and its host.
+    <Fact>
+    Public Sub DeviceAdminExitClosesTheConnectedRealTimeClock()
+        Setup("device|5|127.0.0.1|5010|RT0005|")
+        Execute(G_ConString, "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_WorkingStat,Product,Brand,BIndex,IsCloud) values (5,'5','Clock','1','IN/OUT','NETWORK','Finger','127.0.0.1',5010,0,0,0,'ONLINE','FP','RealTime',7,0)")
+        myStartupForm = New TimeMain1()
+        Using form As New frmDevAdmin("ACCESS")
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Dim devices As CustomComboBox = Find(Of CustomComboBox)(form, "cboDeviceName")
+                    devices.SelectedIndex = Enumerable.Range(0, devices.Items.Count).First(Function(i) CStr(devices.Items(i).Col1) = "Clock")
+                    Find(Of Button)(form, "btnConnect").PerformClick()
+                    Find(Of Button)(form, "btn_Exit").PerformClick()
+                End Sub)
+            Assert.Empty(seen)
+            Assert.True(RealTimeFPclock.IsDisposed)
+        End Using
+        myStartupForm.Dispose()
+    End Sub
+
     ' frmDevAdmin signed in as a user of a role, not the Admin: Connect reads the form's rights from
     ' its Access database, with no error, and the terminal's actions and Dis-Connect stay open.
     <Fact>
