@@ -208,8 +208,8 @@ Module mWitEasy
                 dbAddNewRow("FP_Data_Binary") = newByteTmpArry
 
             ElseIf Finger_No = 50 Then
-                Dim newByteTmpArry(iFlag - 1) As Byte
-                Array.Copy(mData, newByteTmpArry, iFlag)
+                Dim newByteTmpArry(40079) As Byte
+                Array.Copy(mData, newByteTmpArry, 40080)
                 dbAddNewRow("FP_Data_Binary") = newByteTmpArry
             End If
 

@@ -464,6 +464,18 @@ Public Class DeviceAdminTests
         Assert.Equal({"device|6|127.0.0.1|5020|WE0006|Sunrise Foods"}, File.ReadAllLines(deviceFile))
     End Sub
 
+    ' mWitEasy.Backup_WitEasy keeps the data of a face (backup number 50).
+    <Fact>
+    Public Sub WitEasyBackupKeepsTheFaceData()
+        Setup("device|6|127.0.0.1|5020|WE0006|", "user|101|Asha||0|1|", "template|101|50|0|" & Convert.ToBase64String({7, 8, 9}))
+        Dim screen As New frmBackUpFingre("ACCESS")
+        GetType(frmBackUpFingre).GetMethod("CreateTable", Hidden).Invoke(screen, Nothing)
+        Assert.True(Connect_Witeasy(6, "", "USB", 0, 0, 0, 0, "", 0, False))
+        Dim backup As DataTable = Backup_WitEasy(GetType(frmBackUpFingre).GetField("dbEnrollTble", Hidden).GetValue(screen), 1)
+        Dim face As Byte() = backup.Select("Finger_No=50")(0)("FP_Data_Binary")
+        Assert.Equal({7, 8, 9}, face.Take(3).Select(Function(b) CInt(b)).ToArray())
+    End Sub
+
     ' mWitEasy.SetAdmin_WitEasy lists a card that the terminal does not hold as failed.
     <Fact>
     Public Sub WitEasyAdminOfACardNotOnTheTerminalFails()
