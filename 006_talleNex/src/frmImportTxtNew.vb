@@ -758,7 +758,7 @@ Public Class frmImportTxtNew
                     Objcommon.DeleteBackup(strSqlQry, strDbType)
                 End Using
             ElseIf strDbType.ToUpper = "ACCESS" Then
-                If TableExist("tmpTxtImport", G_ConString, "SQL") Then
+                If TableExist("tmpTxtImport", G_ConString, strDbType) Then
                     strSqlQry = "drop table tmpTxtImport"
                     Using Objcommon As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbType)
                         Objcommon.DeleteBackup(strSqlQry, strDbType)

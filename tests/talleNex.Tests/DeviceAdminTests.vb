@@ -446,6 +446,35 @@ Public Class DeviceAdminTests
         End Using
     End Sub
 
+    ' Import Punch from File (frmImportTxtNew) of a Face terminal's log saves its punch when the
+    ' staging table of an earlier import is still there.
+    <Fact>
+    Public Sub FaceLogImportSavesThePunchAfterAnEarlierImport()
+        Setup()
+        Execute(G_ConString, "insert into Device_info (Dev_Id,Dev_Code,Dev_Name,Dev_Location,Dev_Direction,Dev_ConType,Dev_Type,Dev_Ip,Dev_PortNum,Dev_BaudRate,Dev_Pwd,Dev_ComPort,Dev_WorkingStat,Product,Brand,BIndex,IsCloud) values (7,'7','FaceGate','1','IN/OUT','NETWORK','Face','127.0.0.1',9922,0,0,0,'ONLINE','S-F1K','Hanvon',6,0)",
+                "create table tmpTxtImport (sno number)")
+        Dim log As String = Path.GetTempFileName()
+        File.WriteAllLines(log, {"time=""2024-03-04 09:02:00"" id=""101"" name=""Asha"" workcode=""0"" status=""0"" verify=""FP"""})
+        Using form As New frmImportTxtNew("ACCESS")
+            Dim seen As List(Of String) = Answering(
+                Sub()
+                    form.Show()
+                    Dim devices As CustomComboBox = Find(Of CustomComboBox)(form, "cboDeviceName")
+                    devices.SelectedIndex = Enumerable.Range(0, devices.Items.Count).First(Function(i) CStr(devices.Items(i).Col1) = "FaceGate")
+                    GetType(frmImportTxtNew).GetMethod("Create_AttData", Hidden).Invoke(form, Nothing)
+                    GetType(frmImportTxtNew).GetMethod("Download_Hanvon", Hidden).Invoke(form, {log})
+                    GetType(frmImportTxtNew).GetField("strTag", Hidden).SetValue(form, "2")
+                    Find(Of DateTimePicker)(form, "dtpFrom").Value = #3/4/2024#
+                    Find(Of DateTimePicker)(form, "dtpTo").Value = #3/4/2024#
+                    Find(Of Button)(form, "btnSave").Enabled = True
+                    Find(Of Button)(form, "btnSave").PerformClick()
+                End Sub)
+            Assert.Equal({"Are you sure to save punch record from 04/03/2024 to 04/03/2024", ResultMessage(MessageBoxMessage.Save)}, seen.ToArray())
+        End Using
+        Dim punches As DataTable = Query(G_ConString, "select Att_PunchRecDate, Dev_Id from Tran_DeviceAttRec where Emp_id=1")
+        Assert.Equal({"2024-03-04 09:02|7"}, punches.Rows.Cast(Of DataRow)().Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd HH:mm") & "|" & r(1)).ToArray())
+    End Sub
+
     ' mRealTime.GetCompany_RealTime returns the name that the clock's display holds.
     <Fact>
     Public Sub RealTimeClockGivesItsCompanyName()
