@@ -777,6 +777,15 @@ Public Class frmImportTxtNew
                     Objcommon.DeleteBackup(strSqlQry, strDbType)
                 End Using
 
+            Else
+                Using Objcommon As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbType)
+                    strSqlQry = "SP_Drop_tmpTxtImport"
+                    Objcommon.DeleteBackup(strSqlQry, strDbType)
+                End Using
+                Using Objcommon As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbType)
+                    strSqlQry = "CREATE TABLE tmpTxtImport (sno int,Punch_Month date,Device_Id nvarchar2(20),Card_No int,Dev_Verify varchar2(20),Punch_Time date)"
+                    Objcommon.DeleteBackup(strSqlQry, strDbType)
+                End Using
             End If
 
             If Ds_Record.Tables(0).Columns.Contains("SortDate") Then Ds_Record.Tables(0).Columns.Remove("SortDate")
@@ -803,6 +812,13 @@ Public Class frmImportTxtNew
                         arrlist.Add("drop table tmpTxtImport_A")
 
                         Insert_Multiple_Tran(G_ConString, arrlist, strDbType)
+                    Else
+                        Using BC1 As New BCLWorkforce.BCLDevice(G_ConString, 0, strDbType)
+                            strSqlQry = "insert into Tran_DeviceAttRec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_direction,Punch_RawDate,Dev_Verify,Punch_tag,Aprved_Tag,apl_userid,comp_id) " & _
+                                          "select b.Punch_Month,a.employee_id as Emp_id,b.card_no as Card_Number,sysdate as Att_PunchDownDate,b.Punch_time as Att_PunchRecDate,c.Dev_Code,c.Dev_Location,c.Dev_direction,b.Punch_time as Punch_RawDate,b.Dev_Verify as Dev_Verify,'Text' as Punch_tag,'T' as Aprved_Tag,0 as apl_userid,a.comp_id from employees a inner join tmpTxtImport b on a.card_no=b.Card_No inner join Device_info c on b.Device_id=c.Dev_code " & _
+                                          "where not exists (select t.emp_id from Tran_DeviceAttRec t where t.emp_id = a.employee_id and t.card_number = b.card_no and to_char(t.Att_PunchRecDate, 'yyyy-mm-dd hh24:mi') = to_char(b.punch_time, 'yyyy-mm-dd hh24:mi'))"
+                            BC1.DeleteBackup(strSqlQry, strDbType)
+                        End Using
                     End If
 
                     btnBrowse.Enabled = True
