@@ -105,11 +105,7 @@ Public Class AttendanceTests
     ''' 09:02 with 18:05.</summary>
     <Fact>
     Public Sub DailyPunchPairs_TwoPressesInOneMinute_KeepTheFirstOnly()
-        Dim cs As String = NewDatabase()
-        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'101',#03/05/2024#,#03/04/2024 {0}#,'1',1,'IN/OUT',#03/04/2024 {0}#,'Fp','D','A',0,1,1)"
-        Execute(cs, "update category_master_tra set time_value=5 where id=1 and rule_id=1",
-                "insert into employees (employee_id,employee_code,employee_fname,comp_id,branch_id,department_id,designation_id,grade_id,category_id,card_no,shift_id,shift_groupid,holiday_group,leave_group,autoshift_alwd,join_date,left_date,is_active) values (1,'E1','Emp1',1,1,1,2,3,1,'101',1,25,0,0,'No',#01/01/2020#,#01/01/1900#,1)",
-                String.Format(punch, "09:02:00"), String.Format(punch, "09:02:40"), String.Format(punch, "18:05:00"))
+        Dim cs As String = PressedTwiceAt0902("18:05:00")
         Dim chosen As New DataTable()
         chosen.Columns.Add("emp_id", GetType(String))
         chosen.Rows.Add("1")

@@ -306,10 +306,7 @@ Public Class ReportsTests
 
     <Fact>
     Public Sub PunchDetail_TwoPressesInOneMinute_ListsTheFirstOnly()
-        Dim cs As String = NewEmployees()
-        Dim punch As String = "insert into tran_deviceattrec (Punch_month,Emp_id,Card_Number,Att_PunchDownDate,Att_PunchRecDate,Dev_Id,Dev_Location,Dev_Direction,Punch_RawDate,Dev_Verify,Punch_Tag,Aprved_Tag,Apl_userid,comp_id,shift_id) values (#03/01/2024#,1,'C1',#03/05/2024#,#03/04/2024 {0}#,'1',1,'IN/OUT',#03/04/2024 {0}#,'Fp','Device','D',0,1,1)"
-        Execute(cs, "update employees set category_id=1", "update category_master_tra set time_value=5 where id=1 and rule_id=1",
-                String.Format(punch, "09:02:00"), String.Format(punch, "09:02:40"), String.Format(punch, "18:05:00"))
+        Dim cs As String = PressedTwiceAt0902()
 
         ' Punch Detail (caller 2, DETAIL) with a duplicate window of 5 minutes: the second press is a duplicate.
         Dim punches As DataTable = Report(cs, 2, Selected(1), #3/1/2024#, #3/31/2024#, "0", "DETAIL", "", "").Tables("Present_Absent")
